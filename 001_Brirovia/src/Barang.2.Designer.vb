@@ -1,0 +1,56 @@
+Partial Class Barang
+    Inherits DevComponents.DotNetBar.Office2007Form
+
+    Friend WithEvents txtHarga As System.Windows.Forms.TextBox
+    Friend WithEvents lblHarga As System.Windows.Forms.Label
+    Friend WithEvents txtHarga_G As System.Windows.Forms.TextBox
+    Friend WithEvents lblHGrosir As System.Windows.Forms.Label
+    Friend WithEvents txtHPP As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txtSatuan_G As System.Windows.Forms.TextBox
+    Friend WithEvents txtSatuan As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtNama As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtKodeBrg As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents btnChange_Code As System.Windows.Forms.Button
+    Friend WithEvents lblKodeBaru As System.Windows.Forms.Label
+    Friend WithEvents txtKodeBaru As System.Windows.Forms.TextBox
+    Friend WithEvents chkStatus As System.Windows.Forms.CheckBox
+    Friend WithEvents btnBatal As System.Windows.Forms.Button
+    Friend WithEvents btnSimpan As System.Windows.Forms.Button
+    Friend WithEvents btnHapus As System.Windows.Forms.Button
+    Friend WithEvents btnTutup As System.Windows.Forms.Button
+    Friend WithEvents btnHPP As System.Windows.Forms.Button
+    Friend WithEvents txtStock As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents btnBarcode As System.Windows.Forms.Button
+    Friend WithEvents txtDisc As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents lblDisc As System.Windows.Forms.Label
+    Friend WithEvents txtMinimum As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtConsignorName As System.Windows.Forms.TextBox
+    Friend WithEvents txtConsignor As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents chkStocked As System.Windows.Forms.CheckBox
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
+    Friend WithEvents btnCari As System.Windows.Forms.Button
+    Friend WithEvents btnRemoveDuplicate As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents btnUpdateStock As System.Windows.Forms.Button
+    Friend WithEvents txtStock_A As System.Windows.Forms.TextBox
+    Friend WithEvents cboLocation As System.Windows.Forms.ComboBox
+    Friend WithEvents btnBaru As System.Windows.Forms.Button
+    Friend WithEvents btnDeleted As System.Windows.Forms.Button
+    Friend WithEvents chkBKP As System.Windows.Forms.CheckBox
+    Friend WithEvents PicGambar As System.Windows.Forms.PictureBox
+    Friend WithEvents HapusGambarBtn As System.Windows.Forms.Button
+    Friend WithEvents AmbilGambarBtn As System.Windows.Forms.Button
+    Friend WithEvents LblLokasiGambar As System.Windows.Forms.Label
+    Friend WithEvents OFDAmbil_Gambar As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents cboJenis As System.Windows.Forms.ComboBox
+    Friend WithEvents btnJenis As System.Windows.Forms.Button
+End Class

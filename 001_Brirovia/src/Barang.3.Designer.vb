@@ -1,0 +1,52 @@
+Partial Class Barang
+    Inherits DevComponents.DotNetBar.Office2007Form
+
+    Friend WithEvents btnImport As System.Windows.Forms.Button
+    Friend WithEvents btnExport As System.Windows.Forms.Button
+    Friend WithEvents ExcelFile As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents txtHarga_GS As System.Windows.Forms.TextBox
+    Friend WithEvents lblGrosirS As System.Windows.Forms.Label
+    Friend WithEvents lblInclPPN As System.Windows.Forms.Label
+    Friend WithEvents txtHPPIncl As System.Windows.Forms.TextBox
+    Friend WithEvents pictBarcode As System.Windows.Forms.PictureBox
+    Friend WithEvents CSVFile As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents ContextMenuImport As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ImportFromCSVToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportFromExcelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtMarginHGS As System.Windows.Forms.TextBox
+    Friend WithEvents txtMarginHG As System.Windows.Forms.TextBox
+    Friend WithEvents txtMarginH As System.Windows.Forms.TextBox
+    Friend WithEvents btnTag As System.Windows.Forms.Button
+    Friend WithEvents btnBeratSatuan As System.Windows.Forms.Button
+    Friend WithEvents ExportToCSVToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportToExcelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuExport As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents txtMax As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents ExportFolder As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents btnAddPoint As System.Windows.Forms.Button
+    Friend WithEvents chkPointEnabled As System.Windows.Forms.CheckBox
+    Friend WithEvents btmHistoryHPP As System.Windows.Forms.Button
+    Friend WithEvents grpHargaMember As System.Windows.Forms.GroupBox
+    Friend WithEvents btnMultiSatuan As System.Windows.Forms.Button
+    Friend WithEvents btnPPN_Calc As System.Windows.Forms.Button
+    Friend WithEvents btnH_Sat_Cal As System.Windows.Forms.Button
+    Friend WithEvents ContextMenuBarcode As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PB As System.Windows.Forms.ProgressBar
+    Friend WithEvents btnSync As System.Windows.Forms.Button
+    Friend WithEvents BackgroundInsert As System.ComponentModel.BackgroundWorker
+    Friend WithEvents lblDO As System.Windows.Forms.Label
+    Friend WithEvents txtHarga_DO As System.Windows.Forms.TextBox
+    Friend WithEvents txtMarginHDO As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents btnClearInactive As System.Windows.Forms.Button
+    Friend WithEvents txtIndikasi As System.Windows.Forms.TextBox
+    Friend WithEvents lblIndikasi As System.Windows.Forms.Label
+    Friend WithEvents btnKomisi As Button
+    Friend WithEvents ToolTip As ToolTip
+End Class

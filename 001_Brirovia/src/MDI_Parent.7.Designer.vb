@@ -1,0 +1,4 @@
+Partial Class MDI_Parent
+    Inherits DevComponents.DotNetBar.Office2007Form
+
+End Class

@@ -1,0 +1,49 @@
+Partial Class Purchase
+    Inherits DevComponents.DotNetBar.Office2007Form
+
+    Friend WithEvents txtDisc2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtNamaBarang As System.Windows.Forms.ComboBox
+    Friend WithEvents txtKodeBarang As System.Windows.Forms.ComboBox
+    Friend WithEvents cboLocation As System.Windows.Forms.ComboBox
+    Friend WithEvents txtHarga_GS As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtHarga As System.Windows.Forms.TextBox
+    Friend WithEvents lblHarga As System.Windows.Forms.Label
+    Friend WithEvents txtHarga_G As System.Windows.Forms.TextBox
+    Friend WithEvents lblHGrosir As System.Windows.Forms.Label
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnUpdate As System.Windows.Forms.Button
+    Friend WithEvents txtPPN As System.Windows.Forms.TextBox
+    Friend WithEvents lblPPN As System.Windows.Forms.Label
+    Friend WithEvents cboPPN As System.Windows.Forms.ComboBox
+    Friend WithEvents txtDPP As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents txtDiscAkhir As System.Windows.Forms.TextBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents DiscAkhirToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents txtCountItems As System.Windows.Forms.TextBox
+    Friend WithEvents chkUpdateSupplier As System.Windows.Forms.CheckBox
+    Friend WithEvents txtMarginHGS As System.Windows.Forms.TextBox
+    Friend WithEvents txtMarginHG As System.Windows.Forms.TextBox
+    Friend WithEvents txtMarginH As System.Windows.Forms.TextBox
+    Friend WithEvents btnSatGrosir As System.Windows.Forms.Button
+    Friend WithEvents PPNCalculatorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnH_Sat_Cal As System.Windows.Forms.Button
+    Friend WithEvents btnPPN_Calc As System.Windows.Forms.Button
+    Friend WithEvents HSatCalcToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnUbahBarang As System.Windows.Forms.Button
+    Friend WithEvents txtMarginHDO As TextBox
+    Friend WithEvents txtHarga_DO As TextBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cboSatuan As System.Windows.Forms.ComboBox
+    Friend WithEvents txtSatuanStandard As System.Windows.Forms.TextBox
+    Friend WithEvents txtHPPSatuan As System.Windows.Forms.TextBox
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents txtHPP As System.Windows.Forms.TextBox
+End Class

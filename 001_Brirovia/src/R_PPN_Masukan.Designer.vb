@@ -1,0 +1,205 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class R_PPN_Masukan
+    Inherits DevComponents.DotNetBar.Office2007Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(R_PPN_Masukan))
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.dtSampai = New System.Windows.Forms.DateTimePicker()
+        Me.dtDari = New System.Windows.Forms.DateTimePicker()
+        Me.btnExport = New System.Windows.Forms.Button()
+        Me.btnPreview = New System.Windows.Forms.Button()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
+        Me.CR = New CrystalDecisions.Windows.Forms.CrystalReportViewer()
+        Me.btnLayout = New System.Windows.Forms.Button()
+        Me.btnExportBarang = New System.Windows.Forms.Button()
+        Me.ExportFolder = New System.Windows.Forms.FolderBrowserDialog()
+        Me.GroupBox1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.BackColor = System.Drawing.Color.Transparent
+        Me.GroupBox1.Controls.Add(Me.btnExportBarang)
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.Label4)
+        Me.GroupBox1.Controls.Add(Me.dtSampai)
+        Me.GroupBox1.Controls.Add(Me.dtDari)
+        Me.GroupBox1.Controls.Add(Me.btnExport)
+        Me.GroupBox1.Controls.Add(Me.btnPreview)
+        Me.GroupBox1.Location = New System.Drawing.Point(2, -3)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(132, 529)
+        Me.GroupBox1.TabIndex = 4
+        Me.GroupBox1.TabStop = False
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(10, 60)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(50, 13)
+        Me.Label1.TabIndex = 272
+        Me.Label1.Text = "Sampai :"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.Location = New System.Drawing.Point(10, 16)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(52, 13)
+        Me.Label4.TabIndex = 271
+        Me.Label4.Text = "Periode :"
+        '
+        'dtSampai
+        '
+        Me.dtSampai.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtSampai.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dtSampai.Location = New System.Drawing.Point(13, 76)
+        Me.dtSampai.Name = "dtSampai"
+        Me.dtSampai.Size = New System.Drawing.Size(106, 22)
+        Me.dtSampai.TabIndex = 270
+        '
+        'dtDari
+        '
+        Me.dtDari.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtDari.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dtDari.Location = New System.Drawing.Point(13, 32)
+        Me.dtDari.Name = "dtDari"
+        Me.dtDari.Size = New System.Drawing.Size(106, 22)
+        Me.dtDari.TabIndex = 269
+        '
+        'btnExport
+        '
+        Me.btnExport.BackColor = System.Drawing.SystemColors.Control
+        Me.btnExport.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnExport.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnExport.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnExport.ForeColor = System.Drawing.Color.Black
+        Me.btnExport.Image = CType(resources.GetObject("btnExport.Image"), System.Drawing.Image)
+        Me.btnExport.Location = New System.Drawing.Point(13, 158)
+        Me.btnExport.Name = "btnExport"
+        Me.btnExport.Size = New System.Drawing.Size(109, 39)
+        Me.btnExport.TabIndex = 268
+        Me.btnExport.Text = "Export CSV"
+        Me.btnExport.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnExport.UseVisualStyleBackColor = True
+        '
+        'btnPreview
+        '
+        Me.btnPreview.BackColor = System.Drawing.SystemColors.Control
+        Me.btnPreview.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnPreview.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnPreview.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnPreview.ForeColor = System.Drawing.Color.Black
+        Me.btnPreview.Image = CType(resources.GetObject("btnPreview.Image"), System.Drawing.Image)
+        Me.btnPreview.Location = New System.Drawing.Point(13, 113)
+        Me.btnPreview.Name = "btnPreview"
+        Me.btnPreview.Size = New System.Drawing.Size(109, 39)
+        Me.btnPreview.TabIndex = 149
+        Me.btnPreview.Text = "Tampilkan"
+        Me.btnPreview.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnPreview.UseVisualStyleBackColor = True
+        '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
+        'CR
+        '
+        Me.CR.ActiveViewIndex = -1
+        Me.CR.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
+        Me.CR.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.CR.DisplayGroupTree = False
+        Me.CR.Location = New System.Drawing.Point(140, 5)
+        Me.CR.Name = "CR"
+        Me.CR.SelectionFormula = ""
+        Me.CR.ShowRefreshButton = False
+        Me.CR.Size = New System.Drawing.Size(880, 521)
+        Me.CR.TabIndex = 148
+        Me.CR.ViewTimeSelectionFormula = ""
+        '
+        'btnLayout
+        '
+        Me.btnLayout.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnLayout.Location = New System.Drawing.Point(909, 8)
+        Me.btnLayout.Name = "btnLayout"
+        Me.btnLayout.Size = New System.Drawing.Size(99, 23)
+        Me.btnLayout.TabIndex = 150
+        Me.btnLayout.Text = "Ubah Laporan"
+        Me.btnLayout.UseVisualStyleBackColor = True
+        '
+        'btnExportBarang
+        '
+        Me.btnExportBarang.BackColor = System.Drawing.SystemColors.Control
+        Me.btnExportBarang.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnExportBarang.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnExportBarang.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnExportBarang.ForeColor = System.Drawing.Color.Black
+        Me.btnExportBarang.Image = CType(resources.GetObject("btnExportBarang.Image"), System.Drawing.Image)
+        Me.btnExportBarang.Location = New System.Drawing.Point(13, 203)
+        Me.btnExportBarang.Name = "btnExportBarang"
+        Me.btnExportBarang.Size = New System.Drawing.Size(109, 39)
+        Me.btnExportBarang.TabIndex = 273
+        Me.btnExportBarang.Text = "Export Barang"
+        Me.btnExportBarang.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.btnExportBarang.UseVisualStyleBackColor = True
+        '
+        'R_PPN_Masukan
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1020, 528)
+        Me.Controls.Add(Me.btnLayout)
+        Me.Controls.Add(Me.CR)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.DoubleBuffered = True
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Name = "R_PPN_Masukan"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "Rekap PPN Masukan"
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnPreview As System.Windows.Forms.Button
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
+    Friend WithEvents CR As CrystalDecisions.Windows.Forms.CrystalReportViewer
+    Friend WithEvents btnLayout As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents dtSampai As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtDari As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btnExport As System.Windows.Forms.Button
+    Friend WithEvents btnExportBarang As System.Windows.Forms.Button
+    Friend WithEvents ExportFolder As System.Windows.Forms.FolderBrowserDialog
+End Class

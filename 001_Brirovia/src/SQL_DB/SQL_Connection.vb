@@ -1,0 +1,59 @@
+Imports System.Data.SqlClient
+
+Namespace SQL_DB
+    Public Class SQL_Connection
+
+        Private Server As String
+        Private Port As String
+        Private UserID As String
+        Private Password As String
+        Private DBName As String
+        Private Conn_String As String
+        Private Conn_String_Online As String
+        Public Koneksi As New SqlConnection
+        Public Koneksi_Online As New SqlConnection
+
+        Public Function Open() As SqlConnection
+            Try
+                Me.Server = My.Settings.Server
+                Me.Port = My.Settings.Port
+                Me.UserID = My.Settings.UserID
+                Me.Password = My.Settings.Password
+                Me.DBName = My.Settings.DBName
+
+                If My.Settings.Authentication = "SQL Server Authentication" Then
+                    Conn_String = "Data Source=" & My.Settings.Server &
+                                          ";Initial Catalog=" & My.Settings.DBName &
+                                          ";User ID=" & My.Settings.UserID &
+                                          ";Password=" & My.Settings.Password & ";"
+                Else
+                    Conn_String = "Data Source=" & My.Settings.Server &
+                                            ";Initial Catalog=" & My.Settings.DBName &
+                                            ";Integrated Security=True;"
+                End If
+
+                If Me.Koneksi.State = ConnectionState.Open Then
+                    Me.Koneksi.Close()
+                End If
+
+                Me.Koneksi.ConnectionString = Conn_String
+                Me.Koneksi.Open()
+
+                GlobalVariable.CNStr = Conn_String
+                Return Koneksi
+            Catch ex As SqlClient.SqlException
+                MsgBox(ex.Message.ToString, MsgBoxStyle.Critical, "SQL Connection Error")
+                Return Nothing
+            Catch ex As Exception
+                MsgBox(ex.Message.ToString, MsgBoxStyle.Critical, "SQL Connection Error")
+                Return Nothing
+            End Try
+        End Function
+
+        Public Function Close() As SqlConnection
+            Koneksi.Close()
+            Return Koneksi
+        End Function
+
+    End Class
+End Namespace

@@ -1,0 +1,59 @@
+Partial Class Sales_Multi
+    Inherits DevComponents.DotNetBar.Office2007Form
+
+    Friend WithEvents txtNamaBarang As System.Windows.Forms.ComboBox
+    Friend WithEvents SP As System.IO.Ports.SerialPort
+    Friend WithEvents PendingTransaksiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnPending As System.Windows.Forms.Button
+    Friend WithEvents CariPendingToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GoToGridToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CariMemberToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AutoQtyOffToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SmallStatusStrip As StatusStrip
+    Friend WithEvents StripBatal As ToolStripStatusLabel
+    Friend WithEvents StripMember As ToolStripStatusLabel
+    Friend WithEvents StripBarang As ToolStripStatusLabel
+    Friend WithEvents lblTime As Label
+    Friend WithEvents lblDate As Label
+    Friend WithEvents StripCariPending As ToolStripStatusLabel
+    Friend WithEvents StripPending As ToolStripStatusLabel
+    Friend WithEvents StripClose As ToolStripStatusLabel
+    Friend WithEvents cboHarga As System.Windows.Forms.ComboBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents ReprintToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupHead As System.Windows.Forms.GroupBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents CariBarangToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cboSalesman As System.Windows.Forms.ComboBox
+    Friend WithEvents lblSalesman As System.Windows.Forms.Label
+    Friend WithEvents cboLocation As System.Windows.Forms.ComboBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents StripChangeQty As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents UbahQtyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stripOpen As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents OpenDrawerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtPoint As System.Windows.Forms.TextBox
+    Friend WithEvents PulsaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents grpPulsa As System.Windows.Forms.GroupBox
+    Friend WithEvents txtPass As System.Windows.Forms.TextBox
+    Friend WithEvents txtNominal As System.Windows.Forms.TextBox
+    Friend WithEvents btnSetting As System.Windows.Forms.Button
+    Friend WithEvents txtMsg0 As System.Windows.Forms.TextBox
+    Friend WithEvents grpSetting As System.Windows.Forms.GroupBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents txtJID_Sender As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents txtJID_Password As System.Windows.Forms.TextBox
+    Friend WithEvents txtJID_Reciever As System.Windows.Forms.TextBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents txtMsg As System.Windows.Forms.TextBox
+    Friend WithEvents btnClearChat As System.Windows.Forms.Button
+    Friend WithEvents btnLoadLog As System.Windows.Forms.Button
+    Friend WithEvents lblConected As System.Windows.Forms.Label
+    Friend WithEvents btnClear As System.Windows.Forms.Button
+    Friend WithEvents btnConnect As System.Windows.Forms.Button
+    Friend WithEvents btnSend As System.Windows.Forms.Button
+
+End Class

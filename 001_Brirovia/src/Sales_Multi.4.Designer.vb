@@ -1,0 +1,59 @@
+Partial Class Sales_Multi
+    Inherits DevComponents.DotNetBar.Office2007Form
+
+    Friend WithEvents RTB As System.Windows.Forms.RichTextBox
+    Friend WithEvents TimerIncoming As System.Windows.Forms.Timer
+    Friend WithEvents TimerConnection As System.Windows.Forms.Timer
+    Friend WithEvents grpSales As System.Windows.Forms.GroupBox
+    Friend WithEvents btnDisconnect As System.Windows.Forms.Button
+    Friend WithEvents imgStatus As System.Windows.Forms.PictureBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents TimerConnect As System.Windows.Forms.Timer
+    Friend WithEvents TimerDisconnect As System.Windows.Forms.Timer
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtMsgL1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMsgL2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtMsgL3 As System.Windows.Forms.TextBox
+    Friend WithEvents ListrikToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSendL As System.Windows.Forms.Button
+    Friend WithEvents btnSaldo As System.Windows.Forms.Button
+    Friend WithEvents ContextMenuListrik As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuReprint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnReprint As System.Windows.Forms.Button
+    Friend WithEvents txtPIN As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents lblPersen As System.Windows.Forms.Label
+    Friend WithEvents StripAutoQty As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StripSalesList As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StripLain As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents StripCash As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StripRetur As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StripPiutang As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StripKasKeluar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StripSalesAndStock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stripHitungKas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents stripLKPenjualan As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnWebAPI As System.Windows.Forms.Button
+    Friend WithEvents btnOpenWeb As System.Windows.Forms.Button
+    Friend WithEvents cboTipe As System.Windows.Forms.ComboBox
+    Friend WithEvents btnCheckBalance As System.Windows.Forms.Button
+    Friend WithEvents btnPay As System.Windows.Forms.Button
+    Friend WithEvents btnPriceList As System.Windows.Forms.Button
+    Friend WithEvents lblPhone As System.Windows.Forms.Label
+    Friend WithEvents btnTopup As System.Windows.Forms.Button
+    Friend WithEvents lblKodePulsa As System.Windows.Forms.Label
+    Friend WithEvents btnCek As System.Windows.Forms.Button
+    Friend WithEvents txtNumber As System.Windows.Forms.TextBox
+    Friend WithEvents txtKodePulsa As System.Windows.Forms.TextBox
+    Friend WithEvents RTBResponse As System.Windows.Forms.RichTextBox
+    Friend WithEvents txtReff_ID As System.Windows.Forms.TextBox
+    Friend WithEvents txtReff_ID_Postpaid As System.Windows.Forms.TextBox
+    Friend WithEvents TimerCekStatus As System.Windows.Forms.Timer
+    Friend WithEvents chkAutostart2 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAutoStart As System.Windows.Forms.CheckBox
+    Friend WithEvents btnReload As System.Windows.Forms.Button
+    Protected Friend WithEvents grpMoPul As System.Windows.Forms.GroupBox
+End Class
