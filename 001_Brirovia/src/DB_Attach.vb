@@ -10,6 +10,7 @@ Public Class DB_Attach
     ''' screen.
     ''' </summary>
     Public Status As String
+    Friend WithEvents btnSave As New Button With {.Name = "btnSave", .Text = "Save", .Location = New Point(73, 235), .Size = New Size(50, 63), .Anchor = AnchorStyles.Bottom Or AnchorStyles.Right}
     Sub Save_Setting()
         My.Settings.TCP = chkOnline.CheckState
         My.Settings.Server = cmbServer.Text
@@ -60,7 +61,7 @@ Public Class DB_Attach
                 If cmbServer.Items.Count = 0 Then
                     MsgBox("Please Wait While We Getting Server Names. Please Click OK to Continue", MsgBoxStyle.Information)
                     System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
-                    dt = Sql.SqlDataSourceEnumerator.Instance.GetDataSources()
+                    dt = System.Data.Sql.SqlDataSourceEnumerator.Instance.GetDataSources()
                     For Each dtrow As DataRow In dt.Rows
                         ' An empty InstanceName marks a default instance; named instances are
                         ' listed as Server\Instance.
@@ -134,9 +135,10 @@ Public Class DB_Attach
         ' In startup mode the title-bar close box is disabled, so leaving goes through btnClose,
         ' which ends the program.
         If Status <> "Setting" Then Me.CloseEnabled = False
+        Controls.Add(btnSave)
     End Sub
 
-    Private Sub btnSave_Click(sender As Object, e As EventArgs)
+    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         If Status = "Setting" Then
             Save_Setting()
             CreateDSN.SQL()

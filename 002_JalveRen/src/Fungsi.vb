@@ -36,6 +36,12 @@ Module Fungsi
         Return dt
     End Function
     ''' <summary>
+    ''' The name the linked Uploader (001's file) reads the local database by: same as DTCreateL.
+    ''' </summary>
+    Public Function DTCreate(ByVal strSQL As String, ByVal dt As DataTable) As DataTable
+        Return DTCreateL(strSQL, dt)
+    End Function
+    ''' <summary>
     ''' Opens a connection for each call. Errors are shown and swallowed, so a loop of calls
     ''' continues with the next row.
     ''' </summary>

@@ -25,6 +25,7 @@ Public Class Launcher
     End Structure
 
     Private Sub Launcher_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        If Not String.IsNullOrEmpty(System.Configuration.ConfigurationManager.AppSettings("UpdateUrl")) Then UpdateUrl = System.Configuration.ConfigurationManager.AppSettings("UpdateUrl")
         Me.Show()
         Application.DoEvents()
         Try

@@ -225,8 +225,28 @@ Namespace My
                 Me("AutosyncTimer") = value
             End Set
         End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+        Public Property Style() As Integer
+            Get
+                Return CType(Me("Style"),Integer)
+            End Get
+            Set
+                Me("Style") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
 Namespace My
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
+    Friend Module MySettingsProperty
+        Friend ReadOnly Property Settings() As Global.JalveRen.My.MySettings
+            Get
+                Return Global.JalveRen.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace

@@ -1,0 +1,81 @@
+Imports System.Data.SqlClient
+
+Namespace My
+    ' Start of the program (application framework): the splash is the main form; it stays hidden
+    ' after the start so that MDI_Parent can read its Version. The program ends through End
+    ' (Login.btnBatal, DB_Attach.btnClose, MDI_Parent closing).
+    Partial Friend Class MyApplication
+        Public Sub New()
+            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+            Me.EnableVisualStyles = True
+            Me.SaveMySettingsOnExit = True
+            Me.ShutdownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
+        End Sub
+
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.Brirovia._SplashScreen
+        End Sub
+    End Class
+End Namespace
+
+''' <summary>
+''' Start-up splash: shows the version, checks in BW_Loader that the database of the settings can
+''' be reached, then opens Login, or DB_Attach in start-up mode when it cannot. DB_Attach shows it
+''' again after an attach and starts SplashTimer and BW_Loader itself.
+''' </summary>
+Public Class _SplashScreen
+    Inherits Form
+
+    Friend Version As New Label With {.Dock = DockStyle.Bottom, .TextAlign = ContentAlignment.MiddleRight}
+    Friend PB As New ProgressBar With {.Dock = DockStyle.Bottom, .Height = 8}
+    Friend WithEvents SplashTimer As New Timer With {.Interval = 100}
+    Friend WithEvents BW_Loader As New System.ComponentModel.BackgroundWorker
+
+    Public Sub New()
+        FormBorderStyle = FormBorderStyle.None
+        StartPosition = FormStartPosition.CenterScreen
+        ShowInTaskbar = False
+        ClientSize = New Size(420, 220)
+        BackColor = Color.FromArgb(207, 221, 238)
+        ' "Version " is 8 characters: MDI_Parent shows the text after them.
+        Version.Text = "Version " & Application.ProductVersion
+        Controls.Add(New Label With {.Text = "Brirovia", .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter, .Font = New Font("Segoe UI", 28, FontStyle.Bold)})
+        Controls.Add(Version)
+        Controls.Add(PB)
+    End Sub
+
+    Private Sub _SplashScreen_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        MigrateUserConfig()
+        SplashTimer.Start()
+        BW_Loader.RunWorkerAsync()
+    End Sub
+
+    Private Sub SplashTimer_Tick(sender As Object, e As EventArgs) Handles SplashTimer.Tick
+        PB.Value = (PB.Value + 5) Mod PB.Maximum
+    End Sub
+
+    Private Sub BW_Loader_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BW_Loader.DoWork
+        ' The same connection string as SQL_Connection.Open, tried without its message box.
+        Dim Conn_String As String = "Data Source=" & My.Settings.Server & ";Initial Catalog=" & My.Settings.DBName &
+            If(My.Settings.Authentication = "SQL Server Authentication", ";User ID=" & My.Settings.UserID & ";Password=" & My.Settings.Password & ";", ";Integrated Security=True;")
+        Try
+            Using Conn As New SqlConnection(Conn_String)
+                Conn.Open()
+            End Using
+            e.Result = True
+        Catch ex As Exception
+            e.Result = False
+        End Try
+    End Sub
+
+    Private Sub BW_Loader_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BW_Loader.RunWorkerCompleted
+        SplashTimer.Stop()
+        Hide()
+        If CBool(e.Result) Then
+            Login.Show()
+        Else
+            DB_Attach.Status = ""
+            DB_Attach.Show()
+        End If
+    End Sub
+End Class

@@ -1,0 +1,43 @@
+#!/usr/bin/env bash
+# Builds every project (stubs/, the four parts, tests/) except those named in build.exclude,
+# then runs every test assembly under Mono and Xvfb and ends with "N passed, N failed".
+set -uo pipefail
+cd "$(dirname "$0")"
+excluded() { grep -qxF "$1" build.exclude 2>/dev/null; }
+projects=()
+for p in stubs/*/*.vbproj 00*/src/*.vbproj; do
+  [ -f "$p" ] && ! excluded "$p" && projects+=("$p")
+done
+tests=()
+for p in tests/*/*.vbproj; do
+  [ -f "$p" ] || continue
+  skip=0
+  while read -r x; do
+    [ -n "$x" ] && grep -q "$(basename "$x")" "$p" && skip=1
+  done < <(cat build.exclude 2>/dev/null)
+  excluded "$p" && skip=1
+  [ $skip = 0 ] && tests+=("$p") || echo "not built yet: $p"
+done
+for p in "${projects[@]}" "${tests[@]}"; do
+  echo "== build $p"
+  dotnet build "$p" -v q -nologo -clp:ErrorsOnly || { echo "BUILD FAILED: $p"; exit 1; }
+done
+runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+export MONO_IOMAP=all
+passed=0; failed=0; rc=0
+for p in "${tests[@]}"; do
+  name=$(basename "$p" .vbproj)
+  dll="build/tests/$name/$name.dll"
+  echo "== test $name"
+  xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" "$dll" -noshadow -parallel none -xml "build/tests/$name.xml" || rc=1
+  if [ -f "build/tests/$name.xml" ]; then
+    t=$(grep -o 'total="[0-9]*"' "build/tests/$name.xml" | head -1 | tr -dc 0-9)
+    f=$(grep -o 'failed="[0-9]*"' "build/tests/$name.xml" | head -1 | tr -dc 0-9)
+    s=$(grep -o 'skipped="[0-9]*"' "build/tests/$name.xml" | head -1 | tr -dc 0-9)
+    passed=$((passed + t - f - s)); failed=$((failed + f))
+  else
+    failed=$((failed + 1))
+  fi
+done
+echo "$passed passed, $failed failed"
+[ $failed = 0 ] && [ $rc = 0 ]
