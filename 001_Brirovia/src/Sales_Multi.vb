@@ -51,13 +51,11 @@ Partial Public Class Sales_Multi
     Public Pending As Boolean
     Private Status_Trx As String
     ''' <summary>
-    ''' The trailing As Double applies to every name in this list, so all ten values from Subtotal
-    ''' to Sisa are Double. Double arithmetic rounds in binary: 0.1 + 0.2 gives 0.30000000000000004.
+    ''' Subtotal is Double (Subtotal2 to Sisa are declared in pieces .7 and .11). Double arithmetic
+    ''' rounds in binary: 0.1 + 0.2 gives 0.30000000000000004.
     ''' Money totals should therefore be rounded before they are compared or shown.
     ''' </summary>
-    Private Subtotal, Subtotal2, SubHPP, Harga2, _
-            Disc, Disc2, SubDiscount1, SubDiscount, _
-            Bayar, Sisa As Double
+    Private Subtotal As Double
     Public Berat As Double
     Public strIDx As String
     Private DGX_DEL As String
@@ -92,7 +90,6 @@ Partial Public Class Sales_Multi
     Private H_Standard As Double
     Private Point_Enabled As Boolean
     Public Sumber As String
-    Private QP As Double
     Private KBP, Incoming_Source As String
     Private Harga_Promo, Qty_Promo As Double
     Public Qty_Multi As Double
@@ -137,12 +134,6 @@ Partial Public Class Sales_Multi
     ''' and dtResponsePrepaid below.
     ''' </summary>
     Private doc As System.Xml.XmlDocument
-    Private message As String
-    Private tr_id As String
-    Private balance As String
-    Private sn As String
-    Private sn2 As String
-    Private response_code As String
     Private dtResponse As DataTable
     Private dtResponsePrepaid As DataTable
     ''' <summary>
