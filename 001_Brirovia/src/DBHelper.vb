@@ -42,7 +42,7 @@ Module DBHelper
 End Module
 
 Public Module SQL_Safe
-    Public Sub ExecuteNonQuerySafe(ByVal cmd As SqlCommand, Optional ByVal MethodName As String = "", Optional ByVal includeCommandTex As Boolean = True,
+    <System.Runtime.CompilerServices.Extension()> Public Sub ExecuteNonQuerySafe(ByVal cmd As SqlCommand, Optional ByVal MethodName As String = "", Optional ByVal includeCommandTex As Boolean = True,
                                    Optional ByVal ShowError As Boolean = True)
         Try
             Dim CONN_LOCAL As SqlConnection = GlobalVariable.CONN.Open

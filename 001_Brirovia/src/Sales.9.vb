@@ -77,7 +77,7 @@ Partial Public Class Sales
             If My.Settings.Kirim_Pembatalan Then
                 If My.Settings.Telegram_Report Then
                     For Each r As DataRow In dtTelegram_Registered.Rows
-                        SEND_Telegram(r(0), docmsg)
+                        SEND_Telegram(r(0), docmsg, "Default", "", "")
                     Next
                 End If
             End If
