@@ -21,7 +21,7 @@ Namespace DotNetBar
 
     Public Class BaseItem
         Inherits Component
-        Private _text As String = "", _visible As Boolean = True
+        Private _text As String = "", _visible As Boolean = True, _enabled As Boolean = True
         Protected View As ToolStripItem
         Public Property Name As String = ""
         Public ReadOnly Property SubItems As SubItemsCollection
@@ -46,6 +46,16 @@ Namespace DotNetBar
             End Get
             Set(value As Boolean)
                 _visible = value
+                Sync()
+            End Set
+        End Property
+
+        Public Property Enabled As Boolean
+            Get
+                Return _enabled
+            End Get
+            Set(value As Boolean)
+                _enabled = value
                 Sync()
             End Set
         End Property
@@ -84,6 +94,7 @@ Namespace DotNetBar
         Protected Overridable Sub ApplyView()
             View.Text = _text
             View.Available = _visible
+            View.Enabled = _enabled
         End Sub
 
         Private Sub SubItemAdded(item As BaseItem)
@@ -160,9 +171,9 @@ Namespace DotNetBar
             RaiseEvent Click(Me, EventArgs.Empty)
         End Sub
 
-        ''' <summary>The visible button among items (and their visible sub-items) that has the key as a shortcut.</summary>
+        ''' <summary>The visible, enabled button among items (and their sub-items) that has the key as a shortcut.</summary>
         Friend Shared Function FindShortcut(items As IEnumerable(Of BaseItem), key As Keys) As ButtonItem
-            For Each i In items.Where(Function(x) x.Visible)
+            For Each i In items.Where(Function(x) x.Visible AndAlso x.Enabled)
                 Dim b = TryCast(i, ButtonItem)
                 If b IsNot Nothing AndAlso b.Shortcuts.Contains(CType(key, eShortcut)) Then Return b
                 b = FindShortcut(i.SubItems, key)
