@@ -300,7 +300,7 @@ Partial Public Class Sales_Multi
     Private Sub BW_Expired_DoWork(sender As Object, e As DoWorkEventArgs) Handles BW_Expired.DoWork
         Dim cmd As New SqlCommand
         With cmd
-            .Connection = CONN.Online()
+            .Connection = New Online_DB.Online_Connection().Online()
             .CommandText = "SELECT Expired FROM SPLite Where IMEI=@IMEI"
             ' The row key is Naper with "_Mopul" appended; the insert below uses the same key.
             .Parameters.AddWithValue("@IMEI", Naper & "_Mopul")
