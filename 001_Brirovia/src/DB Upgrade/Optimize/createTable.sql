@@ -275,7 +275,7 @@ CREATE TABLE [Customer_MultiPayment] (
     [Dari] datetime NULL,
     [Sampai] datetime NULL,
     [Paid] bit NULL,
-    [Kupon] nvarchar(50) NULL,
+    [Kupon] decimal(18, 2) NULL,
     [No_Trx] nvarchar(50) NULL,
     [Saldo] decimal(18, 2) NULL
 )
@@ -1588,7 +1588,7 @@ GO
 INSERT INTO [Lokasi] ([Kode], [Nama]) SELECT 'TK', 'Toko' WHERE NOT EXISTS (SELECT * FROM [Lokasi])
 GO
 INSERT INTO [Users] ([User_ID], [UserName], [Password], [Level], [isSales], [IDKomputer], [DefaultKas], [Salesman], [Lokasi], [AndroidAdm])
-SELECT 'ADM', 'admin', 'admin', 'Administrator', 0, '', '1111011001', '', 'TK', '' WHERE NOT EXISTS (SELECT * FROM [Users])
+SELECT 'admin', 'admin', 'admin', 'Administrator', 0, '', '1111011001', '', 'TK', '' WHERE NOT EXISTS (SELECT * FROM [Users])
 GO
 INSERT INTO [Hak_Akses] SELECT 'Administrator', 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1
 WHERE NOT EXISTS (SELECT * FROM [Hak_Akses] WHERE [Level] = 'Administrator')
