@@ -1,0 +1,43 @@
+Imports System.Data.SqlClient
+
+''' <summary>
+''' Database Maintenance › Run Query: runs the typed SQL on the program's database; a query that
+''' returns rows fills the grid, any other statement reports the rows it changed.
+''' </summary>
+Public Class QueryRunner
+    Inherits Form
+
+    Friend txtQuery As New TextBox With {.Multiline = True, .Dock = DockStyle.Top, .Height = 120, .ScrollBars = ScrollBars.Vertical}
+    Friend DGX As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False}
+    Friend WithEvents btnRun As New Button With {.Text = "Run (F5)"}
+    Friend lblStatus As New Label With {.AutoSize = True}
+
+    Public Sub New()
+        Text = "Query Runner" : ClientSize = New Size(640, 420) : KeyPreview = True
+        Controls.Add(DGX) : Controls.Add(txtQuery)
+        AddButtons(Me, btnRun).Controls.Add(lblStatus)
+    End Sub
+
+    Private Sub btnRun_Click(sender As Object, e As EventArgs) Handles btnRun.Click
+        If txtQuery.Text.Trim = "" Then Return
+        Try
+            Using cmd As New SqlCommand(txtQuery.Text, CONN.Open) With {.CommandTimeout = 900}
+                Using r As SqlDataReader = cmd.ExecuteReader
+                    Dim dt As New DataTable
+                    dt.Load(r)
+                    DGX.DataSource = dt
+                    lblStatus.Text = If(dt.Columns.Count > 0, dt.Rows.Count & " baris", r.RecordsAffected & " baris diubah")
+                End Using
+            End Using
+        Catch ex As Exception
+            lblStatus.Text = ex.Message
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+        Finally
+            CONN.Close()
+        End Try
+    End Sub
+
+    Private Sub QueryRunner_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.F5 Then btnRun.PerformClick()
+    End Sub
+End Class
