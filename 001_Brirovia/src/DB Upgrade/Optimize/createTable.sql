@@ -482,6 +482,13 @@ CREATE TABLE [Stock_Awal] (
 )
 GO
 
+CREATE TABLE [Stock_A] (
+    [KodeBrg] nvarchar(50) NOT NULL,
+    [Lokasi] nvarchar(50) NULL,
+    [Stock_A] decimal(18, 2) NULL
+)
+GO
+
 CREATE TABLE [Stock_Periode] (
     [Dari] datetime NULL,
     [Sampai] datetime NULL

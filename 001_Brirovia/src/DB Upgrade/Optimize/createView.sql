@@ -28,8 +28,8 @@ SELECT h.NoFaktur, h.TglFaktur, h.Kas_ID, h.Jurnal_ID, d.Jenis, d.SubTotal AS Su
 FROM JualHead h INNER JOIN JualDetail d ON d.NoFak = h.NoFaktur
 GO
 CREATE VIEW [Jual_Head_Payment] AS
-SELECT h.NoFaktur, h.TglFaktur, h.Kas_ID, h.Jurnal_ID, h.Bayar, h.Charge, h.Sisa, c.Nominal
-FROM JualHead h LEFT JOIN (SELECT NoFaktur, SUM(Nominal) AS Nominal FROM CardDetail GROUP BY NoFaktur) c
+SELECT h.NoFaktur, h.TglFaktur, h.Kas_ID, h.Jurnal_ID, h.Bayar, h.Charge, h.Sisa, c.Account, c.Nominal
+FROM JualHead h LEFT JOIN (SELECT NoFaktur, Bank AS Account, SUM(Nominal) AS Nominal FROM CardDetail GROUP BY NoFaktur, Bank) c
      ON c.NoFaktur = h.NoFaktur
 GO
 CREATE VIEW [Jual_HeadOrder] AS
