@@ -10,7 +10,7 @@ Namespace Global.CrystalDecisions.Windows.Forms
     Public Class CrystalReportViewer
         Inherits Control
 
-        Private ReadOnly view As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .Dock = DockStyle.Fill, .WordWrap = False}
+        Private ReadOnly view As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .WordWrap = False}
         Private source As Object
 
         Public Property ActiveViewIndex As Integer
@@ -24,6 +24,11 @@ Namespace Global.CrystalDecisions.Windows.Forms
 
         Public Sub New()
             Controls.Add(view)
+        End Sub
+
+        Protected Overrides Sub OnLayout(e As LayoutEventArgs)
+            MyBase.OnLayout(e)
+            view.Bounds = ClientRectangle
         End Sub
 
         Public Property ReportSource As Object
