@@ -400,7 +400,7 @@ Partial Public Class MDI_Parent
         End With
     End Sub
 
-    Private Sub BiayaOperasionalToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub BiayaOperasionalToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ByOpMenu.Click
         ReportType = "Biaya Operasional"
         With Reports
             .MdiParent = Me

@@ -416,7 +416,7 @@ Partial Public Class MDI_Parent
             .btnPreview.PerformClick()
         End With
     End Sub
-    Private Sub btnStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStock.Click
+    Private Sub btnStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStock.Click, StockToolStripMenuItem1.Click
         With R_Stock
             .MdiParent = Me
             .Show()
@@ -520,7 +520,7 @@ Partial Public Class MDI_Parent
         Dim newerVersions As New List(Of KeyValuePair(Of Double, String))
 
         Try
-            Dim apiHost As String = GetApiBaseUrl()
+            Dim apiHost As String = My.Settings.Update_URL
             Dim wc As New Net.WebClient()
             wc.Encoding = System.Text.Encoding.UTF8
             Try

@@ -23,7 +23,7 @@ Partial Public Class MDI_Parent
     Private Sub BackgroundWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker.DoWork
         Try
             ' Ambil base URL dari server
-            Dim baseUrl As String = Fungsi.GetApiBaseUrl()
+            Dim baseUrl As String = My.Settings.Update_URL
 
             Dim client = New WebClient With {.Encoding = Encoding.UTF8}
 
