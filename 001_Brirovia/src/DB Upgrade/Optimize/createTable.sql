@@ -1562,11 +1562,12 @@ GO
 CREATE TABLE [MoPulPriceList] (
     [Kode] nvarchar(50) NOT NULL,
     [Operator] nvarchar(50) NULL,
-    [Nominal] decimal(18, 2) NULL,
+    [Nominal] nvarchar(100) NULL,
     [HPP] decimal(18, 2) NULL,
     [Harga] decimal(18, 2) NULL,
     [Tipe] nvarchar(50) NULL,
-    [MasaAktif] int NULL
+    [MasaAktif] nvarchar(50) NULL,
+    [Deskripsi] nvarchar(max) NULL
 )
 GO
 
