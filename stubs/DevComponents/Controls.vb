@@ -82,11 +82,11 @@ Namespace DotNetBar.Controls
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
-            Dim d = Math.Min(Width, Height) - 8
+            Dim w = Math.Max(2, Math.Min(Width, Height) \ 10), d = Math.Min(Width, Height) - w - 4
             If d <= 0 Then Return
             Dim r As New Rectangle((Width - d) \ 2, (Height - d) \ 2, d, d)
             e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
-            Using track As New Pen(Color.Gainsboro, Math.Max(2, d \ 8)), bar As New Pen(ProgressColor, Math.Max(2, d \ 8))
+            Using track As New Pen(Color.Gainsboro, w), bar As New Pen(ProgressColor, w)
                 e.Graphics.DrawEllipse(track, r)
                 If _maximum > 0 AndAlso _value > 0 Then e.Graphics.DrawArc(bar, r, -90, 360.0F * _value / _maximum)
             End Using

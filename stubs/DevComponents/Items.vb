@@ -163,7 +163,7 @@ Namespace DotNetBar
             Dim sized = _image IsNot Nothing AndAlso Not _imageFixedSize.IsEmpty
             View.Image = If(sized, New Bitmap(_image, _imageFixedSize), _image)
             View.ImageScaling = If(sized, ToolStripItemImageScaling.None, ToolStripItemImageScaling.SizeToFit)
-            View.TextImageRelation = If(_imagePosition = eImagePosition.Top, TextImageRelation.ImageAboveText, TextImageRelation.ImageBeforeText)
+            View.TextImageRelation = If(_imagePosition = eImagePosition.Top AndAlso Not TypeOf View Is ToolStripMenuItem, TextImageRelation.ImageAboveText, TextImageRelation.ImageBeforeText)
             If _fontBold Then View.Font = New Font(View.Font, FontStyle.Bold)
         End Sub
 

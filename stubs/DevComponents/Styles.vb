@@ -62,7 +62,7 @@ Namespace DotNetBar
     Public Class StyleManager
         Inherits Component
         Public Sub New(container As IContainer)
-            container.Add(Me)
+            If container IsNot Nothing Then container.Add(Me)
         End Sub
         Public Shared Property ManagerStyle As eStyle
         Public Property MetroColorParameters As Metro.ColorTables.MetroColorGeneratorParameters
