@@ -78,6 +78,11 @@ Public Class Payment
         Sales.txtSisa.Text = Format(GrandTotal - Cash - Card, "###,##0")
         Sales.SimpanToolStripMenuItem.Enabled = True
         Sales.SimpanToolStripMenuItem.PerformClick()
+        ' A recalled pending sale is now a sale: its pending copy goes.
+        If Sales.Pending Then
+            Sales.DEL_PendingDetail()
+            Sales.DEL_PendingHead()
+        End If
 
         If Card > 0 Then
             Dim cmd As New SqlCommand("INSERT INTO CardDetail (NoFaktur,Tanggal,Jenis,Bank,Keterangan,Nominal,Charge,Total,User_ID) VALUES (@NoFaktur,@Tanggal,@Jenis,@Bank,@Keterangan,@Nominal,@Charge,@Total,@User_ID)")
