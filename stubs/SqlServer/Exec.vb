@@ -200,6 +200,7 @@ Partial Public Class Executor
     End Function
 
     Private Function NonQuery(sqlText As String, Optional report As Boolean = True) As Integer
+        If _capture IsNot Nothing Then _capture.Add(sqlText) : Return 0
         Using c = Cmd(sqlText)
             Dim n = c.ExecuteNonQuery()
             If report AndAlso Not _noCount Then _outs.Add(New OutItem With {.Kind = OutKind.Count, .Number = n})
@@ -606,6 +607,21 @@ Partial Public Class Executor
         Dim optAt = Sql.FindTop(t, setAt + 1, "OPTION")
         Dim endAt = If(optAt >= 0, optAt, t.Count)
         If whereAt >= 0 AndAlso fromAt > whereAt Then fromAt = -1
+        Dim real = target, aliasName As String = Nothing, fromSql = ""
+        Dim srcs As List(Of Source) = Nothing
+        Dim k = -1
+        If fromAt >= 0 Then
+            srcs = ParseFrom(t.GetRange(fromAt + 1, If(whereAt >= 0, whereAt, endAt) - fromAt - 1))
+            k = FindSource(srcs, target)
+            If k >= 0 Then real = If(srcs(k).Table, target) : aliasName = srcs(k).AliasName
+            If aliasName IsNot Nothing AndAlso _capture IsNot Nothing Then
+                ' trigger bodies take no alias on the updated table: its name stands for it
+                Dim al = aliasName, rl = real
+                t = t.Select(Function(x, n) If(x.IsName AndAlso x.Text.Equals(al, StringComparison.OrdinalIgnoreCase) AndAlso n + 1 < t.Count AndAlso t(n + 1).IsOp("."), New Tok(TK.QIdent, rl), x)).ToList()
+                aliasName = Nothing
+                srcs = ParseFrom(t.GetRange(fromAt + 1, If(whereAt >= 0, whereAt, endAt) - fromAt - 1))
+            End If
+        End If
         Dim setEnd = {fromAt, whereAt, endAt}.Where(Function(x) x >= 0).Min()
         Dim sets As New List(Of String)
         For Each a In Sql.SplitTop(t.GetRange(setAt + 1, setEnd - setAt - 1))
@@ -621,13 +637,7 @@ Partial Public Class Executor
         Next
         Dim conds As New List(Of String)
         If whereAt >= 0 Then conds.Add(Translate.TxS(t.GetRange(whereAt + 1, endAt - whereAt - 1), ctx))
-        Dim real = target, aliasName As String = Nothing, fromSql = ""
-        If fromAt >= 0 Then
-            Dim srcs = ParseFrom(t.GetRange(fromAt + 1, If(whereAt >= 0, whereAt, endAt) - fromAt - 1))
-            Dim k = FindSource(srcs, target)
-            If k >= 0 Then
-                real = If(srcs(k).Table, target) : aliasName = srcs(k).AliasName
-            End If
+        If srcs IsNot Nothing Then
             For Each s In srcs
                 If s.OnCond.Count > 0 Then conds.Insert(0, Translate.TxS(s.OnCond, ctx))
             Next
