@@ -162,7 +162,7 @@ Partial Public Class Barang
         For Each DR As DataRow In dtBrgUploaded.Rows
             ' HPP and Harga are sent as text with at least two decimals, e.g. 1500 gives 1500.00
             ' and 12.5 gives 12.50, using the current culture's decimal separator.
-            Insert_Barang(DR("Kode"), DR("Nama"), Format(DR("HPP"), "0.#0"), Format(DR("Harga"), "0.#0"))
+            Online_MySQL.Insert_Barang(DR("Kode"), DR("Nama"), Format(DR("HPP"), "0.#0"), Format(DR("Harga"), "0.#0"))
             ' The percentage argument is ignored; each row reports once, and ProgressChanged adds
             ' one step, so the bar reaches PB.Maximum after the last row.
             BackgroundInsert.ReportProgress(0)
