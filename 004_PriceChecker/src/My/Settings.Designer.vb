@@ -70,7 +70,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("Localhost")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1,1433")>  _
         Public Property Server() As String
             Get
                 Return CType(Me("Server"),String)
@@ -118,7 +118,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("Windows Authentication")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("SQL Server Authentication")>  _
         Public Property Authentication() As String
             Get
                 Return CType(Me("Authentication"),String)
