@@ -23,6 +23,7 @@ Partial Public Class Executor
                 i = c + 1
             End If
             type = type.Replace("(max)", "(-1)")
+            type = RealAffinity(type)
         End If
         Dim notNull = False, unique = False
         Dim dflt As String = Nothing
@@ -76,6 +77,14 @@ Partial Public Class Executor
         If dflt IsNot Nothing Then s &= " DEFAULT " & If(forAlter, dflt, "(" & dflt & ")")
         If unique AndAlso Not forAlter Then s &= " UNIQUE"
         Return s
+    End Function
+
+    ' decimal and money columns get REAL affinity ("decimal real(18,2)"), so that SQLite divides them as
+    ' SQL Server divides decimals, also when a value has no fraction.
+    Public Shared Function RealAffinity(type As String) As String
+        If Translate.Family(type) <> "m" OrElse type.Contains(" real") Then Return type
+        Dim p = type.IndexOf("("c)
+        Return If(p < 0, type & " real", type.Substring(0, p) & " real" & type.Substring(p))
     End Function
 
     Private Shared Function ColList(t As List(Of Tok), i As Integer, ByRef after As Integer) As List(Of String)

@@ -468,7 +468,7 @@ Partial Public Class Executor
             Case SqlKind.Int : Return "int"
             Case SqlKind.BigInt : Return "bigint"
             Case SqlKind.Float : Return "float"
-            Case SqlKind.Dec : Return "decimal(" & c.Prec & "," & c.Scale & ")"
+            Case SqlKind.Dec : Return "decimal real(" & c.Prec & "," & c.Scale & ")"
             Case SqlKind.Bit : Return "bit"
             Case SqlKind.DateTime : Return "datetime"
             Case SqlKind.VarBinary : Return "varbinary(" & If(c.MaxLen < 0, "-1", c.MaxLen.ToString()) & ")"

@@ -16,6 +16,9 @@ Public Module Funcs
     ' ('14/12/2026', '14/12/2026 0:00:00'); month first only when the second number cannot be a month.
     Public Function TryDateLiteral(s As String, ByRef d As DateTime) As Boolean
         Dim y, mo, dd As Integer
+        If s.Length = 8 AndAlso s.All(AddressOf Char.IsDigit) Then
+            Return s(0) <> "0"c AndAlso DateTime.TryParseExact(s, "yyyyMMdd", Inv, DateTimeStyles.None, d) AndAlso d.Year >= 1900 AndAlso d.Year <= 2100
+        End If
         Dim m = Iso.Match(s)
         If m.Success Then
             y = CInt(m.Groups(1).Value) : mo = CInt(m.Groups(2).Value) : dd = CInt(m.Groups(3).Value)
@@ -56,7 +59,12 @@ Public Module Funcs
             If DateTime.TryParse(s, Inv, DateTimeStyles.None, d) Then Return d
             Return Nothing
         End If
-        If TypeOf v Is Long OrElse TypeOf v Is Double Then Return New DateTime(1900, 1, 1).AddDays(CDbl(v))
+        If TypeOf v Is Long OrElse TypeOf v Is Double Then
+            Dim n = CDbl(v), d As DateTime
+            ' a yyyyMMdd literal stored through numeric affinity
+            If n >= 17530101 AndAlso n <= 99991231 AndAlso n = Math.Floor(n) AndAlso DateTime.TryParseExact(CLng(n).ToString(Inv), "yyyyMMdd", Inv, DateTimeStyles.None, d) Then Return d
+            If Math.Abs(n) < 2958463 Then Return New DateTime(1900, 1, 1).AddDays(n)
+        End If
         Return Nothing
     End Function
 
@@ -160,6 +168,7 @@ Public Module Funcs
         Dim s = t.ToLowerInvariant().Trim()
         Dim p = s.IndexOf("("c)
         If p >= 0 Then s = s.Substring(0, p).Trim()
+        If s.EndsWith(" real") Then s = s.Substring(0, s.Length - 5)
         If s = "integer" Then s = "int"
         Return s
     End Function

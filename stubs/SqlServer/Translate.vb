@@ -11,6 +11,11 @@ Public Module Translate
     Private ReadOnly Hint As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
         "NOLOCK", "UPDLOCK", "HOLDLOCK", "ROWLOCK", "PAGLOCK", "TABLOCK", "TABLOCKX", "READPAST", "XLOCK", "READUNCOMMITTED",
         "READCOMMITTED", "REPEATABLEREAD", "SERIALIZABLE", "NOWAIT", "INDEX", "FORCESEEK", "NOEXPAND", "READCOMMITTEDLOCK"}
+    ' Words SQLite reserves that T-SQL code uses as plain names.
+    Private ReadOnly SqliteReserved As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
+        "LIMIT", "OFFSET", "GLOB", "REGEXP", "MATCH", "ISNULL", "NOTNULL", "INDEXED", "RETURNING", "NOTHING", "WINDOW", "FILTER",
+        "DO", "TEMP", "TEMPORARY", "AUTOINCREMENT", "VACUUM", "PRAGMA", "ATTACH", "DETACH", "REINDEX", "SAVEPOINT", "RELEASE",
+        "DEFERRABLE", "TRANSACTION", "ANALYZE", "EXPLAIN", "QUERY", "PLAN", "RAISE", "ABORT", "FAIL", "IGNORE", "CONFLICT", "ROWID"}
     Private ReadOnly StrFns As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
         "LEFT", "RIGHT", "SUBSTRING", "REPLACE", "LTRIM", "RTRIM", "TRIM", "UPPER", "LOWER", "REPLICATE", "SPACE", "STR", "CONCAT",
         "REVERSE", "STUFF", "CHAR", "NCHAR", "FORMAT", "DATENAME", "NEWID", "DB_NAME", "QUOTENAME"}
@@ -384,6 +389,8 @@ Public Module Translate
                         o.Add(P(">="))
                     ElseIf x.IsOp("!>") Then
                         o.Add(P("<="))
+                    ElseIf x.Kind = TK.Word AndAlso SqliteReserved.Contains(x.Text) AndAlso x.U <> "ROWID" Then
+                        o.Add(New Tok(TK.QIdent, x.Text))
                     Else
                         o.Add(x)
                     End If
