@@ -1,0 +1,94 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Barang_Point
+    Inherits DevComponents.DotNetBar.Office2007Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtCari = New System.Windows.Forms.TextBox()
+        Me.btnRefresh = New System.Windows.Forms.Button()
+        Me.btnHapus = New System.Windows.Forms.Button()
+        Me.btnClose = New System.Windows.Forms.Button()
+        Me.DGX = New DevComponents.DotNetBar.Controls.DataGridViewX()
+        CType(Me.DGX, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.Location = New System.Drawing.Point(12, 15)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(40, 23)
+        Me.Label1.Text = "Cari"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtCari
+        '
+        Me.txtCari.Location = New System.Drawing.Point(58, 12)
+        Me.txtCari.Name = "txtCari"
+        Me.txtCari.Size = New System.Drawing.Size(250, 23)
+        '
+        'btnRefresh
+        '
+        Me.btnRefresh.Location = New System.Drawing.Point(314, 12)
+        Me.btnRefresh.Name = "btnRefresh"
+        Me.btnRefresh.Size = New System.Drawing.Size(80, 23)
+        Me.btnRefresh.Text = "Cari"
+        '
+        'btnHapus
+        '
+        Me.btnHapus.Location = New System.Drawing.Point(400, 12)
+        Me.btnHapus.Name = "btnHapus"
+        Me.btnHapus.Size = New System.Drawing.Size(80, 23)
+        Me.btnHapus.Text = "Hapus"
+        '
+        'btnClose
+        '
+        Me.btnClose.Location = New System.Drawing.Point(486, 12)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(80, 23)
+        Me.btnClose.Text = "Tutup"
+        '
+        'DGX
+        '
+        Me.DGX.Location = New System.Drawing.Point(12, 42)
+        Me.DGX.Name = "DGX"
+        Me.DGX.Size = New System.Drawing.Size(736, 406)
+        Me.DGX.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DGX.AllowUserToAddRows = False
+        Me.DGX.AllowUserToDeleteRows = False
+        Me.DGX.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        '
+        'Barang_Point
+        '
+        Me.ClientSize = New System.Drawing.Size(760, 460)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.txtCari)
+        Me.Controls.Add(Me.btnRefresh)
+        Me.Controls.Add(Me.btnHapus)
+        Me.Controls.Add(Me.btnClose)
+        Me.Controls.Add(Me.DGX)
+        Me.Name = "Barang_Point"
+        Me.Text = "Barang Point"
+        CType(Me.DGX, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtCari As System.Windows.Forms.TextBox
+    Friend WithEvents btnRefresh As System.Windows.Forms.Button
+    Friend WithEvents btnHapus As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents DGX As DevComponents.DotNetBar.Controls.DataGridViewX
+End Class

@@ -1,0 +1,132 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Barcode
+    Inherits DevComponents.DotNetBar.Office2007Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtKodeBrg = New System.Windows.Forms.TextBox()
+        Me.btnCari = New System.Windows.Forms.Button()
+        Me.txtNama = New System.Windows.Forms.TextBox()
+        Me.txtHarga = New System.Windows.Forms.TextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.txtJumlah = New System.Windows.Forms.TextBox()
+        Me.btnPreview = New System.Windows.Forms.Button()
+        Me.btnPrint = New System.Windows.Forms.Button()
+        Me.PPC = New System.Windows.Forms.PrintPreviewControl()
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.Location = New System.Drawing.Point(12, 15)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(40, 23)
+        Me.Label1.Text = "Kode"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtKodeBrg
+        '
+        Me.txtKodeBrg.Location = New System.Drawing.Point(58, 12)
+        Me.txtKodeBrg.Name = "txtKodeBrg"
+        Me.txtKodeBrg.Size = New System.Drawing.Size(130, 23)
+        '
+        'btnCari
+        '
+        Me.btnCari.Location = New System.Drawing.Point(194, 12)
+        Me.btnCari.Name = "btnCari"
+        Me.btnCari.Size = New System.Drawing.Size(40, 23)
+        Me.btnCari.Text = "..."
+        '
+        'txtNama
+        '
+        Me.txtNama.Location = New System.Drawing.Point(240, 12)
+        Me.txtNama.Name = "txtNama"
+        Me.txtNama.Size = New System.Drawing.Size(250, 23)
+        Me.txtNama.ReadOnly = True
+        '
+        'txtHarga
+        '
+        Me.txtHarga.Location = New System.Drawing.Point(496, 12)
+        Me.txtHarga.Name = "txtHarga"
+        Me.txtHarga.Size = New System.Drawing.Size(90, 23)
+        Me.txtHarga.ReadOnly = True
+        Me.txtHarga.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(592, 15)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(50, 23)
+        Me.Label2.Text = "Jumlah"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtJumlah
+        '
+        Me.txtJumlah.Location = New System.Drawing.Point(648, 12)
+        Me.txtJumlah.Name = "txtJumlah"
+        Me.txtJumlah.Size = New System.Drawing.Size(50, 23)
+        Me.txtJumlah.Text = "1"
+        Me.txtJumlah.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'btnPreview
+        '
+        Me.btnPreview.Location = New System.Drawing.Point(704, 12)
+        Me.btnPreview.Name = "btnPreview"
+        Me.btnPreview.Size = New System.Drawing.Size(70, 23)
+        Me.btnPreview.Text = "Preview"
+        '
+        'btnPrint
+        '
+        Me.btnPrint.Location = New System.Drawing.Point(780, 12)
+        Me.btnPrint.Name = "btnPrint"
+        Me.btnPrint.Size = New System.Drawing.Size(70, 23)
+        Me.btnPrint.Text = "Print"
+        '
+        'PPC
+        '
+        Me.PPC.Location = New System.Drawing.Point(12, 42)
+        Me.PPC.Name = "PPC"
+        Me.PPC.Size = New System.Drawing.Size(836, 506)
+        Me.PPC.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        '
+        'Barcode
+        '
+        Me.ClientSize = New System.Drawing.Size(860, 560)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.txtKodeBrg)
+        Me.Controls.Add(Me.btnCari)
+        Me.Controls.Add(Me.txtNama)
+        Me.Controls.Add(Me.txtHarga)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.txtJumlah)
+        Me.Controls.Add(Me.btnPreview)
+        Me.Controls.Add(Me.btnPrint)
+        Me.Controls.Add(Me.PPC)
+        Me.Name = "Barcode"
+        Me.Text = "Cetak Barcode (Laserjet/Inkjet)"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtKodeBrg As System.Windows.Forms.TextBox
+    Friend WithEvents btnCari As System.Windows.Forms.Button
+    Friend WithEvents txtNama As System.Windows.Forms.TextBox
+    Friend WithEvents txtHarga As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtJumlah As System.Windows.Forms.TextBox
+    Friend WithEvents btnPreview As System.Windows.Forms.Button
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents PPC As System.Windows.Forms.PrintPreviewControl
+End Class
