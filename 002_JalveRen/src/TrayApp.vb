@@ -8,7 +8,7 @@ Public Class TrayApp
 
     Public Sub New()
         Tray.ContextMenuStrip = New ContextMenuStrip
-        Tray.ContextMenuStrip.Items.Add("Setting", Nothing, Sub() MainForm.Show())
+        Tray.ContextMenuStrip.Items.Add("Setting", Nothing, Sub() My.Forms.MainForm.Show())
         Tray.ContextMenuStrip.Items.Add("Upload", Nothing, Sub() DB_Uploader.Show())
         Tray.ContextMenuStrip.Items.Add("Download", Nothing, Sub() DB_Downloader.Show())
         Tray.ContextMenuStrip.Items.Add("Exit", Nothing, Sub() ExitThread())
