@@ -1,5 +1,8 @@
 Imports System.Data.SqlClient
 
+' The purchase and stock tests drive these forms through their Friend controls and default instances.
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("Brirovia.Purchase.Tests")>
+
 ''' <summary>
 ''' Parameterised SQL for the purchase and stock forms (Purchase_Return, Hutang_Faktur, Stock_Opname and
 ''' their lists): names and values come in pairs, e.g. ParamTable("... WHERE Kode=@Kode", "@Kode", txtKode.Text).
