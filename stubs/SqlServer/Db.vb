@@ -92,7 +92,7 @@ Public Class Db
         Conn.Open()
         Funcs.Register(Conn, Name)
         Using c = Conn.CreateCommand()
-            c.CommandText = "PRAGMA journal_mode=DELETE; PRAGMA foreign_keys=OFF;" & CatalogViews
+            c.CommandText = "PRAGMA journal_mode=" & If(FilePath Is Nothing, "MEMORY", "WAL") & "; PRAGMA synchronous=NORMAL; PRAGMA foreign_keys=OFF;" & CatalogViews
             c.ExecuteNonQuery()
         End Using
         Invalidate()

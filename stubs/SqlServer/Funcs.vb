@@ -4,6 +4,8 @@ Imports System.Text.RegularExpressions
 
 Public Module Funcs
     Public Const DtFmt As String = "yyyy-MM-dd HH:mm:ss.fff"
+    ' --dateformat mdy: dates pasted as text are read month first (as under a US culture); dmy is the default.
+    Public MonthFirst As Boolean
     Private ReadOnly Inv As CultureInfo = CultureInfo.InvariantCulture
     Private ReadOnly DayFirst As New Regex("^\s*(\d{1,2})[/.\-](\d{1,2})[/.\-](\d{4})(?:[ T]+(\d{1,2})[:.](\d{1,2})(?:[:.](\d{1,2})(?:[.,](\d{1,7}))?)?\s*([AaPp][Mm])?)?\s*$", RegexOptions.Compiled)
     Private ReadOnly Iso As New Regex("^\s*(\d{4})-(\d{1,2})-(\d{1,2})(?:[ T]+(\d{1,2}):(\d{1,2})(?::(\d{1,2})(?:\.(\d{1,7}))?)?)?\s*$", RegexOptions.Compiled)
@@ -26,7 +28,7 @@ Public Module Funcs
             m = DayFirst.Match(s)
             If Not m.Success Then Return False
             dd = CInt(m.Groups(1).Value) : mo = CInt(m.Groups(2).Value) : y = CInt(m.Groups(3).Value)
-            If mo > 12 AndAlso dd <= 12 Then
+            If (mo > 12 AndAlso dd <= 12) OrElse (MonthFirst AndAlso dd <= 12 AndAlso mo <= 12) Then
                 Dim t = dd : dd = mo : mo = t
             End If
         End If

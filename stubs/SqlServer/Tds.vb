@@ -118,6 +118,7 @@ Public Class TdsSession
         Dim pass = Encoding.Unicode.GetString(pw)
         Dim dbName = LStr(msg, 68)
         Dim attach = If(msg.Length >= 86, LStr(msg, 82), "")
+        Console.WriteLine("login " & user & " db=" & dbName & If(attach <> "", " attach=" & attach, "") & " lcid=" & BitConverter.ToInt32(msg, 28) & " app=" & LStr(msg, 48))
         Dim w As New TdsWriter
         If user <> "sa" OrElse pass <> "123456" Then
             w.ErrorToken(18456, "Login failed for user '" & user & "'.", 14, 1)
