@@ -275,7 +275,7 @@ Partial Public Class Sales_Multi
 
             ' Use the encoding object to convert the text parameter
             ' into a byte array.
-            Dim requestBuffer As Byte() = Encoding.ASCII.GetBytes(requestString)
+            Dim requestBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(requestString)
 
             ' Set the request method to POST so you can write data
             ' to the request stream, and then get response data
@@ -387,7 +387,7 @@ Partial Public Class Sales_Multi
 
         ' Use the encoding object to convert the text parameter
         ' into a byte array.
-        Dim requestBuffer As Byte() = Encoding.ASCII.GetBytes(requestString)
+        Dim requestBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(requestString)
 
         ' Set the request method to POST so you can write data
         ' to the request stream, and then get response data
@@ -487,7 +487,7 @@ Partial Public Class Sales_Multi
 
             ' Use the encoding object to convert the text parameter
             ' into a byte array.
-            Dim requestBuffer As Byte() = Encoding.ASCII.GetBytes(requestString)
+            Dim requestBuffer As Byte() = System.Text.Encoding.ASCII.GetBytes(requestString)
 
             ' Set the request method to POST so you can write data
             ' to the request stream, and then get response data

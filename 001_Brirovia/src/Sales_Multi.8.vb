@@ -80,7 +80,7 @@ Partial Public Class Sales_Multi
         End With
         ' Keeps the in-memory stock table in step with the database. It runs whether or not the
         ' UPDATE above raised an error.
-        Call Update_Stock(Kode_Stock, cboLocation.Text, Stock_New)
+        Call Fungsi.Update_Stock(Kode_Stock, cboLocation.Text, Stock_New)
     End Sub
 
     Sub INS_DGX()

@@ -47,10 +47,10 @@ Partial Public Class Sales_Multi
             ' turns it into a message box and an "ERROR" result.
             Dim response As System.Net.HttpWebResponse = DirectCast(HttpWRequest.GetResponse, System.Net.HttpWebResponse)
 
-            Dim xmlDoc As New Xml.XmlDocument
-            Dim objr As Xml.XmlTextReader
+            Dim xmlDoc As New System.Xml.XmlDocument
+            Dim objr As System.Xml.XmlTextReader
             objr = Nothing
-            objr = New Xml.XmlTextReader(response.GetResponseStream)
+            objr = New System.Xml.XmlTextReader(response.GetResponseStream)
             ' With no resolver, the reader does not fetch external DTDs or entities referenced by
             ' the response.
             objr.XmlResolver = Nothing
