@@ -88,6 +88,7 @@ Partial Public Class Executor
     Public Function Run(sqlText As String, params As Dictionary(Of String, Object)) As List(Of OutItem)
         _outs = New List(Of OutItem)
         _params = If(params, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase))
+        _fmtOnly = False
         Try
             For Each s In Sql.ParseBatch(Sql.Tokenize(sqlText))
                 Exec(s)
@@ -185,7 +186,11 @@ Partial Public Class Executor
         Return v.ToString()
     End Function
 
+    ' --trace: every SQLite statement goes to the log.
+    Public Shared Trace As Boolean
+
     Private Function Cmd(sqlText As String) As SqliteCommand
+        If Trace Then Console.Error.WriteLine("[" & _db.Name & "] sqlite: " & sqlText)
         Dim c = _db.Conn.CreateCommand()
         c.CommandText = sqlText
         c.CommandTimeout = 120

@@ -8,6 +8,7 @@ Public Module Funcs
     Public MonthFirst As Boolean
     Private ReadOnly Inv As CultureInfo = CultureInfo.InvariantCulture
     Private ReadOnly DayFirst As New Regex("^\s*(\d{1,2})[/.\-](\d{1,2})[/.\-](\d{4})(?:[ T]+(\d{1,2})[:.](\d{1,2})(?:[:.](\d{1,2})(?:[.,](\d{1,7}))?)?\s*([AaPp][Mm])?)?\s*$", RegexOptions.Compiled)
+    Private ReadOnly CanonRx As New Regex("^\d{4}-\d{2}-\d{2} \d{2}:\d{2}:\d{2}\.\d{3}$", RegexOptions.Compiled)
     Private ReadOnly Iso As New Regex("^\s*(\d{4})-(\d{1,2})-(\d{1,2})(?:[ T]+(\d{1,2}):(\d{1,2})(?::(\d{1,2})(?:\.(\d{1,7}))?)?)?\s*$", RegexOptions.Compiled)
 
     Public Function Canon(d As DateTime) As String
@@ -160,7 +161,8 @@ Public Module Funcs
             Case 121, 21, 25 : f = DtFmt
             Case 126 : f = "yyyy-MM-ddTHH:mm:ss.fff"
             Case Else
-                Return d.Value.ToString("MMM d yyyy h:mmtt", Inv).Replace(" ", "  ").Replace("  ", " ").Insert(3, If(d.Value.Day < 10, " ", ""))
+                Dim x = d.Value, h = x.Hour Mod 12
+                Return String.Format(Inv, "{0} {1,2} {2} {3,2}:{4:00}{5}", x.ToString("MMM", Inv), x.Day, x.Year, If(h = 0, 12, h), x.Minute, If(x.Hour < 12, "AM", "PM"))
         End Select
         Return d.Value.ToString(f, Inv)
     End Function
@@ -345,7 +347,8 @@ Public Module Funcs
                                   Dim s = Math.Round(Num(a(0)), dec, MidpointRounding.AwayFromZero).ToString("F" & dec, Inv)
                                   Return If(s.Length > len, New String("*"c, len), s.PadLeft(len))
                               End Function)
-        F1(conn, "tsql_str", Function(v) Str(v))
+        ' CAST(datetime AS varchar) gives SQL Server's default style, e.g. "Dec 14 2026 12:00AM"
+        F1(conn, "tsql_str", Function(v) If(TypeOf v Is String AndAlso CanonRx.IsMatch(CStr(v)), ConvertText(v, 0), Str(v)))
         F(conn, "tsql_convert_text", Function(a) ConvertText(a(0), If(a.Length > 1 AndAlso Not IsNul(a(1)), CInt(Num(a(1))), 0)))
         F(conn, "tsql_todec", Function(a)
                                   If IsNul(a(0)) Then Return DBNull.Value

@@ -12,6 +12,7 @@ Module Program
                 Case "--port" : i += 1 : port = CInt(args(i))
                 Case "--data" : i += 1 : data = args(i)
                 Case "--load" : loadDb = args(i + 1) : loadFile = args(i + 2) : i += 2
+                Case "--trace" : Executor.Trace = True
                 Case "--dateformat" : i += 1 : Funcs.MonthFirst = args(i).ToLowerInvariant() = "mdy"
             End Select
             i += 1
