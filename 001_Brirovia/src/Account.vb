@@ -1,3 +1,6 @@
+' The accounting tests drive these forms through their Friend controls and default instances.
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("Brirovia.Accounting.Tests")>
+
 ''' <summary>
 ''' The chart of accounts as a tree: category (Akun_Category) › group (Akun_Group) › header (Akun_Header) ›
 ''' account (Akun_Daftar). Node names are the level letter and its code (C1, G11, H111101, A1111011001); each Tag

@@ -5,12 +5,12 @@
 ''' </summary>
 Public Class Aktiva_List
     Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
-        dtAktiva = ParamTable("SELECT a.KodeAkun, a.NamaAkun, g.GroupName, d.Saldo_Awal, a.Saldo_Awal AS Saldo FROM Akun_Awal a " &
+        Dim dt = ParamTable("SELECT a.KodeAkun, a.NamaAkun, g.GroupName, d.Saldo_Awal, a.Saldo_Awal AS Saldo FROM Akun_Awal a " &
                               "INNER JOIN Akun_Daftar d ON d.KodeAkun = a.KodeAkun LEFT JOIN Akun_Group g ON g.GID = a.GID " &
                               "WHERE a.CID = 1 AND a.GID <> 11 ORDER BY a.KodeAkun")
-        DGX.DataSource = dtAktiva
+        DGX.DataSource = dt
         Dim Total As Decimal = 0
-        For Each r As DataRow In dtAktiva.Rows
+        For Each r As DataRow In dt.Rows
             If Not IsDBNull(r("Saldo")) Then Total += CDec(r("Saldo"))
         Next
         For Each c In {"Saldo_Awal", "Saldo"}
