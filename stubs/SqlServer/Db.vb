@@ -29,7 +29,14 @@ Public Module Dbs
     Public Function GetDb(name As String, create As Boolean) As Db
         SyncLock _open
             Dim db As Db = Nothing
-            If _open.TryGetValue(name, db) Then Return db
+            If _open.TryGetValue(name, db) Then
+                If db.FilePath Is Nothing OrElse File.Exists(db.FilePath) Then Return db
+                ' the file was deleted under the server: start again with a new one
+                SyncLock db.Lock
+                    db.Conn.Close()
+                End SyncLock
+                _open.Remove(name)
+            End If
             If Not create AndAlso Not Exists(name) Then Return Nothing
             If Not IsSystem(name) Then
                 ' keep the file name's spelling of an existing database
@@ -100,6 +107,17 @@ Public Class Db
 
     Public Sub Invalidate()
         _tables = Nothing
+    End Sub
+
+    Private _schemaVersion As Long = -1
+
+    ' Drops the cached schema when another process (e.g. --load) changed the file.
+    Public Sub CheckSchema()
+        Using c = Conn.CreateCommand()
+            c.CommandText = "PRAGMA schema_version"
+            Dim v = CLng(c.ExecuteScalar())
+            If v <> _schemaVersion Then _tables = Nothing : _schemaVersion = v
+        End Using
     End Sub
 
     Public ReadOnly Property Tables As Dictionary(Of String, TableInfo)

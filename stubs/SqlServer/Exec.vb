@@ -90,6 +90,10 @@ Partial Public Class Executor
         _params = If(params, New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase))
         _fmtOnly = False
         Try
+            If _db.FilePath IsNot Nothing AndAlso Not File.Exists(_db.FilePath) Then _db = Dbs.GetDb(_db.Name, True)
+            SyncLock _db.Lock
+                _db.CheckSchema()
+            End SyncLock
             For Each s In Sql.ParseBatch(Sql.Tokenize(sqlText))
                 Exec(s)
             Next
