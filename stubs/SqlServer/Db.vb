@@ -15,7 +15,8 @@ Public Module Dbs
     End Function
 
     Public Function Exists(name As String) As Boolean
-        Return IsSystem(name) OrElse File.Exists(FileFor(name))
+        Return IsSystem(name) OrElse File.Exists(FileFor(name)) OrElse
+            Directory.GetFiles(DataDir, "*.db").Any(Function(f) Path.GetFileNameWithoutExtension(f).Equals(name, StringComparison.OrdinalIgnoreCase))
     End Function
 
     Public Function List() As List(Of String)

@@ -435,9 +435,10 @@ Partial Public Class Executor
                         If ifExists Then Continue For
                         Throw New SqlError(3701, "Cannot drop the database '" & name & "', because it does not exist or you do not have permission.")
                     End If
+                    Dim fp = Dbs.GetDb(name, False).FilePath
                     Dbs.Forget(name)
                     For Each f In {"", "-wal", "-shm", "-journal"}
-                        If File.Exists(Dbs.FileFor(name) & f) Then File.Delete(Dbs.FileFor(name) & f)
+                        If File.Exists(fp & f) Then File.Delete(fp & f)
                     Next
             End Select
         Next

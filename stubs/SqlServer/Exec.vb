@@ -310,19 +310,39 @@ Partial Public Class Executor
     End Function
 
     Private Function Query(sqlText As String, items As List(Of SelItem), ctx As TxCtx) As ResultSet
-        Dim names As New List(Of String), decl As New List(Of String)
+        Dim names As New List(Of String), decl As New List(Of String), ident As New List(Of Boolean)
         Dim rows As New List(Of Object())
         Using c = Cmd(sqlText)
             Using r = c.ExecuteReader()
+                ' SQLite's declared type of a column loses its size, so the full type comes from the
+                ' column's base table in the schema
+                Dim schema As DataTable = Nothing
+                Try
+                    schema = r.GetSchemaTable()
+                Catch ex As Exception
+                End Try
                 For i = 0 To r.FieldCount - 1
                     names.Add(r.GetName(i))
                     Dim d As String = Nothing
-                    Try
-                        d = r.GetDataTypeName(i)
-                    Catch ex As Exception
-                    End Try
+                    Dim isId = False
+                    If schema IsNot Nothing AndAlso i < schema.Rows.Count Then
+                        Dim bt = TryCast(schema.Rows(i)("BaseTableName"), String), bc = TryCast(schema.Rows(i)("BaseColumnName"), String)
+                        Dim ti = If(String.IsNullOrEmpty(bt), Nothing, _db.Table(bt))
+                        Dim cd = If(ti Is Nothing OrElse String.IsNullOrEmpty(bc), Nothing, ti.Col(bc))
+                        If cd IsNot Nothing Then
+                            d = cd.Type
+                            isId = cd.Name.Equals(ti.Identity, StringComparison.OrdinalIgnoreCase)
+                            If isId Then d = "int"
+                        End If
+                    End If
+                    If d Is Nothing Then
+                        Try
+                            d = r.GetDataTypeName(i)
+                        Catch ex As Exception
+                        End Try
+                    End If
                     If d Is Nothing OrElse {"INTEGER", "REAL", "TEXT", "BLOB", "NUMERIC", ""}.Contains(d) Then d = Nothing
-                    decl.Add(d)
+                    decl.Add(d) : ident.Add(isId)
                 Next
                 While r.Read()
                     Dim vals(r.FieldCount - 1) As Object
@@ -342,6 +362,7 @@ Partial Public Class Executor
             End If
             If items IsNot Nothing AndAlso Not items(i).HasAlias AndAlso Not items(i).Simple Then name = ""
             rs.Cols.Add(MakeCol(name, decl(i), hint, rows, i))
+            rs.Cols(i).Identity = ident(i)
         Next
         Return rs
     End Function
@@ -495,14 +516,6 @@ Partial Public Class Executor
         Dim ctx = Me.Ctx(t)
         Dim rs = Query(Translate.TxS(t, ctx), SelItems(t), ctx)
         If _fmtOnly Then rs.Rows.Clear()
-        If ctx.Tables.Count = 1 Then
-            Dim ti = _db.Table(ctx.Tables(0))
-            If ti?.Identity IsNot Nothing Then
-                For Each c In rs.Cols
-                    If c.Name.Equals(ti.Identity, StringComparison.OrdinalIgnoreCase) Then c.Identity = True
-                Next
-            End If
-        End If
         _outs.Add(New OutItem With {.Kind = OutKind.Rows, .Result = rs})
     End Sub
 

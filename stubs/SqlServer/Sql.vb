@@ -290,6 +290,7 @@ Public Module Sql
                     If u = "EXEC" OrElse u = "EXECUTE" Then cont = (k0 = "INSERT" AndAlso Not sawBody)
                     If u = "SET" AndAlso (k0 = "UPDATE" OrElse k0 = "ALTER") Then cont = True
                     If (u = "DROP" OrElse u = "SET") AndAlso k0 = "ALTER" Then cont = True
+                    If u = "ALTER" AndAlso k0 = "ALTER" AndAlso pos + 1 < t.Count AndAlso t(pos + 1).IsW("COLUMN") Then cont = True
                     If (u = "DELETE" OrElse u = "UPDATE") AndAlso prev.IsW("ON") Then cont = True
                     If (u = "ROLLBACK" OrElse u = "COMMIT") AndAlso prev.IsW("WITH") Then cont = True
                     If Not cont Then Exit While
