@@ -1,0 +1,32 @@
+Imports System.Data.SqlClient
+
+' History of cancelled transactions: the sales lines kept in History (through History_Detail) when
+' an invoice or order is deleted, in a date range, with their total. Opened from MDI_Parent.
+Public Class History_List
+    Private Sub History_List_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        dtDari.Value = GetFirstDayOfMonth(Date.Today)
+        dtSampai.Value = Date.Today
+        btnRefresh_Click(sender, e)
+    End Sub
+
+    Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
+        Dim cmd As New SqlCommand("SELECT NoFak,TglFak,Jam,Customer,KodeBrg,NamaBrg,Harga,Discount,Qty,[Grand Total],UserID FROM History_Detail " &
+                                  "WHERE TglFak>=@Dari AND TglFak<@Sampai ORDER BY TglFak,NoFak,Idx")
+        cmd.Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+        cmd.Parameters.AddWithValue("@Sampai", dtSampai.Value.Date.AddDays(1))
+        Dim dt As New DataTable
+        Using rd As SqlDataReader = ExecuteReaderSafe(cmd)
+            dt.Load(rd)
+        End Using
+        DGX.DataSource = dt
+        Dim Total As Double = 0
+        For Each r As DataRow In dt.Rows
+            Total += SafeDecimal(r("Grand Total"))
+        Next
+        lblTotal.Text = Format(Total, "###,##0")
+    End Sub
+
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Close()
+    End Sub
+End Class

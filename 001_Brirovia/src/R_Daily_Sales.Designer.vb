@@ -1,0 +1,128 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class R_Daily_Sales
+    Inherits DevComponents.DotNetBar.Office2007Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.dtDari = New System.Windows.Forms.DateTimePicker()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.dtSampai = New System.Windows.Forms.DateTimePicker()
+        Me.btnRefresh = New System.Windows.Forms.Button()
+        Me.btnClose = New System.Windows.Forms.Button()
+        Me.DGX = New DevComponents.DotNetBar.Controls.DataGridViewX()
+        Me.lblTotal = New System.Windows.Forms.Label()
+        CType(Me.DGX, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.Location = New System.Drawing.Point(12, 14)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(40, 20)
+        Me.Label1.Text = "Dari"
+        '
+        'dtDari
+        '
+        Me.dtDari.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        Me.dtDari.Location = New System.Drawing.Point(56, 12)
+        Me.dtDari.Name = "dtDari"
+        Me.dtDari.Size = New System.Drawing.Size(100, 20)
+        Me.dtDari.TabIndex = 1
+        '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(166, 14)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(50, 20)
+        Me.Label2.Text = "Sampai"
+        '
+        'dtSampai
+        '
+        Me.dtSampai.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        Me.dtSampai.Location = New System.Drawing.Point(220, 12)
+        Me.dtSampai.Name = "dtSampai"
+        Me.dtSampai.Size = New System.Drawing.Size(100, 20)
+        Me.dtSampai.TabIndex = 3
+        '
+        'btnRefresh
+        '
+        Me.btnRefresh.Location = New System.Drawing.Point(332, 10)
+        Me.btnRefresh.Name = "btnRefresh"
+        Me.btnRefresh.Size = New System.Drawing.Size(90, 25)
+        Me.btnRefresh.TabIndex = 4
+        Me.btnRefresh.Text = "Tampilkan"
+        '
+        'btnClose
+        '
+        Me.btnClose.Location = New System.Drawing.Point(658, 10)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(90, 25)
+        Me.btnClose.TabIndex = 5
+        Me.btnClose.Text = "Tutup"
+        Me.btnClose.Anchor = CType(9, System.Windows.Forms.AnchorStyles)
+        '
+        'DGX
+        '
+        Me.DGX.AllowUserToAddRows = False
+        Me.DGX.AllowUserToDeleteRows = False
+        Me.DGX.ReadOnly = True
+        Me.DGX.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.DGX.Anchor = CType(15, System.Windows.Forms.AnchorStyles)
+        Me.DGX.Location = New System.Drawing.Point(12, 44)
+        Me.DGX.Name = "DGX"
+        Me.DGX.Size = New System.Drawing.Size(736, 352)
+        Me.DGX.TabIndex = 6
+        '
+        'lblTotal
+        '
+        Me.lblTotal.Location = New System.Drawing.Point(448, 404)
+        Me.lblTotal.Name = "lblTotal"
+        Me.lblTotal.Size = New System.Drawing.Size(300, 24)
+        Me.lblTotal.Text = "0"
+        Me.lblTotal.Anchor = CType(10, System.Windows.Forms.AnchorStyles)
+        Me.lblTotal.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'R_Daily_Sales
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(760, 440)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.dtDari)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.dtSampai)
+        Me.Controls.Add(Me.btnRefresh)
+        Me.Controls.Add(Me.btnClose)
+        Me.Controls.Add(Me.DGX)
+        Me.Controls.Add(Me.lblTotal)
+        Me.KeyPreview = True
+        Me.Name = "R_Daily_Sales"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Laporan Penjualan Harian"
+        CType(Me.DGX, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents dtDari As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dtSampai As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btnRefresh As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents DGX As DevComponents.DotNetBar.Controls.DataGridViewX
+    Friend WithEvents lblTotal As System.Windows.Forms.Label
+End Class

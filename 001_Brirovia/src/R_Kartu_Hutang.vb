@@ -1,0 +1,75 @@
+Imports System.Data.SqlClient
+
+' Payable card of one supplier. The opening balance at the start of the range is the supplier's
+' opening balance plus the unpaid part of earlier purchases less earlier payments (as in
+' Supplier_Detail); then each purchase on credit (Kredit) and each payment (Debet) in the range with the
+' running balance. Opened from MDI_Parent; Find_Supplier ("Kartu Hutang") fills the supplier.
+Public Class R_Kartu_Hutang
+    Private Sub R_Kartu_Hutang_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        dtDari.Value = GetFirstDayOfMonth(Date.Today)
+        dtSampai.Value = Date.Today
+    End Sub
+
+    Private Sub txtKode_KeyDown(sender As Object, e As KeyEventArgs) Handles txtKode.KeyDown
+        If e.KeyCode = Keys.F5 Then btnCari.PerformClick()
+        If e.KeyCode <> Keys.Enter Then Exit Sub
+        Dim cmd As New SqlCommand("SELECT Nama,Alamat FROM Supplier WHERE Kode=@Kode")
+        cmd.Parameters.AddWithValue("@Kode", txtKode.Text)
+        Dim dt As New DataTable
+        Using rd As SqlDataReader = ExecuteReaderSafe(cmd)
+            If rd IsNot Nothing Then dt.Load(rd)
+        End Using
+        If dt.Rows.Count = 0 Then
+            MsgBox("Supplier dengan kode " & txtKode.Text & " tidak ditemukan. Tekan F5 untuk mencari", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        txtNama.Text = dt.Rows(0)("Nama").ToString
+        txtAlamat.Text = dt.Rows(0)("Alamat").ToString
+        btnRefresh.PerformClick()
+    End Sub
+
+    Private Sub btnCari_Click(sender As Object, e As EventArgs) Handles btnCari.Click
+        With Find_Supplier
+            .Status = "Kartu Hutang"
+            .MdiParent = MDI_Parent
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
+    Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
+        If txtKode.Text = "" Then
+            MsgBox("Silahkan pilih supplier", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        Dim cmd As New SqlCommand("SELECT ISNULL((SELECT SUM(SaldoAwal) FROM Supplier WHERE Kode=@Kode),0)" &
+                                  "+ISNULL((SELECT SUM(Sisa) FROM BeliHead WHERE Supplier=@Kode AND TglFaktur<@Dari),0)" &
+                                  "-ISNULL((SELECT SUM(Bayar) FROM Hutang WHERE Supplier=@Kode AND TglFaktur<@Dari),0)")
+        cmd.Parameters.AddWithValue("@Kode", txtKode.Text)
+        cmd.Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+        Dim Saldo As Double = SafeDecimal(ExecuteScalarSafe(cmd))
+        lblSaldoAwal.Text = "Saldo Awal : " & Format(Saldo, "###,##0")
+        cmd = New SqlCommand("SELECT TglFaktur AS Tanggal,NoFaktur AS NoTrx,'Pembelian' AS Keterangan,CAST(0 AS decimal(18,2)) AS Debet,Sisa AS Kredit " &
+                             "FROM BeliHead WHERE Supplier=@Kode AND Sisa<>0 AND TglFaktur>=@Dari AND TglFaktur<@Sampai UNION ALL " &
+                             "SELECT TglFaktur,NoFaktur,'Pembayaran',Bayar,CAST(0 AS decimal(18,2)) FROM Hutang WHERE Supplier=@Kode AND TglFaktur>=@Dari AND TglFaktur<@Sampai " &
+                             "ORDER BY Tanggal,NoTrx")
+        cmd.Parameters.AddWithValue("@Kode", txtKode.Text)
+        cmd.Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+        cmd.Parameters.AddWithValue("@Sampai", dtSampai.Value.Date.AddDays(1))
+        Dim dt As New DataTable
+        Using rd As SqlDataReader = ExecuteReaderSafe(cmd)
+            If rd IsNot Nothing Then dt.Load(rd)
+        End Using
+        dt.Columns.Add("Saldo", GetType(Double))
+        For Each r As DataRow In dt.Rows
+            Saldo += SafeDecimal(r("Kredit")) - SafeDecimal(r("Debet"))
+            r("Saldo") = Saldo
+        Next
+        DGX.DataSource = dt
+        lblSaldo.Text = "Saldo Akhir : " & Format(Saldo, "###,##0")
+    End Sub
+
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Close()
+    End Sub
+End Class

@@ -1,0 +1,135 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class R_Sales_Detail
+    Inherits DevComponents.DotNetBar.Office2007Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.dtDari = New System.Windows.Forms.DateTimePicker()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.dtSampai = New System.Windows.Forms.DateTimePicker()
+        Me.btnPreview = New System.Windows.Forms.Button()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.cboType = New System.Windows.Forms.ComboBox()
+        Me.chkAllType = New System.Windows.Forms.CheckBox()
+        Me.CR = New CrystalDecisions.Windows.Forms.CrystalReportViewer()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.Location = New System.Drawing.Point(12, 14)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(40, 20)
+        Me.Label1.Text = "Dari"
+        '
+        'dtDari
+        '
+        Me.dtDari.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        Me.dtDari.Location = New System.Drawing.Point(56, 12)
+        Me.dtDari.Name = "dtDari"
+        Me.dtDari.Size = New System.Drawing.Size(100, 20)
+        Me.dtDari.TabIndex = 1
+        '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(166, 14)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(50, 20)
+        Me.Label2.Text = "Sampai"
+        '
+        'dtSampai
+        '
+        Me.dtSampai.Format = System.Windows.Forms.DateTimePickerFormat.Short
+        Me.dtSampai.Location = New System.Drawing.Point(220, 12)
+        Me.dtSampai.Name = "dtSampai"
+        Me.dtSampai.Size = New System.Drawing.Size(100, 20)
+        Me.dtSampai.TabIndex = 3
+        '
+        'btnPreview
+        '
+        Me.btnPreview.Location = New System.Drawing.Point(332, 10)
+        Me.btnPreview.Name = "btnPreview"
+        Me.btnPreview.Size = New System.Drawing.Size(90, 25)
+        Me.btnPreview.TabIndex = 4
+        Me.btnPreview.Text = "Preview"
+        '
+        'Label3
+        '
+        Me.Label3.Location = New System.Drawing.Point(440, 14)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(34, 20)
+        Me.Label3.Text = "Tipe"
+        '
+        'cboType
+        '
+        Me.cboType.Location = New System.Drawing.Point(476, 12)
+        Me.cboType.Name = "cboType"
+        Me.cboType.Size = New System.Drawing.Size(100, 21)
+        Me.cboType.TabIndex = 6
+        Me.cboType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        '
+        'chkAllType
+        '
+        Me.chkAllType.Location = New System.Drawing.Point(586, 12)
+        Me.chkAllType.Name = "chkAllType"
+        Me.chkAllType.Size = New System.Drawing.Size(110, 20)
+        Me.chkAllType.TabIndex = 7
+        Me.chkAllType.Text = "Semua Tipe"
+        '
+        'CR
+        '
+        Me.CR.ActiveViewIndex = -1
+        Me.CR.DisplayGroupTree = False
+        Me.CR.Location = New System.Drawing.Point(0, 44)
+        Me.CR.Name = "CR"
+        Me.CR.Size = New System.Drawing.Size(934, 498)
+        Me.CR.TabIndex = 8
+        Me.CR.Anchor = CType(15, System.Windows.Forms.AnchorStyles)
+        Me.CR.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        '
+        'R_Sales_Detail
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(934, 542)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.dtDari)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.dtSampai)
+        Me.Controls.Add(Me.btnPreview)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.cboType)
+        Me.Controls.Add(Me.chkAllType)
+        Me.Controls.Add(Me.CR)
+        Me.KeyPreview = True
+        Me.Name = "R_Sales_Detail"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Laporan Penjualan Detail"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents dtDari As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dtSampai As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btnPreview As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents cboType As System.Windows.Forms.ComboBox
+    Friend WithEvents chkAllType As System.Windows.Forms.CheckBox
+    Friend WithEvents CR As CrystalDecisions.Windows.Forms.CrystalReportViewer
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
+End Class
