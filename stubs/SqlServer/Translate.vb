@@ -453,7 +453,11 @@ Public Module Translate
             Case "IDENT_CURRENT"
                 o.AddRange(Toks("(SELECT seq FROM sqlite_sequence WHERE name = tsql_objname(")) : o.AddRange(RA(0)) : o.AddRange(Toks(") COLLATE NOCASE)"))
                 Return c + 1
-            Case "DB_ID" : o.Add(New Tok(TK.Num, "5")) : Return c + 1
+            Case "DB_ID"
+                If inner.Count = 0 Then o.Add(New Tok(TK.Num, "5")) : Return c + 1
+                o.AddRange(Toks("(SELECT database_id FROM")) : o.AddRange(DatabasesQuery()) : o.AddRange(Toks("WHERE name = "))
+                o.AddRange(RA(0)) : o.AddRange(Toks("COLLATE NOCASE)"))
+                Return c + 1
             Case "SUSER_SNAME", "SUSER_NAME" : o.Add(New Tok(TK.Str, "sa")) : Return c + 1
             Case "USER_NAME" : o.Add(New Tok(TK.Str, "dbo")) : Return c + 1
             Case "HOST_NAME", "APP_NAME" : o.Add(New Tok(TK.Str, "")) : Return c + 1
