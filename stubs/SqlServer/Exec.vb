@@ -243,6 +243,8 @@ Partial Public Class Executor
         If m.Success Then num = 195 : text = "'" & m.Groups(1).Value & "' is not a recognized built-in function name."
         m = Regex.Match(s, "^ambiguous column name: (.+)$")
         If m.Success Then num = 209 : text = "Ambiguous column name '" & Nm(m.Groups(1).Value).Split("."c).Last() & "'."
+        m = Regex.Match(s, "^table (.+) has no column named (.+)$")
+        If m.Success Then num = 207 : text = "Invalid column name '" & Nm(m.Groups(2).Value) & "'."
         m = Regex.Match(s, "^cannot modify (.+) because it is a view$")
         If m.Success Then num = 4405 : text = "View or function '" & Nm(m.Groups(1).Value) & "' is not updatable because the modification affects multiple base tables."
         If s.Contains("database is locked") Then num = 1222 : text = "Lock request time out period exceeded."
