@@ -160,6 +160,7 @@ Partial Public Class Executor
             Case "RESTORE" : Restore(t)
             Case "SET" : SetStmt(t)
             Case "EXEC", "EXECUTE" : ExecProc(t)
+            Case "BULK" : BulkInsertFile(t)
             Case "BEGIN", "COMMIT", "ROLLBACK", "PRINT", "GO", "GRANT", "DENY", "RETURN", "END", "ELSE", "CHECKPOINT", "DBCC"
             Case Else
                 Throw New SqlError(102, "Incorrect syntax near '" & t(0).Text & "'.")
@@ -800,6 +801,56 @@ Partial Public Class Executor
     End Sub
 
     ' ---------- bulk copy ----------
+    ' BULK INSERT t FROM 'file' WITH (FIRSTROW = n, FIELDTERMINATOR = ',', ROWTERMINATOR = '\n', KEEPNULLS, KEEPIDENTITY)
+    Private Sub BulkInsertFile(t As List(Of Tok))
+        Dim after As Integer
+        Dim tbl = Translate.ObjName(Translate.NameParts(t, 2, after))
+        Dim ti = _db.Table(tbl)
+        If ti Is Nothing Then Throw New SqlError(208, "Invalid object name '" & tbl & "'.")
+        Dim file = t.Skip(after).First(Function(x) x.Kind = TK.Str).Text
+        Dim opts As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+        Dim w = t.FindIndex(Function(x) x.IsW("WITH"))
+        If w > 0 Then
+            For Each o In Sql.SplitTop(t.GetRange(w + 2, Sql.Close(t, w + 1) - w - 2))
+                If o.Count > 0 Then opts(o(0).Text) = If(o.Count > 2, o(2).Text, "")
+            Next
+        End If
+        Dim p = DiskPath(file)
+        If Not IO.File.Exists(p) Then Throw New SqlError(4861, "Cannot bulk load because the file """ & file & """ could not be opened. Operating system error code 3(The system cannot find the path specified.).")
+        Dim ft = If(opts.ContainsKey("FIELDTERMINATOR"), Regex.Unescape(opts("FIELDTERMINATOR")), vbTab)
+        Dim rt = If(opts.ContainsKey("ROWTERMINATOR"), Regex.Unescape(opts("ROWTERMINATOR")), vbLf)
+        Dim first = If(opts.ContainsKey("FIRSTROW"), CInt(opts("FIRSTROW")), 1)
+        Dim keepId = opts.ContainsKey("KEEPIDENTITY")
+        Dim lines = IO.File.ReadAllText(p).Replace(vbCrLf, vbLf).Split(If(rt = vbCrLf, vbLf, rt))
+        Dim cols = ti.Cols.Select(Function(c, k) k).Where(Function(k) keepId OrElse Not ti.Cols(k).Name.Equals(ti.Identity, StringComparison.OrdinalIgnoreCase)).ToList()
+        Dim sqlText = "INSERT INTO " & Q(ti.Name) & " (" & String.Join(", ", cols.Select(Function(k) Q(ti.Cols(k).Name))) & ") VALUES (" & String.Join(", ", cols.Select(Function(k) "@p" & k)) & ")"
+        Dim n = 0
+        Using tx = _db.Conn.BeginTransaction()
+            Using c = _db.Conn.CreateCommand()
+                c.CommandText = sqlText : c.Transaction = tx
+                For Each k In cols : c.Parameters.Add(New SqliteParameter("@p" & k, DBNull.Value)) : Next
+                For li = first - 1 To lines.Length - 1
+                    If lines(li).Trim() = "" Then Continue For
+                    Dim f = lines(li).Split(ft)
+                    For qi = 0 To cols.Count - 1
+                        Dim k = cols(qi)
+                        Dim v As Object = If(k < f.Length, f(k), "")
+                        Dim fam = Translate.Family(ti.Cols(k).Type)
+                        If CStr(v) = "" Then
+                            v = DBNull.Value
+                        ElseIf fam = "bit" Then
+                            v = If(CStr(v).Equals("TRUE", StringComparison.OrdinalIgnoreCase) OrElse CStr(v) = "1", 1L, 0L)
+                        End If
+                        c.Parameters(qi).Value = ToSqlite(v)
+                    Next
+                    c.ExecuteNonQuery() : n += 1
+                Next
+            End Using
+            tx.Commit()
+        End Using
+        If Not _noCount Then _outs.Add(New OutItem With {.Kind = OutKind.Count, .Number = n})
+    End Sub
+
     Private Sub InsertBulk(t As List(Of Tok))
         Dim after As Integer
         _bulkTable = Translate.ObjName(Translate.NameParts(t, 2, after))

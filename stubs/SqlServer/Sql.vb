@@ -59,7 +59,7 @@ Public Module Sql
         "UNIQUE", "CONSTRAINT", "FOREIGN", "REFERENCES", "CHECK", "APPLY", "EXCEPT", "INTERSECT", "OPTION", "SOME", "ANY"}
     Private ReadOnly StartKw As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
         "SELECT", "INSERT", "UPDATE", "DELETE", "CREATE", "ALTER", "DROP", "IF", "BEGIN", "END", "ELSE", "USE", "BACKUP", "RESTORE", "SET",
-        "DECLARE", "EXEC", "EXECUTE", "PRINT", "TRUNCATE", "WHILE", "RETURN", "COMMIT", "ROLLBACK", "GO", "GRANT", "DENY"}
+        "DECLARE", "EXEC", "EXECUTE", "PRINT", "TRUNCATE", "WHILE", "RETURN", "COMMIT", "ROLLBACK", "GO", "GRANT", "DENY", "BULK"}
 
     Public Function Tokenize(s As String) As List(Of Tok)
         Dim l As New List(Of Tok)
@@ -293,6 +293,7 @@ Public Module Sql
                     If u = "ALTER" AndAlso k0 = "ALTER" AndAlso pos + 1 < t.Count AndAlso t(pos + 1).IsW("COLUMN") Then cont = True
                     If (u = "DELETE" OrElse u = "UPDATE") AndAlso prev.IsW("ON") Then cont = True
                     If (u = "ROLLBACK" OrElse u = "COMMIT") AndAlso prev.IsW("WITH") Then cont = True
+                    If (u = "INSERT" AndAlso prev.IsW("BULK")) OrElse (u = "BULK" AndAlso prev.IsW("INSERT")) Then cont = True
                     If Not cont Then Exit While
                 End If
                 If x.IsW("VALUES", "SELECT", "DEFAULT") AndAlso k0 = "INSERT" Then sawBody = True

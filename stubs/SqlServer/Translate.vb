@@ -367,7 +367,13 @@ Public Module Translate
             Select Case x.Kind
                 Case TK.Str
                     Dim d As DateTime
-                    o.Add(If(Funcs.TryDateLiteral(x.Text, d), New Tok(TK.Str, Funcs.Canon(d)), x))
+                    If (x.Text.Equals("TRUE", StringComparison.OrdinalIgnoreCase) OrElse x.Text.Equals("FALSE", StringComparison.OrdinalIgnoreCase)) AndAlso
+                       i >= 2 AndAlso (t(i - 1).IsOp("=") OrElse t(i - 1).IsOp("<>")) AndAlso t(i - 2).IsName AndAlso Family(ctx.Db.ColumnType(t(i - 2).Text, ctx.Tables)) = "bit" Then
+                        ' a bit column compared with 'TRUE'/'FALSE' compares with 1/0
+                        o.Add(New Tok(TK.Num, If(x.Text.Equals("TRUE", StringComparison.OrdinalIgnoreCase), "1", "0")))
+                    Else
+                        o.Add(If(Funcs.TryDateLiteral(x.Text, d), New Tok(TK.Str, Funcs.Canon(d)), x))
+                    End If
                 Case TK.Param
                     Select Case x.Text.ToUpperInvariant()
                         Case "@@ROWCOUNT" : o.AddRange({W("changes"), P("("), P(")")})
