@@ -23,13 +23,27 @@ Module Program
         Dim listener As New TcpListener(IPAddress.Loopback, port)
         listener.Start()
         Console.WriteLine("SQL Server stand-in listening on 127.0.0.1:" & port & ", data " & Dbs.DataDir)
+        Try
+            ' "localhost" may resolve to ::1 first
+            Dim v6 As New TcpListener(IPAddress.IPv6Loopback, port)
+            v6.Start()
+            Dim t6 As New Thread(Sub() Accept(v6))
+            t6.IsBackground = True
+            t6.Start()
+        Catch ex As Exception
+        End Try
+        Accept(listener)
+        Return 0
+    End Function
+
+    Sub Accept(listener As TcpListener)
         Do
             Dim client = listener.AcceptTcpClient()
             Dim t As New Thread(Sub() Call New TdsSession(client).Run())
             t.IsBackground = True
             t.Start()
         Loop
-    End Function
+    End Sub
 
     ' Runs a script into a database (created when missing), batches split on GO lines.
     Function LoadScript(dbName As String, file As String) As Integer
