@@ -10,7 +10,7 @@ Public Class DB_Attach
     ''' screen.
     ''' </summary>
     Public Status As String
-    Friend WithEvents btnSave As New Button With {.Name = "btnSave", .Text = "Save", .Location = New Point(73, 235), .Size = New Size(50, 63), .Anchor = AnchorStyles.Bottom Or AnchorStyles.Right}
+    Friend WithEvents btnSave As New Button With {.Name = "btnSave", .Text = "Save", .Anchor = AnchorStyles.Bottom Or AnchorStyles.Right}
     Sub Save_Setting()
         My.Settings.TCP = chkOnline.CheckState
         My.Settings.Server = cmbServer.Text
@@ -135,6 +135,7 @@ Public Class DB_Attach
         ' In startup mode the title-bar close box is disabled, so leaving goes through btnClose,
         ' which ends the program.
         If Status <> "Setting" Then Me.CloseEnabled = False
+        btnSave.SetBounds(btnAttach.Left - 56, btnAttach.Top, 50, btnAttach.Height)
         Controls.Add(btnSave)
     End Sub
 

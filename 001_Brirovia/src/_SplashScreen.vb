@@ -20,7 +20,8 @@ End Namespace
 
 ''' <summary>
 ''' Start-up splash: shows the version, checks in BW_Loader that the database of the settings can
-''' be reached, then opens Login, or DB_Attach in start-up mode when it cannot. DB_Attach shows it
+''' be reached, then opens Login (after DB_Upgrade when the database is older than the program), or
+''' DB_Attach in start-up mode when it cannot. DB_Attach shows it
 ''' again after an attach and starts SplashTimer and BW_Loader itself.
 ''' </summary>
 Public Class _SplashScreen
@@ -45,7 +46,6 @@ Public Class _SplashScreen
     End Sub
 
     Private Sub _SplashScreen_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        MigrateUserConfig()
         SplashTimer.Start()
         BW_Loader.RunWorkerAsync()
     End Sub
@@ -54,28 +54,38 @@ Public Class _SplashScreen
         PB.Value = (PB.Value + 5) Mod PB.Maximum
     End Sub
 
+    ' Result: the DB_Ver of the database, 0 when it has none yet, -1 when it cannot be reached.
     Private Sub BW_Loader_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BW_Loader.DoWork
         ' The same connection string as SQL_Connection.Open, tried without its message box.
         Dim Conn_String As String = "Data Source=" & My.Settings.Server & ";Initial Catalog=" & My.Settings.DBName &
             If(My.Settings.Authentication = "SQL Server Authentication", ";User ID=" & My.Settings.UserID & ";Password=" & My.Settings.Password & ";", ";Integrated Security=True;")
+        e.Result = -1.0
         Try
             Using Conn As New SqlConnection(Conn_String)
                 Conn.Open()
+                e.Result = 0.0
+                Using cmd As New SqlCommand("SELECT DB_Ver FROM Ver", Conn)
+                    e.Result = CDbl(cmd.ExecuteScalar())
+                End Using
             End Using
-            e.Result = True
         Catch ex As Exception
-            e.Result = False
         End Try
     End Sub
 
+    ' A database older than MinDBVer (a new one has none) is upgraded first, as MDI_Parent.CEK_VER
+    ' does, then Login opens.
     Private Sub BW_Loader_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BW_Loader.RunWorkerCompleted
         SplashTimer.Stop()
         Hide()
-        If CBool(e.Result) Then
-            Login.Show()
-        Else
+        If CDbl(e.Result) < 0 Then
             DB_Attach.Status = ""
             DB_Attach.Show()
+        ElseIf CDbl(e.Result) < MinDBVer Then
+            AddHandler DB_Upgrade.FormClosed, Sub() Login.Show()
+            DB_Upgrade.Show()
+            DB_Upgrade.StartButton.PerformClick()
+        Else
+            Login.Show()
         End If
     End Sub
 End Class
