@@ -1,5 +1,8 @@
 Imports System.Data.SqlClient
 
+' The sales tests drive the checkout and the other sales forms through their Friend controls and default instances.
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("Brirovia.Sales.Tests")>
+
 ' POS checkout opened by Sales (and Sales_Multi) from Bayar: final discount and card charge in
 ' rupiah, cash and non-cash amounts. Paying hands Bayar/Sisa to Sales, saves through Sales' own
 ' Simpan, records the non-cash part in CardDetail, updates member points, prints the receipt on

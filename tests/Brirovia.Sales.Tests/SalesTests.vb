@@ -1,0 +1,202 @@
+Imports System.IO
+
+' The sales jobs as a cashier would do them, through the program's own forms and default
+' instances, against the SQL Server stand-in.
+<Collection("sales")>
+Public Class SalesTests
+    Private ReadOnly fx As SalesFixture
+
+    Private Shared ReadOnly Property App As Brirovia.My.MyProject.MyForms
+        Get
+            Return Brirovia.My.MyProject.Forms
+        End Get
+    End Property
+
+    Public Sub New(f As SalesFixture)
+        fx = f
+        fx.Answer("OK")
+    End Sub
+
+    ' Raises a key on a control as if it were typed, so the form's own KeyDown handler runs.
+    Private Shared Sub Press(c As Control, k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+        SalesFixture.Pump()
+    End Sub
+
+    Private Shared Sub ScanPos(kode As String)
+        App.Sales.txtKodeBarang.Text = kode
+        Press(App.Sales.txtKodeBarang, Keys.Enter)
+    End Sub
+
+    Private Shared Sub OpenPos()
+        App.Sales.Show()
+        SalesFixture.Pump()
+    End Sub
+
+    Private Sub Pay(cash As String)
+        App.Sales.BayarToolStripMenuItem.PerformClick()
+        SalesFixture.Pump()
+        App.Payment.txtCash.Text = cash
+        App.Payment.btnOK.PerformClick()
+        SalesFixture.Pump()
+    End Sub
+
+    <Fact>
+    Public Sub CashSaleOfTwoItemsIsPaidSavedStockReducedAndPrinted()
+        Dim s1 = fx.Stock("BRG1"), s2 = fx.Stock("BRG2")
+        OpenPos()
+        Dim noFak = App.Sales.txtNoFak.Text
+        ScanPos("BRG1")
+        ScanPos("BRG2")
+        Assert.Equal(2, App.Sales.DGX.RowCount)
+        Pay("20000")
+        Assert.Equal(17000D, CDec(fx.Scalar("SELECT Total FROM JualHead WHERE NoFaktur=@p0", noFak)))
+        Assert.Equal(20000D, CDec(fx.Scalar("SELECT Bayar FROM JualHead WHERE NoFaktur=@p0", noFak)))
+        Assert.Equal(2, CInt(fx.Scalar("SELECT COUNT(*) FROM JualDetail WHERE NoFak=@p0", noFak)))
+        Assert.Equal(s1 - 1, fx.Stock("BRG1"))
+        Assert.Equal(s2 - 1, fx.Stock("BRG2"))
+        Dim receipt = File.ReadAllText(Path.Combine(fx.Spool, "POS58.prn"))
+        Assert.Contains("Sikat Gigi", receipt)
+        Assert.Contains("17,000", receipt)
+        Assert.Equal("3,000", App.Payment_CashBack.lblKembali.Text)
+        App.Payment_CashBack.OK_Button.PerformClick()
+        Assert.NotEqual(noFak, App.Sales.txtNoFak.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ShortCashFromWalkInCustomerIsRefused()
+        OpenPos()
+        Dim noFak = App.Sales.txtNoFak.Text
+        ScanPos("BRG2")
+        Pay("1000")
+        Assert.Contains(fx.Messages, Function(m) m.Contains("Pembayaran kurang"))
+        Assert.Equal(0, CInt(fx.Scalar("SELECT COUNT(*) FROM JualDetail WHERE NoFak=@p0", noFak)))
+        App.Payment.Close()
+        App.Sales.BARU()
+    End Sub
+
+    <Fact>
+    Public Sub EmptyOrUnknownItemCodeIsRefused()
+        OpenPos()
+        ScanPos("")
+        ScanPos("TIDAKADA")
+        Assert.Equal(0, App.Sales.DGX.RowCount)
+        App.Sales_Faktur.Jenis_Sales = "New"
+        App.Sales_Faktur.Show()
+        SalesFixture.Pump()
+        App.Sales_Faktur.txtKodeBarang.Text = "TIDAKADA"
+        Press(App.Sales_Faktur.txtKodeBarang, Keys.Enter)
+        Assert.Contains(fx.Messages, Function(m) m.Contains("TIDAKADA tidak ditemukan"))
+        Assert.Equal(0, App.Sales_Faktur.DGX.RowCount)
+        App.Sales_Faktur.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PendingSaleIsRecalledAndPaid()
+        OpenPos()
+        Dim noFak = App.Sales.txtNoFak.Text
+        ScanPos("BRG1")
+        App.Sales.PendingTransaksiToolStripMenuItem.PerformClick()
+        SalesFixture.Pump()
+        Assert.Equal(1, CInt(fx.Scalar("SELECT COUNT(*) FROM PendingHead WHERE NoFaktur=@p0", noFak)))
+        Assert.Equal(0, App.Sales.DGX.RowCount)
+        App.Sales.CariPendingToolStripMenuItem.PerformClick()
+        SalesFixture.Pump()
+        With App.Sales_List_Pending
+            .dtDari.Value = Today
+            .btnRefresh.PerformClick()
+            .DGX.CurrentCell = .DGX.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("NoFaktur").Value) = noFak).Cells(0)
+            .Recall()
+        End With
+        Assert.Equal(noFak, App.Sales.txtNoFak.Text)
+        Assert.Equal(1, App.Sales.DGX.RowCount)
+        Pay("5000")
+        Assert.Equal(1, CInt(fx.Scalar("SELECT COUNT(*) FROM JualDetail WHERE NoFak=@p0", noFak)))
+        Assert.Equal(0, CInt(fx.Scalar("SELECT COUNT(*) FROM PendingHead WHERE NoFaktur=@p0", noFak)))
+        App.Payment_CashBack.OK_Button.PerformClick()
+    End Sub
+
+    ' Makes a credit invoice for customer C01 of two Sikat Gigi with nothing paid; returns its number.
+    Private Function MakeInvoice() As String
+        With App.Sales_Faktur
+            .Jenis_Sales = "New"
+            .Status_Sales = "Sales"
+            .Show()
+            SalesFixture.Pump()
+            .txtKode_C.Text = "C01"
+            Press(.txtKode_C, Keys.Enter)
+            .txtKodeBarang.Text = "BRG2"
+            Press(.txtKodeBarang, Keys.Enter)
+            .txtKodeBarang.Text = "BRG2"
+            Press(.txtKodeBarang, Keys.Enter)
+            Assert.Equal(24000D, CDec(.txtGrandTotal.Text))
+            Dim noFak = .txtNoFak.Text
+            .txtBayar.Text = "0"
+            Press(.txtBayar, Keys.Enter)
+            .txtJW.Text = "30"
+            Press(.txtJW, Keys.Enter)
+            fx.Answer("No")
+            .btnSimpan.PerformClick()
+            SalesFixture.Pump()
+            fx.Answer("OK")
+            .Close()
+            Return noFak
+        End With
+    End Function
+
+    <Fact>
+    Public Sub InvoiceIsMadeListedAndItsReceivablePaid()
+        Dim noFak = MakeInvoice()
+        Assert.Equal(24000D, CDec(fx.Scalar("SELECT Sisa_Faktur FROM JualHead WHERE NoFaktur=@p0 AND SalesType='Faktur' AND Customer='C01'", noFak)))
+        Assert.Equal(1, CInt(fx.Scalar("SELECT COUNT(*) FROM JualDetail WHERE NoFak=@p0", noFak)))
+        With App.Sales_List_Faktur
+            .Status_Form = "Sales"
+            .Show()
+            .btnRefresh.PerformClick()
+            Assert.Contains(.DGX.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = noFak)
+            .Close()
+        End With
+        With App.Piutang_Faktur
+            .Show()
+            .txtKode_C.Text = "C01"
+            .CEK_Customer()
+            .txtNoFakJual.Text = noFak
+            .Sisa_Awal = 24000
+            .txtNominal.Text = "30000"
+            .btnSimpan.PerformClick()
+            Assert.Contains(fx.Messages, Function(m) m.Contains("melebihi sisa piutang"))
+            .txtNominal.Text = "10000"
+            .btnSimpan.PerformClick()
+            .Close()
+        End With
+        Assert.Equal(10000D, CDec(fx.Scalar("SELECT SUM(Bayar) FROM Piutang WHERE ID_Penjualan=@p0", noFak)))
+        Assert.Equal(14000D, CDec(fx.Scalar("SELECT Sisa_Faktur FROM JualHead WHERE NoFaktur=@p0", noFak)))
+    End Sub
+
+    <Fact>
+    Public Sub ReturnTakesGoodsBackAndLowersTheInvoiceBalance()
+        Dim noFak = MakeInvoice()
+        Dim s2 = fx.Stock("BRG2")
+        With App.Sales_Return
+            .Show()
+            SalesFixture.Pump()
+            .txtKode_C.Text = "C01"
+            .CEK_Customer()
+            .txtNoFakJual.Text = noFak
+            .Sisa_Faktur = 24000
+            .txtKodeBarang.Text = "BRG2"
+            .CEK_Barang()
+            .txtQty.Text = "3"
+            .btnTambah.PerformClick()
+            Assert.Contains(fx.Messages, Function(m) m.Contains("melebihi penjualan"))
+            .txtQty.Text = "1"
+            .btnTambah.PerformClick()
+            .cboMetode.Text = "Potong Piutang"
+            .btnSimpan.PerformClick()
+            .Close()
+        End With
+        Assert.Equal(12000D, CDec(fx.Scalar("SELECT Nominal FROM ReturJualHead WHERE NoFaktur=@p0", noFak)))
+        Assert.Equal(s2 + 1, fx.Stock("BRG2"))
+        Assert.Equal(12000D, CDec(fx.Scalar("SELECT Sisa_Faktur FROM JualHead WHERE NoFaktur=@p0", noFak)))
+    End Sub
+End Class
