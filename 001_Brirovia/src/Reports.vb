@@ -1,4 +1,5 @@
 Imports CrystalDecisions.Shared
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("Brirovia.Reports.Tests")>
 
 ' The generic report window. MDI items and report forms set lblReport (= ReportType), show it and
 ' click btnPreview; the preview loads Report\<name>.rpt with a record selection formula built from
