@@ -112,6 +112,7 @@ Public Class JalveRenTests
             f.cboLokasi.Text = "GD" : f.cboAutosyncTimer.Text = "7"
             Assert.Equal({"Save Sucess"}, Dialogs(Sub() f.btnSave.PerformClick()))
         End Using
+        Settings.Reload()
         Assert.Equal("GD", Settings.Location)
         Assert.Equal(7, Settings.AutosyncTimer)
     End Sub
@@ -122,7 +123,7 @@ Public Class JalveRenTests
         Using f As New MainForm
             f.Show()
             For Each bad In {"", "lima"}
-                f.cboAutosyncTimer.Text = bad : f.cboLokasi.Text = "XX"
+                f.cboAutosyncTimer.Text = bad
                 Assert.Throws(Of InvalidCastException)(Sub() f.Save_Setting())
             Next
         End Using
