@@ -80,7 +80,7 @@ Public Class Sales_Return
                                       "ISNULL((SELECT SUM(r.Qty) FROM ReturJual r JOIN ReturJualHead h ON h.NoTrx=r.NoTrx WHERE h.NoFaktur=@NoFak AND r.KodeBrg=@Kode),0)")
             cmd.Parameters.AddWithValue("@NoFak", txtNoFakJual.Text)
             cmd.Parameters.AddWithValue("@Kode", txtKodeBarang.Text)
-            Dim Boleh As Double = CDbl(ExecuteScalarSafe(cmd)) - CDbl(dtReturJual.Compute("ISNULL(SUM(Qty),0)", "KodeBrg='" & txtKodeBarang.Text.Replace("'", "''") & "'"))
+            Dim Boleh As Double = CDbl(ExecuteScalarSafe(cmd)) - Val(dtReturJual.Compute("SUM(Qty)", "KodeBrg='" & txtKodeBarang.Text.Replace("'", "''") & "'").ToString)
             If Qty > Boleh Then
                 MsgBox("Qty retur melebihi penjualan. Maksimum " & Boleh & ".", MsgBoxStyle.Exclamation)
                 Exit Sub

@@ -40,10 +40,12 @@ Public Class SalesFixture
             .Telegram_Report = False
             .Apotek = False
             .Usaha_Jasa = False
+            .Kas = CStr(Scalar("SELECT Kas FROM Settings"))
         End With
         User_ID = "ADM" : User_Name = "Admin" : Level = "Admin" : Editing = True
         Auto_Qty = True : Auto_Disc = True : Naper = "Toko Uji" : Alamat = "Jl. Uji" : Telpon = "0" : Promo = "-"
         Refresh_Barang()
+        SELECT_Akun_Startup()
     End Sub
 
     Private Shared Function SourceDir(<Runtime.CompilerServices.CallerFilePath> Optional f As String = "") As String

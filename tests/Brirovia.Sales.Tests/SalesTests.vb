@@ -15,6 +15,7 @@ Public Class SalesTests
     Public Sub New(f As SalesFixture)
         fx = f
         fx.Answer("OK")
+        App.MDI_Parent.Read_Setting()
     End Sub
 
     ' Raises a key on a control as if it were typed, so the form's own KeyDown handler runs.
