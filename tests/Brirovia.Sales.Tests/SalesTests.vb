@@ -200,4 +200,50 @@ Public Class SalesTests
         Assert.Equal(s2 + 1, fx.Stock("BRG2"))
         Assert.Equal(12000D, CDec(fx.Scalar("SELECT Sisa_Faktur FROM JualHead WHERE NoFaktur=@p0", noFak)))
     End Sub
+
+    <Fact(Skip:="Sales_Order.2.vb FIRST_LOAD sets its DateTimePicker lblDate from text Mono cannot parse, so the order form does not load")>
+    Public Sub SalesOrderIsMadeListedAndDeliveredAsInvoice()
+        Dim noFak As String
+        With App.Sales_Order
+            .Jenis_Sales = "New"
+            .Show()
+            SalesFixture.Pump()
+            .txtKode_C.Text = "C01"
+            Press(.txtKode_C, Keys.Enter)
+            .txtKodeBarang.Text = "BRG1"
+            Press(.txtKodeBarang, Keys.Enter)
+            .txtQty.Text = "4"
+            Press(.txtQty, Keys.Enter)
+            noFak = .txtNoFak.Text
+            .txtBayar.Text = "0"
+            Press(.txtBayar, Keys.Enter)
+            Press(.dtKirim, Keys.Enter)
+            fx.Answer("No")
+            .btnSimpan.PerformClick()
+            fx.Answer("OK")
+            .Close()
+        End With
+        Assert.Equal(20000D, CDec(fx.Scalar("SELECT Total FROM JualHeadOrder WHERE NoFaktur=@p0", noFak)))
+        With App.Sales_List_Order
+            .Show()
+            .btnRefresh.PerformClick()
+            .DGX.CurrentCell = .DGX.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = noFak).Cells(0)
+            .KIRIM()
+        End With
+        With App.Sales_Faktur
+            .MdiParent = Nothing
+            .Show()
+            Assert.Equal(noFak, .txtNoFak.Text)
+            .txtBayar.Text = "20000"
+            Press(.txtBayar, Keys.Enter)
+            .txtJW.Text = "0"
+            Press(.txtJW, Keys.Enter)
+            fx.Answer("No")
+            .btnSimpan.PerformClick()
+            fx.Answer("OK")
+            .Close()
+        End With
+        Assert.True(CBool(fx.Scalar("SELECT Lunas FROM JualHead WHERE NoFaktur=@p0", noFak)))
+        Assert.Equal("1", CStr(fx.Scalar("SELECT Terkirim FROM JualHeadOrder WHERE NoFaktur=@p0", noFak)))
+    End Sub
 End Class
