@@ -318,12 +318,12 @@ Partial Public Class Sales
         Else
             If My.Settings.ProviderPPOB = "MobilePulsa" Then
                 pass = My.Settings.MoPulKey
-                URL = "http://203.0.113.10:8003/v1/legacy/index"
-                URL_Bill = "http://203.0.113.10:8999/api/v1/bill/check"
+                URL = My.Settings.MoPul_URL
+                URL_Bill = My.Settings.MoPul_URL_Bill
             Else
                 pass = "YOUR_API_KEY"
-                URL = "https://prepaid.iak.dev"
-                URL_Bill = "https://testpostpaid.mobilepulsa.net"
+                URL = My.Settings.IAK_URL
+                URL_Bill = My.Settings.IAK_URL_Bill
             End If
         End If
         ' The click runs before Create_Response_Dataset, so dtResponse can still be Nothing during

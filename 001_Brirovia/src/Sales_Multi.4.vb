@@ -547,17 +547,17 @@ Partial Public Class Sales_Multi
         If (My.Settings.ProviderPPOB = "MobilePulsa") Then
             'PREPAID PROVIDER=================================================================================
             pass = My.Settings.MoPulKey
-            URL = "http://203.0.113.10:8003/v1/legacy/index"
+            URL = My.Settings.MoPul_URL
 
             'POSTPAID PROVIDER=================================================================================
-            URL_Bill = "http://203.0.113.10:8999/api/v1/bill/check"
+            URL_Bill = My.Settings.MoPul_URL_Bill
         Else
             'PREPAID PROVIDER=================================================================================
             pass = "YOUR_API_KEY"
-            URL = "https://prepaid.iak.dev"
+            URL = My.Settings.IAK_URL
 
             'POSTPAID PROVIDER=================================================================================
-            URL_Bill = "https://testpostpaid.mobilepulsa.net"
+            URL_Bill = My.Settings.IAK_URL_Bill
         End If
 
         chkAutostart2.Checked = My.Settings.XMPP_Auto_Start

@@ -46,7 +46,7 @@ Module Telegrams
         Dim wReq As System.Net.WebRequest
         Dim wResp As System.Net.WebResponse = Nothing
 
-        url = "https://api.telegram.org/bot" & TxtToken & "/getUpdates"
+        url = My.Settings.Telegram_API & TxtToken & "/getUpdates"
         wReq = System.Net.WebRequest.Create(url)
         Try
             wResp = wReq.GetResponse
@@ -86,7 +86,7 @@ Module Telegrams
             If r.Contains("update_id") Then
                 Dim DP() As String = Split(r, "update_id"":")
                 Dim b As String = Val(Left(DP(1), DP(1).IndexOf(","))) + 1
-                txturl = "https://api.telegram.org/bot" & TxtToken & "/getUpdates?offset=" & b
+                txturl = My.Settings.Telegram_API & TxtToken & "/getUpdates?offset=" & b
 
                 Dim DP1() As String = Split(r, "from"":{""id"":")
 
@@ -227,7 +227,7 @@ down:
 
     Private Sub SendMsg(ByVal ChatID As String, ByVal MsgText As String, ByVal RKM As String)
         Dim respReader As System.IO.StreamReader
-        Dim respReq As System.Net.WebRequest = System.Net.WebRequest.Create("https://api.telegram.org/bot" & TxtToken & "/sendMessage?chat_id=" & ChatID & "&text=" & MsgText & "&parse_mode=markdown&reply_markup=" & RKM & "")
+        Dim respReq As System.Net.WebRequest = System.Net.WebRequest.Create(My.Settings.Telegram_API & TxtToken & "/sendMessage?chat_id=" & ChatID & "&text=" & MsgText & "&parse_mode=markdown&reply_markup=" & RKM & "")
         Try
             Dim respResp As System.Net.WebResponse = respReq.GetResponse
             respReader = New System.IO.StreamReader(respResp.GetResponseStream)
