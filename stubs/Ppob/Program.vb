@@ -1,0 +1,149 @@
+' Stand-in for the PPOB providers' servers (MobilePulsa / IAK, the "<mp><commands>" XML API that Sales
+' and Sales_Multi post to for prepaid top-ups and bill payments). Works from what it is given:
+'   POST /pricelist  {"products":[{"code","op","nominal","type","price"}],"bills":[{"code","hp","name","period","nominal","admin","denda"}]}
+'   POST /deposit?amount=N  raises the balance;  GET /transactions  lists what was recorded.
+' Any other POST is an <mp> request: pricelist, balance, topup (ref_id, hp, pulsa_code: recorded under
+' ref_id, balance lowered by the price), inquiry (the top-up's status from that record), inq-pasca
+' (the given bill of code+hp, recorded under a new tr_id), pay-pasca (tr_id), checkstatus (ref_id).
+' With --key K, the sign must be MD5(username & K & ref_id / tr_id / "cs").
+Module Program
+    ReadOnly Products As New List(Of JsonObject), Bills As New List(Of JsonObject)
+    ReadOnly Trx As New Dictionary(Of String, XElement)     ' top-ups by ref_id
+    ReadOnly Pasca As New Dictionary(Of String, XElement)   ' bills by tr_id
+    Dim Balance As Decimal, NextId As Integer = 1000, Key As String = Nothing
+
+    Sub Main(args As String())
+        Dim port = "8081"
+        For i = 0 To args.Length - 2
+            If args(i) = "--port" Then port = args(i + 1)
+            If args(i) = "--key" Then Key = args(i + 1)
+            If args(i) = "--prices" Then LoadPrices(JsonNode.Parse(File.ReadAllText(args(i + 1))))
+        Next
+        Dim l As New HttpListener()
+        l.Prefixes.Add("http://127.0.0.1:" & port & "/")
+        l.Start()
+        Console.WriteLine("PPOB stand-in on 127.0.0.1:" & port)
+        Do
+            Dim c = l.GetContext()
+            Dim body = New StreamReader(c.Request.InputStream).ReadToEnd()
+            Dim answer As String, type = "application/xml"
+            SyncLock Trx
+                Try
+                    Select Case c.Request.Url.AbsolutePath
+                        Case "/pricelist" : LoadPrices(JsonNode.Parse(body)) : answer = "{""ok"":true}" : type = "application/json"
+                        Case "/deposit" : Balance += Decimal.Parse(c.Request.QueryString("amount")) : answer = "{""balance"":" & Balance & "}" : type = "application/json"
+                        Case "/transactions" : answer = New XElement("mp", Trx.Values, Pasca.Values).ToString() : type = "application/xml"
+                        Case Else : answer = Handle(XElement.Parse(body)).ToString()
+                    End Select
+                Catch ex As Exception
+                    c.Response.StatusCode = 400 : answer = ex.Message : type = "text/plain"
+                End Try
+            End SyncLock
+            Try
+                Dim b = Encoding.UTF8.GetBytes(answer)
+                c.Response.ContentType = type
+                c.Response.OutputStream.Write(b, 0, b.Length)
+                c.Response.Close()
+            Catch ex As Exception
+                Console.WriteLine(ex.Message)
+            End Try
+        Loop
+    End Sub
+
+    Sub LoadPrices(j As JsonNode)
+        Products.Clear() : Bills.Clear()
+        If j("products") IsNot Nothing Then Products.AddRange(j("products").AsArray().Select(Function(x) x.AsObject()))
+        If j("bills") IsNot Nothing Then Bills.AddRange(j("bills").AsArray().Select(Function(x) x.AsObject()))
+    End Sub
+
+    Function S(x As JsonObject, name As String) As String
+        Return If(x(name) Is Nothing, "", x(name).ToString())
+    End Function
+
+    Function Md5(t As String) As String
+        Return Convert.ToHexString(Security.Cryptography.MD5.HashData(Encoding.UTF8.GetBytes(t))).ToLowerInvariant()
+    End Function
+
+    Function Handle(req As XElement) As XElement
+        Dim v = Function(n As String) CStr(If(req.Element(n), New XElement(n, ""))).Trim()
+        Dim cmd = v("commands")
+        Dim signed = SignedPart(cmd, v)
+        If Key IsNot Nothing AndAlso v("sign") <> Md5(v("username") & Key & signed) Then
+            Return New XElement("mp", New XElement("status", "2"), New XElement("response_code", "14"), New XElement("message", "WRONG SIGNATURE"))
+        End If
+        Select Case cmd
+            Case "pricelist"
+                Return New XElement("mp", Products.Select(Function(p) New XElement("pulsa",
+                    New XElement("pulsa_code", S(p, "code")), New XElement("pulsa_op", S(p, "op")), New XElement("pulsa_nominal", S(p, "nominal")),
+                    New XElement("pulsa_price", S(p, "price")), New XElement("pulsa_type", S(p, "type")), New XElement("masaaktif", S(p, "masaaktif")))))
+            Case "balance"
+                Return New XElement("mp", New XElement("message", "SUCCESS"), New XElement("rc", "00"), New XElement("balance", Balance))
+            Case "topup" : Return Topup(v("ref_id"), v("hp"), v("pulsa_code"))
+            Case "inquiry"
+                If Trx.ContainsKey(v("ref_id")) Then Return Trx(v("ref_id"))
+                Return New XElement("mp", New XElement("ref_id", v("ref_id")), New XElement("status", "2"), New XElement("message", "REF ID NOT FOUND"))
+            Case "inq-pasca" : Return InqPasca(v("code"), v("hp"), v("ref_id"))
+            Case "pay-pasca" : Return PayPasca(v("tr_id"))
+            Case "checkstatus"
+                Dim p = Pasca.Values.FirstOrDefault(Function(x) CStr(x.Element("ref_id")) = v("ref_id"))
+                If p IsNot Nothing Then Return p
+                Return New XElement("mp", New XElement("response_code", "14"), New XElement("message", "REF ID NOT FOUND"))
+        End Select
+        Return New XElement("mp", New XElement("status", "2"), New XElement("response_code", "12"), New XElement("message", "UNKNOWN COMMAND"))
+    End Function
+
+    ''' <summary>What the sign covers: tr_id for pay-pasca, "cs" for checkstatus, else ref_id.</summary>
+    Function SignedPart(cmd As String, v As Func(Of String, String)) As String
+        Return If(cmd = "pay-pasca", v("tr_id"), If(cmd = "checkstatus", "cs", If(cmd = "pricelist", "pl", If(cmd = "balance", "bl", v("ref_id")))))
+    End Function
+
+    Function Topup(ref As String, hp As String, code As String) As XElement
+        Dim fail = Function(m As String) New XElement("mp", New XElement("ref_id", ref), New XElement("status", "2"), New XElement("code", code), New XElement("hp", hp), New XElement("message", m), New XElement("balance", Balance))
+        If Trx.ContainsKey(ref) Then Return fail("DUPLICATE REF ID")
+        Dim p = Products.FirstOrDefault(Function(x) S(x, "code") = code)
+        If p Is Nothing Then Return fail("PRODUK TIDAK DITEMUKAN")
+        Dim price = Decimal.Parse(S(p, "price"))
+        If Balance < price Then Return fail("SALDO TIDAK CUKUP")
+        Balance -= price : NextId += 1
+        Dim sn As String
+        If S(p, "op").ToUpperInvariant() = "PLN" Then
+            ' token/name/tariff/power/kWh, the token computed from the reference and the meter number.
+            Dim token = String.Join("-", Enumerable.Range(0, 5).Select(Function(i) Md5(ref & hp).Substring(i * 4, 4).Select(Function(ch) CStr(Convert.ToInt32(ch.ToString(), 16) Mod 10)).Aggregate(Function(a, b) a & b)))
+            sn = token & "/PELANGGAN " & hp & "/R1/900VA/" & (Decimal.Parse(S(p, "nominal")) / 1444.7D).ToString("0.0", Globalization.CultureInfo.InvariantCulture)
+        Else
+            sn = "SN" & NextId & hp
+        End If
+        Dim r = New XElement("mp", New XElement("ref_id", ref), New XElement("status", "1"), New XElement("code", code), New XElement("hp", hp),
+                             New XElement("price", price), New XElement("message", "SUCCESS"), New XElement("balance", Balance), New XElement("tr_id", NextId), New XElement("sn", sn))
+        Trx(ref) = r
+        Return r
+    End Function
+
+    Function InqPasca(code As String, hp As String, ref As String) As XElement
+        Dim b = Bills.FirstOrDefault(Function(x) S(x, "code") = code AndAlso S(x, "hp") = hp)
+        If b Is Nothing Then Return New XElement("mp", New XElement("ref_id", ref), New XElement("response_code", "14"), New XElement("message", "INCORRECT DESTINATION NUMBER"))
+        If Pasca.Values.Any(Function(x) CStr(x.Element("code")) = code AndAlso CStr(x.Element("hp")) = hp AndAlso x.Element("noref") IsNot Nothing) Then
+            Return New XElement("mp", New XElement("ref_id", ref), New XElement("response_code", "34"), New XElement("message", "BILL ALREADY PAID"))
+        End If
+        NextId += 1
+        Dim nominal = Decimal.Parse(S(b, "nominal")), admin = Decimal.Parse(If(S(b, "admin") = "", "0", S(b, "admin"))), denda = Decimal.Parse(If(S(b, "denda") = "", "0", S(b, "denda")))
+        Dim r = New XElement("mp", New XElement("tr_id", NextId), New XElement("code", code), New XElement("hp", hp), New XElement("tr_name", S(b, "name")),
+                             New XElement("period", S(b, "period")), New XElement("nominal", nominal), New XElement("admin", admin), New XElement("denda", denda),
+                             New XElement("ref_id", ref), New XElement("response_code", "00"), New XElement("message", "INQUIRY SUCCESS"),
+                             New XElement("price", nominal + admin + denda), New XElement("selling_price", nominal + admin + denda), New XElement("lembar_tagihan", "1"))
+        Pasca(CStr(NextId)) = r
+        Return r
+    End Function
+
+    Function PayPasca(trId As String) As XElement
+        If Not Pasca.ContainsKey(trId) Then Return New XElement("mp", New XElement("tr_id", trId), New XElement("response_code", "14"), New XElement("message", "INQUIRY NOT FOUND"))
+        Dim r = Pasca(trId)
+        If r.Element("noref") IsNot Nothing Then Return New XElement("mp", New XElement("tr_id", trId), New XElement("response_code", "34"), New XElement("message", "BILL ALREADY PAID"))
+        Dim price = CDec(r.Element("price"))
+        If Balance < price Then Return New XElement("mp", New XElement("tr_id", trId), New XElement("response_code", "16"), New XElement("message", "SALDO TIDAK CUKUP"))
+        Balance -= price
+        r.SetElementValue("message", "PAYMENT SUCCESS")
+        r.Add(New XElement("noref", "NR" & trId), New XElement("datetime", DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss")), New XElement("balance", Balance))
+        Return r
+    End Function
+End Module
