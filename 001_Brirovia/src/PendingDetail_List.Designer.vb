@@ -41,6 +41,7 @@ Partial Class PendingDetail_List
         Me.dtDari.Name = "dtDari"
         Me.dtDari.Size = New System.Drawing.Size(120, 20)
         Me.dtDari.TabIndex = 1
+        Me.dtDari.Format = System.Windows.Forms.DateTimePickerFormat.Short
         '
         'Label2
         '
@@ -56,6 +57,7 @@ Partial Class PendingDetail_List
         Me.dtSampai.Name = "dtSampai"
         Me.dtSampai.Size = New System.Drawing.Size(120, 20)
         Me.dtSampai.TabIndex = 3
+        Me.dtSampai.Format = System.Windows.Forms.DateTimePickerFormat.Short
         '
         'btnRefresh
         '

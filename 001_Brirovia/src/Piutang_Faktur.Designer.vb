@@ -49,6 +49,7 @@ Partial Class Piutang_Faktur
         Me.dtTanggal.Name = "dtTanggal"
         Me.dtTanggal.Size = New System.Drawing.Size(130, 20)
         Me.dtTanggal.TabIndex = 1
+        Me.dtTanggal.Format = System.Windows.Forms.DateTimePickerFormat.Short
         '
         'Label2
         '

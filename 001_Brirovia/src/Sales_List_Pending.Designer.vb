@@ -40,6 +40,7 @@ Partial Class Sales_List_Pending
         Me.dtDari.Name = "dtDari"
         Me.dtDari.Size = New System.Drawing.Size(120, 20)
         Me.dtDari.TabIndex = 1
+        Me.dtDari.Format = System.Windows.Forms.DateTimePickerFormat.Short
         '
         'Label2
         '
@@ -55,6 +56,7 @@ Partial Class Sales_List_Pending
         Me.dtSampai.Name = "dtSampai"
         Me.dtSampai.Size = New System.Drawing.Size(120, 20)
         Me.dtSampai.TabIndex = 3
+        Me.dtSampai.Format = System.Windows.Forms.DateTimePickerFormat.Short
         '
         'btnRefresh
         '

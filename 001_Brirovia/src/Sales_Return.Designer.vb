@@ -68,6 +68,7 @@ Partial Class Sales_Return
         Me.dtTanggal.Name = "dtTanggal"
         Me.dtTanggal.Size = New System.Drawing.Size(120, 20)
         Me.dtTanggal.TabIndex = 2
+        Me.dtTanggal.Format = System.Windows.Forms.DateTimePickerFormat.Short
         '
         'Label2
         '
