@@ -23,7 +23,7 @@ Public Class Payment
     End Function
 
     Private Sub Payment_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Total = CDbl(Sales.txtGrandTotal.Text)
+        Total = If(Sales.txtGrandTotal.Text = "", 0, CDbl(Sales.txtGrandTotal.Text))
         lblTotal.Text = Format(Total, "###,##0")
         txtDisc.Text = 0
         txtCharge.Text = 0
