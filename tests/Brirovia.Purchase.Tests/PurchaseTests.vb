@@ -1,0 +1,231 @@
+Imports System.Reflection
+Imports App = Brirovia.My.MyProject
+
+' The purchase, item and stock jobs through the program's own forms (their default instances), against the SQL
+' Server stand-in. The database, settings and message-box answers come from the sales tests' fixture (linked):
+' items BRG1 (HPP 3000, 100 in stock) and BRG2 (HPP 8000, 50) at location TK. Here a supplier and a second
+' location GD are added.
+<Collection("sales")>
+Public Class PurchaseTests
+    Private ReadOnly fx As SalesFixture
+
+    Public Sub New(f As SalesFixture)
+        fx = f
+        fx.Answer("OK")
+        fx.Messages.Clear()
+        SalesFixture.Exec(fx.Cs, "IF NOT EXISTS (SELECT * FROM Supplier WHERE Kode='S01') INSERT INTO Supplier (Kode,Nama,Alamat,Telepon,SaldoAwal) VALUES ('S01','PT Sumber','Jl. Pasar','0',0);" &
+                                 "IF NOT EXISTS (SELECT * FROM Lokasi WHERE Kode='GD') INSERT INTO Lokasi (Kode,Nama) VALUES ('GD','Gudang');" &
+                                 "IF NOT EXISTS (SELECT * FROM Jenis) INSERT INTO Jenis (KodeJenis,NamaJenis) VALUES (1,'Umum')")
+        ' What the program loads at start: locations, suppliers, the cash account.
+        SELECT_Lokasi_Startup()
+        SELECT_Supplier_Startup()
+        App.Forms.MDI_Parent.Kas = Brirovia.My.Settings.Kas
+    End Sub
+
+    Private Shared Sub Raise(c As Control, onEvent As String, e As EventArgs)
+        c.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+        SalesFixture.Pump()
+    End Sub
+
+    Private Shared Sub Press(c As Control, k As Keys)
+        Raise(c, "OnKeyDown", New KeyEventArgs(k))
+    End Sub
+
+    Private Shared Sub Click(c As Control)
+        Raise(c, "OnClick", EventArgs.Empty)
+    End Sub
+
+    Private Shared Sub Type(c As Control, text As String, Optional k As Keys = Keys.None)
+        c.Text = text
+        If k <> Keys.None Then Press(c, k)
+    End Sub
+
+    Private Shared Function Opened(Of T As Form)(frm As T) As T
+        frm.Show()
+        SalesFixture.Pump()
+        Return frm
+    End Function
+
+    ' Picks a row of a list form's grid the way a double click does.
+    Private Shared Sub DoubleClickRow(g As DataGridView, column As String, value As String)
+        Dim row = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(column).Value) = value)
+        g.CurrentCell = row.Cells(column)
+        Raise(g, "OnCellDoubleClick", New DataGridViewCellEventArgs(row.Cells(column).ColumnIndex, row.Index))
+    End Sub
+
+    Private Function Num(sql As String, ParamArray p() As Object) As Decimal
+        Return CDec(fx.Scalar(sql, p))
+    End Function
+
+    Private Function Stock(kode As String, lokasi As String) As Decimal
+        Return Num("SELECT ISNULL(SUM(Stock),0) FROM Lokasi_Stock WHERE Kode=@p0 AND Lokasi=@p1", kode, lokasi)
+    End Function
+
+    Private Shared Sub NewBarang(b As Barang, kode As String)
+        Click(b.btnBaru)
+        Type(b.txtKodeBrg, kode) : Type(b.txtNama, "Gula 1kg") : b.cboJenis.SelectedIndex = 0
+        Type(b.txtSatuan, "PCS") : Type(b.txtSatuan_G, "0") : Type(b.txtHPP, "10000") : Type(b.txtHarga_G, "12000")
+        Type(b.txtHarga_GS, "12000") : Type(b.txtHarga_DO, "12000") : Type(b.txtHarga, "13000")
+        Type(b.txtDisc, "0") : Type(b.txtMinimum, "0") : Type(b.txtConsignor, "-")
+    End Sub
+
+    <Fact>
+    Public Sub ItemCreatedAndEditedWithPriceTier()
+        Dim b = Opened(App.Forms.Barang)
+        NewBarang(b, "P100")
+        fx.Answer("No")
+        Click(b.btnSimpan)
+        Assert.Equal(13000D, Num("SELECT Harga FROM Barang WHERE Kode='P100'"))
+        Assert.Equal("Update", b.btnSimpan.Text)
+        Type(b.txtHarga, "14000") : Type(b.txtHPP, "11000")
+        Click(b.btnSimpan)
+        Assert.Equal(14000D, Num("SELECT Harga FROM Barang WHERE Kode='P100'"))
+        Click(b.btmHistoryHPP)
+        Click(App.Forms.History_HPP.btnRefresh)
+        Assert.Contains(App.Forms.History_HPP.DGX.Rows.Cast(Of DataGridViewRow), Function(r) CDec(r.Cells("HPP").Value) = 11000D)
+        Click(b.btnMultiSatuan)
+        Dim m = App.Forms.Barang_Barang_Multi_Harga
+        Type(m.txtQty_Min, "12") : Type(m.txtSatuan, "LUSIN") : Type(m.txtHarga, "12500")
+        Click(m.btnSimpan)
+        Assert.Equal(150000D, Num("SELECT Harga_Gab FROM Barang_Multi_Harga WHERE Kode='P100' AND Qty_Min=12"))
+        Assert.Equal(1, m.DGX.Rows.Count)
+        m.Close() : App.Forms.History_HPP.Close() : b.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseOfTwoItemsRaisesTheirStock()
+        Dim s1 = Stock("BRG1", "TK"), s2 = Stock("BRG2", "TK")
+        Dim p = App.Forms.Purchase
+        p.Jenis_Purchase = "New"
+        Opened(p)
+        Type(p.txtKode_S, "S01", Keys.Enter)
+        For Each line In {({"BRG1", "10", "3000"}), ({"BRG2", "4", "8000"})}
+            Type(p.txtKodeBarang, line(0), Keys.Enter)
+            Type(p.txtQty, line(1)) : Type(p.txtHPP, line(2))
+            Press(p.txtDisc, Keys.Enter) : Press(p.txtDisc2, Keys.Enter) : Press(p.txtDisc3, Keys.Enter)
+        Next
+        fx.Answer("No")
+        Type(p.txtBayar, "62000")
+        Click(p.btnSimpan)
+        Assert.Equal(s1 + 10, Stock("BRG1", "TK"))
+        Assert.Equal(s2 + 4, Stock("BRG2", "TK"))
+        p.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseOrderMadeAndListed()
+        Dim po = App.Forms.PO
+        po.Jenis_PO = "New"
+        Opened(po)
+        Dim NoPO = po.txtNoFak.Text
+        Type(po.txtKode_S, "S01", Keys.Enter)
+        Type(po.txtKodeBarang, "BRG2", Keys.Enter)
+        Type(po.txtQty, "6") : Type(po.txtHPP, "8000") : Type(po.txtDisc, "0")
+        Press(po.txtDisc, Keys.Enter) : Press(po.txtDisc2, Keys.Enter) : Press(po.txtDisc3, Keys.Enter) : Press(po.txtKeterangan, Keys.Enter)
+        fx.Answer("No")
+        Click(po.btnSimpan)
+        Assert.Equal(48000D, Num("SELECT Total FROM POHead WHERE NoFaktur=@p0", NoPO))
+        Dim l = Opened(App.Forms.PO_List)
+        Click(l.btnRefresh)
+        Assert.Contains(l.DGX.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("NoFaktur").Value) = NoPO)
+        po.Close() : l.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseReturnAndPayablePaymentRecorded()
+        SalesFixture.Exec(fx.Cs, "DELETE FROM BeliHead WHERE NoFaktur='BX1'; DELETE FROM BeliDetail WHERE NoFak='BX1';" &
+                                 "INSERT INTO BeliHead (NoFaktur,TglFaktur,JTempo,Supplier,Total,Discount,Disc_Akhir,Bayar,Sisa,Lunas,Sisa_Faktur,Jurnal_ID,PPN) VALUES ('BX1',CAST(GETDATE() AS date),CAST(GETDATE() AS date),'S01',30000,0,0,0,30000,0,30000,'Auto','Non PPN');" &
+                                 "INSERT INTO BeliDetail (NoFak,Idx,TglFak,KodeBrg,HPP,Discount,Qty,SubTotal,SubDiscount,UserID,Lokasi) VALUES ('BX1',1,CAST(GETDATE() AS date),'BRG1',3000,0,10,30000,0,'ADM','TK')")
+        Dim s1 = Stock("BRG1", "TK")
+        Dim r = Opened(App.Forms.Purchase_Return)
+        Type(r.txtKode_S, "S01", Keys.Enter)
+        Click(r.btnCariFaktur)
+        Click(App.Forms.Purchase_List.btnRefresh)
+        DoubleClickRow(App.Forms.Purchase_List.DGX, "NoFaktur", "BX1")
+        Assert.Equal("BX1", r.txtNoFakBeli.Text)
+        Type(r.txtKodeBrg, "BRG1", Keys.Enter)
+        Type(r.txtQty, "2", Keys.Enter)
+        Click(r.btnSimpan)
+        Assert.Equal(s1 - 2, Stock("BRG1", "TK"))
+        Assert.Equal(24000D, Num("SELECT Sisa_Faktur FROM BeliHead WHERE NoFaktur='BX1'"))
+        Dim h = Opened(App.Forms.Hutang_Faktur)
+        Type(h.txtKode_S, "S01", Keys.Enter)
+        Click(h.btnCari)
+        Click(App.Forms.Purchase_List.btnRefresh)
+        DoubleClickRow(App.Forms.Purchase_List.DGX, "NoFaktur", "BX1")
+        Assert.Equal(24000D, CDec(h.txtNominal.Text))
+        Click(h.btnSimpan)
+        Assert.Equal(24000D, Num("SELECT SUM(Bayar) FROM Hutang WHERE Beli_ID='BX1'"))
+        Assert.True(CBool(fx.Scalar("SELECT Lunas FROM BeliHead WHERE NoFaktur='BX1'")))
+        Dim l = Opened(App.Forms.Hutang_List)
+        Click(l.btnRefresh)
+        Assert.Contains(l.DGX.Rows.Cast(Of DataGridViewRow), Function(x) CStr(x.Cells("Beli_ID").Value) = "BX1")
+        r.Close() : h.Close() : l.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StockAdjustedSplitAndTransferredShowsInTheStockReport()
+        Dim s2 = Stock("BRG2", "TK")
+        Dim o = Opened(App.Forms.Stock_Opname)
+        Type(o.txtKodeBarang, "BRG2", Keys.Enter)
+        Assert.Equal(s2, CDec(o.txtStock.Text))
+        Type(o.txtStockFisik, CStr(s2 - 3))
+        Click(o.btnSimpan)
+        Assert.Equal(s2 - 3, Stock("BRG2", "TK"))
+        o.Close()
+
+        Dim s1 = Stock("BRG1", "TK")
+        Dim ps = Opened(App.Forms.Pecah_Stock)
+        Type(ps.txtKodeBrg, "BRG1", Keys.Enter)
+        Type(ps.txtQty, "8", Keys.Enter)
+        Type(ps.txtKodeBrg2, "BRG2", Keys.Enter)
+        Type(ps.txtQty2, "3", Keys.Enter)
+        Click(ps.btnSimpan)
+        Assert.Equal(s1 - 8, Stock("BRG1", "TK"))
+        Assert.Equal(s2, Stock("BRG2", "TK"))
+        ps.Close()
+
+        Dim t = App.Forms.Stock_Transfer
+        t.Status_Trx = "New"
+        Opened(t)
+        t.cboLocationFrom.Text = "TK" : t.cboLocationTo.Text = "GD"
+        Type(t.txtKodeBrg, "BRG1", Keys.Enter)
+        Type(t.txtQty, "5")
+        Click(t.btnSubmit)
+        Dim NoTrx = t.txtNo_Trx.Text
+        fx.Answer("No")
+        Click(t.btnSimpan)
+        Assert.Equal(s1 - 13, Stock("BRG1", "TK"))
+        Assert.Equal(5D, Stock("BRG1", "GD"))
+        t.Close()
+        Dim tl = Opened(App.Forms.Stock_Transfer_List)
+        Assert.Contains(tl.DGX.Rows.Cast(Of DataGridViewRow), Function(x) CStr(x.Cells("No_Trx").Value) = NoTrx)
+        tl.Close()
+
+        Dim rpt = Opened(App.Forms.R_Sales_Supplier2)
+        Type(rpt.txtCariNama, "Sabun")
+        Assert.Contains(rpt.DGX.Rows.Cast(Of DataGridViewRow), Function(x) CStr(x.Cells("Lokasi").Value) = "GD" And CDec(x.Cells("Stock").Value) = 5D)
+        rpt.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EmptyItemCodeAndZeroQuantityAreRefused()
+        Dim b = Opened(App.Forms.Barang)
+        NewBarang(b, "")
+        Click(b.btnSimpan)
+        Assert.Contains(fx.Messages, Function(m) m.StartsWith("Tidak Bisa Menyimpan"))
+        b.Close()
+        Dim r = Opened(App.Forms.Purchase_Return)
+        Type(r.txtKodeBrg, "BRG1", Keys.Enter)
+        Type(r.txtQty, "0", Keys.Enter)
+        Assert.Contains("Qty Tidak Boleh 0", fx.Messages)
+        Assert.Equal(0, r.DGX.Rows.Count)
+        r.Close()
+        Dim h = Opened(App.Forms.Hutang_Faktur)
+        h.txtKode_S.Text = "S01" : h.txtNama_S.Text = "PT Sumber" : h.txtNoFakBeli.Text = "BX0" : h.txtNominal.Text = "0"
+        Click(h.btnSimpan)
+        Assert.Contains("Nominal Tidak Boleh 0", fx.Messages)
+        Assert.Equal(0D, Num("SELECT COUNT(*) FROM Hutang WHERE Beli_ID='BX0'"))
+        h.Close()
+    End Sub
+End Class
