@@ -69,11 +69,13 @@ Public Class Hutang_Faktur
         If txtNama_S.Text = "" Then
             MsgBox("Supplier Belum Dipilih", MsgBoxStyle.Exclamation) : txtKode_S.Select() : Exit Sub
         End If
+        ' A list opened here lists on Load; one already open is listed again for this supplier.
+        Dim Listed As Boolean = Application.OpenForms.OfType(Of Purchase_List).Any
         With Purchase_List
             .Purchase_State = "From Hutang"
             .Show()
             .Focus()
-            .btnRefresh.PerformClick()
+            If Listed Then .btnRefresh.PerformClick()
         End With
     End Sub
 

@@ -44,6 +44,7 @@ Public Class Hutang_List
     Private Sub Hutang_List_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         dtDari.Value = New Date(Today.Year, Today.Month, 1)
         dtSampai.Value = Today
+        btnRefresh_Click(sender, e)
     End Sub
 
     Private Sub Hutang_List_Activated(sender As Object, e As EventArgs) Handles Me.Activated

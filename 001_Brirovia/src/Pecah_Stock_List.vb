@@ -24,6 +24,7 @@ Public Class Pecah_Stock_List
     Private Sub Pecah_Stock_List_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         dtDari.Value = New Date(Today.Year, Today.Month, 1)
         dtSampai.Value = Today
+        btnRefresh_Click(sender, e)
     End Sub
 
     Private Sub Pecah_Stock_List_Activated(sender As Object, e As EventArgs) Handles Me.Activated

@@ -104,7 +104,6 @@ Public Class Purchase_Return
     Private Sub btnCariSupplier_Click(sender As Object, e As EventArgs) Handles btnCariSupplier.Click
         With Find_Supplier
             .Status = "Purchase_Return"
-            .MdiParent = MDI_Parent
             .Show()
             .Focus()
         End With
@@ -114,19 +113,19 @@ Public Class Purchase_Return
         If txtNama_S.Text = "" Then
             MsgBox("Supplier Belum Dipilih", MsgBoxStyle.Exclamation) : txtKode_S.Select() : Exit Sub
         End If
+        ' A list opened here lists on Load; one already open is listed again for this supplier.
+        Dim Listed As Boolean = Application.OpenForms.OfType(Of Purchase_List).Any
         With Purchase_List
             .Purchase_State = "From Purchase_Return"
-            .MdiParent = MDI_Parent
             .Show()
             .Focus()
-            .btnRefresh.PerformClick()
+            If Listed Then .btnRefresh.PerformClick()
         End With
     End Sub
 
     Private Sub btnCariBarang_Click(sender As Object, e As EventArgs) Handles btnCariBarang.Click
         With Find_Barang
             .Lokasi = cboLocation.Text
-            .MdiParent = MDI_Parent
             .Status = "Purchase_Return"
             .Show()
             .Focus()

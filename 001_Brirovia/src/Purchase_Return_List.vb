@@ -23,6 +23,7 @@ Public Class Purchase_Return_List
     Private Sub Purchase_Return_List_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         dtDari.Value = New Date(Today.Year, Today.Month, 1)
         dtSampai.Value = Today
+        btnRefresh_Click(sender, e)
     End Sub
 
     Private Sub Purchase_Return_List_Activated(sender As Object, e As EventArgs) Handles Me.Activated

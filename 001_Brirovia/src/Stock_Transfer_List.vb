@@ -42,6 +42,7 @@ Public Class Stock_Transfer_List
     Private Sub Stock_Transfer_List_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         dtDari.Value = New Date(Today.Year, Today.Month, 1)
         dtSampai.Value = Today
+        btnRefresh_Click(sender, e)
     End Sub
 
     Private Sub Stock_Transfer_List_Activated(sender As Object, e As EventArgs) Handles Me.Activated
