@@ -72,6 +72,9 @@ Public Class PurchaseTests
     <Fact>
     Public Sub ItemCreatedAndEditedWithPriceTier()
         Dim b = Opened(App.Forms.Barang)
+        NewBarang(b, "")
+        Click(b.btnSimpan)
+        Assert.Contains(fx.Messages, Function(t) t.StartsWith("Tidak Bisa Menyimpan"))
         NewBarang(b, "P100")
         fx.Answer("No")
         Click(b.btnSimpan)
@@ -208,11 +211,11 @@ Public Class PurchaseTests
 
     <Fact>
     Public Sub EmptyItemCodeAndZeroQuantityAreRefused()
-        Dim b = Opened(App.Forms.Barang)
-        NewBarang(b, "")
-        Click(b.btnSimpan)
-        Assert.Contains(fx.Messages, Function(m) m.StartsWith("Tidak Bisa Menyimpan"))
-        b.Close()
+        Dim o = Opened(App.Forms.Stock_Opname)
+        Type(o.txtStockFisik, "5")
+        Click(o.btnSimpan)
+        Assert.Contains("Kode Barang Belum Diisi", fx.Messages)
+        o.Close()
         Dim r = Opened(App.Forms.Purchase_Return)
         Type(r.txtKodeBrg, "BRG1", Keys.Enter)
         Type(r.txtQty, "0", Keys.Enter)
@@ -225,5 +228,19 @@ Public Class PurchaseTests
         Assert.Contains("Nominal Tidak Boleh 0", fx.Messages)
         Assert.Equal(0D, Num("SELECT COUNT(*) FROM Hutang WHERE Beli_ID='BX0'"))
         h.Close()
+    End Sub
+
+    <Fact>
+    Public Sub XprinterStickersGoToTheLabelPrinterAsTspl()
+        Brirovia.My.Settings.Printer_Barcode = "XP-360B"
+        Dim x = Opened(App.Forms.Barcode_Xprinter)
+        Type(x.txtKodeBrg, "BRG1", Keys.Enter)
+        Type(x.txtJumlah, "3")
+        Click(x.btnPrint)
+        Dim job = IO.File.ReadAllText(IO.Path.Combine(fx.Spool, "XP-360B.prn"))
+        Assert.Contains("TEXT 8,4,""1"",0,1,1,""Sabun""", job)
+        Assert.Contains("BARCODE 8,22,""128"",58,1,0,1,2,""BRG1""", job)
+        Assert.EndsWith("PRINT 3" & vbCrLf, job)
+        x.Close()
     End Sub
 End Class
