@@ -1,4 +1,5 @@
 Imports System.Data.SqlClient
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("Brirovia.Online.Tests")>
 
 ''' <summary>
 ''' The bill found by a postpaid inquiry, read back from MoPulPostpaid by its reference. "Bayar" pays

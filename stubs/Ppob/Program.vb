@@ -1,7 +1,8 @@
 ' Stand-in for the PPOB providers' servers (MobilePulsa / IAK, the "<mp><commands>" XML API that Sales
 ' and Sales_Multi post to for prepaid top-ups and bill payments). Works from what it is given:
 '   POST /pricelist  {"products":[{"code","op","nominal","type","price"}],"bills":[{"code","hp","name","period","nominal","admin","denda"}]}
-'   POST /deposit?amount=N  raises the balance;  GET /transactions  lists what was recorded.
+'   POST /deposit?amount=N  raises the balance;  GET /transactions  lists what was recorded;
+'   POST /reset  starts a new book (no transactions, balance 0).
 ' Any other POST is an <mp> request: pricelist, balance, topup (ref_id, hp, pulsa_code: recorded under
 ' ref_id, balance lowered by the price), inquiry (the top-up's status from that record), inq-pasca
 ' (the given bill of code+hp, recorded under a new tr_id), pay-pasca (tr_id), checkstatus (ref_id).
@@ -32,6 +33,7 @@ Module Program
                     Select Case c.Request.Url.AbsolutePath
                         Case "/pricelist" : LoadPrices(JsonNode.Parse(body)) : answer = "{""ok"":true}" : type = "application/json"
                         Case "/deposit" : Balance += Decimal.Parse(c.Request.QueryString("amount")) : answer = "{""balance"":" & Balance & "}" : type = "application/json"
+                        Case "/reset" : Trx.Clear() : Pasca.Clear() : Balance = 0 : answer = "{""ok"":true}" : type = "application/json"
                         Case "/transactions" : answer = New XElement("mp", Trx.Values, Pasca.Values).ToString() : type = "application/xml"
                         Case Else : answer = Handle(XElement.Parse(body)).ToString()
                     End Select
