@@ -815,6 +815,19 @@ CREATE TABLE [Komisi] (
 )
 GO
 
+CREATE TABLE [Service] (
+    [NoTrx] nvarchar(50) NOT NULL,
+    [Tanggal] datetime NULL,
+    [Customer] nvarchar(50) NULL,
+    [KodeBrg] nvarchar(50) NULL,
+    [NoFaktur] nvarchar(50) NULL,
+    [Keluhan] nvarchar(255) NULL,
+    [Status] nvarchar(50) NULL,
+    [Keterangan] nvarchar(255) NULL,
+    [User_ID] nvarchar(50) NULL
+)
+GO
+
 CREATE TABLE [BeliHead] (
     [NoFaktur] nvarchar(50) NOT NULL,
     [TglFaktur] datetime NULL,

@@ -4,8 +4,12 @@
 -- follows it.
 CREATE VIEW [Jual_Head] AS
 SELECT h.NoFaktur, h.TglFaktur, h.JTempo, h.Customer, c.Nama, h.Total, h.Discount, h.Bayar, h.Sisa,
-       h.Jurnal_ID, h.SalesType, h.Lunas, h.Sisa_Faktur, h.Salesman, h.Kas_ID, h.Disc_Akhir, h.Charge
+       h.Jurnal_ID, h.SalesType, h.Lunas, h.Sisa_Faktur, h.Salesman, h.Kas_ID, h.Disc_Akhir, h.Charge,
+       ISNULL(p.Bayar, 0) + ISNULL(r.Nominal, 0) AS Piutang, d.Dokter
 FROM JualHead h LEFT JOIN Customer c ON c.Kode = h.Customer
+     LEFT JOIN (SELECT ID_Penjualan, SUM(Bayar) AS Bayar FROM Piutang GROUP BY ID_Penjualan) p ON p.ID_Penjualan = h.NoFaktur
+     LEFT JOIN (SELECT NoFaktur, SUM(Nominal) AS Nominal FROM ReturJualHead GROUP BY NoFaktur) r ON r.NoFaktur = h.NoFaktur
+     LEFT JOIN JualHead_Dokter d ON d.NoFaktur = h.NoFaktur
 GO
 CREATE VIEW [Jual_Detail] AS
 SELECT d.NoFak, d.Idx, d.TglFak, d.KodeBrg, b.Nama, d.HPP, d.Harga, d.Discount, d.Qty, b.Satuan,
@@ -16,7 +20,7 @@ GO
 CREATE VIEW [Jual_Head_Detail] AS
 SELECT h.NoFaktur, h.TglFaktur, h.Customer, h.SalesType, h.Jurnal_ID, h.Kas_ID, h.Disc_Akhir,
        d.NoFak, d.Idx, d.TglFak, d.Jenis, d.KodeBrg, d.HPP, d.Harga, d.Discount, d.Qty, d.Satuan2,
-       d.Konversi, d.SubHPP, d.SubTotal, d.SubDiscount, d.UserID, d.Lokasi, d.BKP
+       d.Konversi, d.SubHPP, d.SubTotal, d.SubDiscount, d.UserID, d.Lokasi, d.BKP, h.Charge, h.Sisa
 FROM JualHead h INNER JOIN JualDetail d ON d.NoFak = h.NoFaktur
 GO
 CREATE VIEW [Jual_Head_HPP] AS
