@@ -6,11 +6,16 @@
 ' Any other POST is an <mp> request: pricelist, balance, topup (ref_id, hp, pulsa_code: recorded under
 ' ref_id, balance lowered by the price), inquiry (the top-up's status from that record), inq-pasca
 ' (the given bill of code+hp, recorded under a new tr_id), pay-pasca (tr_id), checkstatus (ref_id).
-' With --key K, the sign must be MD5(username & K & ref_id / tr_id / "cs").
+' The Server Pulsa (H2H) JSON API on the same port, POST /api/<method> with {"username","sign",...}, answers
+' {"ok":true,"data":...} or {"ok":false,"error":{"code","message"}} from the same book: cek-saldo, price-list,
+' price-list/pasca, top-up, check-status, bill, pascabayar, check-status-pasca, deposit (a pending request
+' with a unique transfer code; POST /deposit?ref=<refId> confirms it and raises the balance by its amount).
+' With --key K, the sign must be MD5(username & K & ref_id / tr_id / "cs") (JSON: refId, "pricelist", "depo").
 Module Program
     ReadOnly Products As New List(Of JsonObject), Bills As New List(Of JsonObject)
     ReadOnly Trx As New Dictionary(Of String, XElement)     ' top-ups by ref_id
     ReadOnly Pasca As New Dictionary(Of String, XElement)   ' bills by tr_id
+    ReadOnly Deposits As New Dictionary(Of String, JsonObject)
     Dim Balance As Decimal, NextId As Integer = 1000, Key As String = Nothing
 
     Sub Main(args As String())
@@ -32,10 +37,22 @@ Module Program
                 Try
                     Select Case c.Request.Url.AbsolutePath
                         Case "/pricelist" : LoadPrices(JsonNode.Parse(body)) : answer = "{""ok"":true}" : type = "application/json"
-                        Case "/deposit" : Balance += Decimal.Parse(c.Request.QueryString("amount")) : answer = "{""balance"":" & Balance & "}" : type = "application/json"
+                        Case "/deposit"
+                            Dim r = c.Request.QueryString("ref")
+                            If r IsNot Nothing AndAlso Deposits.ContainsKey(r) AndAlso Deposits(r)("status").ToString() = "Pending" Then
+                                Balance += Decimal.Parse(Deposits(r)("jumlahTransfer").ToString()) : Deposits(r)("status") = "Sukses"
+                            ElseIf r Is Nothing Then
+                                Balance += Decimal.Parse(c.Request.QueryString("amount"))
+                            End If
+                            answer = "{""balance"":" & Balance & "}" : type = "application/json"
                         Case "/reset" : Trx.Clear() : Pasca.Clear() : Balance = 0 : answer = "{""ok"":true}" : type = "application/json"
                         Case "/transactions" : answer = New XElement("mp", Trx.Values, Pasca.Values).ToString() : type = "application/xml"
-                        Case Else : answer = Handle(XElement.Parse(body)).ToString()
+                        Case Else
+                            If c.Request.Url.AbsolutePath.StartsWith("/api/") Then
+                                answer = Api(c.Request.Url.AbsolutePath.Substring(5), JsonNode.Parse(body).AsObject()).ToJsonString() : type = "application/json"
+                            Else
+                                answer = Handle(XElement.Parse(body)).ToString()
+                            End If
                     End Select
                 Catch ex As Exception
                     c.Response.StatusCode = 400 : answer = ex.Message : type = "text/plain"
@@ -57,6 +74,70 @@ Module Program
         If j("products") IsNot Nothing Then Products.AddRange(j("products").AsArray().Select(Function(x) x.AsObject()))
         If j("bills") IsNot Nothing Then Bills.AddRange(j("bills").AsArray().Select(Function(x) x.AsObject()))
     End Sub
+
+    Function Ok(data As JsonNode) As JsonObject
+        Return New JsonObject From {{"ok", True}, {"data", data}}
+    End Function
+
+    Function Err(code As String, msg As String) As JsonObject
+        Return New JsonObject From {{"ok", False}, {"error", New JsonObject From {{"code", code}, {"message", msg}}}}
+    End Function
+
+    Function X(e As XElement, n As String) As String
+        Return If(CStr(e.Element(n)), "")
+    End Function
+
+    ''' <summary>A recorded bill as the JSON API gives it; status from whether it was paid.</summary>
+    Function Bill(r As XElement) As JsonObject
+        Return New JsonObject From {{"refId", X(r, "ref_id")}, {"trId", X(r, "tr_id")}, {"buyerSkuCode", X(r, "code")}, {"customerNo", X(r, "hp")},
+            {"namaPelanggan", X(r, "tr_name")}, {"periode", X(r, "period")}, {"nominal", CDec(X(r, "nominal"))}, {"adminBiaya", CDec(X(r, "admin"))},
+            {"denda", CDec(X(r, "denda"))}, {"total", CDec(X(r, "price"))}, {"lembar", 1}, {"noref", X(r, "noref")}, {"message", X(r, "message")},
+            {"status", If(X(r, "noref") = "", "Belum Bayar", "Sukses")}, {"saldoSetelah", Balance}}
+    End Function
+
+    Function Api(method As String, b As JsonObject) As JsonObject
+        Dim v = Function(n As String) If(b(n) Is Nothing, "", b(n).ToString())
+        Dim ref = v("refId")
+        Dim signed = If(method.StartsWith("price-list"), "pricelist", If(method = "cek-saldo", "depo", ref))
+        If Key IsNot Nothing AndAlso v("sign") <> Md5(v("username") & Key & signed) Then Return Err("INVALID_SIGNATURE", "Tanda tangan salah.")
+        Select Case method
+            Case "cek-saldo" : Return Ok(New JsonObject From {{"saldo", Balance}})
+            Case "price-list"
+                Return Ok(New JsonArray(Products.Select(Function(p) CType(New JsonObject From {{"buyerSkuCode", S(p, "code")}, {"nama", S(p, "op") & " " & S(p, "nominal")},
+                    {"kategori", S(p, "type")}, {"operator", S(p, "op")}, {"hargaJual", Decimal.Parse(S(p, "price"))}, {"deskripsi", S(p, "op") & " " & S(p, "nominal")}}, JsonNode)).ToArray()))
+            Case "price-list/pasca"
+                Return Ok(New JsonArray(Bills.Select(Function(p) S(p, "code")).Distinct().Select(Function(code) CType(New JsonObject From {{"buyerSkuCode", code}, {"nama", code}, {"kategori", "pascabayar"}}, JsonNode)).ToArray()))
+            Case "top-up", "check-status"
+                If method = "check-status" AndAlso Not Trx.ContainsKey(ref) Then Return Err("TRANSACTION_NOT_FOUND", "Transaksi tidak ditemukan.")
+                Dim r = If(method = "top-up", Topup(ref, v("customerNo"), v("buyerSkuCode")), Trx(ref))
+                If method = "check-status" AndAlso X(r, "status") = "2" Then Return Ok(New JsonObject From {{"refId", ref}, {"status", "Gagal"}, {"message", X(r, "message")}})
+                Select Case X(r, "message")
+                    Case "PRODUK TIDAK DITEMUKAN" : Return Err("PRODUCT_NOT_FOUND", "Produk tidak ditemukan.")
+                    Case "SALDO TIDAK CUKUP" : Return Err("INSUFFICIENT_BALANCE", "Saldo tidak cukup.")
+                    Case "DUPLICATE REF ID" : Return Err("INVALID_REQUEST", "Ref ID sudah dipakai.")
+                End Select
+                Return Ok(New JsonObject From {{"refId", ref}, {"status", "Sukses"}, {"message", X(r, "message")}, {"sn", X(r, "sn")}, {"saldoSetelah", CDec(X(r, "balance"))}})
+            Case "bill"
+                Dim r = InqPasca(v("buyerSkuCode"), v("customerNo"), ref)
+                If X(r, "response_code") <> "00" Then Return Err("BILL_NOT_FOUND", X(r, "message"))
+                Return Ok(Bill(r))
+            Case "pascabayar", "check-status-pasca"
+                Dim r = Pasca.Values.LastOrDefault(Function(e) X(e, "ref_id") = ref)
+                If r Is Nothing Then Return Err("TRANSACTION_NOT_FOUND", "Transaksi tidak ditemukan.")
+                If method = "pascabayar" Then
+                    Dim p = PayPasca(X(r, "tr_id"))
+                    If X(p, "response_code") <> "00" Then Return Ok(New JsonObject From {{"refId", ref}, {"status", "Gagal"}, {"message", X(p, "message")}})
+                End If
+                Return Ok(Bill(r))
+            Case "deposit"
+                Dim jumlah = Decimal.Parse(v("jumlah")), unik = 100 + Deposits.Count
+                Dim d As New JsonObject From {{"id", Deposits.Count + 1}, {"refId", ref}, {"jumlahTransfer", jumlah + unik}, {"kodeUnik", CStr(unik)}, {"kanal", "transfer"},
+                    {"bank", If(v("bank") = "", "BANK", v("bank"))}, {"accountNo", "0000000000"}, {"paymentMethod", "bank_transfer"}, {"kodeAgen", v("username")}, {"status", "Pending"}, {"notes", ""}}
+                Deposits(ref) = d
+                Return Ok(d.DeepClone())
+        End Select
+        Return Err("INVALID_REQUEST", "Metode tidak dikenal.")
+    End Function
 
     Function S(x As JsonObject, name As String) As String
         Return If(x(name) Is Nothing, "", x(name).ToString())
@@ -100,8 +181,15 @@ Module Program
     End Function
 
     Function Topup(ref As String, hp As String, code As String) As XElement
+        ' A refusal is recorded under its reference too (a later status check answers it), a reused reference is not.
         Dim fail = Function(m As String) New XElement("mp", New XElement("ref_id", ref), New XElement("status", "2"), New XElement("code", code), New XElement("hp", hp), New XElement("message", m), New XElement("balance", Balance))
         If Trx.ContainsKey(ref) Then Return fail("DUPLICATE REF ID")
+        Dim r = TopupOrRefusal(ref, hp, code, fail)
+        Trx(ref) = r
+        Return r
+    End Function
+
+    Function TopupOrRefusal(ref As String, hp As String, code As String, fail As Func(Of String, XElement)) As XElement
         Dim p = Products.FirstOrDefault(Function(x) S(x, "code") = code)
         If p Is Nothing Then Return fail("PRODUK TIDAK DITEMUKAN")
         Dim price = Decimal.Parse(S(p, "price"))
@@ -117,7 +205,6 @@ Module Program
         End If
         Dim r = New XElement("mp", New XElement("ref_id", ref), New XElement("status", "1"), New XElement("code", code), New XElement("hp", hp),
                              New XElement("price", price), New XElement("message", "SUCCESS"), New XElement("balance", Balance), New XElement("tr_id", NextId), New XElement("sn", sn))
-        Trx(ref) = r
         Return r
     End Function
 
