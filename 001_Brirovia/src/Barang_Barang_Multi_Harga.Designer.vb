@@ -88,20 +88,20 @@ Partial Class Barang_Barang_Multi_Harga
         '
         Me.Label4.Location = New System.Drawing.Point(12, 45)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(50, 23)
+        Me.Label4.Size = New System.Drawing.Size(57, 23)
         Me.Label4.Text = "Qty Min"
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtQty_Min
         '
-        Me.txtQty_Min.Location = New System.Drawing.Point(68, 42)
+        Me.txtQty_Min.Location = New System.Drawing.Point(75, 42)
         Me.txtQty_Min.Name = "txtQty_Min"
         Me.txtQty_Min.Size = New System.Drawing.Size(70, 23)
         Me.txtQty_Min.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label5
         '
-        Me.Label5.Location = New System.Drawing.Point(144, 45)
+        Me.Label5.Location = New System.Drawing.Point(151, 45)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(50, 23)
         Me.Label5.Text = "Satuan"
@@ -109,13 +109,13 @@ Partial Class Barang_Barang_Multi_Harga
         '
         'txtSatuan
         '
-        Me.txtSatuan.Location = New System.Drawing.Point(200, 42)
+        Me.txtSatuan.Location = New System.Drawing.Point(207, 42)
         Me.txtSatuan.Name = "txtSatuan"
         Me.txtSatuan.Size = New System.Drawing.Size(80, 23)
         '
         'Label6
         '
-        Me.Label6.Location = New System.Drawing.Point(286, 45)
+        Me.Label6.Location = New System.Drawing.Point(293, 45)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(45, 23)
         Me.Label6.Text = "Harga"
@@ -123,22 +123,22 @@ Partial Class Barang_Barang_Multi_Harga
         '
         'txtHarga
         '
-        Me.txtHarga.Location = New System.Drawing.Point(337, 42)
+        Me.txtHarga.Location = New System.Drawing.Point(344, 42)
         Me.txtHarga.Name = "txtHarga"
         Me.txtHarga.Size = New System.Drawing.Size(100, 23)
         Me.txtHarga.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label7
         '
-        Me.Label7.Location = New System.Drawing.Point(443, 45)
+        Me.Label7.Location = New System.Drawing.Point(450, 45)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(65, 23)
+        Me.Label7.Size = New System.Drawing.Size(71, 23)
         Me.Label7.Text = "Harga Gab"
         Me.Label7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtHarga_Gab
         '
-        Me.txtHarga_Gab.Location = New System.Drawing.Point(514, 42)
+        Me.txtHarga_Gab.Location = New System.Drawing.Point(527, 42)
         Me.txtHarga_Gab.Name = "txtHarga_Gab"
         Me.txtHarga_Gab.Size = New System.Drawing.Size(110, 23)
         Me.txtHarga_Gab.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -147,33 +147,33 @@ Partial Class Barang_Barang_Multi_Harga
         '
         Me.Label8.Location = New System.Drawing.Point(12, 75)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(50, 23)
+        Me.Label8.Size = New System.Drawing.Size(57, 23)
         Me.Label8.Text = "Barcode"
         Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtBarcode
         '
-        Me.txtBarcode.Location = New System.Drawing.Point(68, 72)
+        Me.txtBarcode.Location = New System.Drawing.Point(75, 72)
         Me.txtBarcode.Name = "txtBarcode"
         Me.txtBarcode.Size = New System.Drawing.Size(160, 23)
         '
         'btnSimpan
         '
-        Me.btnSimpan.Location = New System.Drawing.Point(234, 72)
+        Me.btnSimpan.Location = New System.Drawing.Point(241, 72)
         Me.btnSimpan.Name = "btnSimpan"
         Me.btnSimpan.Size = New System.Drawing.Size(80, 23)
         Me.btnSimpan.Text = "Simpan"
         '
         'btnHapus
         '
-        Me.btnHapus.Location = New System.Drawing.Point(320, 72)
+        Me.btnHapus.Location = New System.Drawing.Point(327, 72)
         Me.btnHapus.Name = "btnHapus"
         Me.btnHapus.Size = New System.Drawing.Size(80, 23)
         Me.btnHapus.Text = "Hapus"
         '
         'btnClose
         '
-        Me.btnClose.Location = New System.Drawing.Point(406, 72)
+        Me.btnClose.Location = New System.Drawing.Point(413, 72)
         Me.btnClose.Name = "btnClose"
         Me.btnClose.Size = New System.Drawing.Size(80, 23)
         Me.btnClose.Text = "Tutup"

@@ -24,7 +24,7 @@ Partial Class Barcode
         Me.txtJumlah = New System.Windows.Forms.TextBox()
         Me.btnPreview = New System.Windows.Forms.Button()
         Me.btnPrint = New System.Windows.Forms.Button()
-        Me.PPC = New System.Windows.Forms.PrintPreviewControl()
+        Me.picPreview = New System.Windows.Forms.PictureBox()
         Me.SuspendLayout()
         '
         'Label1
@@ -93,12 +93,12 @@ Partial Class Barcode
         Me.btnPrint.Size = New System.Drawing.Size(70, 23)
         Me.btnPrint.Text = "Print"
         '
-        'PPC
+        'picPreview
         '
-        Me.PPC.Location = New System.Drawing.Point(12, 42)
-        Me.PPC.Name = "PPC"
-        Me.PPC.Size = New System.Drawing.Size(836, 506)
-        Me.PPC.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.picPreview.Location = New System.Drawing.Point(12, 42)
+        Me.picPreview.Name = "picPreview"
+        Me.picPreview.Size = New System.Drawing.Size(836, 506)
+        Me.picPreview.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         '
         'Barcode
         '
@@ -112,7 +112,7 @@ Partial Class Barcode
         Me.Controls.Add(Me.txtJumlah)
         Me.Controls.Add(Me.btnPreview)
         Me.Controls.Add(Me.btnPrint)
-        Me.Controls.Add(Me.PPC)
+        Me.Controls.Add(Me.picPreview)
         Me.Name = "Barcode"
         Me.Text = "Cetak Barcode (Laserjet/Inkjet)"
         Me.ResumeLayout(False)
@@ -128,5 +128,5 @@ Partial Class Barcode
     Friend WithEvents txtJumlah As System.Windows.Forms.TextBox
     Friend WithEvents btnPreview As System.Windows.Forms.Button
     Friend WithEvents btnPrint As System.Windows.Forms.Button
-    Friend WithEvents PPC As System.Windows.Forms.PrintPreviewControl
+    Friend WithEvents picPreview As System.Windows.Forms.PictureBox
 End Class

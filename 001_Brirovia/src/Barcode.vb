@@ -3,7 +3,7 @@ Imports GenCode128
 
 ''' <summary>
 ''' Barcode labels on a sheet printer (laserjet/inkjet, My.Settings.Printer_Barcode): txtJumlah labels of the item,
-''' each with its name, a Code 128 bar code of its code and its price, four to a row, shown in the preview first.
+''' each with its name, a Code 128 bar code of its code and its price, four to a row; Preview draws the first sheet.
 ''' </summary>
 Public Class Barcode
     Private WithEvents Doc As New PrintDocument
@@ -50,14 +50,16 @@ Public Class Barcode
         e.HasMorePages = Printed < Jumlah
     End Sub
 
+    ' The first sheet drawn as the printer gets it (A4 at 100 dpi, half-inch margins).
     Private Sub btnPreview_Click(sender As Object, e As EventArgs) Handles btnPreview.Click
         If Not Ready() Then Exit Sub
-        Try
-            PPC.Document = Doc
-            PPC.InvalidatePreview()
-        Catch ex As Exception
-            HandleError(ex, "N/A (Handled by Global)", "", True)
-        End Try
+        Dim Sheet As New Bitmap(827, 1169)
+        Using g As Graphics = Graphics.FromImage(Sheet)
+            g.Clear(Color.White)
+            Printed = 0
+            Doc_PrintPage(Doc, New PrintPageEventArgs(g, New Rectangle(50, 50, 727, 1069), New Rectangle(0, 0, 827, 1169), Nothing))
+        End Using
+        picPreview.Image = Sheet
     End Sub
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click

@@ -66,13 +66,13 @@ Partial Class Barcode_Xprinter
         '
         Me.Label2.Location = New System.Drawing.Point(12, 45)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(40, 23)
+        Me.Label2.Size = New System.Drawing.Size(50, 23)
         Me.Label2.Text = "Jumlah"
         Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtJumlah
         '
-        Me.txtJumlah.Location = New System.Drawing.Point(58, 42)
+        Me.txtJumlah.Location = New System.Drawing.Point(68, 42)
         Me.txtJumlah.Name = "txtJumlah"
         Me.txtJumlah.Size = New System.Drawing.Size(60, 23)
         Me.txtJumlah.Text = "1"
@@ -80,14 +80,14 @@ Partial Class Barcode_Xprinter
         '
         'btnPrint
         '
-        Me.btnPrint.Location = New System.Drawing.Point(124, 42)
+        Me.btnPrint.Location = New System.Drawing.Point(134, 42)
         Me.btnPrint.Name = "btnPrint"
         Me.btnPrint.Size = New System.Drawing.Size(80, 23)
         Me.btnPrint.Text = "Print"
         '
         'btnClose
         '
-        Me.btnClose.Location = New System.Drawing.Point(210, 42)
+        Me.btnClose.Location = New System.Drawing.Point(220, 42)
         Me.btnClose.Name = "btnClose"
         Me.btnClose.Size = New System.Drawing.Size(80, 23)
         Me.btnClose.Text = "Tutup"

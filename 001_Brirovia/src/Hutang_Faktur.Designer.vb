@@ -53,13 +53,13 @@ Partial Class Hutang_Faktur
         '
         Me.Label2.Location = New System.Drawing.Point(234, 15)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(55, 23)
+        Me.Label2.Size = New System.Drawing.Size(57, 23)
         Me.Label2.Text = "Tanggal"
         Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'dtTanggal
         '
-        Me.dtTanggal.Location = New System.Drawing.Point(295, 12)
+        Me.dtTanggal.Location = New System.Drawing.Point(297, 12)
         Me.dtTanggal.Name = "dtTanggal"
         Me.dtTanggal.Size = New System.Drawing.Size(110, 23)
         Me.dtTanggal.Format = System.Windows.Forms.DateTimePickerFormat.Short
@@ -96,20 +96,20 @@ Partial Class Hutang_Faktur
         '
         Me.Label4.Location = New System.Drawing.Point(12, 75)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(80, 23)
+        Me.Label4.Size = New System.Drawing.Size(85, 23)
         Me.Label4.Text = "Faktur Beli"
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtNoFakBeli
         '
-        Me.txtNoFakBeli.Location = New System.Drawing.Point(98, 72)
+        Me.txtNoFakBeli.Location = New System.Drawing.Point(103, 72)
         Me.txtNoFakBeli.Name = "txtNoFakBeli"
         Me.txtNoFakBeli.Size = New System.Drawing.Size(130, 23)
         Me.txtNoFakBeli.ReadOnly = True
         '
         'btnCari
         '
-        Me.btnCari.Location = New System.Drawing.Point(234, 72)
+        Me.btnCari.Location = New System.Drawing.Point(239, 72)
         Me.btnCari.Name = "btnCari"
         Me.btnCari.Size = New System.Drawing.Size(100, 23)
         Me.btnCari.Text = "Cari Faktur"
@@ -133,13 +133,13 @@ Partial Class Hutang_Faktur
         '
         Me.Label6.Location = New System.Drawing.Point(234, 105)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(70, 23)
+        Me.Label6.Size = New System.Drawing.Size(78, 23)
         Me.Label6.Text = "Keterangan"
         Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtKeterangan
         '
-        Me.txtKeterangan.Location = New System.Drawing.Point(310, 102)
+        Me.txtKeterangan.Location = New System.Drawing.Point(318, 102)
         Me.txtKeterangan.Name = "txtKeterangan"
         Me.txtKeterangan.Size = New System.Drawing.Size(276, 23)
         '

@@ -68,20 +68,20 @@ Partial Class Purchase_Return
         '
         Me.Label2.Location = New System.Drawing.Point(224, 15)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(55, 23)
+        Me.Label2.Size = New System.Drawing.Size(57, 23)
         Me.Label2.Text = "Tanggal"
         Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'dtTanggal
         '
-        Me.dtTanggal.Location = New System.Drawing.Point(285, 12)
+        Me.dtTanggal.Location = New System.Drawing.Point(287, 12)
         Me.dtTanggal.Name = "dtTanggal"
         Me.dtTanggal.Size = New System.Drawing.Size(110, 23)
         Me.dtTanggal.Format = System.Windows.Forms.DateTimePickerFormat.Short
         '
         'Label3
         '
-        Me.Label3.Location = New System.Drawing.Point(401, 15)
+        Me.Label3.Location = New System.Drawing.Point(403, 15)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(50, 23)
         Me.Label3.Text = "Lokasi"
@@ -89,7 +89,7 @@ Partial Class Purchase_Return
         '
         'cboLocation
         '
-        Me.cboLocation.Location = New System.Drawing.Point(457, 12)
+        Me.cboLocation.Location = New System.Drawing.Point(459, 12)
         Me.cboLocation.Name = "cboLocation"
         Me.cboLocation.Size = New System.Drawing.Size(130, 23)
         '
@@ -125,20 +125,20 @@ Partial Class Purchase_Return
         '
         Me.Label5.Location = New System.Drawing.Point(12, 75)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(70, 23)
+        Me.Label5.Size = New System.Drawing.Size(71, 23)
         Me.Label5.Text = "No Faktur"
         Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtNoFakBeli
         '
-        Me.txtNoFakBeli.Location = New System.Drawing.Point(88, 72)
+        Me.txtNoFakBeli.Location = New System.Drawing.Point(89, 72)
         Me.txtNoFakBeli.Name = "txtNoFakBeli"
         Me.txtNoFakBeli.Size = New System.Drawing.Size(130, 23)
         Me.txtNoFakBeli.ReadOnly = True
         '
         'btnCariFaktur
         '
-        Me.btnCariFaktur.Location = New System.Drawing.Point(224, 72)
+        Me.btnCariFaktur.Location = New System.Drawing.Point(225, 72)
         Me.btnCariFaktur.Name = "btnCariFaktur"
         Me.btnCariFaktur.Size = New System.Drawing.Size(100, 23)
         Me.btnCariFaktur.Text = "Cari Faktur"
@@ -147,33 +147,33 @@ Partial Class Purchase_Return
         '
         Me.Label6.Location = New System.Drawing.Point(12, 105)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(70, 23)
+        Me.Label6.Size = New System.Drawing.Size(85, 23)
         Me.Label6.Text = "Kode Barang"
         Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtKodeBrg
         '
-        Me.txtKodeBrg.Location = New System.Drawing.Point(88, 102)
+        Me.txtKodeBrg.Location = New System.Drawing.Point(103, 102)
         Me.txtKodeBrg.Name = "txtKodeBrg"
         Me.txtKodeBrg.Size = New System.Drawing.Size(110, 23)
         '
         'btnCariBarang
         '
-        Me.btnCariBarang.Location = New System.Drawing.Point(204, 102)
+        Me.btnCariBarang.Location = New System.Drawing.Point(219, 102)
         Me.btnCariBarang.Name = "btnCariBarang"
         Me.btnCariBarang.Size = New System.Drawing.Size(40, 23)
         Me.btnCariBarang.Text = "..."
         '
         'txtNamaBrg
         '
-        Me.txtNamaBrg.Location = New System.Drawing.Point(250, 102)
+        Me.txtNamaBrg.Location = New System.Drawing.Point(265, 102)
         Me.txtNamaBrg.Name = "txtNamaBrg"
         Me.txtNamaBrg.Size = New System.Drawing.Size(220, 23)
         Me.txtNamaBrg.ReadOnly = True
         '
         'Label7
         '
-        Me.Label7.Location = New System.Drawing.Point(476, 105)
+        Me.Label7.Location = New System.Drawing.Point(491, 105)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(30, 23)
         Me.Label7.Text = "Qty"
@@ -181,21 +181,21 @@ Partial Class Purchase_Return
         '
         'txtQty
         '
-        Me.txtQty.Location = New System.Drawing.Point(512, 102)
+        Me.txtQty.Location = New System.Drawing.Point(527, 102)
         Me.txtQty.Name = "txtQty"
         Me.txtQty.Size = New System.Drawing.Size(60, 23)
         Me.txtQty.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'txtSatuan
         '
-        Me.txtSatuan.Location = New System.Drawing.Point(578, 102)
+        Me.txtSatuan.Location = New System.Drawing.Point(593, 102)
         Me.txtSatuan.Name = "txtSatuan"
         Me.txtSatuan.Size = New System.Drawing.Size(60, 23)
         Me.txtSatuan.ReadOnly = True
         '
         'Label8
         '
-        Me.Label8.Location = New System.Drawing.Point(644, 105)
+        Me.Label8.Location = New System.Drawing.Point(659, 105)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(35, 23)
         Me.Label8.Text = "HPP"
@@ -203,7 +203,7 @@ Partial Class Purchase_Return
         '
         'txtHPP
         '
-        Me.txtHPP.Location = New System.Drawing.Point(685, 102)
+        Me.txtHPP.Location = New System.Drawing.Point(700, 102)
         Me.txtHPP.Name = "txtHPP"
         Me.txtHPP.Size = New System.Drawing.Size(100, 23)
         Me.txtHPP.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
@@ -219,27 +219,27 @@ Partial Class Purchase_Return
         '
         Me.Label9.Location = New System.Drawing.Point(98, 135)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(70, 23)
+        Me.Label9.Size = New System.Drawing.Size(78, 23)
         Me.Label9.Text = "Keterangan"
         Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtKeterangan
         '
-        Me.txtKeterangan.Location = New System.Drawing.Point(174, 132)
+        Me.txtKeterangan.Location = New System.Drawing.Point(182, 132)
         Me.txtKeterangan.Name = "txtKeterangan"
         Me.txtKeterangan.Size = New System.Drawing.Size(300, 23)
         '
         'Label10
         '
-        Me.Label10.Location = New System.Drawing.Point(480, 135)
+        Me.Label10.Location = New System.Drawing.Point(488, 135)
         Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(40, 23)
+        Me.Label10.Size = New System.Drawing.Size(43, 23)
         Me.Label10.Text = "Total"
         Me.Label10.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtTotal
         '
-        Me.txtTotal.Location = New System.Drawing.Point(526, 132)
+        Me.txtTotal.Location = New System.Drawing.Point(537, 132)
         Me.txtTotal.Name = "txtTotal"
         Me.txtTotal.Size = New System.Drawing.Size(130, 23)
         Me.txtTotal.ReadOnly = True

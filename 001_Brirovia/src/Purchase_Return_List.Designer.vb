@@ -45,34 +45,34 @@ Partial Class Purchase_Return_List
         '
         Me.Label2.Location = New System.Drawing.Point(174, 15)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(25, 23)
+        Me.Label2.Size = New System.Drawing.Size(29, 23)
         Me.Label2.Text = "s/d"
         Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'dtSampai
         '
-        Me.dtSampai.Location = New System.Drawing.Point(205, 12)
+        Me.dtSampai.Location = New System.Drawing.Point(209, 12)
         Me.dtSampai.Name = "dtSampai"
         Me.dtSampai.Size = New System.Drawing.Size(110, 23)
         Me.dtSampai.Format = System.Windows.Forms.DateTimePickerFormat.Short
         '
         'btnRefresh
         '
-        Me.btnRefresh.Location = New System.Drawing.Point(321, 12)
+        Me.btnRefresh.Location = New System.Drawing.Point(325, 12)
         Me.btnRefresh.Name = "btnRefresh"
         Me.btnRefresh.Size = New System.Drawing.Size(80, 23)
         Me.btnRefresh.Text = "Refresh"
         '
         'btnNew
         '
-        Me.btnNew.Location = New System.Drawing.Point(407, 12)
+        Me.btnNew.Location = New System.Drawing.Point(411, 12)
         Me.btnNew.Name = "btnNew"
         Me.btnNew.Size = New System.Drawing.Size(90, 23)
         Me.btnNew.Text = "Retur Baru"
         '
         'btnClose
         '
-        Me.btnClose.Location = New System.Drawing.Point(503, 12)
+        Me.btnClose.Location = New System.Drawing.Point(507, 12)
         Me.btnClose.Name = "btnClose"
         Me.btnClose.Size = New System.Drawing.Size(80, 23)
         Me.btnClose.Text = "Tutup"

@@ -62,20 +62,20 @@ Partial Class Stock_Opname
         '
         Me.Label2.Location = New System.Drawing.Point(224, 15)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(55, 23)
+        Me.Label2.Size = New System.Drawing.Size(57, 23)
         Me.Label2.Text = "Tanggal"
         Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'dtTanggal
         '
-        Me.dtTanggal.Location = New System.Drawing.Point(285, 12)
+        Me.dtTanggal.Location = New System.Drawing.Point(287, 12)
         Me.dtTanggal.Name = "dtTanggal"
         Me.dtTanggal.Size = New System.Drawing.Size(110, 23)
         Me.dtTanggal.Format = System.Windows.Forms.DateTimePickerFormat.Short
         '
         'Label3
         '
-        Me.Label3.Location = New System.Drawing.Point(401, 15)
+        Me.Label3.Location = New System.Drawing.Point(403, 15)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(50, 23)
         Me.Label3.Text = "Lokasi"
@@ -83,7 +83,7 @@ Partial Class Stock_Opname
         '
         'cboLocation
         '
-        Me.cboLocation.Location = New System.Drawing.Point(457, 12)
+        Me.cboLocation.Location = New System.Drawing.Point(459, 12)
         Me.cboLocation.Name = "cboLocation"
         Me.cboLocation.Size = New System.Drawing.Size(130, 23)
         '
@@ -91,33 +91,33 @@ Partial Class Stock_Opname
         '
         Me.Label4.Location = New System.Drawing.Point(12, 45)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(70, 23)
+        Me.Label4.Size = New System.Drawing.Size(85, 23)
         Me.Label4.Text = "Kode Barang"
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtKodeBarang
         '
-        Me.txtKodeBarang.Location = New System.Drawing.Point(88, 42)
+        Me.txtKodeBarang.Location = New System.Drawing.Point(103, 42)
         Me.txtKodeBarang.Name = "txtKodeBarang"
         Me.txtKodeBarang.Size = New System.Drawing.Size(130, 23)
         '
         'btnCari
         '
-        Me.btnCari.Location = New System.Drawing.Point(224, 42)
+        Me.btnCari.Location = New System.Drawing.Point(239, 42)
         Me.btnCari.Name = "btnCari"
         Me.btnCari.Size = New System.Drawing.Size(50, 23)
         Me.btnCari.Text = "Cari"
         '
         'txtNamaBarang
         '
-        Me.txtNamaBarang.Location = New System.Drawing.Point(280, 42)
+        Me.txtNamaBarang.Location = New System.Drawing.Point(295, 42)
         Me.txtNamaBarang.Name = "txtNamaBarang"
         Me.txtNamaBarang.Size = New System.Drawing.Size(300, 23)
         Me.txtNamaBarang.ReadOnly = True
         '
         'txtSatuan
         '
-        Me.txtSatuan.Location = New System.Drawing.Point(586, 42)
+        Me.txtSatuan.Location = New System.Drawing.Point(601, 42)
         Me.txtSatuan.Name = "txtSatuan"
         Me.txtSatuan.Size = New System.Drawing.Size(70, 23)
         Me.txtSatuan.ReadOnly = True
@@ -126,13 +126,13 @@ Partial Class Stock_Opname
         '
         Me.Label5.Location = New System.Drawing.Point(12, 75)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(70, 23)
+        Me.Label5.Size = New System.Drawing.Size(92, 23)
         Me.Label5.Text = "Stock Sistem"
         Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtStock
         '
-        Me.txtStock.Location = New System.Drawing.Point(88, 72)
+        Me.txtStock.Location = New System.Drawing.Point(110, 72)
         Me.txtStock.Name = "txtStock"
         Me.txtStock.Size = New System.Drawing.Size(100, 23)
         Me.txtStock.ReadOnly = True
@@ -140,30 +140,30 @@ Partial Class Stock_Opname
         '
         'Label6
         '
-        Me.Label6.Location = New System.Drawing.Point(194, 75)
+        Me.Label6.Location = New System.Drawing.Point(216, 75)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(70, 23)
+        Me.Label6.Size = New System.Drawing.Size(85, 23)
         Me.Label6.Text = "Stock Fisik"
         Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtStockFisik
         '
-        Me.txtStockFisik.Location = New System.Drawing.Point(270, 72)
+        Me.txtStockFisik.Location = New System.Drawing.Point(307, 72)
         Me.txtStockFisik.Name = "txtStockFisik"
         Me.txtStockFisik.Size = New System.Drawing.Size(100, 23)
         Me.txtStockFisik.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label7
         '
-        Me.Label7.Location = New System.Drawing.Point(376, 75)
+        Me.Label7.Location = New System.Drawing.Point(413, 75)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(50, 23)
+        Me.Label7.Size = New System.Drawing.Size(57, 23)
         Me.Label7.Text = "Selisih"
         Me.Label7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtSelisih
         '
-        Me.txtSelisih.Location = New System.Drawing.Point(432, 72)
+        Me.txtSelisih.Location = New System.Drawing.Point(476, 72)
         Me.txtSelisih.Name = "txtSelisih"
         Me.txtSelisih.Size = New System.Drawing.Size(90, 23)
         Me.txtSelisih.ReadOnly = True
@@ -171,7 +171,7 @@ Partial Class Stock_Opname
         '
         'Label8
         '
-        Me.Label8.Location = New System.Drawing.Point(528, 75)
+        Me.Label8.Location = New System.Drawing.Point(572, 75)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(35, 23)
         Me.Label8.Text = "HPP"
@@ -179,7 +179,7 @@ Partial Class Stock_Opname
         '
         'txtHPP
         '
-        Me.txtHPP.Location = New System.Drawing.Point(569, 72)
+        Me.txtHPP.Location = New System.Drawing.Point(613, 72)
         Me.txtHPP.Name = "txtHPP"
         Me.txtHPP.Size = New System.Drawing.Size(100, 23)
         Me.txtHPP.ReadOnly = True
@@ -189,33 +189,33 @@ Partial Class Stock_Opname
         '
         Me.Label9.Location = New System.Drawing.Point(12, 105)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(70, 23)
+        Me.Label9.Size = New System.Drawing.Size(78, 23)
         Me.Label9.Text = "Keterangan"
         Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtKeterangan
         '
-        Me.txtKeterangan.Location = New System.Drawing.Point(88, 102)
+        Me.txtKeterangan.Location = New System.Drawing.Point(96, 102)
         Me.txtKeterangan.Name = "txtKeterangan"
         Me.txtKeterangan.Size = New System.Drawing.Size(380, 23)
         '
         'btnSimpan
         '
-        Me.btnSimpan.Location = New System.Drawing.Point(474, 102)
+        Me.btnSimpan.Location = New System.Drawing.Point(482, 102)
         Me.btnSimpan.Name = "btnSimpan"
         Me.btnSimpan.Size = New System.Drawing.Size(80, 23)
         Me.btnSimpan.Text = "Simpan"
         '
         'btnBaru
         '
-        Me.btnBaru.Location = New System.Drawing.Point(560, 102)
+        Me.btnBaru.Location = New System.Drawing.Point(568, 102)
         Me.btnBaru.Name = "btnBaru"
         Me.btnBaru.Size = New System.Drawing.Size(80, 23)
         Me.btnBaru.Text = "Baru"
         '
         'btnClose
         '
-        Me.btnClose.Location = New System.Drawing.Point(646, 102)
+        Me.btnClose.Location = New System.Drawing.Point(654, 102)
         Me.btnClose.Name = "btnClose"
         Me.btnClose.Size = New System.Drawing.Size(80, 23)
         Me.btnClose.Text = "Tutup"
