@@ -1259,7 +1259,7 @@ Module Fungsi
 
     ''''''''''Checker Versi
     Public Function GetApiBaseUrl() As String
-        Return "https://relay.example/api"
+        Return My.Settings.Api_URL
     End Function
     '2. Ekstraksi JSON Manual
     Public Function ExtractJsonValue(ByVal json As String, ByVal key As String) As String

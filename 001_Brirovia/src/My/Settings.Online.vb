@@ -1,6 +1,7 @@
 Namespace My
-    ' Addresses of the PPOB providers (MobilePulsa, IAK: prepaid and bill URLs) and of the Telegram Bot
-    ' API that Sales, Sales_Multi and Telegrams call; the defaults are the addresses the code had.
+    ' Addresses of the PPOB providers (MobilePulsa, IAK: prepaid and bill URLs), of the Telegram Bot API
+    ' that Sales, Sales_Multi and Telegrams call and of the activation / MoPul subscription server
+    ' (GetApiBaseUrl); the defaults are the addresses the code had.
     Partial Friend NotInheritable Class MySettings
         <Global.System.Configuration.UserScopedSettingAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("http://203.0.113.10:8003/v1/legacy/index")>
@@ -50,6 +51,16 @@ Namespace My
             End Get
             Set
                 Me("Telegram_API") = Value
+            End Set
+        End Property
+        <Global.System.Configuration.UserScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("https://relay.example/api")>
+        Public Property Api_URL() As String
+            Get
+                Return CType(Me("Api_URL"), String)
+            End Get
+            Set
+                Me("Api_URL") = Value
             End Set
         End Property
     End Class
