@@ -164,6 +164,23 @@ Public Class PurchaseTests
         r.Close() : h.Close() : l.Close()
     End Sub
 
+    ' A return worth more than the invoice still owes is paid back in cash, not set against the invoice.
+    <Fact>
+    Public Sub ReturnOnAPaidInvoiceIsRefundedInCash()
+        SalesFixture.Exec(fx.Cs, "DELETE FROM BeliHead WHERE NoFaktur='BX2';" &
+                                 "INSERT INTO BeliHead (NoFaktur,TglFaktur,Supplier,Total,Bayar,Sisa,Lunas,Sisa_Faktur) VALUES ('BX2',CAST(GETDATE() AS date),'S01',16000,16000,0,1,0)")
+        Dim r = Opened(App.Forms.Purchase_Return)
+        Type(r.txtKode_S, "S01", Keys.Enter)
+        r.txtNoFakBeli.Text = "BX2" : r.Sisa_Faktur = 0
+        Type(r.txtKodeBrg, "BRG2", Keys.Enter)
+        Type(r.txtQty, "1", Keys.Enter)
+        Dim NoTrx = r.txtNoTrx.Text
+        Click(r.btnSimpan)
+        Assert.Equal(Brirovia.My.Settings.Kas, CStr(fx.Scalar("SELECT Kas_ID FROM ReturBeliHead WHERE NoTrx=@p0", NoTrx)))
+        Assert.Equal(0D, Num("SELECT Sisa_Faktur FROM BeliHead WHERE NoFaktur='BX2'"))
+        r.Close()
+    End Sub
+
     <Fact>
     Public Sub StockAdjustedSplitAndTransferredShowsInTheStockReport()
         Dim s2 = Stock("BRG2", "TK")
