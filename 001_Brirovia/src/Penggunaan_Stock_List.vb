@@ -27,8 +27,9 @@ Public Class Penggunaan_Stock_List
         If CekLock(DGX("Tanggal", DGX.CurrentRow.Index).Value) Then Exit Sub
         ParamExec("DELETE FROM PStockDetailTemp WHERE NoTrx=@NoTrx", "@NoTrx", NoTrx)
         ParamExec("INSERT INTO PStockDetailTemp (NoTrx,Idx,Tanggal,KodeBarang,NamaBarang,HPP,Qty,Subtotal,UserID,Lokasi,Point_Used) SELECT NoTrx,Idx,Tanggal,KodeBarang,Nama,HPP,Qty,SubTotal,UserID,Lokasi,Point_Used FROM PStock_Detail WHERE NoTrx=@NoTrx", "@NoTrx", NoTrx)
-        ' UPDATE_Head reuses the head command that INS_NUM makes in New mode.
+        ' Saving reuses the head and temp-line commands that New mode makes (INS_NUM, the first line).
         cmdPStockHead = New SqlClient.SqlCommand
+        cmdPStockDetailTemp = New SqlClient.SqlCommand
         With Penggunaan_Stock
             .Jenis_Penggunaan_BB = "Edit"
             .MdiParent = MDI_Parent
