@@ -62,12 +62,12 @@ Partial Public Class Barang
     Private Source2 As String
 
     ''' <summary>
-    ''' The category command, adapter and table are Nothing until assigned. Code that uses them must
-    ''' run after they are created.
+    ''' The category command and adapter are Nothing until assigned; the category table is created here
+    ''' and filled by Populate_Jenis.
     ''' </summary>
     Dim cmdJenis As SqlCommand
     Dim daJenis As SqlDataAdapter
-    Dim dtJenis As DataTable
+    Dim dtJenis As New DataTable
 
     Dim CSVPath As String
     Dim ExcelPath As String
