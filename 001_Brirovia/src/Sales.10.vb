@@ -447,7 +447,7 @@ Partial Public Class Sales
                     If My.Settings.Mopul_Expired >= Date.Today.Date Then
                         lblExp.Text = My.Settings.Mopul_Expired
                     Else
-                        If BW_Expired IsNot Nothing Then BW_Expired.RunWorkerAsync()
+                        If BW_Expired IsNot Nothing AndAlso Not BW_Expired.IsBusy Then BW_Expired.RunWorkerAsync()
                     End If
                 End If
                 If txtKodeBarang IsNot Nothing Then txtKodeBarang.Select()
