@@ -41,7 +41,7 @@ Public Class List_Transaksi
     Private Sub btnHapus_Click(sender As Object, e As EventArgs) Handles btnHapus.Click
         If DGX.CurrentRow Is Nothing Then Exit Sub
         Dim No_Trx As String = DGX("No_Trx", DGX.CurrentRow.Index).Value.ToString
-        If CekLock(CDate(DGX("Tanggal", DGX.CurrentRow.Index).Value)) Then Exit Sub
+        If CekLock(CDate(DGX("Tanggal", DGX.CurrentRow.Index).Value)) OrElse Transaksi_Jurnal.CEK_Posted(No_Trx) Then Exit Sub
         If MsgBox("Hapus Jurnal " & No_Trx & "?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) <> MsgBoxResult.Yes Then Exit Sub
         ParamExec("DELETE FROM Jurnal_Detail WHERE No_Trx=@No_Trx", "@No_Trx", No_Trx)
         ParamExec("DELETE FROM Jurnal_Head WHERE No_Trx=@No_Trx", "@No_Trx", No_Trx)

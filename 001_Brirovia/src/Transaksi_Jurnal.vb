@@ -32,6 +32,13 @@ Public Class Transaksi_Jurnal
         Return If(dt.Rows.Count = 0, "", dt.Rows(0)(0).ToString)
     End Function
 
+    ''' <summary>A journal posted by Tutup_Buku belongs to a closed period and may not change until Tutup_Buku_Batal.</summary>
+    Shared Function CEK_Posted(ByVal No_Trx As String) As Boolean
+        Dim dt = ParamTable("SELECT Posted FROM Jurnal_Head WHERE No_Trx=@No_Trx AND Posted=1", "@No_Trx", No_Trx)
+        If dt.Rows.Count > 0 Then MsgBox("Jurnal " & No_Trx & " Sudah Tutup Buku Dan Tidak Dapat Dirubah.", MsgBoxStyle.Exclamation)
+        Return dt.Rows.Count > 0
+    End Function
+
     Sub CEK_Akun()
         txtNakun.Text = NamaAkun(txtNokun.Text)
         If txtNakun.Text = "" Then
@@ -168,7 +175,7 @@ Public Class Transaksi_Jurnal
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        If CekLock(dtTanggal.Value.Date) Then Exit Sub
+        If CekLock(dtTanggal.Value.Date) OrElse CEK_Posted(txtNo_Trx.Text) Then Exit Sub
         Dim D As Decimal = Total("Debet"), K As Decimal = Total("Kredit")
         If dtLines.Rows.Count = 0 Then
             MsgBox("Jurnal Masih Kosong. Tambahkan Baris Jurnal Terlebih Dahulu.", MsgBoxStyle.Exclamation)

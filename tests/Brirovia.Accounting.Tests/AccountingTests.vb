@@ -145,6 +145,11 @@ Public Class AccountingTests
         tb.dtDari.Value = Today.AddDays(-1) : tb.dtSampai.Value = Today
         Click(tb.btnProses)
         Assert.True(CBool(Scalar("SELECT Posted FROM Jurnal_Head WHERE No_Trx=@N", "@N", no)))
+        ' A journal of a closed period may not be deleted.
+        Dim list = MyProject.Forms.List_Transaksi
+        list.DGX.CurrentCell = list.DGX.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("No_Trx").Value) = no).Cells(0)
+        Assert.Contains("Sudah Tutup Buku", String.Join("", Click(list.btnHapus)))
+        Assert.NotNull(Scalar("SELECT No_Trx FROM Jurnal_Head WHERE No_Trx=@N", "@N", no))
         MyProject.Forms.MDI_Parent.BatalTutupBukuToolStripMenuItem.PerformClick()
         Dim tbb = MyProject.Forms.Tutup_Buku_Batal
         tbb.dtDari.Value = Today.AddDays(-1) : tbb.dtSampai.Value = Today
