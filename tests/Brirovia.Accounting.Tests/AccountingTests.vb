@@ -53,16 +53,20 @@ Public Class AccountingTests
         Return ParamTable(sql, p).Rows.Cast(Of DataRow).Select(Function(r) r(0)).FirstOrDefault()
     End Function
 
+    Private Shared Sub AddLine(tj As Transaksi_Jurnal, akun As String, debet As String, kredit As String)
+        tj.txtNokun.Text = akun
+        Key(tj.txtNokun, Keys.Enter)
+        tj.txtKet.Text = "Uji"
+        tj.txtDebet.Text = debet : tj.txtKredit.Text = kredit
+        Click(tj.btnAdd)
+    End Sub
+
     ' Opens a journal list from its MDI_Parent menu, enters one line through Baru and saves it; returns the number.
     Private Shared Function EnterJournal(menu As ToolStripMenuItem, akun As String, amount As String, Optional kredit As Boolean = False) As String
         menu.PerformClick()
         Click(MyProject.Forms.List_Transaksi.btnNew)
         Dim tj = MyProject.Forms.Transaksi_Jurnal
-        tj.txtNokun.Text = akun
-        Key(tj.txtNokun, Keys.Enter)
-        tj.txtKet.Text = "Uji " & menu.Text
-        If kredit Then tj.txtKredit.Text = amount Else tj.txtDebet.Text = amount
-        Click(tj.btnAdd)
+        AddLine(tj, akun, If(kredit, "", amount), If(kredit, amount, ""))
         Dim no = tj.txtNo_Trx.Text
         Assert.Contains("Data Tersimpan.", Click(tj.btnSave))
         Return no
@@ -129,12 +133,21 @@ Public Class AccountingTests
         Click(MyProject.Forms.List_Transaksi.btnNew)
         Dim tj = MyProject.Forms.Transaksi_Jurnal
         Assert.Contains("Jurnal Masih Kosong", String.Join("", Click(tj.btnSave)))
-        tj.txtNokun.Text = "5151011006"
-        Key(tj.txtNokun, Keys.Enter)
-        tj.txtDebet.Text = "40000"
-        Click(tj.btnAdd)
+        AddLine(tj, "5151011006", "40000", "")
         Assert.Contains("Jurnal Tidak Balance", String.Join("", Click(tj.btnSave)))
         Assert.Null(Scalar("SELECT No_Trx FROM Jurnal_Head WHERE No_Trx=@N", "@N", tj.txtNo_Trx.Text))
+    End Sub
+
+    <Fact>
+    Sub Project_journal_refused_without_a_project()
+        Dim btn = MyProject.Forms.MDI_Parent.btnJurnalProyek
+        btn.GetType().GetMethod("OnViewClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(btn, Nothing)
+        Assert.Equal("Transaksi JUM-P", MyProject.Forms.List_Transaksi.Text)
+        Click(MyProject.Forms.List_Transaksi.btnNew)
+        Dim tp = MyProject.Forms.Transaksi_Jurnal_Project
+        AddLine(tp, "5151011006", "40000", "")
+        AddLine(tp, "1111011001", "", "40000")
+        Assert.Contains("Pilih Proyek", String.Join("", Click(tp.btnSave)))
     End Sub
 
     <Fact>
