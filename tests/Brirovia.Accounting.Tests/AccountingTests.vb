@@ -1,9 +1,10 @@
 Imports System.Reflection
 Imports Brirovia.My
 
-' The accounting, customer and member jobs of 001 through its own forms (opened from MDI_Parent's menus), against
-' the SQL Server stand-in. The database (the shop's schema scripts) and the settings come from the sales tests'
-' fixture, linked.
+' The accounting, customer and member jobs of 001 through its own forms (opened from MDI_Parent's menus; Customer
+' and Customer_MultiPayment as Customer_List opens them, since Customer_List stops on Customer_Detail's missing
+' columns), against the SQL Server stand-in. The database (the shop's schema scripts) and the settings come from
+' the sales tests' fixture, linked.
 <Collection("sales")>
 Public Class AccountingTests
     ' The forms open as children of MDI_Parent, so it is shown first (declining a database upgrade, closing the
