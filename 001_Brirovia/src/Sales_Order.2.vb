@@ -16,7 +16,7 @@ Partial Public Class Sales_Order
         Call INS_NUM()
         Call INS_NUM_ORDER()
         txtJurnal_ID.Text = "Auto"
-        lblDate.Text = Format(Date.Today.Date, "dd MMMM yyyy")
+        lblDate.Value = Date.Today.Date
         Status_Sales = "Cash Sales"
         SimpanToolStripMenuItem.Enabled = False
         BayarToolStripMenuItem.Enabled = False

@@ -34,6 +34,8 @@ Public Class SalesFixture
             .Printer_Spool_Folder = Spool
             .Ukuran_Nota = "Small"
             .Auto_Price = True
+            .Auto_Qty = True
+            .Auto_Disc = True
             .Sale_Empty_Stock = "Jangan Izinkan"
             .PD = False
             .Point_Enabled = False
@@ -95,6 +97,7 @@ Public Class SalesFixture
 
     Private Sub Closer_Tick(sender As Object, e As EventArgs) Handles Closer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If TypeOf f Is Marketing_KeikoPOS Then f.Close()
             If Not f.GetType().Name.Contains("MessageBox") Then Continue For
             Dim t = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             Messages.Add(If(t Is Nothing, f.Text, CStr(t.GetValue(f))))

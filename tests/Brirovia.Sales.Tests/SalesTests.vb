@@ -201,9 +201,14 @@ Public Class SalesTests
         Assert.Equal(12000D, CDec(fx.Scalar("SELECT Sisa_Faktur FROM JualHead WHERE NoFaktur=@p0", noFak)))
     End Sub
 
-    <Fact(Skip:="Sales_Order.2.vb FIRST_LOAD sets its DateTimePicker lblDate from text Mono cannot parse, so the order form does not load")>
+    <Fact>
     Public Sub SalesOrderIsMadeListedAndDeliveredAsInvoice()
         Dim noFak As String
+        ' The order list sends the order to the invoice form as a child of MDI_Parent, so it is shown
+        ' (declining a database upgrade).
+        fx.Answer("No")
+        App.MDI_Parent.Show()
+        fx.Answer("OK")
         With App.Sales_Order
             .Jenis_Sales = "New"
             .Show()
@@ -231,8 +236,6 @@ Public Class SalesTests
             .KIRIM()
         End With
         With App.Sales_Faktur
-            .MdiParent = Nothing
-            .Show()
             Assert.Equal(noFak, .txtNoFak.Text)
             .txtBayar.Text = "20000"
             Press(.txtBayar, Keys.Enter)
@@ -244,6 +247,6 @@ Public Class SalesTests
             .Close()
         End With
         Assert.True(CBool(fx.Scalar("SELECT Lunas FROM JualHead WHERE NoFaktur=@p0", noFak)))
-        Assert.Equal("1", CStr(fx.Scalar("SELECT Terkirim FROM JualHeadOrder WHERE NoFaktur=@p0", noFak)))
+        Assert.True(CBool(fx.Scalar("SELECT Terkirim FROM JualHeadOrder WHERE NoFaktur=@p0", noFak)))
     End Sub
 End Class
