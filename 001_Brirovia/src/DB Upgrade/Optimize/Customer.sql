@@ -1,14 +1,18 @@
 -- Brirovia database: customer views. Read by DB_Upgrade.optimizeCustomer (batches split on GO
 -- lines). A customer's balance (Saldo) is the opening balance plus what is still unpaid on its
--- sales, less the receivable payments.
+-- sales, less the receivable payments. Jual, Discount and Bayar sum its sales' totals, discounts
+-- (line and closing) and cash paid at sale; Joined and Conversion are its Point (member) row.
 CREATE VIEW [Customer_Detail] AS
 SELECT c.Kode, c.Nama, c.Alamat, c.Region, c.Telepon,
        ISNULL(c.SaldoAwal, 0) + ISNULL(j.Sisa, 0) - ISNULL(p.Bayar, 0) AS Saldo,
        c.Grosir, c.TipeHarga, c.NPWP, c.[Limit], ISNULL(j.Sisa, 0) AS Sisa, ISNULL(p.Bayar, 0) AS Bayar_Piutang,
        ISNULL(t.Point, 0) AS Point, t.Expired,
-       ISNULL(c.[Limit], 0) - (ISNULL(c.SaldoAwal, 0) + ISNULL(j.Sisa, 0) - ISNULL(p.Bayar, 0)) AS Sisa_Limit
+       ISNULL(c.[Limit], 0) - (ISNULL(c.SaldoAwal, 0) + ISNULL(j.Sisa, 0) - ISNULL(p.Bayar, 0)) AS Sisa_Limit,
+       ISNULL(c.SaldoAwal, 0) AS SaldoAwal, ISNULL(j.Jual, 0) AS Jual, ISNULL(j.Discount, 0) AS Discount,
+       ISNULL(j.Bayar, 0) AS Bayar, t.Joined, t.Conversion
 FROM Customer c
-     LEFT JOIN (SELECT Customer, SUM(Sisa) AS Sisa FROM JualHead GROUP BY Customer) j ON j.Customer = c.Kode
+     LEFT JOIN (SELECT Customer, SUM(Sisa) AS Sisa, SUM(Total) AS Jual, SUM(ISNULL(Discount, 0) + ISNULL(Disc_Akhir, 0)) AS Discount,
+                       SUM(Bayar) AS Bayar FROM JualHead GROUP BY Customer) j ON j.Customer = c.Kode
      LEFT JOIN (SELECT Customer, SUM(Bayar) AS Bayar FROM Piutang GROUP BY Customer) p ON p.Customer = c.Kode
      LEFT JOIN Point t ON t.Kode = c.Kode
 GO

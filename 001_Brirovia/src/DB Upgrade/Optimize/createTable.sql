@@ -1292,7 +1292,8 @@ CREATE TABLE [Jurnal_Detail] (
     [Debet] decimal(18, 2) NULL,
     [Kredit] decimal(18, 2) NULL,
     [Keterangan] nvarchar(255) NULL,
-    [Posted] bit NULL
+    [Posted] bit NULL,
+    [Project] nvarchar(50) NULL
 )
 GO
 
@@ -1314,7 +1315,8 @@ CREATE TABLE [Jurnal_Detail_Archived] (
     [Debet] decimal(18, 2) NULL,
     [Kredit] decimal(18, 2) NULL,
     [Keterangan] nvarchar(255) NULL,
-    [Posted] bit NULL
+    [Posted] bit NULL,
+    [Project] nvarchar(50) NULL
 )
 GO
 
