@@ -371,6 +371,9 @@ Public Module Translate
                        i >= 2 AndAlso (t(i - 1).IsOp("=") OrElse t(i - 1).IsOp("<>")) AndAlso t(i - 2).IsName AndAlso Family(ctx.Db.ColumnType(t(i - 2).Text, ctx.Tables)) = "bit" Then
                         ' a bit column compared with 'TRUE'/'FALSE' compares with 1/0
                         o.Add(New Tok(TK.Num, If(x.Text.Equals("TRUE", StringComparison.OrdinalIgnoreCase), "1", "0")))
+                    ElseIf IntCallCompared(t, i) Then
+                        ' an int function compared with a number in quotes: SQL Server converts the text to int
+                        o.Add(New Tok(TK.Num, x.Text.Trim()))
                     Else
                         o.Add(If(Funcs.TryDateLiteral(x.Text, d), New Tok(TK.Str, Funcs.Canon(d)), x))
                     End If
@@ -405,6 +408,20 @@ Public Module Translate
         End While
         If limit IsNot Nothing Then o.Add(W("LIMIT")) : o.AddRange(limit)
         Return o
+    End Function
+
+    ' True when t(i) is a whole number in quotes right after a comparison whose left side is a call
+    ' of a function that returns int, as in day(waktu)='14'.
+    Private Function IntCallCompared(t As List(Of Tok), i As Integer) As Boolean
+        Dim n As Long
+        If i < 3 OrElse Not Long.TryParse(t(i).Text.Trim(), n) OrElse Not t(i - 2).IsOp(")") Then Return False
+        If Not {"=", "<>", "!=", "<", ">", "<=", ">="}.Any(Function(op) t(i - 1).IsOp(op)) Then Return False
+        Dim d = 0, k = i - 2
+        For k = i - 2 To 1 Step -1
+            If t(k).IsOp(")") Then d += 1
+            If t(k).IsOp("(") Then d -= 1 : If d = 0 Then Exit For
+        Next
+        Return k >= 1 AndAlso t(k - 1).IsW("DAY", "MONTH", "YEAR", "DATEPART", "DATEDIFF", "LEN", "DATALENGTH", "CHARINDEX", "PATINDEX", "COUNT")
     End Function
 
     Private Function Func(t As List(Of Tok), i As Integer, b As Integer, o As List(Of Tok), ctx As TxCtx) As Integer
