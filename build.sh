@@ -29,7 +29,9 @@ for p in "${tests[@]}"; do
   name=$(basename "$p" .vbproj)
   dll="build/tests/$name/$name.dll"
   echo "== test $name"
-  xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" "$dll" -noshadow -parallel none -xml "build/tests/$name.xml" || rc=1
+  rm -f "build/tests/$name.xml"
+  # Tests run in the runner's own AppDomain: unloading a second one can hang Mono at the end of a run.
+  timeout 1200 xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" "$dll" -noshadow -noappdomain -parallel none -xml "build/tests/$name.xml" || rc=1
   if [ -f "build/tests/$name.xml" ]; then
     t=$(grep -o 'total="[0-9]*"' "build/tests/$name.xml" | head -1 | tr -dc 0-9)
     f=$(grep -o 'failed="[0-9]*"' "build/tests/$name.xml" | head -1 | tr -dc 0-9)
