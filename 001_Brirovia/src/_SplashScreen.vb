@@ -47,7 +47,7 @@ Public Class _SplashScreen
 
     Private Sub _SplashScreen_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         SplashTimer.Start()
-        BW_Loader.RunWorkerAsync()
+        If Not BW_Loader.IsBusy Then BW_Loader.RunWorkerAsync()
     End Sub
 
     Private Sub SplashTimer_Tick(sender As Object, e As EventArgs) Handles SplashTimer.Tick
