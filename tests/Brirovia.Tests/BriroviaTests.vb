@@ -65,7 +65,7 @@ Public Class StartFixture
         Dim up = MyProject.Forms.DB_Upgrade
         For Each f In {"SQLFile", "LOG"}
             Dim fi = up.GetType().GetField(f, BindingFlags.NonPublic Or BindingFlags.Instance)
-            fi.SetValue(up, CStr(fi.GetValue(up)).Replace(Windows.Forms.Application.StartupPath, AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)))
+            fi.SetValue(up, CStr(fi.GetValue(up)).Replace(Windows.Forms.Application.StartupPath, Path.GetDirectoryName(GetType(StartFixture).Assembly.Location)))
         Next
         With MySettings.Default
             .TCP = False : .Server = "127.0.0.1,1433" : .Authentication = "SQL Server Authentication"
