@@ -13,7 +13,7 @@ Public Class ReportsFixture
 
     Public Sub New()
         Exec(Master, "CREATE DATABASE [" & Db & "]")
-        Dim dir = AppDomain.CurrentDomain.BaseDirectory
+        Dim dir = Path.GetDirectoryName(GetType(ReportsFixture).Assembly.Location)
         While Not Directory.Exists(Path.Combine(dir, "001_Brirovia"))
             dir = Path.GetDirectoryName(dir)
         End While
