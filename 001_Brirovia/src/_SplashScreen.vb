@@ -39,7 +39,7 @@ Public Class _SplashScreen
         ClientSize = New Size(420, 220)
         BackColor = Color.FromArgb(207, 221, 238)
         ' "Version " is 8 characters: MDI_Parent shows the text after them.
-        Version.Text = "Version " & Application.ProductVersion
+        Version.Text = "Version " & My.Application.Info.Version.ToString
         Controls.Add(New Label With {.Text = "Brirovia", .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter, .Font = New Font("Segoe UI", 28, FontStyle.Bold)})
         Controls.Add(Version)
         Controls.Add(PB)
