@@ -250,4 +250,20 @@ Public Class BriroviaTests
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Jurnal_Head WHERE No_Trx='RJ2026-01-10'")))
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Jurnal_Head WHERE No_Trx='RJ2026-03-10'")))
     End Sub
+
+    <Fact>
+    Public Sub SystemScreensOpenFromTheMainWindowMenus()
+        LogIn("admin", "admin")
+        Dim m = MyProject.Forms.MDI_Parent
+        Dim msgs = Dialogs(Sub()
+                               For Each item In {m.SettingsToolStripMenuItem, m.ServerSettingToolStripMenuItem, m.BackupRestoreToolStripMenuItem, m.mnuUser, m.mnuPerusahaan, m.AboutToolStripMenuItem, m.SystemInfoToolStripMenuItem}
+                                   item.PerformClick()
+                               Next
+                           End Sub)
+        Assert.DoesNotContain(msgs, Function(t) t.Contains("kesalahan"))
+        Dim open = Windows.Forms.Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.GetType().Name).ToList()
+        For Each f In {"Settings", "Server", "DB_Maintenance", "Users", "Vendors", "AboutBox", "Info"}
+            Assert.Contains(f, open)
+        Next
+    End Sub
 End Class
