@@ -1601,9 +1601,10 @@ GO
 
 -- First data: only the rows the program reads on its way in. Each INSERT adds its row only
 -- when it is missing, so the script can run again (DB_Upgrade runs it whenever DB_Ver <= 21.27).
--- Ver starts at 21.27 so that DB_Upgrade's legacy routines run on this database; UPDATE_VER then
--- stamps the application version.
-INSERT INTO [Ver] ([DB_Ver]) SELECT '21.27' WHERE NOT EXISTS (SELECT * FROM [Ver])
+-- Ver starts at 0 so that DB_Upgrade's legacy routines run on this database; UPDATE_VER then
+-- stamps the application version. 0 reads the same in every culture (the program reads and writes
+-- DB_Ver as text in the machine's number format, e.g. 21,41 under id-ID).
+INSERT INTO [Ver] ([DB_Ver]) SELECT '0' WHERE NOT EXISTS (SELECT * FROM [Ver])
 GO
 INSERT INTO [System] ([NamaPerusahaan], [NPWP], [Deskripsi], [Alamat], [Tlp], [Promo], [Reset_Faktur], [ServerPulsaKodeAgen], [ServerPulsaKodeAkses])
 SELECT 'Brirovia', '00.000.000.0-000.000', '-', '-', '-', '', 'Harian', '', '' WHERE NOT EXISTS (SELECT * FROM [System])
