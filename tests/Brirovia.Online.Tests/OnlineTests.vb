@@ -124,12 +124,21 @@ Public Class OnlineTests
         Assert.Contains("NR" & App.Postpaid_Result.str_id, slip)
     End Sub
 
-    <Fact(Skip:="the SQL Server stand-in finds no Telegram_queue row by day(waktu)='14' (int against text)")>
-    Public Sub DailyCashierReportReachesTelegram()
-        fx.Scalar("INSERT INTO Telegram_Registered VALUES ('777','Bos')")
+    ' The daily sales summary MDI_Parent sends each registered chat is queued and sent by the bot thread.
+    <Fact>
+    Public Sub DailySalesReportReachesTelegram()
+        Dim chat = CStr(Environment.TickCount And &HFFFFFF)
+        fx.Scalar("INSERT INTO Telegram_Registered VALUES (@p0,'Bos')", chat)
+        MySettings.Default.Telegram_Report = True
+        Try
+            App.MDI_Parent.Start_Telegram()
+            App.MDI_Parent.SEND_Sumaries()
+        Finally
+            MySettings.Default.Telegram_Report = False
+            App.MDI_Parent.TimerTelegramSender.Stop()
+        End Try
         Telegrams.Load_Telegram()
-        SEND_Telegram("777", "REKAP KASIR uji", "Default", "", "")
-        WaitFor(Function() Http("http://127.0.0.1:8082/sent").Contains("REKAP KASIR uji"))
+        WaitFor(Function() Http("http://127.0.0.1:8082/sent").Contains("""chat_id"":""" & chat & """,""text"":""\u0060\u0060\u0060 Laporan Penjualan"))
     End Sub
 
     <Fact>
