@@ -413,6 +413,7 @@ Partial Public Class MDI_Parent
             Start_Telegram()
         End If
         CEK_VER()
+        If My.Settings.AutoUpdate AndAlso Not BackgroundWorker.IsBusy Then BackgroundWorker.RunWorkerAsync()
         Try
             If Marketing_KeikoPOS.ShouldShow() Then
                 Marketing_KeikoPOS.ShowDialog(Me)
