@@ -22,7 +22,10 @@ for p in "${projects[@]}" "${tests[@]}"; do
   echo "== build $p"
   dotnet build "$p" -v q -nologo -clp:ErrorsOnly || { echo "BUILD FAILED: $p"; exit 1; }
 done
-runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+# Each test assembly runs from its own copy of the runner in build/: the tests run in the runner's AppDomain,
+# so Application.StartupPath (where the programs write, e.g. a downloaded update) is that scratch folder, and
+# the programs' saved user settings (kept per executable path) don't carry over from one assembly to the next.
+runner_src=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48
 export MONO_IOMAP=all
 passed=0; failed=0; rc=0
 for p in "${tests[@]}"; do
@@ -30,6 +33,8 @@ for p in "${tests[@]}"; do
   dll="build/tests/$name/$name.dll"
   echo "== test $name"
   rm -f "build/tests/$name.xml"
+  mkdir -p "build/runner/$name" && cp -r "$runner_src/." "build/runner/$name/"
+  runner="build/runner/$name/xunit.console.exe"
   # Tests run in the runner's own AppDomain: unloading a second one can hang Mono at the end of a run.
   timeout 1200 xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" "$dll" -noshadow -noappdomain -parallel none -xml "build/tests/$name.xml" || rc=1
   if [ -f "build/tests/$name.xml" ]; then

@@ -199,33 +199,54 @@ Public Class BriroviaTests
     End Sub
 
     <Fact>
-    Public Sub UpdateCheckOffersTheNewerVersionOfTheUpdateServer()
+    Public Sub UpdateIsFoundAndDownloadedFromTheUpdateServer()
         Dim listener As New Net.HttpListener()
         Dim port = 18000 + New Random().Next(1000)
-        listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
+        Dim url = "http://127.0.0.1:" & port
+        listener.Prefixes.Add(url & "/")
         listener.Start()
-        listener.BeginGetContext(Sub(r)
-                                     Dim ctx = listener.EndGetContext(r)
-                                     Dim b = Text.Encoding.UTF8.GetBytes("{""link"":""http://127.0.0.1/Brirovia.exe"",""versions"":[{""lattest"":99.5,""note"":""Baru""}]}")
-                                     ctx.Response.OutputStream.Write(b, 0, b.Length)
-                                     ctx.Response.Close()
-                                 End Sub, Nothing)
-        MySettings.Default.Update_URL = "http://127.0.0.1:" & port
-        Dim offered = ""
+        Dim serve As AsyncCallback = Nothing
+        serve = Sub(r)
+                    Try
+                        Dim ctx = listener.EndGetContext(r)
+                        listener.BeginGetContext(serve, Nothing)
+                        Dim b = Text.Encoding.UTF8.GetBytes(If(ctx.Request.Url.AbsolutePath = "/updater/Brirovia",
+                            "{""link"":""" & url & "/Brirovia.exe"",""versions"":[{""lattest"":99.5,""note"":""Baru""}]}", "new program"))
+                        ctx.Response.OutputStream.Write(b, 0, b.Length)
+                        ctx.Response.Close()
+                    Catch
+                    End Try
+                End Sub
+        listener.BeginGetContext(serve, Nothing)
+        MySettings.Default.Update_URL = url
+        Dim target = Path.Combine(Windows.Forms.Application.StartupPath, "Brirovia Updater.exe")
+        If File.Exists(target) Then File.Delete(target)
+        Dim offered = "", asked = ""
         Answer = Function(f)
-                     If Not TypeOf f Is Dialog_Updater Then Return False
-                     offered = DirectCast(f, Dialog_Updater).lblVersi.Text & " " & DirectCast(f, Dialog_Updater).RTB.Text
-                     DirectCast(f, Dialog_Updater).btnCancel.PerformClick()
+                     If TypeOf f Is Dialog_Updater Then
+                         offered = DirectCast(f, Dialog_Updater).lblVersi.Text & " " & DirectCast(f, Dialog_Updater).RTB.Text
+                         DirectCast(f, Dialog_Updater).btnOK.PerformClick()
+                         Return True
+                     End If
+                     If f.GetType().Name <> "MessageBoxForm" Then Return False
+                     asked = CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                     Dim b = f.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.Text.Replace("&", "") = "No")
+                     If b Is Nothing Then b = f.Controls.OfType(Of Button).First()
+                     b.PerformClick()
                      Return True
                  End Function
         Try
             Dialogs(Sub() GetType(DevComponents.DotNetBar.ButtonItem).GetMethod("RaiseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(MyProject.Forms.MDI_Parent.btnUpdate, Nothing))
+            WaitFor(Function() asked <> "")
         Finally
             Answer = Function(f) False
             listener.Stop()
+            MyProject.Forms.Update_Downloader.Close()
         End Try
         Assert.Contains("99.50 Tersedia", offered)
         Assert.Contains("Baru", offered)
+        Assert.Contains("Download Sukses", asked)
+        Assert.Equal("new program", File.ReadAllText(target))
     End Sub
 
     <Fact>
