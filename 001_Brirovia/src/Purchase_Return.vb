@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Purchase return: goods of one purchase invoice go back to its supplier. Lines are gathered on screen and saved
 ''' together into ReturBeliHead / ReturBeli (the stock views count ReturBeli out of stock). When the invoice still
-''' owes at least the return's value the return is set against it (Kas_ID empty, Sisa_Faktur lowered, Lunas at 0);
+''' owes at least the return's value the return is set against it (Kas_ID empty, Sisa_Faktur lowered, Lunas set when nothing is left);
 ''' otherwise the supplier pays it back in cash (Kas_ID = the cash account).
 ''' </summary>
 Public Class Purchase_Return
