@@ -23,8 +23,8 @@ for p in "${projects[@]}" "${tests[@]}"; do
   dotnet build "$p" -v q -nologo -clp:ErrorsOnly || { echo "BUILD FAILED: $p"; exit 1; }
 done
 # Each test assembly runs from its own copy of the runner in build/: the tests run in the runner's AppDomain,
-# so Application.StartupPath (where the programs write, e.g. a downloaded update) is that scratch folder, and
-# the programs' saved user settings (kept per executable path) don't carry over from one assembly to the next.
+# so Application.StartupPath (where the programs write, e.g. a downloaded update) is that scratch folder. Each
+# also gets a new HOME, where Mono keeps the programs' saved user settings, so none carry over between runs.
 runner_src=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48
 export MONO_IOMAP=all
 passed=0; failed=0; rc=0
@@ -36,7 +36,8 @@ for p in "${tests[@]}"; do
   mkdir -p "build/runner/$name" && cp -r "$runner_src/." "build/runner/$name/"
   runner="build/runner/$name/xunit.console.exe"
   # Tests run in the runner's own AppDomain: unloading a second one can hang Mono at the end of a run.
-  timeout 1200 xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" "$dll" -noshadow -noappdomain -parallel none -xml "build/tests/$name.xml" || rc=1
+  home="$PWD/build/home/$name"; rm -rf "$home"; mkdir -p "$home"
+  HOME="$home" XDG_DATA_HOME="$home/.local/share" XDG_CONFIG_HOME="$home/.config" timeout 1200 xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" "$dll" -noshadow -noappdomain -parallel none -xml "build/tests/$name.xml" || rc=1
   if [ -f "build/tests/$name.xml" ]; then
     t=$(grep -o 'total="[0-9]*"' "build/tests/$name.xml" | head -1 | tr -dc 0-9)
     f=$(grep -o 'failed="[0-9]*"' "build/tests/$name.xml" | head -1 | tr -dc 0-9)
