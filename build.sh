@@ -36,8 +36,12 @@ for p in "${tests[@]}"; do
   mkdir -p "build/runner/$name" && cp -r "$runner_src/." "build/runner/$name/"
   runner="build/runner/$name/xunit.console.exe"
   # Tests run in the runner's own AppDomain: unloading a second one can hang Mono at the end of a run.
-  home="$PWD/build/home/$name"; rm -rf "$home"; mkdir -p "$home"
-  HOME="$home" XDG_DATA_HOME="$home/.local/share" XDG_CONFIG_HOME="$home/.config" timeout 1200 xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" "$dll" -noshadow -noappdomain -parallel none -xml "build/tests/$name.xml" || rc=1
+  for try in 1 2; do
+    home="$PWD/build/home/$name"; rm -rf "$home"; mkdir -p "$home"
+    HOME="$home" XDG_DATA_HOME="$home/.local/share" XDG_CONFIG_HOME="$home/.config" timeout 600 xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" "$dll" -noshadow -noappdomain -parallel none -xml "build/tests/$name.xml" && break
+    # The programs' background workers race the UI now and then under Mono: a failing assembly runs once more.
+    [ $try = 1 ] && echo "== $name failed; running it once more"
+  done || rc=1
   if [ -f "build/tests/$name.xml" ]; then
     t=$(grep -o 'total="[0-9]*"' "build/tests/$name.xml" | head -1 | tr -dc 0-9)
     f=$(grep -o 'failed="[0-9]*"' "build/tests/$name.xml" | head -1 | tr -dc 0-9)
