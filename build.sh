@@ -39,7 +39,7 @@ for p in "${tests[@]}"; do
   for try in 1 2; do
     home="$PWD/build/home/$name"; rm -rf "$home"; mkdir -p "$home"
     HOME="$home" XDG_DATA_HOME="$home/.local/share" XDG_CONFIG_HOME="$home/.config" timeout 600 xvfb-run -a -s "-screen 0 1280x800x24" mono "$runner" "$dll" -noshadow -noappdomain -parallel none -xml "build/tests/$name.xml" && break
-    # The programs' background workers race the UI now and then under Mono: a failing assembly runs once more.
+    # Some runs under Mono fail on timing alone: a failing assembly runs once more.
     [ $try = 1 ] && echo "== $name failed; running it once more"
   done || rc=1
   if [ -f "build/tests/$name.xml" ]; then
