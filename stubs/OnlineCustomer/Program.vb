@@ -54,6 +54,7 @@ Module Program
                 c.Response.Close()
             Catch ex As Exception
                 Console.WriteLine(ex.Message)
+                Try : c.Response.StatusCode = 500 : c.Response.Close() : Catch : c.Response.Abort() : End Try
             End Try
         Loop
     End Sub

@@ -31,10 +31,10 @@ Module Program
         Console.WriteLine("PPOB stand-in on 127.0.0.1:" & port)
         Do
             Dim c = l.GetContext()
-            Dim body = New StreamReader(c.Request.InputStream).ReadToEnd()
             Dim answer As String, type = "application/xml"
             SyncLock Trx
                 Try
+                    Dim body = New StreamReader(c.Request.InputStream).ReadToEnd()
                     Select Case c.Request.Url.AbsolutePath
                         Case "/pricelist" : LoadPrices(JsonNode.Parse(body)) : answer = "{""ok"":true}" : type = "application/json"
                         Case "/deposit"
@@ -64,7 +64,7 @@ Module Program
                 c.Response.OutputStream.Write(b, 0, b.Length)
                 c.Response.Close()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                Console.WriteLine(ex.Message) : c.Response.Abort()
             End Try
         Loop
     End Sub

@@ -382,9 +382,6 @@ Public Module Translate
                         Case "@@ROWCOUNT" : o.AddRange({W("changes"), P("("), P(")")})
                         Case "@@IDENTITY" : o.AddRange({W("last_insert_rowid"), P("("), P(")")})
                         Case "@@TRANCOUNT", "@@ERROR", "@@NESTLEVEL" : o.Add(New Tok(TK.Num, "0"))
-                        Case "@@SPID" : o.Add(New Tok(TK.Num, "51"))
-                        Case "@@VERSION" : o.Add(New Tok(TK.Str, "Microsoft SQL Server 2019 (stand-in on SQLite)"))
-                        Case "@@SERVERNAME", "@@SERVICENAME" : o.Add(New Tok(TK.Str, "SQLSTANDIN"))
                         Case Else : o.Add(x)
                     End Select
                 Case Else
@@ -481,9 +478,6 @@ Public Module Translate
                 o.AddRange(Toks("(SELECT database_id FROM")) : o.AddRange(DatabasesQuery()) : o.AddRange(Toks("WHERE name = "))
                 o.AddRange(RA(0)) : o.AddRange(Toks("COLLATE NOCASE)"))
                 Return c + 1
-            Case "SUSER_SNAME", "SUSER_NAME" : o.Add(New Tok(TK.Str, "sa")) : Return c + 1
-            Case "USER_NAME" : o.Add(New Tok(TK.Str, "dbo")) : Return c + 1
-            Case "HOST_NAME", "APP_NAME" : o.Add(New Tok(TK.Str, "")) : Return c + 1
             Case "PI" : o.Add(New Tok(TK.Num, "3.141592653589793")) : Return c + 1
             Case "RAND" : o.AddRange(Toks("(abs(random() % 1000000) / 1000000.0)")) : Return c + 1
             Case "DATEPART", "DATENAME", "DATEADD", "DATEDIFF"
