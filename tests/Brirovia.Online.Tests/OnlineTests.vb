@@ -87,7 +87,7 @@ Public Class OnlineTests
         Return ref
     End Function
 
-    <Fact(Skip:="Flaky: passes alone, but in some full runs the POS shows the provider's answer unparsed; cause not found yet")>
+    <Fact>
     Public Sub PrepaidTokenFromSalesIsBoughtSavedAndPrinted()
         Http("http://127.0.0.1:8081/deposit?amount=50000", "")
         OpenPpob(20500)
@@ -99,7 +99,7 @@ Public Class OnlineTests
         Assert.Contains("TARIF : R1/900VA", slip)
     End Sub
 
-    <Fact(Skip:="Flaky: passes alone, but in some full runs the POS shows the provider's answer unparsed; cause not found yet")>
+    <Fact>
     Public Sub ProviderRefusalIsShownAndSaved()
         OpenPpob(99999999)
         Dim ref = Prepaid("5300098")
@@ -107,7 +107,7 @@ Public Class OnlineTests
         Assert.Equal("2", CStr(fx.Scalar("SELECT Status FROM MoPulPrepaid WHERE Ref_ID=@p0", ref)).Trim())
     End Sub
 
-    <Fact(Skip:="Flaky: passes alone, but in some full runs the POS shows the provider's answer unparsed; cause not found yet")>
+    <Fact>
     Public Sub BillInquiredFromSalesIsPaidSavedAndPrinted()
         Http("http://127.0.0.1:8081/deposit?amount=200000", "")
         OpenPpob(20500)
@@ -138,7 +138,17 @@ Public Class OnlineTests
             App.MDI_Parent.TimerTelegramSender.Stop()
         End Try
         Telegrams.Load_Telegram()
-        WaitFor(Function() Http("http://127.0.0.1:8082/sent").Contains("""chat_id"":""" & chat & """,""text"":""\u0060\u0060\u0060 Laporan Penjualan"))
+        Try
+            WaitFor(Function() Http("http://127.0.0.1:8082/sent").Contains("""chat_id"":""" & chat & """,""text"":""\u0060\u0060\u0060 Laporan Penjualan"))
+        Finally
+            ' The bot thread polls on the program's one shared connection, which the POS of the later tests opens too:
+            ' stopped as Login and MDI_Parent stop it before the program ends. The abort can leave that connection
+            ' half read, so it is closed and the pool emptied once the thread is gone, as the program's end would.
+            Telegrams.Close_Telegram()
+            CType(GetType(Telegrams).GetField("CekMsg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), Threading.Thread).Join(10000)
+            CONN.Koneksi.Close()
+            SqlConnection.ClearAllPools()
+        End Try
     End Sub
 
     <Fact>
