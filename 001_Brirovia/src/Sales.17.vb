@@ -379,7 +379,7 @@ Partial Public Class Sales
         If My.Settings.ProviderPPOB <> "MobilePulsa" AndAlso My.Settings.ProviderPPOB <> "MobilePulsa Development Mode" Then Exit Sub
         If Convert.ToDateTime(lblExp.Text) < Date.Today.Date Then
             lblExp.ForeColor = Color.Red
-            BW_Expired.RunWorkerAsync()
+            If Not BW_Expired.IsBusy Then BW_Expired.RunWorkerAsync()
         Else
             lblExp.ForeColor = Color.White
         End If

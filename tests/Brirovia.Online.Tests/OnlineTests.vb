@@ -61,11 +61,7 @@ Public Class OnlineTests
         Http("http://127.0.0.1:8081/pricelist", "{""products"":[{""code"":""hpln20000"",""op"":""PLN"",""nominal"":""20000"",""type"":""pln"",""price"":" & tokenPrice & "}]," &
              """bills"":[{""code"":""PLNPOSTPAID"",""hp"":""5300001"",""name"":""SITI"",""period"":""202612"",""nominal"":100000,""admin"":2500}]}")
         Dim lapsed = MySettings.Default.Mopul_Expired < Date.Today
-        Try
-            App.Sales.Show()
-        Catch ex As InvalidOperationException When lapsed
-            ' A lapsed subscription starts BW_Expired twice (Sales.10 and Sales.17's lblExp_TextChanged): reported.
-        End Try
+        App.Sales.Show()
         SalesFixture.Pump()
         If lapsed Then
             WaitFor(Function() Not App.Sales.BW_Expired.IsBusy)
