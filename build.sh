@@ -5,7 +5,7 @@ set -uo pipefail
 cd "$(dirname "$0")"
 excluded() { grep -qxF "$1" build.exclude 2>/dev/null; }
 projects=()
-for p in stubs/*/*.vbproj 00*/src/*.vbproj; do
+for p in stubs/*/*.vbproj 00*/*/*.vbproj; do
   [ -f "$p" ] && ! excluded "$p" && projects+=("$p")
 done
 tests=()

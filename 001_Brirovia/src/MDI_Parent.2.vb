@@ -57,6 +57,7 @@ Partial Public Class MDI_Parent
 
     End Sub
     Private Sub TimerTelegramSender_Tick(sender As Object, e As EventArgs) Handles TimerTelegramSender.Tick
+        SEND_Sumaries()
     End Sub
     ''' <summary>
     ''' Sends one summary to every registered recipient.

@@ -364,6 +364,7 @@ Partial Public Class MDI_Parent
         Fungsi.SettingWrite("TelegramUserName=" + My.Settings.TelegramUserName)
         Fungsi.SettingWrite("TelegramToken=" + My.Settings.TelegramToken)
         Fungsi.SettingWrite("ReportInterval=" & My.Settings.Telegram_Interval)
+        Fungsi.SettingWrite("TelegramAPI=" + My.Settings.Telegram_API)
 
         FooterLicence.Text = GlobalVariable.Naper
         FooterCopyRight.Text = "Contoso Tech"

@@ -1,3 +1,4 @@
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("BriroviaBOT")>
 Module Telegrams
 
     Dim url, txturl, r, uid, msg As String, cm As New SqlClient.SqlCommand

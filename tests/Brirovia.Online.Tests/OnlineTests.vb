@@ -120,30 +120,28 @@ Public Class OnlineTests
         Assert.Contains("NR" & App.Postpaid_Result.str_id, slip)
     End Sub
 
-    ' The daily sales summary MDI_Parent sends each registered chat is queued and sent by the bot thread.
+    ' The sales summary MDI_Parent's sender timer queues for each registered chat is sent by the bot program
+    ' MDI_Parent starts with the settings it hands on (Telegram\BriroviaBOT.exe, put beside the program as built).
     <Fact>
     Public Sub DailySalesReportReachesTelegram()
-        Dim chat = CStr(Environment.TickCount And &HFFFFFF)
+        Dim chat = CStr(Environment.TickCount And &HFFFFFF), bot = Path.Combine(Windows.Forms.Application.StartupPath, "Telegram")
         fx.Scalar("INSERT INTO Telegram_Registered VALUES (@p0,'Bos')", chat)
+        Directory.CreateDirectory(bot)
+        For Each f In Directory.GetFiles(Path.Combine(Here(), "..", "..", "build", "Brirovia", "Telegram"))
+            File.Copy(f, Path.Combine(bot, Path.GetFileName(f)), True)
+        Next
         MySettings.Default.Telegram_Report = True
         Try
-            App.MDI_Parent.Start_Telegram()
+            fx.Answer("No")
+            App.MDI_Parent.Show()
+            fx.Answer("OK")
             App.MDI_Parent.SEND_Sumaries()
+            WaitFor(Function() Http("http://127.0.0.1:8082/sent").Contains("""chat_id"":""" & chat & """,""text"":""\u0060\u0060\u0060 Laporan Penjualan"))
         Finally
             MySettings.Default.Telegram_Report = False
             App.MDI_Parent.TimerTelegramSender.Stop()
-        End Try
-        Telegrams.Load_Telegram()
-        Try
-            WaitFor(Function() Http("http://127.0.0.1:8082/sent").Contains("""chat_id"":""" & chat & """,""text"":""\u0060\u0060\u0060 Laporan Penjualan"))
-        Finally
-            ' The bot thread polls on the program's one shared connection, which the POS of the later tests opens too:
-            ' stopped as Login and MDI_Parent stop it before the program ends. The abort can leave that connection
-            ' half read, so it is closed and the pool emptied once the thread is gone, as the program's end would.
-            Telegrams.Close_Telegram()
-            CType(GetType(Telegrams).GetField("CekMsg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), Threading.Thread).Join(10000)
-            CONN.Koneksi.Close()
-            SqlConnection.ClearAllPools()
+            Dim pid = Path.Combine(bot, "BriroviaBOT.pid")
+            If File.Exists(pid) Then Process.GetProcessById(CInt(File.ReadAllText(pid))).Kill()
         End Try
     End Sub
 
