@@ -36,7 +36,7 @@ Module Program
                 Case "Naper" : Brirovia.GlobalVariable.Naper = value
                 Case "TerminalID" : s.Terminal_ID = value
                 Case "TelegramAPI" : s.Telegram_API = value
-                Case "ReportInterval"
+                Case "ReportInterval" ' not used here: MDI_Parent's TimerTelegramSender queues the reports
                 Case Else : s(line.Substring(0, i)) = value
             End Select
         Next
