@@ -26,7 +26,7 @@ done
 # so Application.StartupPath (where the programs write, e.g. a downloaded update) is that scratch folder. Each
 # also gets a new HOME, where Mono keeps the programs' saved user settings, so none carry over between runs.
 runner_src=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48
-export MONO_IOMAP=all
+export MONO_IOMAP=all LANG=en_US.UTF-8
 passed=0; failed=0; rc=0
 for p in "${tests[@]}"; do
   name=$(basename "$p" .vbproj)

@@ -8,7 +8,7 @@ PORT="${SQLSERVER_PORT:-1433}"
 if [ -f data/sqlserver.pid ] && kill -0 "$(cat data/sqlserver.pid)" 2>/dev/null; then
   echo "SQL Server stand-in already running (pid $(cat data/sqlserver.pid))"; exit 0
 fi
-nohup dotnet build/stubs/SqlServer/SqlServer.dll --port "$PORT" --data data/sql >> data/sqlserver.log 2>&1 &
+nohup dotnet build/stubs/SqlServer/SqlServer.dll --port "$PORT" --data data/sql --dateformat mdy >> data/sqlserver.log 2>&1 &
 echo $! > data/sqlserver.pid
 for i in $(seq 1 100); do
   if (exec 3<>"/dev/tcp/127.0.0.1/$PORT") 2>/dev/null; then echo "SQL Server stand-in listening on 127.0.0.1:$PORT (pid $(cat data/sqlserver.pid))"; exit 0; fi

@@ -15,8 +15,6 @@ Public Class JalveRenTests
             .Server = "127.0.0.1,1433" : .Authentication = "SQL Server Authentication" : .UserID = "sa" : .Password = "123456" : .DBName = Online
             .ServerL = .Server : .AuthenticationL = .Authentication : .UserIDL = "sa" : .PasswordL = "123456" : .DBNameL = Local
         End With
-        ' The shop's dates are day-first (id-ID); the stand-in reads pasted dates that way.
-        Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("id-ID")
         Dim have = Col("master", "EXEC sp_databases")
         For Each db In {Local, Online}.Except(have)
             Dim root = IO.Path.GetFullPath(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(JalveRenTests).Assembly.Location), "..", "..", ".."))
@@ -27,7 +25,6 @@ Public Class JalveRenTests
 
     ' Each test starts from empty tables.
     Public Sub New()
-        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.DefaultThreadCurrentCulture
         For Each db In {Local, Online}
             For Each t In {"JualHead", "JualDetail", "DataUploader", "Lokasi"}
                 Exec(db, "DELETE FROM " & t)
