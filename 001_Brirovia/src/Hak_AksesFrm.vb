@@ -5,18 +5,6 @@ Imports System.Data.SqlClient
 ''' applies them at log-in.
 ''' </summary>
 Public Class Hak_AksesFrm
-    Inherits Form
-
-    Friend WithEvents cboLevel As New ComboBox
-    Friend lstHak As New CheckedListBox With {.Location = New Point(12, 42), .Size = New Size(360, 330), .CheckOnClick = True, .MultiColumn = True, .ColumnWidth = 170}
-    Friend WithEvents btnSimpan As New Button With {.Text = "Simpan"}, btnTutup As New Button With {.Text = "Tutup"}
-
-    Public Sub New()
-        Text = "Hak Akses" : ClientSize = New Size(384, 420)
-        AddRow(Me, "Level", cboLevel)
-        Controls.Add(lstHak)
-        AddButtons(Me, btnTutup, btnSimpan)
-    End Sub
 
     Private Sub Hak_AksesFrm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim dt As New DataTable

@@ -5,18 +5,6 @@ Imports System.Data.SqlClient
 ''' returns rows fills the grid, any other statement reports the rows it changed.
 ''' </summary>
 Public Class QueryRunner
-    Inherits Form
-
-    Friend txtQuery As New TextBox With {.Multiline = True, .Dock = DockStyle.Top, .Height = 120, .ScrollBars = ScrollBars.Vertical}
-    Friend DGX As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False}
-    Friend WithEvents btnRun As New Button With {.Text = "Run (F5)"}
-    Friend lblStatus As New Label With {.AutoSize = True}
-
-    Public Sub New()
-        Text = "Query Runner" : ClientSize = New Size(640, 420) : KeyPreview = True
-        Controls.Add(DGX) : Controls.Add(txtQuery)
-        AddButtons(Me, btnRun).Controls.Add(lblStatus)
-    End Sub
 
     Private Sub btnRun_Click(sender As Object, e As EventArgs) Handles btnRun.Click
         If txtQuery.Text.Trim = "" Then Return

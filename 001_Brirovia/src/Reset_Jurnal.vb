@@ -5,17 +5,6 @@ Imports System.Data.SqlClient
 ''' period, so that Proses Jurnal can post it again.
 ''' </summary>
 Public Class Reset_Jurnal
-    Inherits Form
-
-    Friend dtDari As New DateTimePicker With {.Format = DateTimePickerFormat.Short}
-    Friend dtSampai As New DateTimePicker With {.Format = DateTimePickerFormat.Short}
-    Friend WithEvents btnReset As New Button With {.Text = "Reset"}, btnTutup As New Button With {.Text = "Tutup"}
-
-    Public Sub New()
-        Text = "Reset Jurnal" : ClientSize = New Size(360, 110)
-        AddRow(Me, "Dari Tanggal", dtDari) : AddRow(Me, "Sampai Tanggal", dtSampai)
-        AddButtons(Me, btnTutup, btnReset)
-    End Sub
 
     Private Sub btnReset_Click(sender As Object, e As EventArgs) Handles btnReset.Click
         If CekLock(dtDari.Value.Date) Then Return

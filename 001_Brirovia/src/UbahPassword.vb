@@ -4,16 +4,6 @@ Imports System.Data.SqlClient
 ''' Change of the logged-in user's password (Users.Password; Login compares it without case).
 ''' </summary>
 Public Class UbahPassword
-    Inherits Form
-
-    Friend txtLama As New TextBox With {.PasswordChar = "*"c}, txtBaru As New TextBox With {.PasswordChar = "*"c}, txtBaru2 As New TextBox With {.PasswordChar = "*"c}
-    Friend WithEvents btnSimpan As New Button With {.Text = "Simpan"}, btnTutup As New Button With {.Text = "Tutup"}
-
-    Public Sub New()
-        Text = "Ubah Password" : ClientSize = New Size(360, 140)
-        AddRow(Me, "Password Lama", txtLama) : AddRow(Me, "Password Baru", txtBaru) : AddRow(Me, "Ulangi Password", txtBaru2)
-        AddButtons(Me, btnTutup, btnSimpan)
-    End Sub
 
     Private Sub btnSimpan_Click(sender As Object, e As EventArgs) Handles btnSimpan.Click
         Dim cmd As New SqlCommand("SELECT Password FROM Users WHERE User_ID=@User_ID")

@@ -5,20 +5,6 @@ Imports System.Data.SqlClient
 ''' (StatusAkun "Users") fills txtKas_ID with the user's default cash account.
 ''' </summary>
 Public Class Users
-    Inherits Form
-
-    Friend txtUserID As New TextBox, txtUserName As New TextBox, txtPassword As New TextBox With {.PasswordChar = "*"c}
-    Friend cboLevel As New ComboBox, cboLokasi As New ComboBox, txtKas_ID As New TextBox
-    Friend WithEvents btnCari As New Button With {.Text = "Cari"}, btnKas As New Button With {.Text = "Kas..."}
-    Friend WithEvents btnSimpan As New Button With {.Text = "Simpan"}, btnHapus As New Button With {.Text = "Hapus"}
-    Friend WithEvents btnBaru As New Button With {.Text = "Baru"}, btnTutup As New Button With {.Text = "Tutup"}
-
-    Public Sub New()
-        Text = "Users" : ClientSize = New Size(400, 240)
-        AddRow(Me, "User ID", txtUserID) : AddRow(Me, "User Name", txtUserName) : AddRow(Me, "Password", txtPassword)
-        AddRow(Me, "Level", cboLevel) : AddRow(Me, "Lokasi", cboLokasi) : AddRow(Me, "Default Kas", txtKas_ID)
-        AddButtons(Me, btnTutup, btnHapus, btnSimpan, btnBaru, btnKas, btnCari)
-    End Sub
 
     Private Sub Users_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim dt As New DataTable
