@@ -51,13 +51,13 @@ Partial Class Hak_AksesFrm
         Me.lstHak.MultiColumn = True
         Me.lstHak.Location = New System.Drawing.Point(12, 42)
         Me.lstHak.Name = "lstHak"
-        Me.lstHak.Size = New System.Drawing.Size(360, 330)
+        Me.lstHak.Size = New System.Drawing.Size(530, 330)
         Me.lstHak.TabIndex = 2
         '
         'btnSimpan
         '
         Me.btnSimpan.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.btnSimpan.Location = New System.Drawing.Point(186, 380)
+        Me.btnSimpan.Location = New System.Drawing.Point(356, 380)
         Me.btnSimpan.Name = "btnSimpan"
         Me.btnSimpan.Size = New System.Drawing.Size(90, 28)
         Me.btnSimpan.TabIndex = 3
@@ -66,7 +66,7 @@ Partial Class Hak_AksesFrm
         'btnTutup
         '
         Me.btnTutup.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.btnTutup.Location = New System.Drawing.Point(282, 380)
+        Me.btnTutup.Location = New System.Drawing.Point(452, 380)
         Me.btnTutup.Name = "btnTutup"
         Me.btnTutup.Size = New System.Drawing.Size(90, 28)
         Me.btnTutup.TabIndex = 4
@@ -76,7 +76,7 @@ Partial Class Hak_AksesFrm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(384, 420)
+        Me.ClientSize = New System.Drawing.Size(554, 420)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.cboLevel)
         Me.Controls.Add(Me.lstHak)
