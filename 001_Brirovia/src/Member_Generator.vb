@@ -78,7 +78,7 @@ Public Class Member_Generator
                         ' The same card picture is read from disk for every card. If the file is
                         ' missing, the loop stops, and the cards already inserted stay in the
                         ' table.
-                        Dim Code_Picture As Image = Image.FromFile(Application.StartupPath & "\Gambar\Member.png")
+                        Dim Code_Picture As Image = Image.FromFile(Path.Combine(Application.StartupPath, "Gambar", "Member.png"))
                         Code_Picture.Save(stream_Picture, System.Drawing.Imaging.ImageFormat.Png)
                         Dim Picture As Byte() = stream_Picture.ToArray()
 
