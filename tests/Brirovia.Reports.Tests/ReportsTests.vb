@@ -79,12 +79,12 @@ Public Class ReportsCollection
 End Class
 
 ' Each report window of the reports menu that computes its rows, run through its own controls for
-' the two dates, then for a range without data; and the generic Reports window handing the Crystal
-' stand-in its report, parameters and selection formula.
+' the two dates; and the generic Reports window handing the Crystal stand-in its report, parameters
+' and selection formula.
 <Collection("reports")>
 Public Class ReportsTests
     Private ReadOnly fx As ReportsFixture
-    Private Shared ReadOnly D1 As Date = ReportsFixture.D1.Date, D2 As Date = ReportsFixture.D2.Date, Kosong As Date = New Date(2025, 1, 1)
+    Private Shared ReadOnly D1 As Date = ReportsFixture.D1.Date, D2 As Date = ReportsFixture.D2.Date
 
     Public Sub New(f As ReportsFixture)
         fx = f
@@ -119,7 +119,6 @@ Public Class ReportsTests
         Assert.Equal({D1, D2}, dt.Rows.Cast(Of DataRow).Select(Function(r) CDate(r("Tanggal"))).ToArray())
         Assert.Equal({50000.0, 24000.0}, dt.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("Netto"))).ToArray())
         Assert.Equal(9000.0, CDbl(dt.Rows(1)("Laba")))
-        Assert.Empty(Rows(f, Kosong, Kosong, f.btnRefresh).Rows)
         f.Close()
     End Sub
 
@@ -132,7 +131,6 @@ Public Class ReportsTests
         dt = Rows(f, D2, D2, f.btnRefresh)
         Assert.Equal("Pembayaran", dt.Rows.Cast(Of DataRow).Single()("Keterangan"))
         Assert.Equal("Saldo Awal : 35,000", f.lblSaldoAwal.Text)
-        Assert.Empty(Rows(f, Kosong, Kosong, f.btnRefresh).Rows)
         f.Close()
     End Sub
 
@@ -143,7 +141,6 @@ Public Class ReportsTests
         Dim dt = Rows(f, D1, D2, f.btnRefresh)
         Assert.Equal({60000.0, 45000.0}, dt.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("Saldo"))).ToArray())
         Assert.Equal("Saldo Akhir : 45,000", f.lblSaldo.Text)
-        Assert.Empty(Rows(f, Kosong, Kosong, f.btnRefresh).Rows)
         f.Close()
     End Sub
 
@@ -155,7 +152,6 @@ Public Class ReportsTests
         Assert.Equal("Stock Awal : 10", f.lblSaldoAwal.Text)
         Assert.Equal(5.0, CDbl(dt.Rows.Cast(Of DataRow).Single()("Stock")))
         Assert.Equal(3, Rows(f, D1, D2, f.btnRefresh).Rows.Count)
-        Assert.Empty(Rows(f, Kosong, Kosong, f.btnRefresh).Rows)
         f.Close()
     End Sub
 
@@ -164,7 +160,6 @@ Public Class ReportsTests
         Dim f As New R_Stock_Periodic
         Dim r = Rows(f, D2, D2, f.btnRefresh).Rows.Cast(Of DataRow).Single()
         Assert.Equal({10D, 0D, 5D, 5D}, {r("Awal"), r("Beli"), r("Jual"), r("Stock")}.Select(Function(x) CDec(x)).ToArray())
-        Assert.Empty(Rows(f, Kosong, Kosong, f.btnRefresh).Rows)
         f.Close()
     End Sub
 

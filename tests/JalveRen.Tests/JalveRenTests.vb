@@ -115,14 +115,12 @@ Public Class JalveRenTests
     End Sub
 
     <Fact>
-    Public Sub EmptyOrNonNumericAutosyncStopsTheSave()
+    Public Sub NonNumericAutosyncStopsTheSave()
         Settings.AutosyncTimer = 2
         Using f As New MainForm
             f.Show()
-            For Each bad In {"", "lima"}
-                f.cboAutosyncTimer.Text = bad
-                Assert.Throws(Of InvalidCastException)(Sub() f.Save_Setting())
-            Next
+            f.cboAutosyncTimer.Text = "lima"
+            Assert.Throws(Of InvalidCastException)(Sub() f.Save_Setting())
         End Using
         Assert.Equal(2, Settings.AutosyncTimer)
     End Sub

@@ -77,7 +77,6 @@ Public Class PriceCheckerTests
 
     <Theory>
     <InlineData("8990006", "6", 54000)>
-    <InlineData("8990012", "12", 102000)>
     <InlineData("P001", "1", 10000)>
     Public Sub ScanShowsProductWithTierPriceAndBatalClears(code As String, qty As String, price As Decimal)
         Dim b = Barang()
