@@ -171,39 +171,64 @@ Public Class AccountingTests
         Assert.False(CBool(Scalar("SELECT Posted FROM Jurnal_Head WHERE No_Trx=@N", "@N", no)))
     End Sub
 
+    ' A customer row of its own (members are Customer rows too; CID is kept in Region).
+    Private Shared Sub AddCustomer(kode As String, Optional cid As String = "-")
+        ParamExec("DELETE FROM Customer WHERE Kode=@K", "@K", kode)
+        ParamExec("INSERT INTO Customer (Kode,Nama,Alamat,Region,Telepon,SaldoAwal,Grosir,TipeHarga,NPWP,Limit) VALUES (@K,'Uji','-',@R,'-',0,0,'Standard','-',0)", "@K", kode, "@R", cid)
+    End Sub
+
     <Fact>
-    Sub Customer_and_member_created_with_points_and_savings()
+    Sub Customer_saved_from_the_customer_form()
         Dim c = MyProject.Forms.Customer
         c.MdiParent = MyProject.Forms.MDI_Parent : c.Show()
         Click(c.btnNew)
         Dim kode = c.txtKode.Text
         c.txtNama.Text = "Toko Uji" : c.txtAlamat.Text = "Jl. Uji 1" : c.txtRegion.Text = "Kota" : c.txtTelp.Text = "0800" : c.txtSaldo_A.Text = "0"
-        Click(c.btnSimpan)
+        Assert.Contains("Data Tersimpan", Click(c.btnSimpan))
+        Assert.Equal("Toko Uji", Scalar("SELECT Nama FROM Customer WHERE Kode=@K", "@K", kode))
+    End Sub
+
+    <Fact>
+    Sub Points_added_to_a_customer()
+        AddCustomer("CPT1")
+        Dim c = MyProject.Forms.Customer
+        c.MdiParent = MyProject.Forms.MDI_Parent : c.Show()
+        c.txtKode.Text = "CPT1"
+        Key(c.txtKode, Keys.Enter)
         Click(c.btnAddPoint)
         Dim cp = MyProject.Forms.Customer_Point
         cp.txtPoint.Text = "150"
         Click(cp.btnSimpan)
-        Assert.Equal(150D, CDec(Scalar("SELECT Point FROM Customer_Detail WHERE Kode=@K", "@K", kode)))
+        Assert.Equal(150D, CDec(Scalar("SELECT Point FROM Customer_Detail WHERE Kode=@K", "@K", "CPT1")))
+    End Sub
 
+    <Fact>
+    Sub Member_registered_for_a_customer()
+        AddCustomer("CAG1")
         MyProject.Forms.MDI_Parent.mnuAnggotaMaster.PerformClick()
         Click(MyProject.Forms.Anggota_List.btnNew)
         Dim a = MyProject.Forms.Anggota
         Dim no = a.txtKode.Text
-        a.txtCID.Text = kode : a.txtNama.Text = "Anggota Uji"
+        a.txtCID.Text = "CAG1" : a.txtNama.Text = "Anggota Uji"
         Click(a.btnSimpan)
+        Assert.Equal("CAG1", Scalar("SELECT CID FROM Anggota_Daftar_Q WHERE NoAnggota=@N", "@N", no))
         Assert.Contains(no, MyProject.Forms.Anggota_List.DG.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+    End Sub
 
+    <Fact>
+    Sub Savings_recorded_for_a_member()
+        AddCustomer("AGS1", "CAG1")
         MyProject.Forms.MDI_Parent.mnuAnggotaSimpanan.PerformClick()
         Click(MyProject.Forms.Anggota_Simpanan_List.btnNew)
         Dim s = MyProject.Forms.Anggota_Simpanan
-        s.txtNoAnggota.Text = no
+        s.txtNoAnggota.Text = "AGS1"
         Key(s.txtNoAnggota, Keys.Enter)
         s.cboJenis.SelectedValue = 2
         s.txtNominal.Text = "50000"
         Key(s.txtNominal, Keys.Enter)
         Assert.Contains("Data Tersimpan", Click(s.btnSimpan))
-        Assert.Equal(50000D, CDec(Scalar("SELECT SW FROM Anggota_Daftar_Q WHERE NoAnggota=@N", "@N", no)))
-        Assert.Contains(no, MyProject.Forms.Anggota_Simpanan_List.DGX.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("NoAnggota").Value)))
+        Assert.Equal(50000D, CDec(Scalar("SELECT SW FROM Anggota_Daftar_Q WHERE NoAnggota=@N", "@N", "AGS1")))
+        Assert.Contains("AGS1", MyProject.Forms.Anggota_Simpanan_List.DGX.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("NoAnggota").Value)))
     End Sub
 
     <Fact>

@@ -69,30 +69,61 @@ Public Class PurchaseTests
         Type(b.txtDisc, "0") : Type(b.txtMinimum, "0") : Type(b.txtConsignor, "-")
     End Sub
 
-    <Fact>
-    Public Sub ItemCreatedAndEditedWithPriceTier()
+    ' An item of its own, loaded into Barang by its code (Enter) as the user does.
+    Private Function LoadedBarang(kode As String) As Barang
+        SalesFixture.Exec(fx.Cs, "DELETE FROM Barang WHERE Kode='" & kode & "';" &
+                                 "INSERT INTO Barang (Kode,Nama,Jenis,Satuan,Satuan_G,HPP,Harga_G,Harga,Harga_GS,Harga_DO,Stock_A,Disc,Status,Stock_Minimum,Consignor,Stocked,BKP,Gambar,Point_Enabled) VALUES " &
+                                 "('" & kode & "','Gula 1kg',1,'PCS',0,10000,12000,13000,12000,12000,0,0,1,0,'-',1,1,'',1)")
         Dim b = Opened(App.Forms.Barang)
-        NewBarang(b, "")
-        Click(b.btnSimpan)
-        Assert.Contains(fx.Messages, Function(t) t.StartsWith("Tidak Bisa Menyimpan"))
+        Click(b.btnBaru)
+        Type(b.txtKodeBrg, kode, Keys.Enter)
+        Return b
+    End Function
+
+    <Fact>
+    Public Sub ItemCreatedWithItsPrices()
+        Dim b = Opened(App.Forms.Barang)
         NewBarang(b, "P100")
         fx.Answer("No")
         Click(b.btnSimpan)
         Assert.Equal(13000D, Num("SELECT Harga FROM Barang WHERE Kode='P100'"))
         Assert.Equal("Update", b.btnSimpan.Text)
-        Type(b.txtHarga, "14000") : Type(b.txtHPP, "11000")
+        b.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ItemWithoutCodeIsRefused()
+        Dim b = Opened(App.Forms.Barang)
+        NewBarang(b, "")
         Click(b.btnSimpan)
-        Assert.Equal(14000D, Num("SELECT Harga FROM Barang WHERE Kode='P100'"))
+        Assert.Contains(fx.Messages, Function(t) t.StartsWith("Tidak Bisa Menyimpan"))
+        Assert.Equal(0D, Num("SELECT COUNT(*) FROM Barang WHERE Kode=''"))
+        b.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ChangedHppShowsInTheItemsHistory()
+        Dim b = LoadedBarang("P101")
+        Assert.Equal("Update", b.btnSimpan.Text)
+        fx.Answer("No")
+        Type(b.txtHPP, "11000")
+        Click(b.btnSimpan)
         Click(b.btmHistoryHPP)
         Click(App.Forms.History_HPP.btnRefresh)
         Assert.Contains(App.Forms.History_HPP.DGX.Rows.Cast(Of DataGridViewRow), Function(r) CDec(r.Cells("HPP").Value) = 11000D)
+        App.Forms.History_HPP.Close() : b.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PriceTierSavedForAnItem()
+        Dim b = LoadedBarang("P102")
         Click(b.btnMultiSatuan)
         Dim m = App.Forms.Barang_Barang_Multi_Harga
         Type(m.txtQty_Min, "12") : Type(m.txtSatuan, "LUSIN") : Type(m.txtHarga, "12500")
         Click(m.btnSimpan)
-        Assert.Equal(150000D, Num("SELECT Harga_Gab FROM Barang_Multi_Harga WHERE Kode='P100' AND Qty_Min=12"))
+        Assert.Equal(150000D, Num("SELECT Harga_Gab FROM Barang_Multi_Harga WHERE Kode='P102' AND Qty_Min=12"))
         Assert.Equal(1, m.DGX.Rows.Count)
-        m.Close() : App.Forms.History_HPP.Close() : b.Close()
+        m.Close() : b.Close()
     End Sub
 
     <Fact>
@@ -182,7 +213,7 @@ Public Class PurchaseTests
     End Sub
 
     <Fact>
-    Public Sub StockAdjustedSplitAndTransferredShowsInTheStockReport()
+    Public Sub StockOpnameSetsTheCountedStock()
         Dim s2 = Stock("BRG2", "TK")
         Dim o = Opened(App.Forms.Stock_Opname)
         Type(o.txtKodeBarang, "BRG2", Keys.Enter)
@@ -191,8 +222,11 @@ Public Class PurchaseTests
         Click(o.btnSimpan)
         Assert.Equal(s2 - 3, Stock("BRG2", "TK"))
         o.Close()
+    End Sub
 
-        Dim s1 = Stock("BRG1", "TK")
+    <Fact>
+    Public Sub StockSplitTakesFromOneItemAndAddsToTheOther()
+        Dim s1 = Stock("BRG1", "TK"), s2 = Stock("BRG2", "TK")
         Dim ps = Opened(App.Forms.Pecah_Stock)
         Type(ps.txtKodeBrg, "BRG1", Keys.Enter)
         Type(ps.txtQty, "8", Keys.Enter)
@@ -200,9 +234,13 @@ Public Class PurchaseTests
         Type(ps.txtQty2, "3", Keys.Enter)
         Click(ps.btnSimpan)
         Assert.Equal(s1 - 8, Stock("BRG1", "TK"))
-        Assert.Equal(s2, Stock("BRG2", "TK"))
+        Assert.Equal(s2 + 3, Stock("BRG2", "TK"))
         ps.Close()
+    End Sub
 
+    <Fact>
+    Public Sub StockTransferMovesStockToTheOtherLocationAndIsListed()
+        Dim s1 = Stock("BRG1", "TK"), g1 = Stock("BRG1", "GD")
         Dim t = App.Forms.Stock_Transfer
         t.Status_Trx = "New"
         Opened(t)
@@ -213,32 +251,47 @@ Public Class PurchaseTests
         Dim NoTrx = t.txtNo_Trx.Text
         fx.Answer("No")
         Click(t.btnSimpan)
-        Assert.Equal(s1 - 13, Stock("BRG1", "TK"))
-        Assert.Equal(5D, Stock("BRG1", "GD"))
+        Assert.Equal(s1 - 5, Stock("BRG1", "TK"))
+        Assert.Equal(g1 + 5, Stock("BRG1", "GD"))
         t.Close()
         Dim tl = Opened(App.Forms.Stock_Transfer_List)
         Assert.Contains(tl.DGX.Rows.Cast(Of DataGridViewRow), Function(x) CStr(x.Cells("No_Trx").Value) = NoTrx)
         tl.Close()
+    End Sub
 
+    <Fact>
+    Public Sub StockReportShowsTheStockOfEachLocation()
+        SalesFixture.Exec(fx.Cs, "IF NOT EXISTS (SELECT * FROM Barang WHERE Kode='BRG3') INSERT INTO Barang (Kode,Nama,Jenis,Satuan,Satuan_G,HPP,Harga_G,Harga,Harga_GS,Harga_DO,Stock_A,Disc,Status,Stock_Minimum,Consignor,Stocked,BKP,Gambar,Point_Enabled) VALUES " &
+                                 "('BRG3','Pasta Gigi',1,'PCS',0,6000,7000,8000,7000,7000,0,0,1,0,'-',1,1,'',1);" &
+                                 "DELETE FROM Stock_Awal WHERE KodeBrg='BRG3'; INSERT INTO Stock_Awal (KodeBrg,Lokasi,Stock_A) VALUES ('BRG3','TK',2),('BRG3','GD',7)")
         Dim rpt = Opened(App.Forms.R_Sales_Supplier2)
-        Type(rpt.txtCariNama, "Sabun")
-        Assert.Contains(rpt.DGX.Rows.Cast(Of DataGridViewRow), Function(x) CStr(x.Cells("Lokasi").Value) = "GD" And CDec(x.Cells("Stock").Value) = 5D)
+        Type(rpt.txtCariNama, "Pasta")
+        Dim stock = Function(lokasi As String) CDec(rpt.DGX.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells("Kode").Value) = "BRG3" And CStr(x.Cells("Lokasi").Value) = lokasi).Cells("Stock").Value)
+        Assert.Equal({7D, 2D}, {stock("GD"), stock("TK")})
         rpt.Close()
     End Sub
 
     <Fact>
-    Public Sub EmptyItemCodeAndZeroQuantityAreRefused()
+    Public Sub StockOpnameWithoutItemCodeIsRefused()
         Dim o = Opened(App.Forms.Stock_Opname)
         Type(o.txtStockFisik, "5")
         Click(o.btnSimpan)
         Assert.Contains("Kode Barang Belum Diisi", fx.Messages)
         o.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseReturnOfZeroQuantityIsRefused()
         Dim r = Opened(App.Forms.Purchase_Return)
         Type(r.txtKodeBrg, "BRG1", Keys.Enter)
         Type(r.txtQty, "0", Keys.Enter)
         Assert.Contains("Qty Tidak Boleh 0", fx.Messages)
         Assert.Equal(0, r.DGX.Rows.Count)
         r.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PayablePaymentOfZeroIsRefused()
         Dim h = Opened(App.Forms.Hutang_Faktur)
         h.txtKode_S.Text = "S01" : h.txtNama_S.Text = "PT Sumber" : h.txtNoFakBeli.Text = "BX0" : h.txtNominal.Text = "0"
         Click(h.btnSimpan)
