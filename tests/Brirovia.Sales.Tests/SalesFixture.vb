@@ -40,6 +40,8 @@ Public Class SalesFixture
             .PD = False
             .Point_Enabled = False
             .Telegram_Report = False
+            ' AutoUpdate is on by default: MDI_Parent's update check asks this machine's update server.
+            .Update_URL = "http://127.0.0.1:8080"
             .Apotek = False
             .Usaha_Jasa = False
             .Kas = CStr(Scalar("SELECT Kas FROM Settings"))

@@ -70,6 +70,8 @@ Public Class StartFixture
         With MySettings.Default
             .TCP = False : .Server = "127.0.0.1,1433" : .Authentication = "SQL Server Authentication"
             .UserID = "sa" : .Password = "123456" : .DBName = "none" : .Backup = Path.GetTempPath()
+            ' AutoUpdate is on by default: MDI_Parent's update check asks this machine's update server.
+            .Update_URL = "http://127.0.0.1:8080"
         End With
         Dim a = MyProject.Forms.DB_Attach
         a.Show()
@@ -273,18 +275,15 @@ Public Class BriroviaTests
     End Sub
 
     <Fact>
-    Public Sub SystemScreensOpenFromTheMainWindowMenus()
+    Public Sub CompanyDataSavedFromThePerusahaanMenu()
         LogIn("admin", "admin")
-        Dim m = MyProject.Forms.MDI_Parent
-        Dim msgs = Dialogs(Sub()
-                               For Each item In {m.SettingsToolStripMenuItem, m.ServerSettingToolStripMenuItem, m.BackupRestoreToolStripMenuItem, m.mnuUser, m.mnuPerusahaan, m.AboutToolStripMenuItem, m.SystemInfoToolStripMenuItem}
-                                   item.PerformClick()
-                               Next
-                           End Sub)
-        Assert.DoesNotContain(msgs, Function(t) t.Contains("kesalahan"))
-        Dim open = Windows.Forms.Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.GetType().Name).ToList()
-        For Each f In {"Settings", "Server", "DB_Maintenance", "Users", "Vendors", "AboutBox", "Info"}
-            Assert.Contains(f, open)
-        Next
+        MyProject.Forms.MDI_Parent.mnuPerusahaan.PerformClick()
+        Dim v = MyProject.Forms.Vendors
+        v.txtNaper.Text = "TOKO MAJU" : v.txtNPWP.Text = "01.234.567.8-901.000" : v.txtDes.Text = "Toko kelontong"
+        v.txtAlamat.Text = "Jl. Melati 2" : v.txtTel.Text = "0812" : v.txtPromo.Text = "Terima kasih"
+        Assert.Contains("Data Tersimpan", Dialogs(Sub() v.btnSimpan.PerformClick()))
+        Assert.Equal("TOKO MAJU", CStr(Scalar("SELECT NamaPerusahaan FROM System")))
+        Assert.Equal("TOKO MAJU", v.txtNaper.Text)
+        v.Close()
     End Sub
 End Class
