@@ -280,7 +280,12 @@ Partial Public Class Executor
                 si.HasAlias = True
                 it = it.GetRange(2, n - 2)
             End If
-            si.Simple = it.Count > 0 AndAlso Enumerable.Range(0, it.Count).All(Function(k) If(k Mod 2 = 0, it(k).IsName, it(k).IsOp(".")))
+            ' a column in parentheses keeps its name, as in SQL Server: SELECT (NPWP) FROM System
+            Dim bare = it
+            While bare.Count > 2 AndAlso bare(0).IsOp("(") AndAlso Sql.Close(bare, 0) = bare.Count - 1
+                bare = bare.GetRange(1, bare.Count - 2)
+            End While
+            si.Simple = bare.Count > 0 AndAlso Enumerable.Range(0, bare.Count).All(Function(k) If(k Mod 2 = 0, bare(k).IsName, bare(k).IsOp(".")))
             If it.Count > 3 AndAlso it(0).IsW("CAST", "CONVERT", "TRY_CAST", "TRY_CONVERT") AndAlso it(1).IsOp("(") Then
                 Dim inner = it.GetRange(2, Sql.Close(it, 1) - 2)
                 If it(0).U.EndsWith("CAST") Then

@@ -284,6 +284,7 @@ Public Class BriroviaTests
         Assert.Contains("Data Tersimpan", Dialogs(Sub() v.btnSimpan.PerformClick()))
         Assert.Equal("TOKO MAJU", CStr(Scalar("SELECT NamaPerusahaan FROM System")))
         Assert.Equal("TOKO MAJU", v.txtNaper.Text)
+        Assert.Equal("TOKO MAJU", GlobalVariable.Naper)
         v.Close()
     End Sub
 End Class
