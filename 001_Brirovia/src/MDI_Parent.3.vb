@@ -421,6 +421,13 @@ Partial Public Class MDI_Parent
             For Each prowess As Process In Process.GetProcessesByName("Brirovia-Sync")
                 prowess.Kill()
             Next
+            ' Under Mono the sync program's process is named "mono": the copy running keeps its id in Sync\Brirovia-Sync.pid.
+            Dim pidFile = Application.StartupPath & "\Sync\Brirovia-Sync.pid"
+            If IO.File.Exists(pidFile) Then
+                Dim pid = CInt(IO.File.ReadAllText(pidFile))
+                IO.File.Delete(pidFile)
+                Process.GetProcessById(pid).Kill()
+            End If
         Catch ex As Exception
         End Try
     End Sub
