@@ -976,6 +976,12 @@ Module Fungsi
         End Try
         Return dt
     End Function
+    ''' <summary>
+    ''' The name the linked DB_Uploader (002's file) reads the local database by: same as DTCreate.
+    ''' </summary>
+    Public Function DTCreateL(ByVal strSQL As String, ByVal dt As DataTable) As DataTable
+        Return DTCreate(strSQL, dt)
+    End Function
     Public Function DataTableFromAdapter(ByVal strSQL As String, ByVal dsNames As String) As DataSet
         Dim ds As New DataSet
         Using cmd As New SqlCommand(strSQL, CONN.Open)

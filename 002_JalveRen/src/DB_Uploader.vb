@@ -118,8 +118,8 @@ Public Class DB_Uploader
             ' Diff mode runs the same query locally and online, then queues only local rows whose
             ' key has no online match. For example, local keys A, B and C with online key A queue
             ' B and C.
-            Fungsi.DTCreateL("SELECT * FROM " & tblName & " WHERE " & Filter & "", dtL)
-            Fungsi.DTCreateO("SELECT * FROM " & tblName & " WHERE " & Filter & "", dtO)
+            DTCreateL("SELECT * FROM " & tblName & " WHERE " & Filter & "", dtL)
+            DTCreateO("SELECT * FROM " & tblName & " WHERE " & Filter & "", dtO)
             For Each r As DataRow In dtL.Rows
                 ' The key is compared as a quoted string literal in the DataTable filter.
                 If dtO.Select(KeyCol & "= '" & r(0).ToString & "'").Length = 0 Then
@@ -135,9 +135,9 @@ Public Class DB_Uploader
                 Me.Cursor = Cursors.WaitCursor
                 lblProcess.Text = "Memasukan ke antrian " & tblName & ""
                 ' All mode reads local rows only, so rows already online are queued again.
-                Fungsi.DTCreateL("SELECT * FROM " & tblName & " WHERE " & Filter & "", dt)
+                DTCreateL("SELECT * FROM " & tblName & " WHERE " & Filter & "", dt)
 
-                SQ.Connection = Public_Var.CONN.Open
+                SQ.Connection = CONN.Open
 
                 ' One step per row, so the bar is full at the last row. With no rows the maximum
                 ' is 0 and nothing is inserted.
@@ -173,8 +173,8 @@ Public Class DB_Uploader
         If chkDiffOnly.Checked = False Then
             ' A result of 7 is No, and it re-checks the box. Re-checking raises this event again,
             ' but Checked is then True, so no second prompt appears.
-            Public_Var.Msg = MsgBox("Proses Semua Data akan membutuhkan waktu cukup panjang dalam antrian data.Lanjutkan?", vbQuestion + vbYesNo)
-            If Public_Var.Msg = 7 Then
+            Msg = MsgBox("Proses Semua Data akan membutuhkan waktu cukup panjang dalam antrian data.Lanjutkan?", vbQuestion + vbYesNo)
+            If Msg = 7 Then
                 chkDiffOnly.Checked = True
             Else
                 chkDiffOnly.Checked = False
