@@ -103,7 +103,7 @@ Public Class ServerOnline
         CEK_Server()
     End Sub
 
-    Private Sub cmbAuthentication_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAuthentication.TextChanged
+    Private Sub cmbAuthentication_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAuthentication.TextChanged, cmbAuthentication.SelectedIndexChanged
         If cmbAuthentication.Text = "SQL Server Authentication" Then
             Me.txtUserID.Enabled = True
             Me.txtPassword.Enabled = True
