@@ -151,4 +151,16 @@ Public Class SyncTests
         Assert.Equal({"UL-2"}, {"UL-1", "UL-2"}.Where(Function(k) CInt(fx.Scalar("SELECT COUNT(*) FROM DataUploader WHERE TableName='JualHead' AND KeyVal=@p0", k)) > 0))
         up.Close()
     End Sub
+
+    <Fact>
+    Public Sub PickingTheAuthenticationOfTheOnlineServerSwitchesUserAndPassword()
+        ShowMain()
+        Dim so = App.ServerOnline
+        so.Show()
+        so.cmbAuthentication.SelectedIndex = so.cmbAuthentication.Items.IndexOf("Windows Authentication")
+        Assert.False(so.txtUserID.Enabled Or so.txtPassword.Enabled)
+        so.cmbAuthentication.SelectedIndex = so.cmbAuthentication.Items.IndexOf("SQL Server Authentication")
+        Assert.True(so.txtUserID.Enabled And so.txtPassword.Enabled)
+        so.Close()
+    End Sub
 End Class
