@@ -153,7 +153,7 @@ Partial Public Class Sales_Faktur
 
     End Sub
 
-    Private Sub btnClose_Click(sender As System.Object, e As System.EventArgs) Handles btnClose.Click
+    Protected Overridable Sub btnClose_Click(sender As System.Object, e As System.EventArgs) Handles btnClose.Click
 
         CEK_DETAIL()
 

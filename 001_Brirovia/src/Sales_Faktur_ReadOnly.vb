@@ -15,4 +15,14 @@ Public Class Sales_Faktur_ReadOnly
             m.Enabled = False
         Next
     End Sub
+
+    ' Tutup, Esc (the CancelButton) and the close box close the viewer without the invoice form's
+    ' save checks or deletes; closing drops the copy of the lines RePrint put in JualDetailTemp.
+    Protected Overrides Sub btnClose_Click(sender As Object, e As EventArgs)
+        Close()
+    End Sub
+
+    Private Sub Sales_Faktur_ReadOnly_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        DELL_ALL_JualDetailTemp()
+    End Sub
 End Class
