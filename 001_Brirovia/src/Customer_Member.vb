@@ -275,7 +275,7 @@ Public Class Customer_Member
     End Sub
 
     Private Sub btnTutup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTutup.Click
-        Me.Dispose()
+        Me.Close()
         Sales.CEK_Customer()
     End Sub
 
@@ -307,9 +307,7 @@ Public Class Customer_Member
             ' An empty conversion leaves the previous Point_Conversion_Individual value in place.
             If txtPoint_Conversion.Text <> "" Then GlobalVariable.Point_Conversion_Individual = txtPoint_Conversion.Text
             .cboHarga.Text = cboHarga.Text : .txtPoint.Text = txtPoint.Text
-            ' Every value this form supplies is copied into Sales before Dispose, because the
-            ' controls are gone after it.
-            Me.Dispose()
+            Me.Close()
             .AFTER_SHOW_MEMBER()
         End With
     End Sub
