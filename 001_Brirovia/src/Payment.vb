@@ -107,6 +107,10 @@ Public Class Payment
             PointDiscount = DiscIDR
             PointCharge = ChargeIDR
             Point_Kode_C = Sales.txtKode_C.Text
+            ' The points are added to the member's balance as it stands in Point.
+            Dim cmdPoint As New SqlCommand("SELECT Point FROM Point WHERE Kode=@Kode")
+            cmdPoint.Parameters.AddWithValue("@Kode", Point_Kode_C)
+            LastPoint = CSng(ExecuteScalarSafe(cmdPoint))
             Hitung_Point_Added()
             Update_Point()
         End If
