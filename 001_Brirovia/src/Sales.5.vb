@@ -356,7 +356,7 @@ Partial Public Class Sales
             .Parameters.AddWithValue("@KodeBrg", txtKodeBarang.Text)
             .Parameters.AddWithValue("@Lokasi", cboLocation.Text)
             ' The stored price is per base unit, so 12,000 for a unit of 12 is compared as 1,000.
-            .Parameters.AddWithValue("@Harga", Convert.ToDecimal(txtHarga.Text) / cboSatuan.SelectedValue)
+            .Parameters.AddWithValue("@Harga", Convert.ToDecimal(txtHarga.Text) / Konversi)
             .Parameters.AddWithValue("@Discount", Convert.ToDecimal(Disc + Disc2))
             .Parameters.AddWithValue("@Satuan2", cboSatuan.Text)
             .CommandText = "SELECT * FROM JualDetailTemp WHERE NoFak=@NoFak AND KodeBrg=@KodeBrg AND Lokasi=@Lokasi AND Harga=@Harga AND Discount=@Discount AND Satuan2=@Satuan2"

@@ -525,20 +525,20 @@ Partial Public Class Sales
         Subtotal = (txtQty.Text * txtHarga.Text)
         SubHPP = (txtQty.Text * txtHPP.Text)
 
-        ' cboSatuan.SelectedValue is used as the unit's conversion factor, and Disc is stored per
+        ' Konversi is used as the unit's conversion factor, and Disc is stored per
         ' base unit. In Rp mode, a discount of 1,200 on a unit of 12 gives 100. In percent mode,
         ' 10% of 12,000 / 12 also gives 100.
         If rdoRP.Checked Then
-            Disc = txtDisc.Text / (cboSatuan.SelectedValue)
+            Disc = txtDisc.Text / Konversi
         ElseIf rdoPercent.Checked Then
-            Disc = (txtDisc.Text / 100) * (txtHarga.Text / (cboSatuan.SelectedValue))
+            Disc = (txtDisc.Text / 100) * (txtHarga.Text / Konversi)
         End If
 
         ' Harga2 is the price per selected unit after the first discount. For example, 12,000 -
         ' 100 * 12 = 10,800.
-        Harga2 = txtHarga.Text - (Disc * (cboSatuan.SelectedValue))
+        Harga2 = txtHarga.Text - (Disc * Konversi)
         ' For example, a quantity of 2 with Disc 100 and factor 12 gives 2,400.
-        SubDiscount1 = (txtQty.Text * Disc) * (cboSatuan.SelectedValue)
+        SubDiscount1 = (txtQty.Text * Disc) * Konversi
 
     End Sub
 
@@ -552,17 +552,17 @@ Partial Public Class Sales
         SubHPP = (txtQty.Text * txtHPP.Text)
 
         If rdoRP.Checked Then
-            Disc2 = txtDisc2.Text / (cboSatuan.SelectedValue)
+            Disc2 = txtDisc2.Text / Konversi
         ElseIf rdoPercent.Checked Then
             ' The second percentage applies to the price already reduced by the first discount.
             ' For example, 5% of 10,800 / 12 is 45 per base unit.
-            Disc2 = ((txtDisc2.Text * (Harga2 / (cboSatuan.SelectedValue))) / 100)
+            Disc2 = ((txtDisc2.Text * (Harga2 / Konversi)) / 100)
         End If
 
         Harga2 = txtHarga.Text - Disc
         ' The line's total discount is the first discount plus the second, both scaled by quantity
         ' and unit factor. For example, 2,400 + 2 * 45 * 12 = 3,480.
-        SubDiscount = (SubDiscount1 + (txtQty.Text * Disc2) * (cboSatuan.SelectedValue))
+        SubDiscount = (SubDiscount1 + (txtQty.Text * Disc2) * Konversi)
         Subtotal2 = (txtQty.Text * Harga2)
 
     End Sub

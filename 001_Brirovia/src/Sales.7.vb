@@ -215,9 +215,9 @@ Partial Public Class Sales
         If My.Settings.Sale_Empty_Stock = "Peringati" Or My.Settings.Sale_Empty_Stock = "Jangan Izinkan" Then
             If Stocked = True Then
                 If My.Settings.MultiLocation = True Then
-                    CEK_Stock(txtKodeBarang.Text, cboLocation.Text, CDec(cboSatuan.SelectedValue))
+                    CEK_Stock(txtKodeBarang.Text, cboLocation.Text, CDec(Konversi))
                 Else
-                    CEK_Stock(txtKodeBarang.Text, My.Settings.Location, CDec(cboSatuan.SelectedValue))
+                    CEK_Stock(txtKodeBarang.Text, My.Settings.Location, CDec(Konversi))
                 End If
 
                 Dim Tot_QTY As Double
