@@ -528,7 +528,7 @@ Public Class Penggunaan_Stock
         End If
     End Sub
 
-    Private Sub txtQty_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtQty_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtQty.KeyPress
         ' Only digits, a dot and Backspace (code 8) pass; any other key character is overwritten.
         If InStr("0123456789.", e.KeyChar) = 0 And Asc(e.KeyChar) <> 8 Then
             e.KeyChar = ""

@@ -524,7 +524,7 @@ Public Class Point_Use
             End With
         End If
     End Sub
-    Private Sub txtQty_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtQty_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtQty.KeyPress
         If InStr("0123456789.", e.KeyChar) = 0 And Asc(e.KeyChar) <> 8 Then
             e.KeyChar = Chr(0)
         End If
