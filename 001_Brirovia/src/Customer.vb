@@ -374,7 +374,7 @@ Public Class Customer
             SQLCustomer = "INSERT INTO Customer (Kode,Nama,Alamat,Region,Telepon,SaldoAwal,Grosir,TipeHarga,NPWP,Limit) VALUES (@Kode,@Nama,@Alamat,@Region,@Telepon,@Saldo_A,@Grosir,@TipeHarga,@NPWP,@Limit)"
 
             If My.Settings.Online_Database.Contains("http://") Then
-                Dim dateexp As DateTime = DateAdd(DateInterval.Year, 1, DateTime.Today.Date)
+                Expired = DateAdd(DateInterval.Year, 1, DateTime.Today.Date)
                 BackgroundInsert.RunWorkerAsync()
             End If
         End If
