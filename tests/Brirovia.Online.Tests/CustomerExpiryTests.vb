@@ -1,0 +1,49 @@
+Imports System.Net
+Imports Brirovia.My
+
+' A customer added from the customer list reaches the online-customer stand-in (stubs/OnlineCustomer)
+' with the expiry the form computes: a year from today.
+<Collection("sales")>
+Public Class CustomerExpiryTests
+    Private ReadOnly fx As SalesFixture
+    Private Shared ReadOnly App As MyProject.MyForms = MyProject.Forms
+
+    Public Sub New(f As SalesFixture)
+        fx = f
+        fx.Answer("OK")
+        MySettings.Default.Online_Database = "http://127.0.0.1:8083"
+    End Sub
+
+    Private Shared Sub Press(c As Control, k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+        SalesFixture.Pump()
+    End Sub
+
+    <Fact>
+    Public Sub CustomerAddedInTheListGoesOnlineWithItsExpiry()
+        ' The list opens the customer form as a child of MDI_Parent (declining a database upgrade).
+        fx.Answer("No")
+        App.MDI_Parent.Show()
+        fx.Answer("OK")
+        App.Customer_List.Show()
+        App.Customer_List.btnNew.PerformClick()
+        With App.Customer
+            .txtKode.Text = "EXP1"
+            Press(.txtKode, Keys.Enter)
+            .txtNama.Text = "Dewi" : .txtAlamat.Text = "Jl. Dahlia" : .txtRegion.Text = "-" : .txtTelp.Text = "0815" : .txtSaldo_A.Text = "0"
+            .btnSimpan.PerformClick()
+        End With
+        Dim until = Date.Now.AddSeconds(30), list = ""
+        Do
+            Application.DoEvents() : Threading.Thread.Sleep(50)
+            Using w As New WebClient
+                list = w.DownloadString("http://127.0.0.1:8083/customers")
+            End Using
+        Loop Until list.Contains("""Kode"":""EXP1""") OrElse Date.Now > until
+        Dim online = Newtonsoft.Json.Linq.JArray.Parse(list).Children().First(Function(c) CStr(c("Kode")) = "EXP1")
+        Assert.Equal("Dewi", CStr(online("Nama")))
+        Assert.Equal(Today.AddYears(1).ToString("yyyy-MM-dd"), CStr(online("Expired")))
+        App.Customer.Close()
+        App.Customer_List.Close()
+    End Sub
+End Class
