@@ -86,6 +86,7 @@ Partial Class Promo_X
         Me.DGX_Head.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.DGX_Head.Location = New System.Drawing.Point(6, 112)
         Me.DGX_Head.Name = "DGX_Head"
+        Me.DGX_Head.RowTemplate.Height = 27
         Me.DGX_Head.Size = New System.Drawing.Size(840, 154)
         Me.DGX_Head.TabIndex = 166
         '
@@ -386,6 +387,7 @@ Partial Class Promo_X
         Me.DGX_Free.GridColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(229, Byte), Integer))
         Me.DGX_Free.Location = New System.Drawing.Point(6, 104)
         Me.DGX_Free.Name = "DGX_Free"
+        Me.DGX_Free.RowTemplate.Height = 27
         Me.DGX_Free.Size = New System.Drawing.Size(840, 109)
         Me.DGX_Free.TabIndex = 166
         '
