@@ -21,17 +21,15 @@ Public Class CustomerExpiryTests
 
     <Fact>
     Public Sub CustomerAddedInTheListGoesOnlineWithItsExpiry()
-        ' The list opens the customer form as a child of MDI_Parent (declining a database upgrade).
-        fx.Answer("No")
-        App.MDI_Parent.Show()
-        fx.Answer("OK")
         App.Customer_List.Show()
         App.Customer_List.btnNew.PerformClick()
         With App.Customer
             .txtKode.Text = "EXP1"
             Press(.txtKode, Keys.Enter)
             .txtNama.Text = "Dewi" : .txtAlamat.Text = "Jl. Dahlia" : .txtRegion.Text = "-" : .txtTelp.Text = "0815" : .txtSaldo_A.Text = "0"
-            .btnSimpan.PerformClick()
+            ' The list opens the form as a child of MDI_Parent, which stays hidden here (showing it starts
+            ' its Telegram bot for the whole run), so Simpan is clicked through OnClick.
+            GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(.btnSimpan, {EventArgs.Empty})
         End With
         Dim until = Date.Now.AddSeconds(30), list = ""
         Do
