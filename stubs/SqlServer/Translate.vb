@@ -371,7 +371,7 @@ Public Module Translate
                        i >= 2 AndAlso (t(i - 1).IsOp("=") OrElse t(i - 1).IsOp("<>")) AndAlso t(i - 2).IsName AndAlso Family(ctx.Db.ColumnType(t(i - 2).Text, ctx.Tables)) = "bit" Then
                         ' a bit column compared with 'TRUE'/'FALSE' compares with 1/0
                         o.Add(New Tok(TK.Num, If(x.Text.Equals("TRUE", StringComparison.OrdinalIgnoreCase), "1", "0")))
-                    ElseIf IntCallCompared(t, i) Then
+                    ElseIf IntCallCompared(t, i) AndAlso Long.TryParse(x.Text.Trim(), Nothing) Then
                         ' an int function compared with a number in quotes: SQL Server converts the text to int
                         o.Add(New Tok(TK.Num, x.Text.Trim()))
                     Else
@@ -382,7 +382,15 @@ Public Module Translate
                         Case "@@ROWCOUNT" : o.AddRange({W("changes"), P("("), P(")")})
                         Case "@@IDENTITY" : o.AddRange({W("last_insert_rowid"), P("("), P(")")})
                         Case "@@TRANCOUNT", "@@ERROR", "@@NESTLEVEL" : o.Add(New Tok(TK.Num, "0"))
-                        Case Else : o.Add(x)
+                        Case Else
+                            Dim v As Object = Nothing
+                            If IntCallCompared(t, i) AndAlso ctx.Params IsNot Nothing AndAlso ctx.Params.TryGetValue(x.Text, v) AndAlso TypeOf v Is String Then
+                                ' a text parameter compared with an int function: SQL Server converts the text to int
+                                If Not Long.TryParse(CStr(v).Trim(), Nothing) Then Throw New SqlError(245, "Conversion failed when converting the nvarchar value '" & CStr(v) & "' to data type int.")
+                                o.AddRange({W("CAST"), P("("), x, W("AS"), W("INTEGER"), P(")")})
+                            Else
+                                o.Add(x)
+                            End If
                     End Select
                 Case Else
                     If x.IsW("CURRENT_TIMESTAMP") Then
@@ -407,11 +415,10 @@ Public Module Translate
         Return o
     End Function
 
-    ' True when t(i) is a whole number in quotes right after a comparison whose left side is a call
-    ' of a function that returns int, as in day(waktu)='14'.
+    ' True when t(i) comes right after a comparison whose left side is a call of a function that
+    ' returns int, as in day(waktu)='14' or YEAR(TglFaktur) = @Tahun.
     Private Function IntCallCompared(t As List(Of Tok), i As Integer) As Boolean
-        Dim n As Long
-        If i < 3 OrElse Not Long.TryParse(t(i).Text.Trim(), n) OrElse Not t(i - 2).IsOp(")") Then Return False
+        If i < 3 OrElse Not t(i - 2).IsOp(")") Then Return False
         If Not {"=", "<>", "!=", "<", ">", "<=", ">="}.Any(Function(op) t(i - 1).IsOp(op)) Then Return False
         Dim d = 0, k = i - 2
         For k = i - 2 To 1 Step -1
