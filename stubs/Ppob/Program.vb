@@ -1,22 +1,29 @@
 ' Stand-in for the PPOB providers' servers (MobilePulsa / IAK, the "<mp><commands>" XML API that Sales
 ' and Sales_Multi post to for prepaid top-ups and bill payments). Works from what it is given:
-'   POST /pricelist  {"products":[{"code","op","nominal","type","price"}],"bills":[{"code","hp","name","period","nominal","admin","denda"}]}
+'   POST /pricelist  {"products":[{"code","op","nominal","type","price"}],"bills":[{"code","hp","name","period","nominal","admin","denda"}],
+'                    "meters":[{"hp","name","tarif"}]}  (PLN meters: a token names the meter's customer from here or from the bills)
 '   POST /deposit?amount=N  raises the balance;  GET /transactions  lists what was recorded;
 '   POST /reset  starts a new book (no transactions, balance 0).
 ' Any other POST is an <mp> request: pricelist, balance, topup (ref_id, hp, pulsa_code: recorded under
-' ref_id, balance lowered by the price), inquiry (the top-up's status from that record), inq-pasca
+' ref_id, balance lowered by the price; a PLN token is answered at once, any other top-up first as in
+' process, status 0 with its tr_id), inquiry (the top-up's final status from that record), inq-pasca
 ' (the given bill of code+hp, recorded under a new tr_id), pay-pasca (tr_id), checkstatus (ref_id).
 ' The Server Pulsa (H2H) JSON API on the same port, POST /api/<method> with {"username","sign",...}, answers
 ' {"ok":true,"data":...} or {"ok":false,"error":{"code","message"}} from the same book: cek-saldo, price-list,
 ' price-list/pasca, top-up, check-status, bill, pascabayar, check-status-pasca, deposit (a pending request
-' with a unique transfer code; POST /deposit?ref=<refId> confirms it and raises the balance by its amount).
-' With --key K, the sign must be MD5(username & K & ref_id / tr_id / "cs") (JSON: refId, "pricelist", "depo").
+' with a unique transfer code; POST /deposit?ref=<refId> confirms it and raises the balance by its amount),
+' and the unsigned registration daftar (email, namaTenant, nama, wa, tokenKlaim: kept under the email, a new
+' agent code and a one-time code given on the "panel" channel, listed by GET /daftar), daftar/verifikasi
+' (email, otp) and daftar/klaim (email, tokenKlaim sent at daftar: a new access code for the agent).
+' With --key K, the sign must be MD5(username & K & ref_id / tr_id / "cs") (JSON: refId, "pricelist", "depo");
+' a registered agent's sign uses its access code in place of K.
 Module Program
-    ReadOnly Products As New List(Of JsonObject), Bills As New List(Of JsonObject)
+    ReadOnly Products As New List(Of JsonObject), Bills As New List(Of JsonObject), Meters As New List(Of JsonObject)
     ReadOnly Trx As New Dictionary(Of String, XElement)     ' top-ups by ref_id
     ReadOnly Pasca As New Dictionary(Of String, XElement)   ' bills by tr_id
     ReadOnly Deposits As New Dictionary(Of String, JsonObject)
-    Dim Balance As Decimal, NextId As Integer = 1000, Key As String = Nothing
+    ReadOnly Daftar As New Dictionary(Of String, JsonObject)  ' registrations by email
+    Dim Balance As Decimal, NextId As Integer = 1000, Key As String = Nothing, Alamat As String
 
     Sub Main(args As String())
         Dim port = "8081"
@@ -26,7 +33,8 @@ Module Program
             If args(i) = "--prices" Then LoadPrices(JsonNode.Parse(File.ReadAllText(args(i + 1))))
         Next
         Dim l As New HttpListener()
-        l.Prefixes.Add("http://127.0.0.1:" & port & "/")
+        Alamat = "http://127.0.0.1:" & port
+        l.Prefixes.Add(Alamat & "/")
         l.Start()
         Console.WriteLine("PPOB stand-in on 127.0.0.1:" & port)
         Do
@@ -47,6 +55,7 @@ Module Program
                             answer = "{""balance"":" & Balance & "}" : type = "application/json"
                         Case "/reset" : Trx.Clear() : Pasca.Clear() : Balance = 0 : answer = "{""ok"":true}" : type = "application/json"
                         Case "/transactions" : answer = New XElement("mp", Trx.Values, Pasca.Values).ToString() : type = "application/xml"
+                        Case "/daftar" : answer = New JsonArray(Daftar.Values.Select(Function(d) d.DeepClone()).ToArray()).ToJsonString() : type = "application/json"
                         Case Else
                             If c.Request.Url.AbsolutePath.StartsWith("/api/") Then
                                 answer = Api(c.Request.Url.AbsolutePath.Substring(5), JsonNode.Parse(body).AsObject()).ToJsonString() : type = "application/json"
@@ -70,9 +79,10 @@ Module Program
     End Sub
 
     Sub LoadPrices(j As JsonNode)
-        Products.Clear() : Bills.Clear()
+        Products.Clear() : Bills.Clear() : Meters.Clear()
         If j("products") IsNot Nothing Then Products.AddRange(j("products").AsArray().Select(Function(x) x.AsObject()))
         If j("bills") IsNot Nothing Then Bills.AddRange(j("bills").AsArray().Select(Function(x) x.AsObject()))
+        If j("meters") IsNot Nothing Then Meters.AddRange(j("meters").AsArray().Select(Function(x) x.AsObject()))
     End Sub
 
     Function Ok(data As JsonNode) As JsonObject
@@ -98,8 +108,11 @@ Module Program
     Function Api(method As String, b As JsonObject) As JsonObject
         Dim v = Function(n As String) If(b(n) Is Nothing, "", b(n).ToString())
         Dim ref = v("refId")
+        If method.StartsWith("daftar") Then Return Register(method, v)
         Dim signed = If(method.StartsWith("price-list"), "pricelist", If(method = "cek-saldo", "depo", ref))
-        If Key IsNot Nothing AndAlso v("sign") <> Md5(v("username") & Key & signed) Then Return Err("INVALID_SIGNATURE", "Tanda tangan salah.")
+        Dim agent = Daftar.Values.FirstOrDefault(Function(d) S(d, "kodeAgen") = v("username") AndAlso S(d, "kodeAkses") <> "")
+        Dim secret = If(agent Is Nothing, Key, S(agent, "kodeAkses"))
+        If secret IsNot Nothing AndAlso v("sign") <> Md5(v("username") & secret & signed) Then Return Err("INVALID_SIGNATURE", "Tanda tangan salah.")
         Select Case method
             Case "cek-saldo" : Return Ok(New JsonObject From {{"saldo", Balance}})
             Case "price-list"
@@ -115,6 +128,7 @@ Module Program
                     Case "PRODUK TIDAK DITEMUKAN" : Return Err("PRODUCT_NOT_FOUND", "Produk tidak ditemukan.")
                     Case "SALDO TIDAK CUKUP" : Return Err("INSUFFICIENT_BALANCE", "Saldo tidak cukup.")
                     Case "DUPLICATE REF ID" : Return Err("INVALID_REQUEST", "Ref ID sudah dipakai.")
+                    Case "INCORRECT DESTINATION NUMBER" : Return Err("CUSTOMER_NOT_FOUND", "Nomor pelanggan tidak dikenal.")
                 End Select
                 Return Ok(New JsonObject From {{"refId", ref}, {"status", "Sukses"}, {"message", X(r, "message")}, {"sn", X(r, "sn")}, {"saldoSetelah", CDec(X(r, "balance"))}})
             Case "bill"
@@ -135,6 +149,47 @@ Module Program
                     {"bank", If(v("bank") = "", "BANK", v("bank"))}, {"accountNo", "0000000000"}, {"paymentMethod", "bank_transfer"}, {"kodeAgen", v("username")}, {"status", "Pending"}, {"notes", ""}}
                 Deposits(ref) = d
                 Return Ok(d.DeepClone())
+        End Select
+        Return Err("INVALID_REQUEST", "Metode tidak dikenal.")
+    End Function
+
+    ''' <summary>Registration: daftar keeps what it is sent under the email and gives a new one-time code
+    ''' (channel "panel": read it from GET /daftar); verifikasi checks it; klaim, for the tokenKlaim sent
+    ''' at daftar, gives the agent a new access code.</summary>
+    Function Register(method As String, v As Func(Of String, String)) As JsonObject
+        Dim email = v("email").Trim().ToLowerInvariant()
+        Dim d As JsonObject = Nothing
+        Daftar.TryGetValue(email, d)
+        Select Case method
+            Case "daftar"
+                If Not email.Contains("@"c) Then Return Err("EMAIL_TIDAK_VALID", "Email tidak valid.")
+                If v("wa") = "" OrElse v("tokenKlaim") = "" Then Return Err("INVALID_REQUEST", "Nomor WA dan token klaim wajib.")
+                If d Is Nothing Then
+                    d = New JsonObject From {{"email", email}, {"kodeAgen", "AG" & (1001 + Daftar.Count)}, {"terverifikasi", False}, {"kodeAkses", ""}}
+                    Daftar(email) = d
+                End If
+                For Each n In {"namaTenant", "nama", "wa", "tokenKlaim"} : d(n) = v(n) : Next
+                ' A verified email gets a new code only when it asks again (kirimUlang), and must verify it again.
+                If Not d("terverifikasi").GetValue(Of Boolean)() OrElse v("kirimUlang").ToLowerInvariant() = "true" Then
+                    d("terverifikasi") = False
+                    d("otp") = (Random.Shared.Next(1000000)).ToString("000000")
+                    d("otpSampai") = DateTime.Now.AddMinutes(5).ToString("o")
+                    Console.WriteLine("daftar " & email & ": kode " & S(d, "otp"))
+                End If
+                Return Ok(New JsonObject From {{"kodeAgen", S(d, "kodeAgen")}, {"terverifikasi", d("terverifikasi").GetValue(Of Boolean)()}, {"kanalOtp", "panel"},
+                    {"kedaluwarsaDetik", 300}, {"kirimUlangTersediaPadaDetik", 60}})
+            Case "daftar/verifikasi"
+                If d Is Nothing Then Return Err("INVALID_REQUEST", "Email belum mendaftar.")
+                If S(d, "otp") = "" OrElse DateTime.Parse(S(d, "otpSampai")) < DateTime.Now Then Return Err("OTP_KEDALUWARSA", "Kode sudah kedaluwarsa.")
+                If v("otp").Trim() <> S(d, "otp") Then Return Err("OTP_SALAH", "Kode salah.")
+                d("terverifikasi") = True : d("otp") = ""
+                Return Ok(New JsonObject From {{"kodeAgen", S(d, "kodeAgen")}, {"terverifikasi", True}})
+            Case "daftar/klaim"
+                If d Is Nothing Then Return Err("INVALID_REQUEST", "Email belum mendaftar.")
+                If Not d("terverifikasi").GetValue(Of Boolean)() Then Return Err("BELUM_VERIFIKASI", "Email belum diverifikasi.")
+                If v("tokenKlaim") <> S(d, "tokenKlaim") Then Return Err("TOKEN_KLAIM_SALAH", "Token klaim tidak cocok.")
+                d("kodeAkses") = Convert.ToHexString(Security.Cryptography.RandomNumberGenerator.GetBytes(16)).ToLowerInvariant()
+                Return Ok(New JsonObject From {{"kodeAgen", S(d, "kodeAgen")}, {"kodeAkses", S(d, "kodeAkses")}, {"alamat", Alamat}})
         End Select
         Return Err("INVALID_REQUEST", "Metode tidak dikenal.")
     End Function
@@ -161,7 +216,12 @@ Module Program
                     New XElement("pulsa_price", S(p, "price")), New XElement("pulsa_type", S(p, "type")), New XElement("masaaktif", S(p, "masaaktif")))))
             Case "balance"
                 Return New XElement("mp", New XElement("message", "SUCCESS"), New XElement("rc", "00"), New XElement("balance", Balance))
-            Case "topup" : Return Topup(v("ref_id"), v("hp"), v("pulsa_code"))
+            Case "topup"
+                Dim r = Topup(v("ref_id"), v("hp"), v("pulsa_code"))
+                If X(r, "status") <> "1" OrElse Products.Any(Function(p) S(p, "code") = X(r, "code") AndAlso S(p, "op").ToUpperInvariant() = "PLN") Then Return r
+                ' Any top-up but a PLN token is first answered as in process; the inquiry answers the recorded result.
+                Return New XElement("mp", r.Element("ref_id"), New XElement("status", "0"), r.Element("code"), r.Element("hp"), r.Element("price"),
+                                    New XElement("message", "PROCESS"), r.Element("balance"), r.Element("tr_id"))
             Case "inquiry"
                 If Trx.ContainsKey(v("ref_id")) Then Return Trx(v("ref_id"))
                 Return New XElement("mp", New XElement("ref_id", v("ref_id")), New XElement("status", "2"), New XElement("message", "REF ID NOT FOUND"))
@@ -194,15 +254,18 @@ Module Program
         If p Is Nothing Then Return fail("PRODUK TIDAK DITEMUKAN")
         Dim price = Decimal.Parse(S(p, "price"))
         If Balance < price Then Return fail("SALDO TIDAK CUKUP")
-        Balance -= price : NextId += 1
         Dim sn As String
         If S(p, "op").ToUpperInvariant() = "PLN" Then
+            ' The meter's customer from the meters given with the price list, else from the bills; an unknown meter is refused.
+            Dim m = If(Meters.FirstOrDefault(Function(x) S(x, "hp") = hp), Bills.FirstOrDefault(Function(x) S(x, "hp") = hp))
+            If m Is Nothing Then Return fail("INCORRECT DESTINATION NUMBER")
             ' token/name/tariff/power/kWh, the token computed from the reference and the meter number.
             Dim token = String.Join("-", Enumerable.Range(0, 5).Select(Function(i) Md5(ref & hp).Substring(i * 4, 4).Select(Function(ch) CStr(Convert.ToInt32(ch.ToString(), 16) Mod 10)).Aggregate(Function(a, b) a & b)))
-            sn = token & "/PELANGGAN " & hp & "/R1/900VA/" & (Decimal.Parse(S(p, "nominal")) / 1444.7D).ToString("0.0", Globalization.CultureInfo.InvariantCulture)
+            sn = token & "/" & S(m, "name") & "/" & If(S(m, "tarif") = "", "/", S(m, "tarif")) & "/" & (Decimal.Parse(S(p, "nominal")) / 1444.7D).ToString("0.0", Globalization.CultureInfo.InvariantCulture)
         Else
-            sn = "SN" & NextId & hp
+            sn = "SN" & (NextId + 1) & hp
         End If
+        Balance -= price : NextId += 1
         Dim r = New XElement("mp", New XElement("ref_id", ref), New XElement("status", "1"), New XElement("code", code), New XElement("hp", hp),
                              New XElement("price", price), New XElement("message", "SUCCESS"), New XElement("balance", Balance), New XElement("tr_id", NextId), New XElement("sn", sn))
         Return r
