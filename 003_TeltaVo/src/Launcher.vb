@@ -85,7 +85,7 @@ Public Class Launcher
             Dim allLocalFiles() As String = Directory.GetFiles(AppDir, "*.*", SearchOption.AllDirectories)
             Dim basePath As String = AppDir.TrimEnd("\"c) & "\"
             For Each fullPath As String In allLocalFiles
-                Dim relativePath As String = fullPath.Substring(basePath.Length)
+                Dim relativePath As String = fullPath.Substring(basePath.Length).Replace("/"c, "\"c)
                 If relativePath.Equals(LauncherExe, StringComparison.OrdinalIgnoreCase) Then
                     Continue For
                 End If
