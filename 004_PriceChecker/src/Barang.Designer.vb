@@ -118,6 +118,7 @@ Partial Class Barang
         DataGridViewCellStyle4.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle4.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.DGX.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle4
+        Me.DGX.ColumnHeadersHeight = 40
         Me.DGX.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle5.BackColor = System.Drawing.SystemColors.Window
@@ -132,7 +133,7 @@ Partial Class Barang
         Me.DGX.Location = New System.Drawing.Point(14, 408)
         Me.DGX.Name = "DGX"
         Me.DGX.RowHeadersVisible = False
-        Me.DGX.RowTemplate.Height = 40
+        Me.DGX.RowTemplate.Height = 50
         Me.DGX.Size = New System.Drawing.Size(940, 126)
         Me.DGX.TabIndex = 185
         '
