@@ -31,7 +31,7 @@ Public Class Postpaid_Result
         End Using
         Bill = If(dt.Rows.Count > 0, dt.Rows(0), Nothing)
         RTB.Text = If(Bill Is Nothing, "Ref_ID " & ref_id & " NOT Found", String.Join(vbNewLine, Lines()))
-        btnBayar.Enabled = Bill IsNot Nothing AndAlso Convert.ToString(Bill("tgl_bayar")) = ""
+        btnBayar.Enabled = Bill IsNot Nothing AndAlso Convert.ToString(Bill("noref")) = ""
     End Sub
 
     Private Function Lines() As String()
