@@ -58,7 +58,9 @@ Public Class OnlineTests
     ' The POS with its PPOB panel; the MoPul subscription runs out at once on a new install, and the
     ' program's own check (the activation server refuses) gives the one-month trial.
     Private Sub OpenPpob(tokenPrice As Integer)
-        Http("http://127.0.0.1:8081/pricelist", "{""products"":[{""code"":""hpln20000"",""op"":""PLN"",""nominal"":""20000"",""type"":""pln"",""price"":" & tokenPrice & "}]," &
+        Http("http://127.0.0.1:8081/pricelist", "{""products"":[{""code"":""hpln20000"",""op"":""PLN"",""nominal"":""20000"",""type"":""pln"",""price"":" & tokenPrice & "}," &
+             "{""code"":""htelkomsel10000"",""op"":""TELKOMSEL"",""nominal"":""10000"",""type"":""pulsa"",""price"":10200},{""code"":""xld10000"",""op"":""XL"",""nominal"":""10000"",""type"":""pulsa"",""price"":10150}]," &
+             """meters"":[{""hp"":""5300099"",""name"":""BUDI"",""tarif"":""R1/900VA""}]," &
              """bills"":[{""code"":""PLNPOSTPAID"",""hp"":""5300001"",""name"":""SITI"",""period"":""202612"",""nominal"":100000,""admin"":2500}]}")
         Dim lapsed = MySettings.Default.Mopul_Expired < Date.Today
         App.Sales.Show()
