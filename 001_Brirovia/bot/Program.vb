@@ -1,7 +1,9 @@
 ' The Telegram bot program that MDI_Parent starts as Telegram\BriroviaBOT.exe (Start_Telegram, SEND_Sumaries,
 ' Settings) and kills by name on closing. It reads the connection and bot settings MDI_Parent.Shown writes to
 ' Telegram\UserSetting.txt (Name=Value lines) and runs the Telegrams module: it answers the bot's commands and
-' sends what the program queues in Telegram_queue. One runs at a time (BriroviaBOT.pid beside it).
+' sends what the program queues in Telegram_queue. One runs at a time (BriroviaBOT.pid beside it). Settings'
+' Daftar Penerima adds the line RegisterNew=True to that file, at start or while the bot runs: the bot takes it
+' out and sets the module's RegisterNew, so the next message a chat sends makes it a recipient.
 Module Program
     Sub Main()
         ' Mono, started on the program's path with "\", may not search the bot's own folder: its assemblies come from there.
@@ -27,8 +29,9 @@ Module Program
         Catch ex As Exception
             Return
         End Try
-        Dim s = Brirovia.My.MySettings.Default
-        For Each line In File.ReadAllLines(Path.Combine(Application.StartupPath, "UserSetting.txt"))
+        Dim s = Brirovia.My.MySettings.Default, settingFile = Path.Combine(Application.StartupPath, "UserSetting.txt")
+        ReadRegisterNew(settingFile)
+        For Each line In File.ReadAllLines(settingFile)
             Dim i = line.IndexOf("="c)
             If i < 0 Then Continue For
             Dim value = line.Substring(i + 1)
@@ -41,7 +44,17 @@ Module Program
             End Select
         Next
         Brirovia.Telegrams.Load_Telegram()
+        Dim register As New Timer With {.Interval = 1000}
+        AddHandler register.Tick, Sub() ReadRegisterNew(settingFile)
+        register.Start()
         Application.Run()
+    End Sub
+
+    Private Sub ReadRegisterNew(settingFile As String)
+        Dim lines = File.ReadAllLines(settingFile)
+        If Array.IndexOf(lines, "RegisterNew=True") < 0 Then Return
+        Brirovia.Telegrams.RegisterNew = True
+        File.WriteAllLines(settingFile, Array.FindAll(lines, Function(l) l <> "RegisterNew=True"))
     End Sub
 
     Private Function Running(pid As String) As Boolean

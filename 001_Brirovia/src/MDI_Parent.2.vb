@@ -63,6 +63,8 @@ Partial Public Class MDI_Parent
     ''' Sends one summary to every registered recipient.
     ''' </summary>
     Public Sub SEND_Sumaries()
+        ' Chats registered through the bot since Start_Telegram loaded the table count too.
+        Fungsi.DTCreate("Select * From Telegram_Registered", dtTelegram_Registered)
         ' With no recipients, neither the bot launch nor the summary query runs.
         If dtTelegram_Registered.Rows.Count <= 0 Then
             Exit Sub

@@ -36,6 +36,10 @@ Partial Public Class Settings
             HandleError(ex, , , False)
         End Try
         FIRST_LOAD()
+        ' The designer hides the Telegram bot's name and token and the buttons whose handlers are below.
+        For Each c As Control In New Control() {Label94, txtTelegramUser, Label96, txtTelegramToken, Label95, btnReciever, btnColor, btnOpen}
+            c.Visible = True
+        Next
     End Sub
 
     Public Sub SELECT_Settings()
@@ -239,13 +243,18 @@ Partial Public Class Settings
         End Try
     End Sub
 
-    ' Recipients register through the bot; this lists them.
+    ' Lists the recipients; a new one registers through the bot: handed RegisterNew (Telegram\UserSetting.txt),
+    ' it takes the next message a chat sends as that chat's name (Telegrams.Message).
     Private Sub btnReciever_Click(sender As Object, e As EventArgs) Handles btnReciever.Click
         DTCreate("Select * From Telegram_Registered", dtTelegram_Registered)
         Dim s As String = ""
         For Each r As DataRow In dtTelegram_Registered.Rows
             s &= String.Join(" - ", r.ItemArray) & vbCrLf
         Next
-        MsgBox(If(s = "", "Belum ada penerima", s), MsgBoxStyle.Information, "Daftar Penerima")
+        If MsgBox(If(s = "", "Belum ada penerima", s) & vbCrLf & "Daftarkan penerima baru?", MsgBoxStyle.YesNo Or MsgBoxStyle.Information, "Daftar Penerima") = MsgBoxResult.Yes Then
+            Fungsi.SettingWrite("RegisterNew=True")
+            btnInstallBOT.PerformClick()
+            MsgBox("Kirim nama penerima ke BOT dari akun Telegram yang akan didaftarkan", MsgBoxStyle.Information, "Daftar Penerima")
+        End If
     End Sub
 End Class

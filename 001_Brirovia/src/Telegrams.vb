@@ -20,6 +20,8 @@ Module Telegrams
     Public OtorisasiPiutang As Boolean = False
     Public OtorizhedPiutang As Boolean = False
     Public UnOtorizhedPiutang As Boolean = False
+    ' NoTrx and Tipe of the last YES/NO question sent: its reply goes to Telegram_Inbox under them.
+    Dim OtorisasiNoTrx, OtorisasiTipe As String
     Dim RKM_Default As String = "%7B%22keyboard%22%3A%20%5B%5B%22SUMARIES%22%5D%2C%5B%22OMZET%20HARIAN%22%5D%2C%5B%22OMZET%20BULANAN%22%5D%2C%5B%22DEPOSIT%22%5D%5D%7D"
     Dim RKM_YesNo As String = "%7B%22keyboard%22%3A+%5B%5B%22YES%22%5D%2C%5B%22NO%22%5D%5D%7D"
 
@@ -148,6 +150,14 @@ Module Telegrams
                     End If
 
                     If Otorisasi Then
+                        ' The form that asked (Verification, Customer_Member, Point_Use_List, Penggunaan_Stock) polls
+                        ' Telegram_Inbox for the reply.
+                        Dim cmdInbox As New SqlClient.SqlCommand("INSERT INTO Telegram_Inbox (NoTrx,Tipe,Pesan,Tanggal) VALUES(@NoTrx,@Tipe,@Pesan,@Tanggal)")
+                        cmdInbox.Parameters.AddWithValue("@NoTrx", OtorisasiNoTrx)
+                        cmdInbox.Parameters.AddWithValue("@Tipe", OtorisasiTipe)
+                        cmdInbox.Parameters.AddWithValue("@Pesan", msg)
+                        cmdInbox.Parameters.AddWithValue("@Tanggal", FormatInsertTanggal(Now))
+                        SQL_Safe.ExecuteNonQuerySafe(cmdInbox, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
                         If msg.ToUpper.Contains("YES") Or msg.ToUpper.Contains("Y") Then
                             Otorizhed = True
                             UnOtorizhed = False
@@ -193,6 +203,9 @@ Module Telegrams
 
             If RKM = "YesNo" Then
                 SendMsg(dtQueue.Rows(0).Item("tujuan").ToString, "``` " & dtQueue.Rows(0).Item("pesan").ToString & "```", RKM_YesNo)
+                Otorisasi = True
+                OtorisasiNoTrx = dtQueue.Rows(0).Item("NoTrx").ToString
+                OtorisasiTipe = dtQueue.Rows(0).Item("Tipe").ToString
             Else
                 SendMsg(dtQueue.Rows(0).Item("tujuan").ToString, "``` " & dtQueue.Rows(0).Item("pesan").ToString & "```", RKM_Default)
             End If
