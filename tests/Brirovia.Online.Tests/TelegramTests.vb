@@ -12,6 +12,7 @@ Public Class TelegramTests
     Private Shared ReadOnly Bot As String = Path.Combine(Windows.Forms.Application.StartupPath, "Telegram")
     Private Const Api As String = "http://127.0.0.1:8082/bot1:t/"
     Private Shared started As Boolean, lastChat As Integer
+    Private lines As Integer
 
     Public Sub New(f As SalesFixture)
         fx = f
@@ -111,7 +112,8 @@ Public Class TelegramTests
     End Sub
 
     ' A cashier cancels a sale that needs authorisation (Verification, Tipe Pembatalan); the question reaches the
-    ' registered chat as YES/NO and, once it is there, the chat answers. Returns the sale's number.
+    ' registered chat as YES/NO and, once it is there, the chat answers. Returns the sale's number; lines is the
+    ' number of its lines before.
     Private Function CancelAnsweredWith(answer As String) As String
         Dim chat = NewChat()
         fx.Scalar("INSERT INTO Telegram_Registered VALUES (@p0,'Bos')", chat)
@@ -123,6 +125,7 @@ Public Class TelegramTests
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(App.Sales.txtKodeBarang, {New KeyEventArgs(Keys.Enter)})
         SalesFixture.Pump()
         Dim noFak = App.Sales.txtNoFak.Text, until = Date.Now.AddSeconds(60), answered = False
+        lines = App.Sales.DGX.RowCount
         ' The form waits in ShowDialog: the chat answers from this timer, which closes the form after a minute.
         Dim boss As New Timer With {.Interval = 200}
         AddHandler boss.Tick,
@@ -161,8 +164,8 @@ Public Class TelegramTests
         Dim noFak = CancelAnsweredWith("NO")
         Try
             Assert.Contains(fx.Messages, Function(m) m.StartsWith("Otorisasi Ditolak"))
-            Assert.Equal(1, App.Sales.DGX.RowCount)
-            Assert.Equal(1, CInt(fx.Scalar("SELECT COUNT(*) FROM JualDetailTemp WHERE NoFak=@p0", noFak)))
+            Assert.Equal(lines, App.Sales.DGX.RowCount)
+            Assert.Equal(lines, CInt(fx.Scalar("SELECT COUNT(*) FROM JualDetailTemp WHERE NoFak=@p0", noFak)))
         Finally
             App.Sales.CANCEL_ALL()
         End Try
