@@ -31,10 +31,15 @@ Public Class OnlineTests
         fx.Scalar("INSERT INTO MopulPricelistPostpaid (Code,Nama,Type) VALUES ('PLNPOSTPAID','PLN Pascabayar','pascabayar')")
     End Sub
 
-    ' The program saves My.Settings itself; the POS of the other tests stays without the PPOB panel.
+    ' The program saves My.Settings itself; the POS of the other tests stays without the PPOB panel,
+    ' and the top-ups left unpaid in its open sale are cancelled by closing it (answered OK).
     Public Sub Dispose() Implements IDisposable.Dispose
         MySettings.Default.PPOB_AutoShow = False : MySettings.Default.ProviderPPOB = "PPOB Nusantara"
         MySettings.Default.Save()
+        fx.Answer("OK")
+        For Each s In Application.OpenForms.OfType(Of Sales)().ToList()
+            s.Close()
+        Next
     End Sub
 
     Private Shared Function Here(<Runtime.CompilerServices.CallerFilePath> Optional f As String = "") As String
