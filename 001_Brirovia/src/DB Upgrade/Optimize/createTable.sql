@@ -467,14 +467,6 @@ CREATE TABLE [Promo_X_Free] (
 )
 GO
 
-CREATE TABLE [Stock] (
-    [Kode] nvarchar(50) NOT NULL,
-    [Lokasi] nvarchar(50) NULL,
-    [Stock] decimal(18, 2) NULL,
-    [HPP] decimal(18, 2) NULL
-)
-GO
-
 CREATE TABLE [Stock_Awal] (
     [KodeBrg] nvarchar(50) NOT NULL,
     [Lokasi] nvarchar(50) NULL,
@@ -542,7 +534,8 @@ CREATE TABLE [JualDetail] (
     [BKP] bit NULL,
     [Point_Enabled] bit NULL,
     [Satuan2] nvarchar(50) NULL,
-    [Konversi] decimal(18, 2) NULL
+    [Konversi] decimal(18, 2) NULL,
+    [Salesman] nvarchar(50) NULL
 )
 GO
 
@@ -610,7 +603,8 @@ CREATE TABLE [JualDetail_Archived] (
     [BKP] bit NULL,
     [Point_Enabled] bit NULL,
     [Satuan2] nvarchar(50) NULL,
-    [Konversi] decimal(18, 2) NULL
+    [Konversi] decimal(18, 2) NULL,
+    [Salesman] nvarchar(50) NULL
 )
 GO
 
@@ -767,6 +761,13 @@ CREATE TABLE [Piutang_Archived] (
     [Kas_ID] nvarchar(50) NULL,
     [User_ID] nvarchar(50) NULL
 )
+GO
+
+-- R_Sales_Salesman's copies of JualHead and Piutang for the chosen dates: it empties, drops and
+-- refills them (SELECT * INTO) before its reports read them.
+SELECT * INTO [Salesman_JualHead] FROM [JualHead] WHERE 1 = 0
+GO
+SELECT * INTO [Salesman_Piutang] FROM [Piutang] WHERE 1 = 0
 GO
 
 CREATE TABLE [History] (
@@ -1292,7 +1293,7 @@ CREATE TABLE [Jurnal_Detail] (
     [Debet] decimal(18, 2) NULL,
     [Kredit] decimal(18, 2) NULL,
     [Keterangan] nvarchar(255) NULL,
-    [Posted] bit NULL,
+    [Posted] bit NULL DEFAULT 0,
     [Project] nvarchar(50) NULL
 )
 GO
@@ -1315,7 +1316,7 @@ CREATE TABLE [Jurnal_Detail_Archived] (
     [Debet] decimal(18, 2) NULL,
     [Kredit] decimal(18, 2) NULL,
     [Keterangan] nvarchar(255) NULL,
-    [Posted] bit NULL,
+    [Posted] bit NULL DEFAULT 0,
     [Project] nvarchar(50) NULL
 )
 GO

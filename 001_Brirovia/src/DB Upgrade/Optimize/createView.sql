@@ -1,7 +1,8 @@
 -- Brirovia database: views over the sales, purchase, journal and report tables. Read by
 -- DB_Upgrade.createView (batches split on GO lines) after createTable.sql. Where the program
 -- reads a view by position (SELECT * and GetValue(n) or grid column n), the column order here
--- follows it.
+-- follows it. A view whose shape changed is dropped first, so a database that runs these scripts
+-- again (DB_Upgrade ignores "already exists") gets the new one.
 CREATE VIEW [Jual_Head] AS
 SELECT h.NoFaktur, h.TglFaktur, h.JTempo, h.Customer, c.Nama, h.Total, h.Discount, h.Bayar, h.Sisa,
        h.Jurnal_ID, h.SalesType, h.Lunas, h.Sisa_Faktur, h.Salesman, h.Kas_ID, h.Disc_Akhir, h.Charge,
@@ -67,10 +68,13 @@ SELECT t.NoFak, t.Idx, b.HPP + ISNULL(s.Ongkos_Kerja, 0) AS Harga, (b.HPP + ISNU
 FROM JualDetailTemp t INNER JOIN Barang b ON b.Kode = t.KodeBrg
      LEFT JOIN Barang_Berat_Satuan s ON s.KodeBrg = t.KodeBrg
 GO
+-- A line without a promo has Promo_X '0' and QP 0, which the POS reads as "no promo".
+IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'[JualDetailTemp_Q2]') AND type = 'V') DROP VIEW [JualDetailTemp_Q2]
+GO
 CREATE VIEW [JualDetailTemp_Q2] AS
 SELECT t.NoFak, t.Idx, t.TglFak, t.Jenis, t.KodeBrg, t.NamaBrg, t.HPP, t.Harga, t.Discount, t.Qty,
        t.Satuan, t.SubHPP, t.SubTotal, t.SubDiscount, t.UserID, t.Lokasi, t.BKP, t.Point_Enabled,
-       t.Satuan2, t.Konversi, p.KP AS Promo_X, p.Qty AS QP
+       t.Satuan2, t.Konversi, ISNULL(p.KP, '0') AS Promo_X, ISNULL(p.Qty, 0) AS QP
 FROM JualDetailTemp t LEFT JOIN Promo_X_Head p ON p.Kode = t.KodeBrg
 GO
 CREATE VIEW [Barang_Berat_Q] AS
@@ -86,10 +90,13 @@ SELECT NoFak, Idx, TglFak, Jam, Customer, KodeBrg, NamaBrg, Harga, Discount, Qty
        (Harga - Discount) * Qty AS [Grand Total]
 FROM History
 GO
+-- Purchase_List and Purchase read it by position: Hutang 10, Sisa_Faktur 11, Jurnal_ID 12, Lunas 13.
+IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'[Beli_Head]') AND type = 'V') DROP VIEW [Beli_Head]
+GO
 CREATE VIEW [Beli_Head] AS
 SELECT h.NoFaktur, h.TglFaktur, h.JTempo, h.Supplier, s.Nama, h.Total, h.Discount, h.Disc_Akhir,
-       h.Bayar, h.Sisa, h.Lunas, h.Sisa_Faktur, h.Jurnal_ID,
-       ISNULL(p.Bayar, 0) + ISNULL(r.Nominal, 0) AS Hutang, h.PPN, h.Kas_ID
+       h.Bayar, h.Sisa, ISNULL(p.Bayar, 0) + ISNULL(r.Nominal, 0) AS Hutang, h.Sisa_Faktur, h.Jurnal_ID,
+       h.Lunas, h.PPN, h.Kas_ID
 FROM BeliHead h LEFT JOIN Supplier s ON s.Kode = h.Supplier
      LEFT JOIN (SELECT Beli_ID, SUM(Bayar) AS Bayar FROM Hutang GROUP BY Beli_ID) p ON p.Beli_ID = h.NoFaktur
      LEFT JOIN (SELECT NoFaktur, SUM(Nominal) AS Nominal FROM ReturBeliHead GROUP BY NoFaktur) r ON r.NoFaktur = h.NoFaktur
@@ -210,6 +217,40 @@ SELECT 'FM' AS FM, '01' AS KD_JENIS_TRANSAKSI, '0' AS FG_PENGGANTI, h.NoFaktur A
        h.Total - h.Discount - ISNULL(h.Disc_Akhir, 0) AS JUMLAH_DPP,
        (h.Total - h.Discount - ISNULL(h.Disc_Akhir, 0)) * 0.11 AS JUMLAH_PPN, 0 AS JUMLAH_PPNBM,
        1 AS IS_CREDITABLE, h.TglFaktur
+FROM BeliHead h LEFT JOIN Supplier s ON s.Kode = h.Supplier
+WHERE h.PPN IS NOT NULL AND h.PPN <> 'Non PPN'
+GO
+-- Views the reports' record selection formulas name (R_Sales_Supplier, R_Sales_Order,
+-- R_Transfer_Stock, R_PPN_Keluaran, R_PPN_Masukan).
+CREATE VIEW [Jual_Detail_Consigment] AS
+SELECT d.NoFak, d.Idx, d.TglFak, d.KodeBrg, b.Nama, b.Satuan, d.HPP, d.Harga, d.Discount, d.Qty,
+       d.SubHPP, d.SubTotal, d.SubDiscount, d.Lokasi, b.Consignor
+FROM JualDetail d INNER JOIN Barang b ON b.Kode = d.KodeBrg
+GO
+CREATE VIEW [Jual_Head_Detail_Order] AS
+SELECT h.NoFaktur, h.TglOrder, h.TglKirim, h.Customer, c.Nama, h.Total, h.Discount, h.Bayar, h.Sisa,
+       h.Terkirim, h.Salesman, d.Idx, d.KodeBrg, b.Nama AS NamaBrg, b.Satuan, d.Harga, d.Qty,
+       d.SubTotal, d.SubDiscount, d.Lokasi
+FROM JualHeadOrder h INNER JOIN JualDetailOrder d ON d.NoFak = h.NoFaktur
+     LEFT JOIN Customer c ON c.Kode = h.Customer
+     LEFT JOIN Barang b ON b.Kode = d.KodeBrg
+GO
+CREATE VIEW [Transfer_Stock] AS
+SELECT t.No_Trx, t.Idx, t.Tanggal, t.KodeBrg, t.NamaBrg, b.Satuan, t.Dari, t.Ke, t.Qty
+FROM Stock_Transfer t LEFT JOIN Barang b ON b.Kode = t.KodeBrg
+GO
+CREATE VIEW [PPN_Keluaran] AS
+SELECT h.NoFaktur, h.TglFaktur, h.Customer, c.Nama, c.NPWP, d.KodeBrg, b.Nama AS NamaBrg, d.Qty, d.Harga,
+       d.SubTotal, d.SubDiscount, d.SubTotal - d.SubDiscount AS DPP, (d.SubTotal - d.SubDiscount) * 0.11 AS PPN
+FROM JualHead h INNER JOIN JualDetail d ON d.NoFak = h.NoFaktur
+     LEFT JOIN Customer c ON c.Kode = h.Customer
+     LEFT JOIN Barang b ON b.Kode = d.KodeBrg
+WHERE d.BKP = 1
+GO
+CREATE VIEW [PPN_Masukan] AS
+SELECT h.NoFaktur, h.TglFaktur, h.Supplier, s.Nama, h.PPN AS Jenis_PPN, h.Total, h.Discount, h.Disc_Akhir,
+       h.Total - h.Discount - ISNULL(h.Disc_Akhir, 0) AS DPP,
+       (h.Total - h.Discount - ISNULL(h.Disc_Akhir, 0)) * 0.11 AS PPN
 FROM BeliHead h LEFT JOIN Supplier s ON s.Kode = h.Supplier
 WHERE h.PPN IS NOT NULL AND h.PPN <> 'Non PPN'
 GO
