@@ -4,7 +4,8 @@
 -- purchases, less what was paid off (Bayar_Hutang): the payable payments and the purchase returns
 -- set against an invoice (no cash account, as Proses_Jurnal's Retur_Hutang journals them). Beli,
 -- Discount and Bayar sum its purchases' totals, discounts (line and closing) and cash paid at purchase.
--- A database upgraded again (DB_Upgrade ignores "already exists") gets the view of this script.
+-- The view is dropped first, so a database that runs these scripts again (DB_Upgrade ignores
+-- "already exists") gets this shape.
 IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'[Supplier_Detail]') AND type = 'V') DROP VIEW [Supplier_Detail]
 GO
 CREATE VIEW [Supplier_Detail] AS
