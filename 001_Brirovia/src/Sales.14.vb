@@ -542,7 +542,7 @@ Partial Public Class Sales
             Return
         End If
         txtKodePulsa.Text = Skux
-        Tipe = Tipe
+        Me.Tipe = Tipe
         CEK_HARGA(1)
         RTBResponse.Text = Topup()
     End Sub

@@ -48,9 +48,8 @@ Partial Public Class OnlineTests
     End Sub
 
     ' Settings › Aktifkan PPOB registers with Server Pulsa (the one-time code read where the provider's
-    ' panel shows it); Pascabayar then lists the provider's bill products and pays one.
-    <Fact>
-    Public Sub ServerPulsaActivatedFromSettingsListsAndPaysBills()
+    ' panel shows it); gives the e-mail registered.
+    Private Function ActivateServerPulsa() As String
         Dim email = "toko" & (Environment.TickCount And &HFFFFFF) & "@contoh.id"
         Dim drive As New Timer With {.Interval = 200}
         AddHandler drive.Tick, Sub()
@@ -63,13 +62,20 @@ Partial Public Class OnlineTests
                                    a.btnAktifkan.PerformClick()
                                    a.btnTutup.PerformClick()
                                End Sub
+        Http("http://127.0.0.1:8081/reset", "")
+        App.Settings.Show()
+        App.Settings.TabSetting.SelectedTab = App.Settings.TabPage9
+        App.Settings.txtServerPulsaURL.Text = "http://127.0.0.1:8081"
+        drive.Start()
+        App.Settings.btnAktifkanPPOB.PerformClick()
+        Return email
+    End Function
+
+    ' Pascabayar through Server Pulsa lists the provider's bill products and pays one.
+    <Fact>
+    Public Sub ServerPulsaActivatedFromSettingsListsAndPaysBills()
         Try
-            Http("http://127.0.0.1:8081/reset", "")
-            App.Settings.Show()
-            App.Settings.TabSetting.SelectedTab = App.Settings.TabPage9
-            App.Settings.txtServerPulsaURL.Text = "http://127.0.0.1:8081"
-            drive.Start()
-            App.Settings.btnAktifkanPPOB.PerformClick()
+            Dim email = ActivateServerPulsa()
             Assert.Equal("Server Pulsa", MySettings.Default.ProviderPPOB)
             Assert.Contains("""email"":""" & email & """,""kodeAgen"":""" & MySettings.Default.ServerPulsaKodeAgen & """", Http("http://127.0.0.1:8081/daftar"))
             fx.Scalar("DELETE FROM MopulPricelistPostpaid")
@@ -87,6 +93,28 @@ Partial Public Class OnlineTests
             fx.Scalar("DELETE FROM MopulPricelistPostpaid")
             fx.Scalar("INSERT INTO MopulPricelistPostpaid (Code,Nama,Type) VALUES ('PLNPOSTPAID','PLN Pascabayar','pascabayar')")
             App.Settings.Close()
+        End Try
+    End Sub
+
+    ' A PLN token through Server Pulsa is saved and fills the token slip, as with MobilePulsa. The POS is
+    ' opened anew under each provider (it reads the provider's settings when it opens and keeps the
+    ' last top-up's type).
+    <Fact>
+    Public Sub ServerPulsaTokenIsSavedAndFillsTheTokenSlip()
+        Try
+            ActivateServerPulsa()
+            Http("http://127.0.0.1:8081/deposit?amount=50000", "")
+            App.Sales.Dispose()
+            OpenPpob(20500)
+            Dim ref = Prepaid("5300099")
+            Assert.Equal("1", CStr(fx.Scalar("SELECT Status FROM MoPulPrepaid WHERE Ref_ID=@p0", ref)).Trim())
+            Assert.Equal(CStr(fx.Scalar("SELECT SN FROM MoPulPrepaid WHERE Ref_ID=@p0", ref)).Split("/"c)(0), App.DP_Listrik.TOKEN)
+            Assert.Equal("5300099", App.DP_Listrik.IDPEL)
+            Assert.Equal("R1/900VA", App.DP_Listrik.TARIF)
+        Finally
+            MySettings.Default.ProviderPPOB = "MobilePulsa"
+            App.Settings.Close()
+            App.Sales.Dispose()
         End Try
     End Sub
 End Class
