@@ -12,6 +12,8 @@ Public Class PostedTests
     Public Sub New(fx As SalesFixture)
         MySettings.Default.Kas = "1111011001"
         If Not MyProject.Forms.MDI_Parent.Visible Then Dialogs(Sub() MyProject.Forms.MDI_Parent.Show(), "No")
+        ' The fixture's answerer, if an earlier class started it (with No), would decline the confirmations here.
+        fx.Answer("Yes")
         ParamExec("DELETE FROM JualHead WHERE NoFaktur='PJ01'; DELETE FROM JualDetail WHERE NoFak='PJ01';" &
                   "INSERT INTO JualHead (NoFaktur,TglFaktur,JTempo,Customer,Total,Discount,Bayar,Sisa,Jurnal_ID,SalesType,Lunas,Sisa_Faktur,Salesman,Kas_ID,Disc_Akhir,Charge) VALUES ('PJ01',@D,@D,'000',20000,0,20000,0,'Auto','POS',1,0,'-','1111011001',0,0);" &
                   "INSERT INTO JualDetail (NoFak,Idx,TglFak,Jenis,KodeBrg,HPP,Harga,Discount,Qty,SubHPP,SubTotal,SubDiscount,UserID,Lokasi,BKP,Point_Enabled,Satuan2,Konversi) VALUES ('PJ01',1,@D,1,'BRG1',3000,10000,0,2,6000,20000,0,'ADM','TK',1,1,'PCS',1)", "@D", D)
@@ -39,7 +41,7 @@ Public Class PostedTests
     End Function
 
     <Fact>
-    Sub Automatic_journal_lines_reach_the_statements_and_are_closed()
+    Sub AutomaticJournalLinesReachTheStatementsAndAreClosed()
         Dim mdi = MyProject.Forms.MDI_Parent
         mdi.btnProsesJurnal.GetType().GetMethod("OnViewClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(mdi.btnProsesJurnal, Nothing)
         Dim pj = MyProject.Forms.Proses_Jurnal
