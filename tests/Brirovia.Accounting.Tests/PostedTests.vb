@@ -41,7 +41,7 @@ Public Class PostedTests
     End Function
 
     <Fact>
-    Sub AutomaticJournalLinesReachTheStatementsAndAreClosed()
+    Sub Automatic_journal_lines_reach_the_statements_and_are_closed()
         Dim mdi = MyProject.Forms.MDI_Parent
         mdi.btnProsesJurnal.GetType().GetMethod("OnViewClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(mdi.btnProsesJurnal, Nothing)
         Dim pj = MyProject.Forms.Proses_Jurnal
