@@ -273,6 +273,11 @@ Public Class Login
         Dim addr As String
         addr = System.Environment.MachineName
         Refresh_Barang()
+        ' The lists that many forms bind to (locations, accounts, bank accounts, suppliers).
+        SELECT_Lokasi_Startup()
+        SELECT_Akun_Startup()
+        SELECT_Akun_Bank_Startup()
+        SELECT_Supplier_Startup()
 
     End Sub
 
