@@ -77,6 +77,18 @@ Public Class _SplashScreen
     Private Sub BW_Loader_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BW_Loader.RunWorkerCompleted
         SplashTimer.Stop()
         Hide()
+        ' My.Settings throws while its file cannot be read (e.g. a value with an unescaped "&"):
+        ' nothing can start then, so the message (it names the file) ends the program, without
+        ' the save on exit, which would throw too.
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message, MsgBoxStyle.Critical)
+            My.Application.SaveMySettingsOnExit = False
+            Close()
+            Return
+        End If
+        ' No activation can be verified here (nothing in the program derives the expected Code),
+        ' so the program runs as a trial: Login's trial rule applies and Aktivasi opens.
+        Status_Aktivasi = "Uji Coba"
         If CDbl(e.Result) < 0 Then
             DB_Attach.Status = ""
             DB_Attach.Show()
