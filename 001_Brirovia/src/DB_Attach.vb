@@ -247,6 +247,16 @@ Public Class DB_Attach
                 .Focus()
             End With
         Else
+            ' Closing it (Save or Close) goes back to the start: the splash checks the database
+            ' again, as after an attach.
+            AddHandler Server.FormClosed, Sub()
+                                              With _SplashScreen
+                                                  .Show()
+                                                  .PB.Value = 0
+                                                  .SplashTimer.Start()
+                                                  If Not .BW_Loader.IsBusy Then .BW_Loader.RunWorkerAsync()
+                                              End With
+                                          End Sub
             Server.Show()
         End If
     End Sub
