@@ -14,7 +14,9 @@ t='System.Configuration.%s, System, Version=4.0.0.0, Culture=neutral, PublicKeyT
   echo "<section name=\"Brirovia.My.MySettings\" type=\"$(printf "$t" ClientSettingsSection)\" requirePermission=\"false\" /></sectionGroup></configSections>"
   echo '<userSettings><Brirovia.My.MySettings>'
   for kv in "$@"; do
-    echo "<setting name=\"${kv%%=*}\" serializeAs=\"String\"><value>${kv#*=}</value></setting>"
+    # XML-escaped: a value with & or < (e.g. DrawCode's) would make the file unreadable.
+    v=${kv#*=}; v=${v//'&'/'&amp;'}; v=${v//'<'/'&lt;'}; v=${v//'>'/'&gt;'}
+    echo "<setting name=\"${kv%%=*}\" serializeAs=\"String\"><value>$v</value></setting>"
   done
   echo '</Brirovia.My.MySettings></userSettings></configuration>'
 } > "$dir/user.config"
