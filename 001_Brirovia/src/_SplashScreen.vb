@@ -72,27 +72,31 @@ Public Class _SplashScreen
         End Try
     End Sub
 
-    ' A database older than MinDBVer (a new one has none) is upgraded first, as MDI_Parent.CEK_VER
-    ' does, then Login opens.
+    ' My.Settings throws while its file cannot be read (e.g. a value with an unescaped "&"), and
+    ' so does GlobalVariable, which reads it (hence the rest of the start in Open_Start): nothing
+    ' can start, so the message (it names the file) ends the program, without the save on exit.
     Private Sub BW_Loader_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BW_Loader.RunWorkerCompleted
         SplashTimer.Stop()
         Hide()
-        ' My.Settings throws while its file cannot be read (e.g. a value with an unescaped "&"):
-        ' nothing can start then, so the message (it names the file) ends the program, without
-        ' the save on exit, which would throw too.
         If e.Error IsNot Nothing Then
             MsgBox(e.Error.Message, MsgBoxStyle.Critical)
             My.Application.SaveMySettingsOnExit = False
             Close()
-            Return
+        Else
+            Open_Start(CDbl(e.Result))
         End If
+    End Sub
+
+    ' A database older than MinDBVer (a new one has none) is upgraded first, as MDI_Parent.CEK_VER
+    ' does, then Login opens.
+    Private Sub Open_Start(DB_Ver As Double)
         ' No activation can be verified here (nothing in the program derives the expected Code),
         ' so the program runs as a trial: Login's trial rule applies and Aktivasi opens.
         Status_Aktivasi = "Uji Coba"
-        If CDbl(e.Result) < 0 Then
+        If DB_Ver < 0 Then
             DB_Attach.Status = ""
             DB_Attach.Show()
-        ElseIf CDbl(e.Result) < MinDBVer Then
+        ElseIf DB_Ver < MinDBVer Then
             AddHandler DB_Upgrade.FormClosed, Sub() Login.Show()
             DB_Upgrade.Show()
             DB_Upgrade.StartButton.PerformClick()
