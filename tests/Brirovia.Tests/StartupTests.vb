@@ -15,7 +15,9 @@ Public Class SplashFixture
             c.Open()
             cmd.ExecuteNonQuery()
         End Using
-        ' Under the test runner StartupPath is the runner's folder (see StartFixture).
+        ' Under the test runner StartupPath is the runner's folder (see StartFixture); a DB_Upgrade
+        ' that an earlier MDI_Parent left open goes first.
+        MyProject.Forms.DB_Upgrade = Nothing
         Dim up = MyProject.Forms.DB_Upgrade
         For Each f In {"SQLFile", "LOG"}
             Dim fi = up.GetType().GetField(f, BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -24,6 +26,8 @@ Public Class SplashFixture
         With MySettings.Default
             .TCP = False : .Server = "127.0.0.1,1433" : .Authentication = "SQL Server Authentication"
             .UserID = "sa" : .Password = "123456" : .DBName = Db
+            ' AutoUpdate is on by default: MDI_Parent's update check asks this machine's update server.
+            .Update_URL = "http://127.0.0.1:8080"
         End With
         MyProject.Forms.Login.Hide()
         Splash()
