@@ -58,7 +58,10 @@ Public Class Sales_Change_Qty
             End If
             Sales.Qty = NewQty * Konv
             Sales.Qty_Changed()
+            ' DGX_Edited prices the line through CEK_HARGA, which reads the POS's item code box.
+            Sales.txtKodeBarang.Text = txtKodeBarang.Text
             Sales.DGX_Edited(Harga, cboSatuan.Text, Konv)
+            Sales.txtKodeBarang.Text = ""
         End If
         Close()
     End Sub
