@@ -160,8 +160,8 @@ Public Class PO_List
         PO.btnSimpan.Enabled = True
         Call DGX_to_TEXT()
         Call Detail_to_DetailTemp()
-        PO.Show()
         PO.MdiParent = MDI_Parent
+        PO.Show()
         PO.INS_DGX()
         PO.SUM_DB()
     End Sub
@@ -238,6 +238,9 @@ Public Class PO_List
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
         PO.Jenis_PO = "New"
         PO.txtKode_S.Text = "000"
+        ' Joined to MDI_Parent before it is shown: joined in its Load, Mono makes its window anew
+        ' and keeps painting the old one after the form is closed.
+        PO.MdiParent = MDI_Parent
         PO.Show()
     End Sub
 

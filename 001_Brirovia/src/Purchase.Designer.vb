@@ -602,6 +602,7 @@ Partial Class Purchase
         '
         'txtHutang
         '
+        Me.txtHutang.CausesValidation = False
         Me.txtHutang.Enabled = False
         Me.txtHutang.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtHutang.Location = New System.Drawing.Point(85, 133)

@@ -12,6 +12,9 @@ Public Class Purchase_List
     Public Sub DGX_BeliHead()
         With DGX
             .DataBindings.Clear()
+            ' Unbound first: under Mono a grid showing rows that is handed a new source reads them
+            ' through the old binding and fails.
+            .DataSource = Nothing
             .DataSource = Ds.DefaultViewManager
             .DataMember = "BeliHead"
         End With
@@ -206,8 +209,8 @@ Public Class Purchase_List
                     ' before INS_DGX and SUM_DB run.
                     DGX_to_TEXT()
                     Detail_to_DetailTemp()
-                    Purchase.Show()
                     Purchase.MdiParent = MDI_Parent
+                    Purchase.Show()
                     Purchase.INS_DGX()
                     Purchase.SUM_DB()
                 Else
@@ -306,6 +309,9 @@ Public Class Purchase_List
         Purchase.Jenis_Purchase = "New"
         Purchase.txtKode_S.Text = "000"
         Purchase.Fill_cboAkun()
+        ' Joined to MDI_Parent before it is shown: joined in its Load, Mono makes its window anew
+        ' and keeps painting the old one after the form is closed.
+        Purchase.MdiParent = MDI_Parent
         Purchase.Show()
     End Sub
 
