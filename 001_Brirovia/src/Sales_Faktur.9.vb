@@ -296,8 +296,7 @@ Partial Public Class Sales_Faktur
     End Sub
 
     Sub INS_DGX()
-        strSQLJualDetailTempF = "Select * From JualDetailTemp Where NoFak='" & Replace(txtNoFak.Text, "'", "''") & "' Order By Idx"
-        SELECT_JualDetailTemp()
+        dtJualDetailTempF = ParamTable("Select * From JualDetailTemp Where NoFak=@NoFak Order By Idx", "@NoFak", txtNoFak.Text)
         DGX.DataSource = dtJualDetailTempF
         For Each c As DataGridViewColumn In DGX.Columns
             c.Visible = "Idx KodeBrg NamaBrg Harga Discount Qty Satuan2 SubTotal SubDiscount Lokasi".Split(" "c).Contains(c.Name)
@@ -377,9 +376,7 @@ Partial Public Class Sales_Faktur
 
 #Region "Save"
     Sub CEK_DETAIL()
-        strSQLJualDetail = "Select * From JualDetail Where NoFak='" & Replace(txtNoFak.Text, "'", "''") & "'"
-        SELECT_JualDetail()
-        Status_Trx = If(dtJualDetail.Rows.Count > 0, "OK", "")
+        Status_Trx = If(ParamTable("Select * From JualDetail Where NoFak=@NoFak", "@NoFak", txtNoFak.Text).Rows.Count > 0, "OK", "")
     End Sub
 
     Sub CEK_HEAD()
@@ -418,7 +415,7 @@ Partial Public Class Sales_Faktur
 
     Sub UPDATE_HEAD()
         ExecuteNonQuerySafe(HeadCommand("UPDATE JualHead SET TglFaktur=@TglFaktur,JTempo=@JTempo,Customer=@Customer,Total=@Total,Discount=@Discount,Bayar=@Bayar,Sisa=@Sisa," &
-                                        "Jurnal_ID=@Jurnal_ID,SalesType=@SalesType,Lunas=@Lunas,Sisa_Faktur=@Sisa,Salesman=@Salesman,Kas_ID=@Kas_ID,Disc_Akhir=@Disc_Akhir WHERE NoFaktur=@NoFaktur"), "UPDATE_HEAD", True, True)
+                                        "Jurnal_ID=@Jurnal_ID,SalesType=@SalesType,Lunas=@Lunas,Sisa_Faktur=@Sisa,Salesman=@Salesman,Kas_ID=@Kas_ID,Disc_Akhir=@Disc_Akhir,Charge=ISNULL(Charge,0) WHERE NoFaktur=@NoFaktur"), "UPDATE_HEAD", True, True)
         Uploader_INS("JualHead", "NoFaktur", txtNoFak.Text, "Update", "", "")
     End Sub
 
