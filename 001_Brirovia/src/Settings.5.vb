@@ -55,9 +55,9 @@ Partial Public Class Settings
             SwitchSplitBKP.Value = .Split_BKP : cboSaleEmptyStock.Text = .Sale_Empty_Stock
             txtMaxDisc.Text = .MaxDisc : txtRatio_HJ.Text = .Ratio_HJ : txtRatio_HG.Text = .Ratio_HG
             txtRatio_HGS.Text = .Ratio_HGS : cboDisc.Text = .Standard_Disc : cboReset.Text = .Reset_Faktur
-            cboNota.Text = .Ukuran_Nota : cboFaktur.Text = .Ukuran_Faktur : cboPrinter.Text = .Printer_POS
-            cboPrinterFaktur.Text = .Printer_Faktur : cboPrinterBarcode.Text = .Printer_Barcode
-            cboPrinterPriceTag.Text = .Printer_PriceTag : cboTagWidth.Text = .TagWidth : cboWidth.Text = .Width
+            cboNota.Text = .Ukuran_Nota : cboFaktur.Text = .Ukuran_Faktur : ShowPrinter(cboPrinter, .Printer_POS)
+            ShowPrinter(cboPrinterFaktur, .Printer_Faktur) : ShowPrinter(cboPrinterBarcode, .Printer_Barcode)
+            ShowPrinter(cboPrinterPriceTag, .Printer_PriceTag) : cboTagWidth.Text = .TagWidth : cboWidth.Text = .Width
             cboBarcodeFont.Text = .BarcodeFont : SwitchDouble.Value = .Double_Print : txtDrawCode.Text = .DrawCode
             chkDrawer.Checked = .Drawer : chkOpenDrawer.Checked = .Open_Drawer_NonSales : SwitchPD.Value = .PD
             txtPortName.Text = .Port_Name : chkAutocut.Checked = .Autocut : chkDirectPrint.Checked = .DirectPrint
@@ -99,6 +99,12 @@ Partial Public Class Settings
             txtPoint_Conversion.Text = dt.Rows(0)("Point_Conversion").ToString
             txtKodePerpanjang.Text = dt.Rows(0)("Perpanjang_Member").ToString
         End If
+    End Sub
+
+    ' A saved printer stays listed even where it isn't installed, so Simpan writes it back.
+    Private Sub ShowPrinter(ByVal c As ComboBox, ByVal Printer As String)
+        If Printer <> "" AndAlso Not c.Items.Contains(Printer) Then c.Items.Add(Printer)
+        c.Text = Printer
     End Sub
 
     Public Sub SAVE_Settings()
@@ -181,7 +187,7 @@ Partial Public Class Settings
     End Sub
 
     ' Only the small POS paper has width choices.
-    Private Sub cboNota_TextChanged(sender As Object, e As EventArgs) Handles cboNota.TextChanged
+    Private Sub cboNota_TextChanged(sender As Object, e As EventArgs) Handles cboNota.TextChanged, cboNota.SelectedIndexChanged
         Nota = cboNota.Text
         cboWidth.Enabled = (Nota = "Small")
     End Sub
@@ -213,6 +219,7 @@ Partial Public Class Settings
 
     Private Sub btnCari_Click(sender As Object, e As EventArgs) Handles btnCari.Click
         Find_Barang.Status = "Setting Perpanjang"
+        Find_Barang.Lokasi = My.Settings.Location
         Find_Barang.ShowDialog(Me)
     End Sub
 
