@@ -3,10 +3,8 @@ Imports App = Brirovia.My.MyProject
 
 ' Pembelian and PO close after a save, opened from their lists inside the shown main window, as the user
 ' does it (the lists' New buttons, the form's own X / Tutup). Any error the message loop reports fails.
-' The main window is hidden again afterwards, as the other purchase tests open their forms without it.
 <Collection("sales")>
 Public Class CloseAfterSaveTests
-    Implements IDisposable
     Private ReadOnly fx As SalesFixture
     Private ReadOnly errors As New List(Of String)
 
@@ -18,11 +16,6 @@ Public Class CloseAfterSaveTests
         App.Forms.MDI_Parent.Kas = Brirovia.My.Settings.Kas
         fx.Answer("No")
         App.Forms.MDI_Parent.Show()
-        Pump()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        App.Forms.MDI_Parent.Hide()
         Pump()
     End Sub
 

@@ -9,8 +9,11 @@ Imports App = Brirovia.My.MyProject
 Public Class PurchaseTests
     Private ReadOnly fx As SalesFixture
 
+    ' Pembelian and PO open as children of MDI_Parent, so it is shown first (declining a database upgrade).
     Public Sub New(f As SalesFixture)
         fx = f
+        fx.Answer("No")
+        If Not App.Forms.MDI_Parent.Visible Then App.Forms.MDI_Parent.Show()
         fx.Answer("OK")
         fx.Messages.Clear()
         SalesFixture.Exec(fx.Cs, "IF NOT EXISTS (SELECT * FROM Supplier WHERE Kode='S01') INSERT INTO Supplier (Kode,Nama,Alamat,Telepon,SaldoAwal) VALUES ('S01','PT Sumber','Jl. Pasar','0',0);" &
@@ -131,6 +134,9 @@ Public Class PurchaseTests
         Dim s1 = Stock("BRG1", "TK"), s2 = Stock("BRG2", "TK")
         Dim p = App.Forms.Purchase
         p.Jenis_Purchase = "New"
+        ' Joined before it is shown, as Purchase_List's New does: joined in its Load, Mono keeps painting
+        ' the closed form.
+        p.MdiParent = App.Forms.MDI_Parent
         Opened(p)
         Type(p.txtKode_S, "S01", Keys.Enter)
         For Each line In {({"BRG1", "10", "3000"}), ({"BRG2", "4", "8000"})}
@@ -150,6 +156,7 @@ Public Class PurchaseTests
     Public Sub PurchaseOrderMadeAndListed()
         Dim po = App.Forms.PO
         po.Jenis_PO = "New"
+        po.MdiParent = App.Forms.MDI_Parent
         Opened(po)
         Dim NoPO = po.txtNoFak.Text
         Type(po.txtKode_S, "S01", Keys.Enter)
