@@ -60,6 +60,9 @@ Public Class StartFixture
 
     Public Sub New()
         UI.Start()
+        ' DB_Upgrade takes DBVer when it is made: at the program's start none is read yet, but a
+        ' log-in of an earlier test read its database's (newer than the legacy scripts, skipped then).
+        GlobalVariable.DBVer = 0
         ' Under the test runner StartupPath is the runner's folder: the schema scripts are read
         ' from this test's output folder instead.
         Dim up = MyProject.Forms.DB_Upgrade
