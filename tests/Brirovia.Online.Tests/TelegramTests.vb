@@ -53,12 +53,14 @@ Public Class TelegramTests
     End Function
 
     ' Telegram_Report on and MDI_Parent started (already shown: its Start_Telegram run again), with no update
-    ' left waiting from an earlier run.
+    ' left waiting from an earlier run. The bot is copied as built, without the UserSetting.txt and BriroviaBOT.pid
+    ' a start of build/Brirovia leaves there (its settings would replace those the shown MDI_Parent wrote).
     Private Sub StartBot()
         Dim waiting = Regex.Matches(Http(Api & "getUpdates"), """update_id"":(\d+)")
         If waiting.Count > 0 Then Http(Api & "getUpdates?offset=" & (CInt(waiting(waiting.Count - 1).Groups(1).Value) + 1))
         Directory.CreateDirectory(Bot)
         For Each f In Directory.GetFiles(Path.Combine(Here(), "..", "..", "build", "Brirovia", "Telegram"))
+            If {"UserSetting.txt", "BriroviaBOT.pid"}.Contains(Path.GetFileName(f)) Then Continue For
             File.Copy(f, Path.Combine(Bot, Path.GetFileName(f)), True)
         Next
         MySettings.Default.Telegram_Report = True
