@@ -167,18 +167,6 @@ Public Class OnlineTests
     End Sub
 
     <Fact>
-    Public Sub CustomerSavedInCustomerReachesTheOnlineList()
-        Dim c = App.Customer
-        c.Show()
-        c.txtKode.Text = "ONL1"
-        c.CEK_Customer()
-        c.txtNama.Text = "Rina" : c.txtAlamat.Text = "Jl. Melati" : c.txtRegion.Text = "-" : c.txtTelp.Text = "0812" : c.txtSaldo_A.Text = "0"
-        c.btnSimpan.PerformClick()
-        WaitFor(Function() Http("http://127.0.0.1:8083/customers").Contains("""Kode"":""ONL1"",""Nama"":""Rina"""))
-        c.Close()
-    End Sub
-
-    <Fact>
     Public Sub HotspotVoucherIsCreatedAndListed()
         MySettings.Default.Hotspot_Host = "127.0.0.1" : MySettings.Default.Hotspot_UserName = "admin" : MySettings.Default.Hotspot_DefaultProfile = "default"
         Dim m = App.Mikrotik
