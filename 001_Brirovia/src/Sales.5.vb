@@ -386,7 +386,7 @@ Partial Public Class Sales
     ''' <summary>
     ''' Picks the multi-price row with the largest Qty_Min that does not exceed Qty. For Qty of 1 or
     ''' more, rows with Qty_Min below 1 are excluded. With rows at 6 and 12, a Qty of 10 gets the 6
-    ''' row's Harga_Gab. If no row fits, the standard price is used.
+    ''' row's unit price (Harga; Harga_Gab is the pack's total). If no row fits, the standard price is used.
     ''' </summary>
     Private Sub CEK_HARGA(Optional ByVal Qty As Decimal = 1)
         CEK_Harga_Standard(txtKodeBarang.Text)
@@ -401,7 +401,7 @@ Partial Public Class Sales
         GlobalVariable.dvFMultiHarga = New DataView(GlobalVariable.dtFMultiHarga, StrX, "Qty_Min DESC", DataViewRowState.CurrentRows)
 
         If GlobalVariable.dvFMultiHarga.Count > 0 Then
-            H = GlobalVariable.dvFMultiHarga(0).Item("Harga_Gab").ToString
+            H = GlobalVariable.dvFMultiHarga(0).Item("Harga").ToString
         Else
             H = H_Standard
         End If

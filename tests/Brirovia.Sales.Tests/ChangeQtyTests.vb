@@ -1,6 +1,7 @@
 ' POS > Ubah Qty on a line of an item without a promo: the line is read back from JualDetailTemp_Q2, whose
 ' Promo_X and QP the POS takes as a String and a Double; the new quantity reaches the item's multi-price
-' tier (3 and more at 4,500), so the line is priced anew.
+' tier (12 and more at 3,700 each, as Multi Harga saves it: Harga the unit price, Harga_Gab the pack's
+' 44,400), so the line is priced at the tier's unit price, and back at the standard 5,000 below it.
 <Collection("sales")>
 Public Class ChangeQtyTests
     Private ReadOnly fx As SalesFixture
@@ -18,27 +19,39 @@ Public Class ChangeQtyTests
         App.MDI_Parent.Read_Setting()
     End Sub
 
+    Private Shared Sub Enter(c As Control)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(Keys.Enter)})
+        SalesFixture.Pump()
+    End Sub
+
+    Private Shared Sub UbahQty(qty As String)
+        App.Sales.UbahQtyToolStripMenuItem.PerformClick()
+        SalesFixture.Pump()
+        App.Sales_Change_Qty.txtNewQty.Text = qty
+        App.Sales_Change_Qty.btnOK.PerformClick()
+        SalesFixture.Pump()
+    End Sub
+
     <Fact>
     Public Sub ChangedQuantityIsSavedOnTheLine()
-        fx.Scalar("INSERT INTO Barang_Multi_Harga (Kode,Qty_Min,Harga,Harga_Gab,Margin,Keterangan,Barcode) VALUES ('BRG1',3,4500,4500,0,'','')")
+        fx.Scalar("INSERT INTO Barang_Multi_Harga (Kode,Qty_Min,Harga,Harga_Gab,Margin,Keterangan,Barcode) VALUES ('BRG1',12,3700,44400,0,'PCS','')")
         Refresh_Barang()
         Try
             App.Sales.Show()
             SalesFixture.Pump()
             Dim noFak = App.Sales.txtNoFak.Text
             App.Sales.txtKodeBarang.Text = "BRG1"
-            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(App.Sales.txtKodeBarang, {New KeyEventArgs(Keys.Enter)})
-            SalesFixture.Pump()
-            App.Sales.UbahQtyToolStripMenuItem.PerformClick()
-            SalesFixture.Pump()
-            App.Sales_Change_Qty.txtNewQty.Text = "3"
-            App.Sales_Change_Qty.btnOK.PerformClick()
-            SalesFixture.Pump()
-            Assert.Equal(3D, CDec(fx.Scalar("SELECT Qty FROM JualDetailTemp WHERE NoFak=@p0", noFak)))
-            Assert.Equal(4500D, CDec(fx.Scalar("SELECT Harga FROM JualDetailTemp WHERE NoFak=@p0", noFak)))
-            Assert.Equal(13500D, CDec(fx.Scalar("SELECT Subtotal FROM JualDetailTemp WHERE NoFak=@p0", noFak)))
-            Assert.Equal(3D, CDec(App.Sales.DGX.Item("Qty", 0).Value))
+            Enter(App.Sales.txtKodeBarang)
+            ' The tier's unit (PCS at 12) is offered beside the base unit: Enter keeps the base unit.
+            Enter(App.Sales.cboSatuan)
+            UbahQty("12")
+            Assert.Equal(12D, CDec(fx.Scalar("SELECT Qty FROM JualDetailTemp WHERE NoFak=@p0", noFak)))
+            Assert.Equal(3700D, CDec(fx.Scalar("SELECT Harga FROM JualDetailTemp WHERE NoFak=@p0", noFak)))
+            Assert.Equal(44400D, CDec(fx.Scalar("SELECT Subtotal FROM JualDetailTemp WHERE NoFak=@p0", noFak)))
+            Assert.Equal(12D, CDec(App.Sales.DGX.Item("Qty", 0).Value))
             Assert.Equal("", App.Sales.txtKodeBarang.Text)
+            UbahQty("2")
+            Assert.Equal(5000D, CDec(fx.Scalar("SELECT Harga FROM JualDetailTemp WHERE NoFak=@p0", noFak)))
             App.Sales.BARU()
         Finally
             fx.Scalar("DELETE FROM Barang_Multi_Harga WHERE Kode='BRG1'")
