@@ -620,7 +620,7 @@ Partial Public Class Sales
 
             .Parameters.AddWithValue("@Disc_Akhir", Payment.DiscIDR)
             .Parameters.AddWithValue("@Charge", Payment.ChargeIDR)
-            .Parameters.AddWithValue("@Kas_ID", If(Kas_ID IsNot Nothing, Kas_ID, ""))
+            .Parameters.AddWithValue("@Kas_ID", If(Kas_ID IsNot Nothing, Kas_ID, If(MDI_Parent.Kas, "")))
 
             ' Sisa is written to both Sisa and Sisa_Faktur.
             .CommandText = "IF EXISTS (SELECT 1 FROM JualHead WHERE NoFaktur=@NoFaktur) " &

@@ -64,6 +64,21 @@ Public Class SalesTests
         Assert.NotEqual(noFak, App.Sales.txtNoFak.Text)
     End Sub
 
+    ' The cash of a POS sale is the Kas account's: JualHead.Kas_ID, which Proses Penjurnalan debits.
+    <Fact>
+    Public Sub CashSaleIsKeptOnTheKasAccountAndJournalledThere()
+        OpenPos()
+        Dim noFak = App.Sales.txtNoFak.Text
+        ScanPos("BRG2")
+        Pay("20000")
+        App.Payment_CashBack.OK_Button.PerformClick()
+        Assert.Equal(App.MDI_Parent.Kas, CStr(fx.Scalar("SELECT Kas_ID FROM JualHead WHERE NoFaktur=@p0", noFak)))
+        App.Proses_Jurnal.Show()
+        App.Proses_Jurnal.btnProses.PerformClick()
+        App.Proses_Jurnal.Close()
+        Assert.Equal(1, CInt(fx.Scalar("SELECT COUNT(*) FROM Jurnal_Detail WHERE No_Trx=@p0 AND NamaAkun='Kas' AND KodeAkun=@p1 AND Debet>=20000", Format(Today, "yyMMdd") & "1000", App.MDI_Parent.Kas)))
+    End Sub
+
     <Fact>
     Public Sub ShortCashFromWalkInCustomerIsRefused()
         OpenPos()
