@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Fixed assets. The schema has no asset register, so this lists the asset accounts outside current assets
 ''' (category 1 Aktiva, any group but 11 Aktiva Lancar) with their opening balance (Akun_Daftar) and their balance
-''' after the journal (Akun_Awal), and the total of those balances.
+''' at the last Tutup Buku (Akun_Awal), and the total of those balances.
 ''' </summary>
 Public Class Aktiva_List
     Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click

@@ -63,4 +63,29 @@ Public Class PostedTests
         Assert.Equal(lines, Count("SELECT COUNT(*) FROM Jurnal_Detail WHERE No_Trx=@J AND Posted=1"))
         Assert.Equal(lines, Count("SELECT COUNT(*) FROM Jurnal_Closed WHERE No_Trx=@J"))
     End Sub
+
+    ' Laporan Keuangan for 14/12 and Tutup Buku to 14/12 take the journal of 14/12 (Kas -400,000) and leave out that
+    ' of 15/12 (Kas +100,000): the statement's Kas opens at the last closing's balance and ends 400,000 lower, and
+    ' the closing stores that.
+    <Fact>
+    Sub Statements_and_closing_take_only_their_period()
+        Dim d14 As New Date(2025, 12, 14)
+        ParamExec("DELETE FROM Jurnal_Detail WHERE No_Trx LIKE 'PRD1_';" &
+                  "INSERT INTO Jurnal_Detail (No_Trx,Tanggal,Idx,KodeAkun,Debet,Kredit) VALUES ('PRD14',@A,1,'1111011001',0,400000),('PRD14',@A,2,'5151011001',400000,0)," &
+                  "('PRD15',@B,1,'1111011001',100000,0),('PRD15',@B,2,'4141011001',0,100000)", "@A", d14, "@B", d14.AddDays(1))
+        Dim kas = Function(sql As String) ParamTable(sql & " WHERE KodeAkun='1111011001'").Rows(0).ItemArray.Select(Function(v) CDec(v)).ToArray()
+        Dim before = kas("SELECT Saldo_Awal FROM Akun_Awal")(0)
+        Dim mdi = MyProject.Forms.MDI_Parent
+        mdi.LaporanKeuanganToolStripMenuItem.PerformClick()
+        Dim rf = MyProject.Forms.Report_Form
+        rf.dtDari.Value = d14 : rf.dtSampai.Value = d14
+        Dialogs(Sub() rf.btnRefresh.PerformClick())
+        Assert.Equal({before, before - 400000D}, kas("SELECT Saldo_Awal, Saldo FROM rpt_Neraca_Aktiva"))
+
+        mdi.TutupBukuToolStripMenuItem.PerformClick()
+        Dim tb = MyProject.Forms.Tutup_Buku
+        tb.dtDari.Value = d14 : tb.dtSampai.Value = d14
+        Dialogs(Sub() tb.btnProses.PerformClick())
+        Assert.Equal(before - 400000D, kas("SELECT Saldo_Awal FROM Akun_Awal_Closed")(0))
+    End Sub
 End Class

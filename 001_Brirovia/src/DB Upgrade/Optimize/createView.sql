@@ -133,34 +133,54 @@ CREATE VIEW [QJurnal_Detail] AS
 SELECT d.No_Trx, d.Tanggal, d.Idx, d.KodeAkun, a.NamaAkun, d.Debet, d.Kredit, d.Keterangan, d.Posted
 FROM Jurnal_Detail d LEFT JOIN Akun_Daftar a ON a.KodeAkun = d.KodeAkun
 GO
+-- Balances at the last Tutup Buku: the opening balance plus the lines Tutup Buku archived in Jurnal_Closed
+-- (Tutup_Buku_Batal deletes them again). Tutup Buku stores them as the next opening balances.
+IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'[Akun_Awal]') AND type = 'V') DROP VIEW [Akun_Awal]
+GO
 CREATE VIEW [Akun_Awal] AS
 SELECT a.CID, a.GID, a.HID, a.KodeAkun, a.NamaAkun, a.Normal_Post,
        CASE WHEN a.Normal_Post = 'Kredit' THEN ISNULL(a.Saldo_Awal, 0) + ISNULL(j.Kredit, 0) - ISNULL(j.Debet, 0)
             ELSE ISNULL(a.Saldo_Awal, 0) + ISNULL(j.Debet, 0) - ISNULL(j.Kredit, 0) END AS Saldo_Awal,
        a.CF, a.MT, a.NR, a.LR, a.PM
-FROM Akun_Daftar a LEFT JOIN (SELECT KodeAkun, SUM(Debet) AS Debet, SUM(Kredit) AS Kredit FROM Jurnal_Detail GROUP BY KodeAkun) j
+FROM Akun_Daftar a LEFT JOIN (SELECT KodeAkun, SUM(Debet) AS Debet, SUM(Kredit) AS Kredit FROM Jurnal_Closed GROUP BY KodeAkun) j
      ON j.KodeAkun = a.KodeAkun
 GO
 CREATE VIEW [RL_Awal] AS
 SELECT KodeAkun, NamaAkun, CASE WHEN Normal_Post = 'Kredit' THEN Saldo_Awal ELSE -Saldo_Awal END AS Saldo_Awal
 FROM Akun_Awal WHERE LR = 1
 GO
+-- The period Report_Form asked for: it fills Jurnal_PI with the unposted lines from Dari to Sampai and Jurnal_PA
+-- with those after Sampai. Saldo is the balance at Sampai (Akun_Awal plus the unposted lines up to Sampai),
+-- Saldo_Awal the balance before Dari (Saldo less Jurnal_PI).
+IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'[Akun_Periode]') AND type = 'V') DROP VIEW [Akun_Periode]
+GO
+CREATE VIEW [Akun_Periode] AS
+SELECT a.KodeAkun, a.NamaAkun, a.Normal_Post, a.NR, a.LR,
+       a.Saldo_Awal + CASE WHEN a.Normal_Post = 'Kredit' THEN -1 ELSE 1 END * ISNULL(j.Akhir - j.Periode, 0) AS Saldo_Awal,
+       a.Saldo_Awal + CASE WHEN a.Normal_Post = 'Kredit' THEN -1 ELSE 1 END * ISNULL(j.Akhir, 0) AS Saldo
+FROM Akun_Awal a LEFT JOIN (SELECT KodeAkun, SUM(Akhir) AS Akhir, SUM(Periode) AS Periode FROM (
+     SELECT KodeAkun, ISNULL(Debet, 0) - ISNULL(Kredit, 0) AS Akhir, 0 AS Periode FROM Jurnal_Detail WHERE Posted = 0
+     UNION ALL SELECT KodeAkun, ISNULL(Kredit, 0) - ISNULL(Debet, 0), 0 FROM Jurnal_PA
+     UNION ALL SELECT KodeAkun, 0, ISNULL(Debet, 0) - ISNULL(Kredit, 0) FROM Jurnal_PI) m GROUP BY KodeAkun) j
+     ON j.KodeAkun = a.KodeAkun
+GO
+IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'[rpt_Neraca_Aktiva]') AND type = 'V') DROP VIEW [rpt_Neraca_Aktiva]
+GO
 CREATE VIEW [rpt_Neraca_Aktiva] AS
-SELECT a.KodeAkun, a.NamaAkun, d.Saldo_Awal, a.Saldo_Awal AS Saldo
-FROM Akun_Awal a INNER JOIN Akun_Daftar d ON d.KodeAkun = a.KodeAkun
-WHERE a.NR = 1 AND a.Normal_Post = 'Debet'
+SELECT KodeAkun, NamaAkun, Saldo_Awal, Saldo FROM Akun_Periode WHERE NR = 1 AND Normal_Post = 'Debet'
+GO
+IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'[rpt_Neraca_Pasiva]') AND type = 'V') DROP VIEW [rpt_Neraca_Pasiva]
 GO
 CREATE VIEW [rpt_Neraca_Pasiva] AS
-SELECT a.KodeAkun, a.NamaAkun, d.Saldo_Awal, a.Saldo_Awal AS Saldo
-FROM Akun_Awal a INNER JOIN Akun_Daftar d ON d.KodeAkun = a.KodeAkun
-WHERE a.NR = 1 AND a.Normal_Post = 'Kredit'
+SELECT KodeAkun, NamaAkun, Saldo_Awal, Saldo FROM Akun_Periode WHERE NR = 1 AND Normal_Post = 'Kredit'
+GO
+IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'[rpt_Neraca_LR]') AND type = 'V') DROP VIEW [rpt_Neraca_LR]
 GO
 CREATE VIEW [rpt_Neraca_LR] AS
-SELECT a.KodeAkun, a.NamaAkun,
-       CASE WHEN a.Normal_Post = 'Kredit' THEN d.Saldo_Awal ELSE -d.Saldo_Awal END AS Saldo_Awal,
-       CASE WHEN a.Normal_Post = 'Kredit' THEN a.Saldo_Awal ELSE -a.Saldo_Awal END AS Saldo
-FROM Akun_Awal a INNER JOIN Akun_Daftar d ON d.KodeAkun = a.KodeAkun
-WHERE a.LR = 1
+SELECT KodeAkun, NamaAkun,
+       CASE WHEN Normal_Post = 'Kredit' THEN Saldo_Awal ELSE -Saldo_Awal END AS Saldo_Awal,
+       CASE WHEN Normal_Post = 'Kredit' THEN Saldo ELSE -Saldo END AS Saldo
+FROM Akun_Periode WHERE LR = 1
 GO
 CREATE VIEW [Conected_Account] AS
 SELECT 'Kas' AS Akun, s.Kas AS KodeAkun, a.NamaAkun FROM Settings s LEFT JOIN Akun_Daftar a ON a.KodeAkun = s.Kas
