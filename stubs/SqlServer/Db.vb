@@ -76,6 +76,7 @@ Public Class TableInfo
     Public Cols As New List(Of ColDef)
     Public Identity As String
     Public Sql As String
+    Public Typed As Boolean
     Public Function Col(name As String) As ColDef
         Return Cols.FirstOrDefault(Function(c) c.Name.Equals(name, StringComparison.OrdinalIgnoreCase))
     End Function
@@ -186,6 +187,7 @@ Public Class Db
                 Dim ti = Table(tn)
                 If ti IsNot Nothing Then
                     Dim cd = ti.Col(col)
+                    If cd IsNot Nothing AndAlso cd.Type = "" AndAlso ti.IsView Then TypeView(ti)
                     If cd IsNot Nothing AndAlso cd.Type <> "" Then Return cd.Type
                 End If
             Next
@@ -197,6 +199,24 @@ Public Class Db
         Next
         Return Nothing
     End Function
+
+    ' SQLite declares no type for a view's column of an expression: it takes the type the expression has in
+    ' SQL Server, read from the view's select list.
+    Private Sub TypeView(ti As TableInfo)
+        If ti.Typed Then Return
+        ti.Typed = True
+        Dim t = Sql.Tokenize(ti.Sql)
+        Dim s = t.FindIndex(Function(x) x.IsW("SELECT"))
+        Dim items = If(s < 0, Nothing, Executor.SelItems(t.GetRange(s, t.Count - s)))
+        If items Is Nothing OrElse items.Count <> ti.Cols.Count Then Return
+        Dim ctx As New TxCtx With {.Db = Me}
+        For Each x In t.Skip(s)
+            If x.IsName AndAlso Table(x.Text) IsNot Nothing AndAlso Not ctx.Tables.Contains(x.Text, StringComparer.OrdinalIgnoreCase) Then ctx.Tables.Add(x.Text)
+        Next
+        For k = 0 To ti.Cols.Count - 1
+            If ti.Cols(k).Type = "" Then ti.Cols(k).Type = If(Executor.ItemType(items(k), ctx), "")
+        Next
+    End Sub
 
     Private Const Objs As String = "main.sqlite_master WHERE type IN ('table','view','trigger') AND name NOT LIKE 'sqlite_%'"
     Private Const IxName As String = "CASE WHEN instr(name,'$')>0 THEN substr(name,1,instr(name,'$')-1) ELSE name END"

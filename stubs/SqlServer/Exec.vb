@@ -253,7 +253,7 @@ Partial Public Class Executor
     End Function
 
     ' ---------- queries and result typing ----------
-    Private Function SelItems(t As List(Of Tok)) As List(Of SelItem)
+    Friend Shared Function SelItems(t As List(Of Tok)) As List(Of SelItem)
         Dim s = 0
         If Not t(0).IsW("SELECT") Then Return Nothing
         s = 1
@@ -302,10 +302,19 @@ Partial Public Class Executor
     End Function
 
     ' Family and declared type that a select item's expression suggests.
-    Private Function ItemType(si As SelItem, ctx As TxCtx) As String
+    Friend Shared Function ItemType(si As SelItem, ctx As TxCtx) As String
         If si.TypeHint IsNot Nothing Then Return si.TypeHint
         Dim t = si.Toks
-        If t.Count > 1 AndAlso t(0).IsW("COUNT", "COUNT_BIG", "LEN", "CHARINDEX", "YEAR", "MONTH", "DAY", "DATEPART", "DATEDIFF", "DATALENGTH", "ROW_NUMBER") Then Return "int"
+        ' (a stored view holds them translated: tsql_year, ifnull)
+        If t.Count > 1 AndAlso t(0).IsW("COUNT", "COUNT_BIG", "LEN", "CHARINDEX", "YEAR", "MONTH", "DAY", "DATEPART", "DATEDIFF", "DATALENGTH", "ROW_NUMBER",
+            "TSQL_LEN", "TSQL_CHARINDEX", "TSQL_YEAR", "TSQL_MONTH", "TSQL_DAY", "TSQL_DATALENGTH") Then Return "int"
+        ' ISNULL and COALESCE have their first argument's type; a quoted literal is text, a number int or numeric
+        If t.Count > 3 AndAlso t(0).IsW("ISNULL", "IFNULL", "COALESCE") AndAlso t(1).IsOp("(") AndAlso Sql.Close(t, 1) = t.Count - 1 Then
+            Dim first = ItemType(New SelItem With {.Toks = Sql.SplitTop(t.GetRange(2, t.Count - 3))(0)}, ctx)
+            If first IsNot Nothing Then Return first
+        End If
+        If t.Count = 1 AndAlso t(0).Kind = TK.Str Then Return "varchar"
+        If t.Count = 1 AndAlso t(0).Kind = TK.Num Then Return If(t(0).Text.Contains("."c), "numeric(38," & (t(0).Text.Length - t(0).Text.IndexOf("."c) - 1) & ")", "int")
         Dim best As String = Nothing, bestRank = 0
         For k = 0 To t.Count - 1
             If Not t(k).IsName OrElse (k + 1 < t.Count AndAlso (t(k + 1).IsOp("(") OrElse t(k + 1).IsOp("."))) Then Continue For
