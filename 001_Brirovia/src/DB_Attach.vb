@@ -210,7 +210,7 @@ Public Class DB_Attach
         End Try
     End Sub
 
-    Private Sub cmbAuthentication_TextChanged(sender As Object, e As EventArgs) Handles cmbAuthentication.TextChanged
+    Private Sub cmbAuthentication_TextChanged(sender As Object, e As EventArgs) Handles cmbAuthentication.TextChanged, cmbAuthentication.SelectedIndexChanged
         If cmbAuthentication.Text = "SQL Server Authentication" Then
             txtUserID.Enabled = True
             txtPassword.Enabled = True

@@ -22,10 +22,12 @@ Partial Class Dialog_Updater
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Me.lblVersi = New System.Windows.Forms.Label()
         Me.RTB = New System.Windows.Forms.RichTextBox()
         Me.btnOK = New System.Windows.Forms.Button()
         Me.btnCancel = New System.Windows.Forms.Button()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.SuspendLayout()
         '
         'lblVersi
@@ -71,6 +73,11 @@ Partial Class Dialog_Updater
         Me.btnCancel.TabIndex = 3
         Me.btnCancel.Text = "Nanti"
         '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
         'Dialog_Updater
         '
         Me.AcceptButton = Me.btnOK
@@ -94,4 +101,5 @@ Partial Class Dialog_Updater
     Friend WithEvents RTB As System.Windows.Forms.RichTextBox
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
 End Class

@@ -22,11 +22,13 @@ Partial Class Hak_AksesFrm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.cboLevel = New System.Windows.Forms.ComboBox()
         Me.lstHak = New System.Windows.Forms.CheckedListBox()
         Me.btnSimpan = New System.Windows.Forms.Button()
         Me.btnTutup = New System.Windows.Forms.Button()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.SuspendLayout()
         '
         'Label1
@@ -72,6 +74,11 @@ Partial Class Hak_AksesFrm
         Me.btnTutup.TabIndex = 4
         Me.btnTutup.Text = "Tutup"
         '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
         'Hak_AksesFrm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -97,4 +104,5 @@ Partial Class Hak_AksesFrm
     Friend WithEvents lstHak As System.Windows.Forms.CheckedListBox
     Friend WithEvents btnSimpan As System.Windows.Forms.Button
     Friend WithEvents btnTutup As System.Windows.Forms.Button
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
 End Class

@@ -22,12 +22,14 @@ Partial Class Reset_Jurnal
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.dtDari = New System.Windows.Forms.DateTimePicker()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.dtSampai = New System.Windows.Forms.DateTimePicker()
         Me.btnReset = New System.Windows.Forms.Button()
         Me.btnTutup = New System.Windows.Forms.Button()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.SuspendLayout()
         '
         'Label1
@@ -80,6 +82,11 @@ Partial Class Reset_Jurnal
         Me.btnTutup.TabIndex = 5
         Me.btnTutup.Text = "Tutup"
         '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
         'Reset_Jurnal
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -107,4 +114,5 @@ Partial Class Reset_Jurnal
     Friend WithEvents dtSampai As System.Windows.Forms.DateTimePicker
     Friend WithEvents btnReset As System.Windows.Forms.Button
     Friend WithEvents btnTutup As System.Windows.Forms.Button
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
 End Class

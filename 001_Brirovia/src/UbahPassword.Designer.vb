@@ -22,6 +22,7 @@ Partial Class UbahPassword
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtLama = New System.Windows.Forms.TextBox()
         Me.Label2 = New System.Windows.Forms.Label()
@@ -30,6 +31,7 @@ Partial Class UbahPassword
         Me.txtBaru2 = New System.Windows.Forms.TextBox()
         Me.btnSimpan = New System.Windows.Forms.Button()
         Me.btnTutup = New System.Windows.Forms.Button()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.SuspendLayout()
         '
         'Label1
@@ -98,6 +100,11 @@ Partial Class UbahPassword
         Me.btnTutup.TabIndex = 7
         Me.btnTutup.Text = "Tutup"
         '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
         'UbahPassword
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -129,4 +136,5 @@ Partial Class UbahPassword
     Friend WithEvents txtBaru2 As System.Windows.Forms.TextBox
     Friend WithEvents btnSimpan As System.Windows.Forms.Button
     Friend WithEvents btnTutup As System.Windows.Forms.Button
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
 End Class

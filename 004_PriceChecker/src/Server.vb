@@ -120,7 +120,7 @@ Public Class Server
         CEK_Server()
     End Sub
 
-    Private Sub cmbAuthentication_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAuthentication.TextChanged
+    Private Sub cmbAuthentication_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbAuthentication.TextChanged, cmbAuthentication.SelectedIndexChanged
         If cmbAuthentication.Text = "SQL Server Authentication" Then
             txtUserID.Enabled = True
             txtPassword.Enabled = True
