@@ -24,7 +24,7 @@ Partial Public Class Sales
     'PPOB
     'Integrasi Server Pulsa 2.0 (H2H) -- basis URL + kredensial.
 
-    Private Sub cboTipe_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTipe.TextChanged
+    Private Sub cboTipe_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTipe.TextChanged, cboTipe.SelectedIndexChanged, cboTipe.DisplayMemberChanged
         txtNumber.Enabled = True
         ' These branches compare the display text, so they must match the texts added in
         ' btnPrabayar_Click exactly.
