@@ -10,7 +10,7 @@ Public Class Users
         Dim dt As New DataTable
         DTCreate("SELECT DISTINCT Level FROM Hak_Akses", dt)
         For Each r As DataRow In dt.Rows : cboLevel.Items.Add(r(0).ToString) : Next
-        DTCreate("SELECT Kode FROM Lokasi", dt)
+        dt = New DataTable : DTCreate("SELECT Kode FROM Lokasi", dt)
         For Each r As DataRow In dt.Rows : cboLokasi.Items.Add(r(0).ToString) : Next
     End Sub
 

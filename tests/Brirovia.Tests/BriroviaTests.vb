@@ -186,6 +186,14 @@ Public Class BriroviaTests
     End Sub
 
     <Fact>
+    Public Sub UsersListsTheLevelsAndTheLocations()
+        Dim u = MyProject.Forms.Users
+        u.Show()
+        Assert.Contains("Administrator", u.cboLevel.Items.Cast(Of String))
+        Assert.Contains("TK", u.cboLokasi.Items.Cast(Of String))
+    End Sub
+
+    <Fact>
     Public Sub PasswordChangeTakesTheNewAndRefusesAWrongOld()
         Dim u = MyProject.Forms.Users
         u.Show()
