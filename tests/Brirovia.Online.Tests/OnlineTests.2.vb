@@ -91,7 +91,7 @@ Partial Public Class OnlineTests
         Finally
             MySettings.Default.ProviderPPOB = "MobilePulsa"
             fx.Scalar("DELETE FROM MopulPricelistPostpaid")
-            fx.Scalar("INSERT INTO MopulPricelistPostpaid (Code,Nama,Type) VALUES ('PLNPOSTPAID','PLN Pascabayar','pascabayar')")
+            fx.Scalar("INSERT INTO MopulPricelistPostpaid (Code,Nama,Type) VALUES ('PLNPOSTPAID','PLN Pasca Bayar','pascabayar')")
             App.Settings.Close()
         End Try
     End Sub

@@ -28,7 +28,6 @@ Public Class OnlineTests
             Process.Start(New ProcessStartInfo("bash", Path.Combine(root, "stubs", s, "start.sh")) With {.UseShellExecute = False}).WaitForExit()
         Next
         Http("http://127.0.0.1:8081/reset", "")
-        fx.Scalar("INSERT INTO MopulPricelistPostpaid (Code,Nama,Type) VALUES ('PLNPOSTPAID','PLN Pascabayar','pascabayar')")
     End Sub
 
     ' The program saves My.Settings itself; the POS of the other tests stays without the PPOB panel,
@@ -115,7 +114,7 @@ Public Class OnlineTests
         Http("http://127.0.0.1:8081/deposit?amount=200000", "")
         OpenPpob(20500)
         App.Sales.btnPascaBayar.PerformClick()
-        App.Sales.cboTipe.Text = "PLN Pascabayar"
+        App.Sales.cboTipe.Text = "PLN Pasca Bayar"
         App.Sales.txtNumber.Text = "5300001"
         Dim ref = App.Sales.txtReff_ID_Postpaid.Text
         App.Sales.btnTopup.PerformClick()

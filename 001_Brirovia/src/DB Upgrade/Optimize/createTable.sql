@@ -1720,3 +1720,25 @@ INSERT INTO [Akun_Daftar] ([CID], [GID], [HID], [KodeAkun], [NamaAkun], [Normal_
 GO
 INSERT INTO [Akun_Daftar] ([CID], [GID], [HID], [KodeAkun], [NamaAkun], [Normal_Post], [Saldo_Awal], [CF], [MT], [NR], [LR], [PM]) SELECT 5, 51, 515101, '5151011009', 'Biaya Administrasi Bank', 'Debet', 0, 0, 0, 0, 1, 0 WHERE NOT EXISTS (SELECT * FROM [Akun_Daftar] WHERE [KodeAkun] = '5151011009')
 GO
+-- MobilePulsa's postpaid products, listed by POS: Pascabayar, Internet/TV, Finance, PDAM and PBB (Server Pulsa
+-- replaces them with its own list).
+INSERT INTO [MopulPricelistPostpaid] ([Code], [Nama], [Type]) SELECT 'PLNPOSTPAID', 'PLN Pasca Bayar', 'pascabayar' WHERE NOT EXISTS (SELECT * FROM [MopulPricelistPostpaid] WHERE [Code] = 'PLNPOSTPAID')
+GO
+INSERT INTO [MopulPricelistPostpaid] ([Code], [Nama], [Type]) SELECT 'BPJS', 'BPJS Kesehatan', 'pascabayar' WHERE NOT EXISTS (SELECT * FROM [MopulPricelistPostpaid] WHERE [Code] = 'BPJS')
+GO
+INSERT INTO [MopulPricelistPostpaid] ([Code], [Nama], [Type]) SELECT 'HPTHREE', 'Three Pascabayar', 'pascabayar' WHERE NOT EXISTS (SELECT * FROM [MopulPricelistPostpaid] WHERE [Code] = 'HPTHREE')
+GO
+INSERT INTO [MopulPricelistPostpaid] ([Code], [Nama], [Type]) SELECT 'TELKOMPSTN', 'Telkom PSTN/Speedy', 'internet' WHERE NOT EXISTS (SELECT * FROM [MopulPricelistPostpaid] WHERE [Code] = 'TELKOMPSTN')
+GO
+INSERT INTO [MopulPricelistPostpaid] ([Code], [Nama], [Type]) SELECT 'CBN', 'CBN Internet', 'internet' WHERE NOT EXISTS (SELECT * FROM [MopulPricelistPostpaid] WHERE [Code] = 'CBN')
+GO
+INSERT INTO [MopulPricelistPostpaid] ([Code], [Nama], [Type]) SELECT 'TVBIG', 'BIG TV', 'tv' WHERE NOT EXISTS (SELECT * FROM [MopulPricelistPostpaid] WHERE [Code] = 'TVBIG')
+GO
+INSERT INTO [MopulPricelistPostpaid] ([Code], [Nama], [Type]) SELECT 'FNMEGA', 'Mega Finance', 'finance' WHERE NOT EXISTS (SELECT * FROM [MopulPricelistPostpaid] WHERE [Code] = 'FNMEGA')
+GO
+INSERT INTO [MopulPricelistPostpaid] ([Code], [Nama], [Type]) SELECT 'PDAMKOTA.SURABAYA', 'PDAM Kota Surabaya', 'pdam' WHERE NOT EXISTS (SELECT * FROM [MopulPricelistPostpaid] WHERE [Code] = 'PDAMKOTA.SURABAYA')
+GO
+INSERT INTO [MopulPricelistPostpaid] ([Code], [Nama], [Type]) SELECT 'PDAMKOTA.MEDAN', 'PDAM Kota Medan', 'pdam' WHERE NOT EXISTS (SELECT * FROM [MopulPricelistPostpaid] WHERE [Code] = 'PDAMKOTA.MEDAN')
+GO
+INSERT INTO [MopulPricelistPostpaid] ([Code], [Nama], [Type]) SELECT 'PBBKOT.CIMAHI', 'PBB Kota Cimahi', 'pbb' WHERE NOT EXISTS (SELECT * FROM [MopulPricelistPostpaid] WHERE [Code] = 'PBBKOT.CIMAHI')
+GO
