@@ -76,9 +76,9 @@ Public Class Payment
             Exit Sub
         End If
 
-        ' Bayar is what was handed over and Sisa what is left; a negative Sisa is the change.
-        Sales.txtBayar.Text = Format(Cash + Card, "###,##0")
-        Sales.txtSisa.Text = Format(GrandTotal - Cash - Card, "###,##0")
+        ' Bayar is what was paid up to the grand total and Sisa what is left unpaid; the change is given back, not booked.
+        Sales.txtBayar.Text = Format(Math.Min(Cash + Card, GrandTotal), "###,##0")
+        Sales.txtSisa.Text = Format(Math.Max(GrandTotal - Cash - Card, 0), "###,##0")
         Sales.SimpanToolStripMenuItem.Enabled = True
         Sales.SimpanToolStripMenuItem.PerformClick()
         ' A recalled pending sale is now a sale: its pending copy goes.

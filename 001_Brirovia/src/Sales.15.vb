@@ -605,7 +605,7 @@ Partial Public Class Sales
             .Parameters.AddWithValue("@Jurnal_ID", txtJurnal_ID.Text)
             .Parameters.AddWithValue("@SalesType", "POS")
 
-            ' A zero or negative Sisa, such as change given back, marks the invoice as paid.
+            ' A zero or negative Sisa marks the invoice as paid.
             If CDbl(txtSisa.Text) > 0 Then
                 .Parameters.AddWithValue("@Lunas", False)
             Else

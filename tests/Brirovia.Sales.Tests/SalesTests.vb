@@ -52,7 +52,7 @@ Public Class SalesTests
         Assert.Equal(2, App.Sales.DGX.RowCount)
         Pay("20000")
         Assert.Equal(17000D, CDec(fx.Scalar("SELECT Total FROM JualHead WHERE NoFaktur=@p0", noFak)))
-        Assert.Equal(20000D, CDec(fx.Scalar("SELECT Bayar FROM JualHead WHERE NoFaktur=@p0", noFak)))
+        Assert.Equal(17000D, CDec(fx.Scalar("SELECT Bayar FROM JualHead WHERE NoFaktur=@p0", noFak)))
         Assert.Equal(2, CInt(fx.Scalar("SELECT COUNT(*) FROM JualDetail WHERE NoFak=@p0", noFak)))
         Assert.Equal(s1 - 1, fx.Stock("BRG1"))
         Assert.Equal(s2 - 1, fx.Stock("BRG2"))
@@ -64,20 +64,35 @@ Public Class SalesTests
         Assert.NotEqual(noFak, App.Sales.txtNoFak.Text)
     End Sub
 
-    ' The cash of a POS sale is the Kas account's: JualHead.Kas_ID, which Proses Penjurnalan debits.
+    ' The cash of a POS sale is the Kas account's: JualHead.Kas_ID, which Proses Penjurnalan debits
+    ' with the sale's total; the change given back is neither cash kept nor a (negative) receivable.
     <Fact>
     Public Sub CashSaleIsKeptOnTheKasAccountAndJournalledThere()
+        Jurnal()
+        Dim kas = Debet(App.MDI_Parent.Kas), piutang = Debet(App.MDI_Parent.Piutang)
         OpenPos()
         Dim noFak = App.Sales.txtNoFak.Text
         ScanPos("BRG2")
         Pay("20000")
         App.Payment_CashBack.OK_Button.PerformClick()
         Assert.Equal(App.MDI_Parent.Kas, CStr(fx.Scalar("SELECT Kas_ID FROM JualHead WHERE NoFaktur=@p0", noFak)))
+        Assert.Equal(12000D, CDec(fx.Scalar("SELECT Bayar FROM JualHead WHERE NoFaktur=@p0", noFak)))
+        Assert.Equal(0D, CDec(fx.Scalar("SELECT Sisa FROM JualHead WHERE NoFaktur=@p0", noFak)))
+        Jurnal()
+        Assert.Equal(kas + 12000D, Debet(App.MDI_Parent.Kas))
+        Assert.Equal(piutang, Debet(App.MDI_Parent.Piutang))
+    End Sub
+
+    Private Shared Sub Jurnal()
         App.Proses_Jurnal.Show()
         App.Proses_Jurnal.btnProses.PerformClick()
         App.Proses_Jurnal.Close()
-        Assert.Equal(1, CInt(fx.Scalar("SELECT COUNT(*) FROM Jurnal_Detail WHERE No_Trx=@p0 AND NamaAkun='Kas' AND KodeAkun=@p1 AND Debet>=20000", Format(Today, "yyMMdd") & "1000", App.MDI_Parent.Kas)))
     End Sub
+
+    ' The debit of an account in today's journal.
+    Private Function Debet(akun As String) As Decimal
+        Return CDec(fx.Scalar("SELECT ISNULL(SUM(Debet),0) FROM Jurnal_Detail WHERE No_Trx=@p0 AND KodeAkun=@p1", Format(Today, "yyMMdd") & "1000", akun))
+    End Function
 
     <Fact>
     Public Sub ShortCashFromWalkInCustomerIsRefused()
