@@ -12,7 +12,8 @@ Partial Public Class Sales
 
     ''' <summary>
     ''' Reads the inquiry reply already loaded into doc. A success code stores the table and opens
-    ''' the result form. Any other code shows the code's description from dtResponse.
+    ''' the result form. Any other code shows the code's description from dtResponse and hides the
+    ''' result form, so a previous bill no longer shows.
     ''' </summary>
     Private Sub GET_Inquiry_Result(ByVal CODE As String)
         response_code = ""
@@ -89,6 +90,7 @@ Partial Public Class Sales
                 End If
             Next
             RTBResponse.Text = Result
+            Postpaid_Result.Hide()
 
             ' Code "11" clears the stored postpaid reference and fetches a new one, the same steps
             ' as the new-reference button.

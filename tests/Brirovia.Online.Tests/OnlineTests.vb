@@ -126,6 +126,21 @@ Public Class OnlineTests
         Assert.Contains("NR" & App.Postpaid_Result.str_id, slip)
     End Sub
 
+    ' A bill inquiry the provider refuses (an unknown number) shows its answer code and description
+    ' (MoPulPostpaidResponse) in place of the bill inquired before.
+    <Fact>
+    Public Sub RefusedBillInquiryShowsTheAnswerCodeAndDescription()
+        OpenPpob(20500)
+        App.Sales.btnPascaBayar.PerformClick()
+        App.Sales.cboTipe.Text = "PLN Pasca Bayar"
+        For Each number In {"5300001", "5399999"}
+            App.Sales.txtNumber.Text = number
+            App.Sales.btnTopup.PerformClick()
+        Next
+        Assert.StartsWith("14: INCORRECT DESTINATION NUMBER", App.Sales.RTBResponse.Text)
+        Assert.False(App.Postpaid_Result.Visible)
+    End Sub
+
     ' The sales summary MDI_Parent's sender timer queues for each registered chat is sent by the bot program
     ' MDI_Parent starts with the settings it hands on (Telegram\BriroviaBOT.exe, put beside the program as built).
     <Fact>

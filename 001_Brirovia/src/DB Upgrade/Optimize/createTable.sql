@@ -1575,6 +1575,18 @@ CREATE TABLE [MoPulPostpaid] (
 )
 GO
 
+-- The provider's answer codes for postpaid bills: POS: Pascabayar shows a refused inquiry or payment as
+-- "Code: Description" and its Status. It was a view over MoPulPostpaid; a database that runs these scripts
+-- again drops that view first.
+IF EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'[MoPulPostpaidResponse]') AND type = 'V') DROP VIEW [MoPulPostpaidResponse]
+GO
+CREATE TABLE [MoPulPostpaidResponse] (
+    [Code] nvarchar(50) NOT NULL,
+    [Description] nvarchar(255) NULL,
+    [Status] nvarchar(50) NULL
+)
+GO
+
 CREATE TABLE [MoPulPriceList] (
     [Kode] nvarchar(50) NOT NULL,
     [Operator] nvarchar(50) NULL,
@@ -1620,6 +1632,10 @@ WHERE NOT EXISTS (SELECT * FROM [Hak_Akses] WHERE [Level] = 'Administrator')
 GO
 INSERT INTO [Customer] ([Kode], [Nama], [Alamat], [Region], [Telepon], [SaldoAwal], [Grosir], [TipeHarga], [NPWP], [Limit])
 SELECT '000', 'UMUM', '-', '-', '-', 0, 0, 'Standard', '00.000.000.0-000.000', 0 WHERE NOT EXISTS (SELECT * FROM [Customer] WHERE [Kode] = '000')
+GO
+-- Master Barang saves an item with no consignor under supplier "000" ("None") and looks it up when the item opens.
+INSERT INTO [Supplier] ([Kode], [Nama], [Alamat], [Telepon], [SaldoAwal], [Margin], [CP], [Notes])
+SELECT '000', 'None', '-', '-', 0, 0, '-', '-' WHERE NOT EXISTS (SELECT * FROM [Supplier] WHERE [Kode] = '000')
 GO
 INSERT INTO [Settings] ([Kas], [Persediaan], [Piutang], [Hutang], [Penjualan], [HPP], [By_Disc], [Pnd_Disc], [By_Retur], [Pnd_HPP], [By_HPP], [Pnd_Stok], [By_Stok], [Laba_Ditahan], [SP], [SW], [SS], [Penjualan_Jasa], [Penggunaan_Stock], [Auto_Jurnal], [HPP_Jasa], [Persediaan_Jasa], [BGIn], [BGOut], [BGAdm], [Komisi], [Hutang_PPN])
 SELECT '1111011001', '1111031001', '1111021001', '2121011001', '4141011001', '5151011001', '5151011003', '4141011003', '5151011004', '4141011004', '5151011005', '4141011005', '5151011006', '3131011001', '3131011002', '3131011003', '3131011004', '4141011002', '5151011007', 1, '5151011002', '1111031002', '1111041001', '2121011003', '5151011009', '5151011008', '2121011002'
@@ -1741,4 +1757,22 @@ GO
 INSERT INTO [MopulPricelistPostpaid] ([Code], [Nama], [Type]) SELECT 'PDAMKOTA.MEDAN', 'PDAM Kota Medan', 'pdam' WHERE NOT EXISTS (SELECT * FROM [MopulPricelistPostpaid] WHERE [Code] = 'PDAMKOTA.MEDAN')
 GO
 INSERT INTO [MopulPricelistPostpaid] ([Code], [Nama], [Type]) SELECT 'PBBKOT.CIMAHI', 'PBB Kota Cimahi', 'pbb' WHERE NOT EXISTS (SELECT * FROM [MopulPricelistPostpaid] WHERE [Code] = 'PBBKOT.CIMAHI')
+GO
+-- MobilePulsa's answer codes for postpaid bills: 00 is paid (SUKSES), 05, 39 and 201 wait for the status
+-- check (PENDING, as Sales reads them), the others are refused (GAGAL).
+INSERT INTO [MoPulPostpaidResponse] ([Code], [Description], [Status]) SELECT '00', 'PAYMENT / INQUIRY SUCCESS', 'SUKSES' WHERE NOT EXISTS (SELECT * FROM [MoPulPostpaidResponse] WHERE [Code] = '00')
+GO
+INSERT INTO [MoPulPostpaidResponse] ([Code], [Description], [Status]) SELECT '05', 'UNDEFINED ERROR', 'PENDING' WHERE NOT EXISTS (SELECT * FROM [MoPulPostpaidResponse] WHERE [Code] = '05')
+GO
+INSERT INTO [MoPulPostpaidResponse] ([Code], [Description], [Status]) SELECT '11', 'DUPLICATE REFF_ID', 'GAGAL' WHERE NOT EXISTS (SELECT * FROM [MoPulPostpaidResponse] WHERE [Code] = '11')
+GO
+INSERT INTO [MoPulPostpaidResponse] ([Code], [Description], [Status]) SELECT '14', 'INCORRECT DESTINATION NUMBER', 'GAGAL' WHERE NOT EXISTS (SELECT * FROM [MoPulPostpaidResponse] WHERE [Code] = '14')
+GO
+INSERT INTO [MoPulPostpaidResponse] ([Code], [Description], [Status]) SELECT '16', 'SALDO TIDAK CUKUP', 'GAGAL' WHERE NOT EXISTS (SELECT * FROM [MoPulPostpaidResponse] WHERE [Code] = '16')
+GO
+INSERT INTO [MoPulPostpaidResponse] ([Code], [Description], [Status]) SELECT '34', 'BILL ALREADY PAID', 'GAGAL' WHERE NOT EXISTS (SELECT * FROM [MoPulPostpaidResponse] WHERE [Code] = '34')
+GO
+INSERT INTO [MoPulPostpaidResponse] ([Code], [Description], [Status]) SELECT '39', 'PENDING / TRANSACTION IN PROCESS', 'PENDING' WHERE NOT EXISTS (SELECT * FROM [MoPulPostpaidResponse] WHERE [Code] = '39')
+GO
+INSERT INTO [MoPulPostpaidResponse] ([Code], [Description], [Status]) SELECT '201', 'UNDEFINED RESPONSE CODE', 'PENDING' WHERE NOT EXISTS (SELECT * FROM [MoPulPostpaidResponse] WHERE [Code] = '201')
 GO

@@ -195,11 +195,6 @@ SELECT d.NoFak AS NoFaktur, SUM(d.SubTotal - d.SubDiscount) AS Total
 FROM JualDetail d INNER JOIN JualHead h ON h.NoFaktur = d.NoFak
 GROUP BY d.NoFak
 GO
-CREATE VIEW [MoPulPostpaidResponse] AS
-SELECT tr_id, code, hp, tr_name, period, nominal, admin, denda, ref_id, response_code, message, price,
-       selling_price, lembar_tagihan, tgl_bayar, noref, tgl_inquiry
-FROM MoPulPostpaid
-GO
 CREATE VIEW [PPN_Keluaran_Exported] AS
 SELECT h.NoFaktur, h.TglFaktur AS TGL, h.Customer, h.SalesType, d.BKP, d.KodeBrg, d.Qty, d.SubTotal, d.SubDiscount
 FROM JualHead h INNER JOIN JualDetail d ON d.NoFak = h.NoFaktur
