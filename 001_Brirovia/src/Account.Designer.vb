@@ -15,12 +15,14 @@ Partial Class Account
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Me.btnAddCategory = New System.Windows.Forms.Button()
         Me.btnAdd = New System.Windows.Forms.Button()
         Me.btnEdit = New System.Windows.Forms.Button()
         Me.btnRefresh = New System.Windows.Forms.Button()
         Me.btnClose = New System.Windows.Forms.Button()
         Me.TV = New System.Windows.Forms.TreeView()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.SuspendLayout()
         '
         'btnAddCategory
@@ -66,6 +68,11 @@ Partial Class Account
         Me.TV.Name = "TV"
         Me.TV.Size = New System.Drawing.Size(496, 446)
         '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
         'Account
         '
         Me.ClientSize = New System.Drawing.Size(520, 500)
@@ -86,4 +93,5 @@ Partial Class Account
     Friend WithEvents btnRefresh As System.Windows.Forms.Button
     Friend WithEvents btnClose As System.Windows.Forms.Button
     Friend WithEvents TV As System.Windows.Forms.TreeView
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
 End Class

@@ -15,12 +15,14 @@ Partial Class Aktiva_List
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Me.btnRefresh = New System.Windows.Forms.Button()
         Me.btnClose = New System.Windows.Forms.Button()
         Me.DGX = New DevComponents.DotNetBar.Controls.DataGridViewX()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtTotal = New System.Windows.Forms.TextBox()
         CType(Me.DGX, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.SuspendLayout()
         '
         'btnRefresh
@@ -64,6 +66,11 @@ Partial Class Aktiva_List
         Me.txtTotal.Size = New System.Drawing.Size(150, 23)
         Me.txtTotal.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
         'Aktiva_List
         '
         Me.ClientSize = New System.Drawing.Size(680, 446)
@@ -84,4 +91,5 @@ Partial Class Aktiva_List
     Friend WithEvents DGX As DevComponents.DotNetBar.Controls.DataGridViewX
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents txtTotal As System.Windows.Forms.TextBox
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
 End Class

@@ -15,6 +15,7 @@ Partial Class Barang_Point
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtCari = New System.Windows.Forms.TextBox()
         Me.btnRefresh = New System.Windows.Forms.Button()
@@ -22,6 +23,7 @@ Partial Class Barang_Point
         Me.btnClose = New System.Windows.Forms.Button()
         Me.DGX = New DevComponents.DotNetBar.Controls.DataGridViewX()
         CType(Me.DGX, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.SuspendLayout()
         '
         'Label1
@@ -69,6 +71,11 @@ Partial Class Barang_Point
         Me.DGX.AllowUserToDeleteRows = False
         Me.DGX.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
         'Barang_Point
         '
         Me.ClientSize = New System.Drawing.Size(760, 460)
@@ -91,4 +98,5 @@ Partial Class Barang_Point
     Friend WithEvents btnHapus As System.Windows.Forms.Button
     Friend WithEvents btnClose As System.Windows.Forms.Button
     Friend WithEvents DGX As DevComponents.DotNetBar.Controls.DataGridViewX
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
 End Class

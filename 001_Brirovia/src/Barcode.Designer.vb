@@ -15,6 +15,7 @@ Partial Class Barcode
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtKodeBrg = New System.Windows.Forms.TextBox()
         Me.btnCari = New System.Windows.Forms.Button()
@@ -25,6 +26,7 @@ Partial Class Barcode
         Me.btnPreview = New System.Windows.Forms.Button()
         Me.btnPrint = New System.Windows.Forms.Button()
         Me.picPreview = New System.Windows.Forms.PictureBox()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.SuspendLayout()
         '
         'Label1
@@ -100,6 +102,11 @@ Partial Class Barcode
         Me.picPreview.Size = New System.Drawing.Size(836, 506)
         Me.picPreview.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
         'Barcode
         '
         Me.ClientSize = New System.Drawing.Size(860, 560)
@@ -129,4 +136,5 @@ Partial Class Barcode
     Friend WithEvents btnPreview As System.Windows.Forms.Button
     Friend WithEvents btnPrint As System.Windows.Forms.Button
     Friend WithEvents picPreview As System.Windows.Forms.PictureBox
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
 End Class

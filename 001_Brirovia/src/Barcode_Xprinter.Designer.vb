@@ -15,6 +15,7 @@ Partial Class Barcode_Xprinter
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtKodeBrg = New System.Windows.Forms.TextBox()
         Me.btnCari = New System.Windows.Forms.Button()
@@ -24,6 +25,7 @@ Partial Class Barcode_Xprinter
         Me.txtJumlah = New System.Windows.Forms.TextBox()
         Me.btnPrint = New System.Windows.Forms.Button()
         Me.btnClose = New System.Windows.Forms.Button()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.SuspendLayout()
         '
         'Label1
@@ -92,6 +94,11 @@ Partial Class Barcode_Xprinter
         Me.btnClose.Size = New System.Drawing.Size(80, 23)
         Me.btnClose.Text = "Tutup"
         '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
         'Barcode_Xprinter
         '
         Me.ClientSize = New System.Drawing.Size(600, 80)
@@ -119,4 +126,5 @@ Partial Class Barcode_Xprinter
     Friend WithEvents txtJumlah As System.Windows.Forms.TextBox
     Friend WithEvents btnPrint As System.Windows.Forms.Button
     Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
 End Class

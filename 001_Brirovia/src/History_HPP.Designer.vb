@@ -15,6 +15,7 @@ Partial Class History_HPP
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtKode = New System.Windows.Forms.TextBox()
         Me.txtNama = New System.Windows.Forms.TextBox()
@@ -22,6 +23,7 @@ Partial Class History_HPP
         Me.btnClose = New System.Windows.Forms.Button()
         Me.DGX = New DevComponents.DotNetBar.Controls.DataGridViewX()
         CType(Me.DGX, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.SuspendLayout()
         '
         'Label1
@@ -71,6 +73,11 @@ Partial Class History_HPP
         Me.DGX.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGX.ReadOnly = True
         '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
         'History_HPP
         '
         Me.ClientSize = New System.Drawing.Size(640, 400)
@@ -93,4 +100,5 @@ Partial Class History_HPP
     Friend WithEvents btnRefresh As System.Windows.Forms.Button
     Friend WithEvents btnClose As System.Windows.Forms.Button
     Friend WithEvents DGX As DevComponents.DotNetBar.Controls.DataGridViewX
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
 End Class

@@ -15,6 +15,7 @@ Partial Class Hutang_Faktur
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtNoFaktur = New System.Windows.Forms.TextBox()
         Me.Label2 = New System.Windows.Forms.Label()
@@ -32,6 +33,7 @@ Partial Class Hutang_Faktur
         Me.txtKeterangan = New System.Windows.Forms.TextBox()
         Me.btnSimpan = New System.Windows.Forms.Button()
         Me.btnClose = New System.Windows.Forms.Button()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.SuspendLayout()
         '
         'Label1
@@ -157,6 +159,11 @@ Partial Class Hutang_Faktur
         Me.btnClose.Size = New System.Drawing.Size(90, 23)
         Me.btnClose.Text = "Tutup"
         '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
         'Hutang_Faktur
         '
         Me.ClientSize = New System.Drawing.Size(600, 170)
@@ -200,4 +207,5 @@ Partial Class Hutang_Faktur
     Friend WithEvents txtKeterangan As System.Windows.Forms.TextBox
     Friend WithEvents btnSimpan As System.Windows.Forms.Button
     Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
 End Class

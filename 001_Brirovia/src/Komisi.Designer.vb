@@ -31,6 +31,7 @@ Partial Class Komisi
         Me.btnSimpan = New System.Windows.Forms.Button()
         Me.btnClose = New System.Windows.Forms.Button()
         CType(Me.DGX, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.SuspendLayout()
         '
         'Label1
@@ -145,6 +146,11 @@ Partial Class Komisi
         Me.btnClose.TabIndex = 13
         Me.btnClose.Text = "Tutup"
         '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
         'Komisi
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -187,4 +193,5 @@ Partial Class Komisi
     Friend WithEvents txtTotal As System.Windows.Forms.TextBox
     Friend WithEvents btnSimpan As System.Windows.Forms.Button
     Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
 End Class

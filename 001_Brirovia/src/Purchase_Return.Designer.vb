@@ -15,6 +15,7 @@ Partial Class Purchase_Return
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtNoTrx = New System.Windows.Forms.TextBox()
         Me.Label2 = New System.Windows.Forms.Label()
@@ -47,6 +48,7 @@ Partial Class Purchase_Return
         Me.btnClose = New System.Windows.Forms.Button()
         Me.DGX = New DevComponents.DotNetBar.Controls.DataGridViewX()
         CType(Me.DGX, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.SuspendLayout()
         '
         'Label1
@@ -277,6 +279,11 @@ Partial Class Purchase_Return
         Me.DGX.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGX.ReadOnly = True
         '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
         'Purchase_Return
         '
         Me.ClientSize = New System.Drawing.Size(820, 480)
@@ -349,4 +356,5 @@ Partial Class Purchase_Return
     Friend WithEvents btnBaru As System.Windows.Forms.Button
     Friend WithEvents btnClose As System.Windows.Forms.Button
     Friend WithEvents DGX As DevComponents.DotNetBar.Controls.DataGridViewX
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
 End Class

@@ -25,6 +25,7 @@ Partial Class R_Daily_Sales
         Me.DGX = New DevComponents.DotNetBar.Controls.DataGridViewX()
         Me.lblTotal = New System.Windows.Forms.Label()
         CType(Me.DGX, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.SuspendLayout()
         '
         'Label1
@@ -95,6 +96,11 @@ Partial Class R_Daily_Sales
         Me.lblTotal.Anchor = CType(10, System.Windows.Forms.AnchorStyles)
         Me.lblTotal.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
         'R_Daily_Sales
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -125,4 +131,5 @@ Partial Class R_Daily_Sales
     Friend WithEvents btnClose As System.Windows.Forms.Button
     Friend WithEvents DGX As DevComponents.DotNetBar.Controls.DataGridViewX
     Friend WithEvents lblTotal As System.Windows.Forms.Label
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
 End Class

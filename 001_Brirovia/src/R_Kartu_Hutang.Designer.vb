@@ -31,6 +31,7 @@ Partial Class R_Kartu_Hutang
         Me.DGX = New DevComponents.DotNetBar.Controls.DataGridViewX()
         Me.lblSaldo = New System.Windows.Forms.Label()
         CType(Me.DGX, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.SuspendLayout()
         '
         'Label3
@@ -150,6 +151,11 @@ Partial Class R_Kartu_Hutang
         Me.lblSaldo.Anchor = CType(10, System.Windows.Forms.AnchorStyles)
         Me.lblSaldo.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
         'R_Kartu_Hutang
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -192,4 +198,5 @@ Partial Class R_Kartu_Hutang
     Friend WithEvents lblSaldoAwal As System.Windows.Forms.Label
     Friend WithEvents DGX As DevComponents.DotNetBar.Controls.DataGridViewX
     Friend WithEvents lblSaldo As System.Windows.Forms.Label
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
 End Class

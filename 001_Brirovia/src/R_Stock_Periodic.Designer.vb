@@ -26,6 +26,7 @@ Partial Class R_Stock_Periodic
         Me.btnClose = New System.Windows.Forms.Button()
         Me.DGX = New DevComponents.DotNetBar.Controls.DataGridViewX()
         CType(Me.DGX, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.SuspendLayout()
         '
         'Label1
@@ -101,6 +102,11 @@ Partial Class R_Stock_Periodic
         Me.DGX.Size = New System.Drawing.Size(876, 424)
         Me.DGX.TabIndex = 8
         '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
         'R_Stock_Periodic
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -133,4 +139,5 @@ Partial Class R_Stock_Periodic
     Friend WithEvents btnRefresh As System.Windows.Forms.Button
     Friend WithEvents btnClose As System.Windows.Forms.Button
     Friend WithEvents DGX As DevComponents.DotNetBar.Controls.DataGridViewX
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
 End Class

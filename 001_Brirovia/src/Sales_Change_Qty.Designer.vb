@@ -24,6 +24,7 @@ Partial Class Sales_Change_Qty
         Me.Label3 = New System.Windows.Forms.Label()
         Me.cboSatuan = New System.Windows.Forms.ComboBox()
         Me.btnOK = New System.Windows.Forms.Button()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.SuspendLayout()
         '
         'lblNamaBrg
@@ -90,6 +91,11 @@ Partial Class Sales_Change_Qty
         Me.btnOK.TabIndex = 7
         Me.btnOK.Text = "OK"
         '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
         'Sales_Change_Qty
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -119,4 +125,5 @@ Partial Class Sales_Change_Qty
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents cboSatuan As System.Windows.Forms.ComboBox
     Friend WithEvents btnOK As System.Windows.Forms.Button
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
 End Class

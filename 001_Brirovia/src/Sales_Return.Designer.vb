@@ -44,6 +44,7 @@ Partial Class Sales_Return
         Me.btnSimpan = New System.Windows.Forms.Button()
         Me.btnClose = New System.Windows.Forms.Button()
         CType(Me.DGX, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.StyleManager = New DevComponents.DotNetBar.StyleManager(Me.components)
         Me.SuspendLayout()
         '
         'Label1
@@ -260,6 +261,11 @@ Partial Class Sales_Return
         Me.btnClose.TabIndex = 26
         Me.btnClose.Text = "Tutup"
         '
+        'StyleManager
+        '
+        Me.StyleManager.ManagerStyle = DevComponents.DotNetBar.eStyle.Office2007Blue
+        Me.StyleManager.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(System.Drawing.Color.White, System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(163, Byte), Integer), CType(CType(26, Byte), Integer)))
+        '
         'Sales_Return
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -328,4 +334,5 @@ Partial Class Sales_Return
     Friend WithEvents txtNominal As System.Windows.Forms.TextBox
     Friend WithEvents btnSimpan As System.Windows.Forms.Button
     Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents StyleManager As DevComponents.DotNetBar.StyleManager
 End Class
