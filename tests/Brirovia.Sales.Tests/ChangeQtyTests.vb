@@ -6,12 +6,6 @@
 Public Class ChangeQtyTests
     Private ReadOnly fx As SalesFixture
 
-    Private Shared ReadOnly Property App As Brirovia.My.MyProject.MyForms
-        Get
-            Return Brirovia.My.MyProject.Forms
-        End Get
-    End Property
-
     Public Sub New(f As SalesFixture)
         fx = f
         fx.Answer("OK")

@@ -3,12 +3,6 @@
 Public Class FakturTests
     Private ReadOnly fx As SalesFixture
 
-    Private Shared ReadOnly Property App As Brirovia.My.MyProject.MyForms
-        Get
-            Return Brirovia.My.MyProject.Forms
-        End Get
-    End Property
-
     Public Sub New(f As SalesFixture)
         fx = f
         fx.Answer("OK")

@@ -4,21 +4,10 @@
 Public Class MemberPromoTests
     Private ReadOnly fx As SalesFixture
 
-    Private Shared ReadOnly Property App As Brirovia.My.MyProject.MyForms
-        Get
-            Return Brirovia.My.MyProject.Forms
-        End Get
-    End Property
-
     Public Sub New(f As SalesFixture)
         fx = f
         fx.Answer("OK")
         App.MDI_Parent.Read_Setting()
-    End Sub
-
-    Private Shared Sub Press(c As Control, k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-        SalesFixture.Pump()
     End Sub
 
     ' Sells qty of an item in the POS with Auto Qty off, as the cashier types it.

@@ -6,12 +6,6 @@ Imports System.IO
 Public Class SalesTests
     Private ReadOnly fx As SalesFixture
 
-    Private Shared ReadOnly Property App As Brirovia.My.MyProject.MyForms
-        Get
-            Return Brirovia.My.MyProject.Forms
-        End Get
-    End Property
-
     Public Sub New(f As SalesFixture)
         fx = f
         fx.Answer("OK")
@@ -19,11 +13,6 @@ Public Class SalesTests
     End Sub
 
     ' Raises a key on a control as if it were typed, so the form's own KeyDown handler runs.
-    Private Shared Sub Press(c As Control, k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
-        SalesFixture.Pump()
-    End Sub
-
     Private Shared Sub ScanPos(kode As String)
         App.Sales.txtKodeBarang.Text = kode
         Press(App.Sales.txtKodeBarang, Keys.Enter)
