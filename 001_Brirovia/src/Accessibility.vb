@@ -4,6 +4,7 @@
 Public Class Accessibility
 
     Private fontPercent As Integer = 0 ' offset percent, e.g. +10, -5
+    Private previewFont, previewBoldFont, previewLargeFont As Font
 
     Public Sub New()
         InitializeComponent()
@@ -42,18 +43,25 @@ Public Class Accessibility
         ' With offsets down to -15 the 6pt floor is never reached; it only matters for a saved
         ' offset of -39 or lower.
         If regSize < 6 Then regSize = 6
-        lblPreview.Font = New Font("Segoe UI", regSize, regStyle)
+        Dim oldFonts() As Font = {previewFont, previewBoldFont, previewLargeFont}
+        previewFont = New Font("Segoe UI", regSize, regStyle)
+        lblPreview.Font = previewFont
 
         ' Preview bold
         Dim boldStyle As FontStyle = FontStyle.Regular
         ' The switch means no bold, so the bold sample is drawn bold only while it is off.
         If Not bold Then boldStyle = FontStyle.Bold
-        lblPreviewBold.Font = New Font("Segoe UI", regSize, boldStyle)
+        previewBoldFont = New Font("Segoe UI", regSize, boldStyle)
+        lblPreviewBold.Font = previewBoldFont
 
         ' Preview large
         Dim largeSize As Single = 14.0F * multiplier
         If largeSize < 6 Then largeSize = 6
-        lblPreviewLarge.Font = New Font("Segoe UI", largeSize, regStyle)
+        previewLargeFont = New Font("Segoe UI", largeSize, regStyle)
+        lblPreviewLarge.Font = previewLargeFont
+        For Each oldFont As Font In oldFonts
+            If oldFont IsNot Nothing Then oldFont.Dispose()
+        Next
     End Sub
 
     Private Sub Accessibility_Load(sender As Object, e As EventArgs) Handles Me.Load
