@@ -60,6 +60,8 @@ Module AccessibilityHelper
 
                                 ' Calculate the text width using TextRenderer
                                 Dim textWidth As Integer = Math.Ceiling(System.Windows.Forms.TextRenderer.MeasureText(b.Text, newFont).Width)
+                                newFont.Dispose()
+                                originalFont.Dispose()
 
                                 ' Now the new width is just iconsize + textwidth
                                 Dim permanentBtnWidth As Integer = textWidth + btnImgSize + DEFAULT_BTN_PADDING
