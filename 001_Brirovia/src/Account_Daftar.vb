@@ -6,6 +6,7 @@ Public Class Account_Daftar
     ''' </summary>
     Public Status As String
     Private cmdDaftar As SqlCommand
+    Private Berhasil As Boolean
     ''' <summary>
     ''' ID, GID and HID fill the disabled boxes on load. KodeAkun selects the row to load in Edit
     ''' mode.
@@ -69,14 +70,17 @@ Public Class Account_Daftar
                             "CF=@CF,MT=@MT,NR=@NR,LR=@LR,PM=@PM Where KodeAkun=@KodeAkun")
             End If
 
+            Berhasil = False
             Try
-                SQL_Safe.ExecuteNonQuerySafe(cmdDaftar, System.Reflection.MethodBase.GetCurrentMethod.Name, True, True)
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
+                Berhasil = True
                 Fungsi.Uploader_INS("Akun_Daftar", "KodeAkun", txtKodeAkun.Text, "Insert", "", "")
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
             End Try
         End With
-        MsgBox("Data Tersimpan.", vbInformation)
+        If Berhasil Then MsgBox("Data Tersimpan.", vbInformation)
     End Sub
 
     Public Sub CLEAR_TEXT()
@@ -147,13 +151,16 @@ Public Class Account_Daftar
             .CommandText = ("Delete FROM Akun_Daftar" & " " & "Where KodeAkun=@KodeAkun")
             .Parameters.AddWithValue("@KodeAkun", txtKodeAkun.Text)
         End With
+        Berhasil = False
         Try
-            SQL_Safe.ExecuteNonQuerySafe(cmdDaftar, System.Reflection.MethodBase.GetCurrentMethod.Name, True, True)
+            cmdDaftar.Connection = CONN.Open
+            cmdDaftar.ExecuteNonQuery()
+            Berhasil = True
             Fungsi.Uploader_INS("Akun_Daftar", "KodeAkun", txtKodeAkun.Text, "Delete", "", "")
         Catch ex As Exception
             Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
         End Try
-        MsgBox("Data Terhapus.", vbInformation)
+        If Berhasil Then MsgBox("Data Terhapus.", vbInformation)
     End Sub
 
     Private Sub Account_Daftar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -218,6 +225,7 @@ Public Class Account_Daftar
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         INS_Daftar()
+        If Not Berhasil Then Exit Sub
         ' The account list is refreshed after the write and before the form closes.
         Account.EXPAND_Selection()
         CLEAR_TEXT()
@@ -228,6 +236,7 @@ Public Class Account_Daftar
         Msg = MsgBox("Yakin Akan Menghapus Daftar " & txtHID.Text & "  " & txtNamaAkun.Text & "?", MsgBoxStyle.YesNo)
         If Msg = MsgBoxResult.Yes Then
             DELETE_Daftar()
+            If Not Berhasil Then Exit Sub
             Account.EXPAND_Selection()
             Me.CLEAR_TEXT()
             Me.Close()
