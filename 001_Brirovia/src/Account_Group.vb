@@ -3,6 +3,7 @@ Imports System.Math
 Public Class Account_Group
     Public Status As String
     Dim cmdGroup As SqlCommand
+    Dim groupSaved As Boolean
     Public ID As Integer
     Public GID As Integer
     Public Sub GET_ID()
@@ -31,6 +32,7 @@ Public Class Account_Group
 
     End Sub
     Public Sub INS_Group()
+        groupSaved = False
 
         cmdGroup = New SqlCommand
         With cmdGroup
@@ -47,10 +49,13 @@ Public Class Account_Group
                 .CommandText = "UPDATE Akun_Group SET CID=@ID,GID=@GID,GroupName=@Name Where GID=@GID"
             End If
             Try
-                SQL_Safe.ExecuteNonQuerySafe(cmdGroup, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
                 Uploader_INS("Akun_Group", "GID", txtGID.Text, "Insert", "", "")
+                groupSaved = True
             Catch ex As Exception
                 HandleError(ex, "N/A (Handled by Global)", "", True)
+                Exit Sub
 
             End Try
         End With
@@ -162,6 +167,7 @@ Public Class Account_Group
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' The row is written before the account tree is refreshed so the tree shows the change.
         INS_Group()
+        If Not groupSaved Then Exit Sub
         Account.EXPAND_Selection()
         CLEAR_TEXT()
         Me.Close()
