@@ -5,6 +5,7 @@ Public Class Account_Header
     Public Status As String
     Dim cmdHeader As SqlClient.SqlCommand
     Public ID, GID, HID As Integer
+    Private Done As Boolean
 
 
     Sub GET_ID()
@@ -47,17 +48,20 @@ Public Class Account_Header
             Else
                 .CommandText = "UPDATE Akun_Header SET CID=@ID,GID=@GID,HID=@HID,Header_Name=@Name Where HID=@HID"
             End If
+            Done = False
 
             Try
-                SQL_Safe.ExecuteNonQuerySafe(cmdHeader, MethodBase.GetCurrentMethod().Name, True, True)
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
                 ' The sync queue entry is keyed by table, key column and the HID code, so the HID
                 ' must be final before this call.
                 Fungsi.Uploader_INS("Akun_Header", "HID", txtHID.Text, "Insert", "", "")
+                Done = True
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
             End Try
         End With
-        MsgBox("Data Tersimpan.", vbInformation)
+        If Done Then MsgBox("Data Tersimpan.", vbInformation)
     End Sub
 
     Sub CLEAR_TEXT()
@@ -94,6 +98,8 @@ Public Class Account_Header
 
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
+            Finally
+                If Reader IsNot Nothing Then Reader.Close()
             End Try
         End With
     End Sub
@@ -103,15 +109,18 @@ Public Class Account_Header
         With cmdHeader
             .Parameters.AddWithValue("@HID", txtHID.Text)
             .CommandText = "Delete FROM Akun_Header Where HID=@HID"
+            Done = False
             Try
-                SQL_Safe.ExecuteNonQuerySafe(cmdHeader, MethodBase.GetCurrentMethod().Name, True, True)
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
                 Fungsi.Uploader_INS("Akun_Header", "HID", txtHID.Text, "Delete", "", "")
+                Done = True
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
             End Try
 
         End With
-        MsgBox("Data Terhapus.", vbInformation)
+        If Done Then MsgBox("Data Terhapus.", vbInformation)
 
     End Sub
 
@@ -190,6 +199,7 @@ Public Class Account_Header
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         INS_Header()
+        If Not Done Then Exit Sub
         ' The account tree is refreshed after the write so the changed header shows at once.
         Account.EXPAND_Selection()
         CLEAR_TEXT()
@@ -202,6 +212,7 @@ Public Class Account_Header
         Msg = MsgBox("Yakin Akan Menghapus Header " & txtHID.Text & "  " & txtHeaderName.Text & "?", MsgBoxStyle.YesNo)
         If Msg = DialogResult.Yes Then
             DELETE_Header()
+            If Not Done Then Exit Sub
             Account.EXPAND_Selection()
             CLEAR_TEXT()
             Me.Close()
