@@ -110,8 +110,8 @@ Public Class Anggota_Simpanan
     End Sub
 
     Sub HITUNG_Saldo()
-        ' If either box is empty there is nothing to add yet, so the new balance is left as it is.
-        If txtNominal.Text = "" Or txtSaldo_Lalu.Text = "" Then Exit Sub
+        ' If either box is empty or not yet a number there is nothing to add, so the new balance is left as it is.
+        If Not IsNumeric(txtNominal.Text) Or Not IsNumeric(txtSaldo_Lalu.Text) Then Exit Sub
 
         ' The boxes hold formatted text such as "1,500,000.00", and the implicit conversion to
         ' Double parses the group separators under the current culture. For example, 1,500,000.00
@@ -468,6 +468,7 @@ Public Class Anggota_Simpanan
         ' straight from the boxes.
         UPDATE_Simpanan()
         CLEAR_Text()
+        btnSimpan.Enabled = False
         ' Resetting to "New" makes the next save insert fresh rows under the numbers fetched
         ' below.
         Status = "New"
