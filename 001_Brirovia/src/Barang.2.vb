@@ -68,10 +68,10 @@ Partial Public Class Barang
             Dim Parse_Digit As String
             Dim PjgKodeJenis As Integer = cboJenis.SelectedValue.ToString.Length + 1
 
-            ' Here MAX compares codes as text, not as numbers. Text order matches numeric order
-            ' only while every suffix has the same length, which the three-digit padding below
-            ' keeps up to 999.
-            Dim cmdmaxkode As New SqlCommand("SELECT MAX([Kode]) AS MaxID FROM Barang WHERE LEFT(Kode," & PjgKodeJenis & ")=@Jenis", CONN.Open)
+            ' Here MAX compares codes as text, but only among the longest codes of the category.
+            ' Text order matches numeric order while every suffix compared has the same length,
+            ' so codes from 1000 on are still taken above the three-digit ones.
+            Dim cmdmaxkode As New SqlCommand("SELECT MAX([Kode]) AS MaxID FROM Barang WHERE LEFT(Kode," & PjgKodeJenis & ")=@Jenis AND LEN(Kode)=(SELECT MAX(LEN(Kode)) FROM Barang WHERE LEFT(Kode," & PjgKodeJenis & ")=@Jenis)", CONN.Open)
             cmdmaxkode.Parameters.AddWithValue("@Jenis", cboJenis.SelectedValue.ToString & ".")
 
             Dim hasil As Object = cmdmaxkode.ExecuteScalar
@@ -346,8 +346,12 @@ Partial Public Class Barang
         Try
             Reader = ExecuteReaderSafe(cmdStock)
             While Reader.Read
-                ' SUM gives NULL when the item has no Stock rows. Assigning it here then throws,
-                ' and the empty Catch leaves txtStock and btnHPP as they were.
+                ' SUM gives NULL when the item has no Stock rows; that shows as zero stock.
+                If IsDBNull(Reader.GetValue(0)) Then
+                    txtStock.Text = "0"
+                    btnHPP.Enabled = False
+                    Continue While
+                End If
                 txtStock.Text = Reader.GetValue(0)
                 ' Moving-average cost recalculation is offered only when the total stock is
                 ' non-zero.
