@@ -51,9 +51,10 @@ Partial Public Class Barang
             Reader = ExecuteReaderSafe(cmd)
 
             If Reader.Read Then
-                ' When no row exists, txtIndikasi keeps its previous text rather than being
-                ' cleared.
+                ' When no row exists, txtIndikasi is cleared.
                 txtIndikasi.Text = Reader.Item("Keterangan")
+            Else
+                txtIndikasi.Text = ""
             End If
 
         Catch ex As Exception
@@ -290,9 +291,8 @@ Partial Public Class Barang
 
             Try
                 ExecuteNonQuerySafe(cmdInsertBarang, Reflection.MethodBase.GetCurrentMethod.Name.ToString, True, True)
-                ' The upload is keyed on txtKodeBrg even when the row was inserted under
-                ' txtKodeBaru.
-                Uploader_INS("Barang", "Kode", txtKodeBrg.Text)
+                ' The upload is keyed on the same code the row was inserted under.
+                Uploader_INS("Barang", "Kode", If(txtKodeBaru.Text = "", txtKodeBrg.Text, txtKodeBaru.Text))
             Catch ex As Exception
                 HandleError(ex)
             End Try
