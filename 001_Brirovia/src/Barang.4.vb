@@ -228,12 +228,13 @@ Partial Public Class Barang
                 .Parameters.AddWithValue("@Lokasi", cboLocation.Text)
                 ' The old opening stock for this item and location is deleted first. An empty box
                 ' therefore leaves no opening stock row for the location. If the text is not a
-                ' number, Convert.ToDecimal throws after the delete has already run.
+                ' number, Convert.ToDecimal throws before the delete runs.
+                Dim stockA As Decimal = If(txtStock_A.Text <> "", Convert.ToDecimal(txtStock_A.Text), 0D)
                 .CommandText = "DELETE FROM Stock_Awal WHERE KodeBrg=@KodeBrg And Lokasi=@Lokasi"
                 ExecuteNonQuerySafe(cmdStock, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
                 If txtStock_A.Text <> "" Then
-                    .Parameters.AddWithValue("@Stock", Convert.ToDecimal(txtStock_A.Text))
-                    .Parameters.AddWithValue("@Stock_A", Convert.ToDecimal(txtStock_A.Text))
+                    .Parameters.AddWithValue("@Stock", stockA)
+                    .Parameters.AddWithValue("@Stock_A", stockA)
                     ' The INSERT is positional, so Stock_Awal columns must be in the order item
                     ' code, location, stock. @KodeBrg and @Lokasi are reused from the delete on
                     ' the same command.
@@ -280,11 +281,11 @@ Partial Public Class Barang
             Dim cmd As New SqlCommand
             With cmd
                 .Parameters.AddWithValue("@KodeBrg", txtKodeBrg.Text)
-                .CommandText = "DELETE FROM Barang_Stock_Max WHERE KodeBrg=@KodeBrg"
-                ExecuteNonQuerySafe(cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
-                ' @Max is added only after the delete, which needs @KodeBrg alone. The INSERT
+                ' @Max is added before the delete, which uses @KodeBrg alone. The INSERT
                 ' relies on the table's column order of item code, then maximum.
                 .Parameters.AddWithValue("@Max", Convert.ToDecimal(txtMax.Text))
+                .CommandText = "DELETE FROM Barang_Stock_Max WHERE KodeBrg=@KodeBrg"
+                ExecuteNonQuerySafe(cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
                 .CommandText = "INSERT INTO Barang_Stock_Max VALUES (@KodeBrg,@Max)"
                 ExecuteNonQuerySafe(cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
             End With
