@@ -47,11 +47,16 @@ Partial Public Class Barang
                 txtHPPIncl.Text = 0
             End If
             txtHPPIncl.Text = Format(CDec(txtHPPIncl.Text), "###,##0.#0")
-            HPP = CDbl(txtHPP.Text)
+            If chkBKP.Checked = True And My.Settings.PPN = True Then
+                HPP = CDbl(txtHPPIncl.Text) / PPN_Val
+            Else
+                HPP = CDbl(txtHPPIncl.Text)
+            End If
+            txtHPP.Text = Format(CDec(HPP), "###,##0.#0")
             If btnSimpan.Text = "Simpan" Then
                 If My.Settings.PPN Then
                     ' PPN Included
-                    Harga = HPP * 1.1 * CDbl(My.Settings.Ratio_HJ)
+                    Harga = HPP * PPN_Val * CDbl(My.Settings.Ratio_HJ)
                 Else
                     Harga = HPP * CDbl(My.Settings.Ratio_HJ)
                 End If
@@ -197,7 +202,7 @@ Partial Public Class Barang
         End If
     End Sub
     Private Sub txtConsignor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtConsignor.KeyDown
-        If e.KeyCode = Keys.Enter And txtConsignor.Text <> "" Then
+        If e.KeyCode = Keys.Enter And txtConsignor.Text <> "" And txtConsignor.Text <> "-" Then
             CEK_Consignor()
         ElseIf e.KeyCode = Keys.Enter And txtConsignor.Text = "" Then
             ' A blank consignor is stored as "000" with name "None". This enables saving without a
