@@ -166,7 +166,7 @@ Partial Public Class Barang
     Private Sub AmbilGambarBtn_Click(sender As Object, e As EventArgs) Handles AmbilGambarBtn.Click
         OFDAmbil_Gambar.Filter = "Image File (*.jpg;*.jpeg;*.bmp;*.png)|*.jpg;*.jpeg;*.bmp;*.png"
         OFDAmbil_Gambar.RestoreDirectory = True
-        OFDAmbil_Gambar.ShowDialog()
+        If OFDAmbil_Gambar.ShowDialog() <> DialogResult.OK Then Exit Sub
         ' An empty file name means no file was chosen, so the current picture stays.
         If OFDAmbil_Gambar.FileName = "" Then Exit Sub
         PicGambar.SizeMode = PictureBoxSizeMode.StretchImage
@@ -287,7 +287,7 @@ Partial Public Class Barang
         If Source2 = "Harga" Or Source2 = "Cek" Then
             ' A zero or negative cost would mean dividing by zero, so the margin is shown as 0
             ' instead.
-            If CDbl(txtHPP.Text) <= 0 Then txtMarginH.Text = 0 : Exit Sub
+            If txtHPP.Text = "" OrElse CDbl(txtHPP.Text) <= 0 Then txtMarginH.Text = 0 : Exit Sub
             If txtHarga.Text = "" Then Exit Sub
             Dim HPPIncl As Double = txtHPPIncl.Text
             Dim Harga As Double = txtHarga.Text
@@ -317,7 +317,7 @@ Partial Public Class Barang
 
     Private Sub txtMarginH_TextChanged(sender As Object, e As EventArgs) Handles txtMarginH.TextChanged
         If Source2 <> "MarginH" Then Exit Sub
-        If CDbl(txtHPP.Text) <= 0 Then Exit Sub
+        If txtHPP.Text = "" OrElse CDbl(txtHPP.Text) <= 0 Then Exit Sub
         ' Clearing the margin sets the price to 0, not to blank.
         If txtMarginH.Text = "" Then txtHarga.Text = 0 : Exit Sub
         Dim HPPIncl As Double = txtHPPIncl.Text
@@ -335,7 +335,7 @@ Partial Public Class Barang
 
     Private Sub txtHarga_G_TextChanged(sender As Object, e As EventArgs) Handles txtHarga_G.TextChanged
         If Source2 = "Harga_G" Or Source2 = "Cek" Then
-            If CDbl(txtHPP.Text) <= 0 Then txtMarginHG.Text = 0 : Exit Sub
+            If txtHPP.Text = "" OrElse CDbl(txtHPP.Text) <= 0 Then txtMarginHG.Text = 0 : Exit Sub
             If txtHarga_G.Text = "" Then Exit Sub
             Dim HPPIncl As Double = txtHPPIncl.Text
             Dim Harga_G As Double = txtHarga_G.Text
@@ -355,7 +355,7 @@ Partial Public Class Barang
 
     Private Sub txtMarginHG_TextChanged(sender As Object, e As EventArgs) Handles txtMarginHG.TextChanged
         If Source2 <> "MarginHG" Then Exit Sub
-        If CDbl(txtHPP.Text) <= 0 Then Exit Sub
+        If txtHPP.Text = "" OrElse CDbl(txtHPP.Text) <= 0 Then Exit Sub
         If txtMarginHG.Text = "" Then txtHarga_G.Text = 0 : Exit Sub
         Dim HPPIncl As Double = txtHPPIncl.Text
         Dim MarginHG As Double = txtMarginHG.Text
@@ -369,7 +369,7 @@ Partial Public Class Barang
 
     Private Sub txtHarga_GS_TextChanged(sender As Object, e As EventArgs) Handles txtHarga_GS.TextChanged
         If Source2 = "Harga_GS" Or Source2 = "Cek" Then
-            If CDbl(txtHPP.Text) <= 0 Then txtMarginHGS.Text = 0 : Exit Sub
+            If txtHPP.Text = "" OrElse CDbl(txtHPP.Text) <= 0 Then txtMarginHGS.Text = 0 : Exit Sub
             If txtHarga_GS.Text = "" Then Exit Sub
             Dim HPPIncl As Double = txtHPPIncl.Text
             Dim Harga_GS As Double = txtHarga_GS.Text
@@ -393,7 +393,7 @@ Partial Public Class Barang
 
     Private Sub txtMarginHGS_TextChanged(sender As Object, e As EventArgs) Handles txtMarginHGS.TextChanged
         If Source2 <> "MarginHGS" Then Exit Sub
-        If CDbl(txtHPP.Text) <= 0 Then Exit Sub
+        If txtHPP.Text = "" OrElse CDbl(txtHPP.Text) <= 0 Then Exit Sub
         If txtMarginHGS.Text = "" Then txtHarga_GS.Text = 0 : Exit Sub
         Dim HPPIncl As Double = txtHPPIncl.Text
         Dim MarginHGS As Double = txtMarginHGS.Text
@@ -407,7 +407,7 @@ Partial Public Class Barang
 
     Private Sub txtHarga_DO_TextChanged(sender As Object, e As EventArgs) Handles txtHarga_DO.TextChanged
         If Source2 = "Harga_DO" Or Source2 = "Cek" Then
-            If CDbl(txtHPP.Text) <= 0 Then txtMarginHDO.Text = 0 : Exit Sub
+            If txtHPP.Text = "" OrElse CDbl(txtHPP.Text) <= 0 Then txtMarginHDO.Text = 0 : Exit Sub
             If txtHarga_DO.Text = "" Then Exit Sub
             Dim HPPIncl As Double = txtHPPIncl.Text
             Dim Harga_DO As Double = txtHarga_DO.Text
@@ -430,7 +430,7 @@ Partial Public Class Barang
 
     Private Sub txtMarginHDO_TextChanged(sender As Object, e As EventArgs) Handles txtMarginHDO.TextChanged
         If Source2 <> "MarginHDO" Then Exit Sub
-        If CDbl(txtHPP.Text) <= 0 Then Exit Sub
+        If txtHPP.Text = "" OrElse CDbl(txtHPP.Text) <= 0 Then Exit Sub
         If txtMarginHDO.Text = "" Then txtHarga_DO.Text = 0 : Exit Sub
         Dim HPPIncl As Double = txtHPPIncl.Text
         Dim MarginHDO As Double = txtMarginHDO.Text
