@@ -178,6 +178,9 @@ Partial Public Class Barang
         ' RunWorkerCompleted is raised even when DoWork throws, so the button is re-enabled either
         ' way.
         btnSync.Enabled = True
+        If e.Error IsNot Nothing Then
+            HandleError(e.Error, "N/A (Handled by Global)", "", True)
+        End If
     End Sub
 
     Private Sub btnClearInactive_Click(sender As System.Object, e As System.EventArgs) Handles btnClearInactive.Click
