@@ -81,6 +81,8 @@ Public Class Barang_Berat_Satuan
         ' Only the weight is checked here. Enter in either box turns an empty box into 0 first.
         If txtBerat.Text = "" Then Exit Sub
         Try
+            Dim Berat As Decimal = Convert.ToDecimal(txtBerat.Text)
+            Dim Ongkos_Kerja As Decimal = Convert.ToDecimal(txtOngkos_Angkut.Text)
             Dim CMD As New SqlCommand
             With CMD
                 ' Delete-then-insert keeps at most one row per KodeBrg. The INSERT reuses this
@@ -92,8 +94,8 @@ Public Class Barang_Berat_Satuan
                 ' VALUES is positional, so the table's columns must stay in the order KodeBrg,
                 ' Berat, Ongkos_Kerja.
                 .CommandText = "INSERT INTO Barang_Berat_Satuan VALUES (@KodeBrg,@Berat,@Ongkos_Kerja)"
-                .Parameters.AddWithValue("@Berat", Convert.ToDecimal(txtBerat.Text))
-                .Parameters.AddWithValue("@Ongkos_Kerja", Convert.ToDecimal(txtOngkos_Angkut.Text))
+                .Parameters.AddWithValue("@Berat", Berat)
+                .Parameters.AddWithValue("@Ongkos_Kerja", Ongkos_Kerja)
                 SQL_Safe.ExecuteNonQuerySafe(CMD, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
                 ' The sync queue is told "Insert" even when a row was replaced, and only after
                 ' both statements have run.
