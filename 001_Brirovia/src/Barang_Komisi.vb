@@ -81,6 +81,9 @@ Public Class Barang_Komisi
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         If txtKomisi.Text = "" Then Exit Sub
         Try
+            ' Text that is not a valid number, such as "1.2.3", throws here and reaches the
+            ' Catch before the delete, so the old row stays and nothing is inserted or uploaded.
+            Dim NilaiKomisi As Decimal = Convert.ToDecimal(txtKomisi.Text)
             Dim MyCommand As New SqlClient.SqlCommand
             With MyCommand
                 ' Deleting first replaces the old row, leaving at most one row per code.
@@ -91,9 +94,7 @@ Public Class Barang_Komisi
                 ' The insert reuses @KodeBrg from the delete. The VALUES list relies on the
                 ' table's column order being code, then commission.
                 .CommandText = "INSERT INTO Barang_Komisi VALUES (@KodeBrg, @Komisi)"
-                ' Text that is not a valid number, such as "1.2.3", throws here and reaches the
-                ' Catch, so nothing is inserted or uploaded.
-                .Parameters.AddWithValue("@Komisi", Convert.ToDecimal(txtKomisi.Text))
+                .Parameters.AddWithValue("@Komisi", NilaiKomisi)
                 SQL_Safe.ExecuteNonQuerySafe(MyCommand, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
                 Uploader_INS("Barang_Komisi", "KodeBrg", txtKodeBrg.Text, "Insert", "", "")
                 ' The form closes only after both writes and the upload call succeed.
