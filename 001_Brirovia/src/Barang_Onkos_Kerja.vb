@@ -182,6 +182,8 @@ Public Class Barang_Onkos_Kerja
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         If txtOngkosIDR.Text = "" Then Exit Sub
         Try
+            Dim berat As Decimal = Convert.ToDecimal(txtBerat.Text)
+            Dim ongkos As Decimal = Convert.ToDecimal(txtOngkosIDR.Text)
             Dim sqls As New SqlClient.SqlCommand
             With sqls
                 ' The command is reused for both statements. @KodeBrg stays in its Parameters, so
@@ -193,8 +195,8 @@ Public Class Barang_Onkos_Kerja
                 ' The INSERT has no column list, so the values must follow the table's column
                 ' order: KodeBrg, Berat, Ongkos.
                 .CommandText = "INSERT INTO Barang_Berat_Satuan VALUES (@KodeBrg,@Berat,@Ongkos)"
-                .Parameters.AddWithValue("@Berat", Convert.ToDecimal(txtBerat.Text))
-                .Parameters.AddWithValue("@Ongkos", Convert.ToDecimal(txtOngkosIDR.Text))
+                .Parameters.AddWithValue("@Berat", berat)
+                .Parameters.AddWithValue("@Ongkos", ongkos)
                 SQL_Safe.ExecuteNonQuerySafe(sqls, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
 
                 Call Uploader_INS("Barang_Berat_Satuan", "KodeBrg", txtKodeBrg.Text, "Insert", "", "")
