@@ -102,7 +102,7 @@ Public Class Barcode_Tag
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
         With cryRpt
-            .PrintOptions.PrinterName = My.Settings.Printer_POS
+            .PrintOptions.PrinterName = My.Settings.Printer_PriceTag
             ' This prints one uncollated copy of page 1 only.
             .PrintToPrinter(1, False, 1, 1)
         End With
