@@ -17,10 +17,13 @@ Public Class Buku_Besar
         Try
             Reader = SQL_Safe.ExecuteReaderSafe(Cmd)
             Dim dt As New System.Data.DataTable
-            ' On any failure dtJurnal is left unchanged, so the grid keeps the previous result.
+            ' On any failure dtJurnal is emptied, so the grid shows no rows from a previous result.
             dt.Load(Reader)
             dtJurnal = dt
-        Catch
+        Catch ex As Exception
+            dtJurnal = New System.Data.DataTable
+            ' A failed query was already reported by ExecuteReaderSafe, which then returns Nothing.
+            If Reader IsNot Nothing Then MsgBox(ex.Message)
         End Try
     End Sub
     Sub DGX_Jurnal()
@@ -98,8 +101,7 @@ Public Class Buku_Besar
         cmdSumJurnal = New SqlClient.SqlCommand
         With cmdSumJurnal
             ' Strictly before @Dari, so these totals never overlap the period sums. SUM over no
-            ' rows returns NULL. Assigning that DBNull to a Double throws, and the Catch sets the
-            ' total to 0.
+            ' rows returns NULL, which is read as a total of 0.
             .CommandText = "Select Sum(Debet) From Jurnal_Detail Where Tanggal< @Dari AND KodeAkun=@KodeAkun"
             .Parameters.AddWithValue("@Dari", dtDari.Text)
             .Parameters.AddWithValue("@KodeAkun", Convert.ToString(txtNokun.Text))
@@ -110,11 +112,16 @@ Public Class Buku_Besar
             While Reader.Read = True
                 ' An aggregate query returns exactly one row, so the progress bar gains 10 per
                 ' call.
-                D_Before = Reader.GetValue(0)
+                If IsDBNull(Reader.GetValue(0)) Then
+                    D_Before = 0
+                Else
+                    D_Before = Reader.GetValue(0)
+                End If
                 Progress.Value += 10
             End While
-        Catch
+        Catch ex As Exception
             D_Before = Nothing
+            If Reader IsNot Nothing Then MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -167,12 +174,17 @@ Public Class Buku_Besar
         Try
             Reader = SQL_Safe.ExecuteReaderSafe(cmdSumJurnal)
             While Reader.Read = True
-                ' An empty period yields NULL, which lands in the Catch and shows as 0.
-                Debet = Reader.GetValue(0)
+                ' An empty period yields NULL, which is read and shown as 0.
+                If IsDBNull(Reader.GetValue(0)) Then
+                    Debet = 0
+                Else
+                    Debet = Reader.GetValue(0)
+                End If
                 Progress.Value += 10
             End While
-        Catch
+        Catch ex As Exception
             Debet = Nothing
+            If Reader IsNot Nothing Then MsgBox(ex.Message)
         End Try
         txtSumDebet.Text = Format(CDec(Debet), "###,##0.#0")
 
@@ -234,7 +246,8 @@ Public Class Buku_Besar
                 txtNokun.Select()
             End If
         Catch ex As Exception
-
+            txtNakun.Text = ""
+            If Reader IsNot Nothing Then MsgBox(ex.Message)
         End Try
 
     End Sub
