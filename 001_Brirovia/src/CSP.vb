@@ -170,6 +170,11 @@ Public Class CSP
     End Sub
 
     Private Sub btnAddAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddAll.Click
+        ' The code box stays enabled until CEK_Customer has loaded a customer.
+        If txtKode.Enabled Then
+            MsgBox("Customer Tidak Ditemukan.", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
         PB.Value = 0
 
         Dim Kode As String
@@ -184,6 +189,7 @@ Public Class CSP
         ' never passes it.
         PB.Maximum = dtBarang_CSP.Rows.Count
 
+        btnAddAll.Enabled = False
         For Each MYDR As DataRow In dtBarang_CSP.Rows
             ' A row whose insert throws is skipped. The bar still advances, so the loop always
             ' runs to the last item.
@@ -219,6 +225,7 @@ Public Class CSP
                 PB.Value += 1
             End Try
         Next
+        btnAddAll.Enabled = True
 
         strSQLCSP = "SELECT * FROM CSP WHERE Customer='" & txtKode.Text.Replace("'", "''") & "' Order By NamaBrg"
         SELECT_CSP()
