@@ -65,17 +65,21 @@ Public Class Calculator_Disc
         If txtDisc1.Text = "" Then
             Potongan1 = 0
         Else
-            Potongan1 = Convert.ToDouble(Convert.ToDecimal(txtDisc1.Text) / 100) * CDbl(txtHPP.Text)
+            Potongan1 = Convert.ToDouble(Convert.ToDecimal(txtDisc1.Text) / 100) * Total
         End If
         If txtDisc2.Text = "" Then
             Potongan2 = 0
         Else
             ' Discount 2 is taken from what remains after discount 1, so the two stack rather than
             ' add.
-            Potongan2 = Convert.ToDouble(Convert.ToDecimal(txtDisc2.Text) / 100) * (CDbl(txtHPP.Text) - Potongan1)
+            Potongan2 = Convert.ToDouble(Convert.ToDecimal(txtDisc2.Text) / 100) * (Total - Potongan1)
         End If
         Jumlah = Total - Potongan1 - Potongan2
-        nQty = Convert.ToDecimal(txtQty.Text)
+        If txtQty.Text = "" Then nQty = 1 Else nQty = Convert.ToDecimal(txtQty.Text)
+        If nQty = 0 Then
+            txtHPP_OK.Text = ""
+            Exit Sub
+        End If
         ' Subtotal 1,000,000 with 10% then 5% leaves 855,000; with quantity 10 this shows
         ' 85,500.00, always with two decimals.
         txtHPP_OK.Text = Format(CDec(Jumlah / nQty), "###,##0.#0")
@@ -120,6 +124,11 @@ Public Class Calculator_Disc
                 txtHPP.Select()
             End If
         End If
+    End Sub
+
+    Private Sub txtQty_TextChanged(sender As Object, e As EventArgs) Handles txtQty.TextChanged
+        ' Like txtHPPex_TextChanged, an empty subtotal leaves the unit cost to that handler.
+        If txtHPP.Text <> "" Then HITUNG()
     End Sub
 
     Private Sub txtDisc1_TextChanged(sender As Object, e As EventArgs) Handles txtDisc1.TextChanged
