@@ -61,7 +61,7 @@ Public Class Calculator_PPN
             If txtDisc1.Text = "" Then
                 disc1 = 0
             Else
-                disc1 = CDec(txtDisc1.Text) / 100 * txtHPPex.Text
+                disc1 = CDec(txtDisc1.Text) / 100 * hppEx
             End If
 
             If txtDisc2.Text = "" Then
@@ -69,7 +69,7 @@ Public Class Calculator_PPN
             Else
                 ' The second discount applies to the amount left after the first. For example,
                 ' base 100,000 with 10% and 5% gives 10,000 and 4,500 off, so the net is 85,500.
-                disc2 = CDec(txtDisc2.Text) / 100 * (txtHPPex.Text - disc1)
+                disc2 = CDec(txtDisc2.Text) / 100 * (hppEx - disc1)
             End If
 
             If txtPPN.Text = "" Then
@@ -97,7 +97,12 @@ Public Class Calculator_PPN
 
     Private Sub txtHPPex_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtHPPex.TextChanged
         ' An empty base shows 0 without calling HITUNG.
-        If txtHPPex.Text = "" Then txtHPPIncl.Text = 0 Else HITUNG()
+        If txtHPPex.Text = "" Then
+            txtHPPIncl.Text = 0
+            txtHPPEx2.Text = 0
+        Else
+            HITUNG()
+        End If
     End Sub
 
     Private Sub btnSave_Click(sender As System.Object, e As System.EventArgs) Handles btnSave.Click
@@ -125,6 +130,11 @@ Public Class Calculator_PPN
                 txtHPPex.Select()
             End If
         End If
+    End Sub
+
+    Private Sub txtQty_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtQty.TextChanged
+        ' A quantity still being typed, such as "0" of "0.5", would divide by zero in HITUNG.
+        If Val(txtQty.Text) <> 0 AndAlso txtHPPex.Text <> "" Then HITUNG()
     End Sub
 
     Private Sub txtDisc1_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles txtDisc1.KeyDown
