@@ -131,7 +131,7 @@ Public Class Conected_Account
         Catch ex As Exception
             HandleError(ex, "N/A (Handled by Global)", "", True)
         End Try
-        My.Settings.Auto_Journal = True
+        My.Settings.Auto_Journal = SwitchAutoJurnal.Value
         ' PisahkanJasa is kept in My.Settings, not in the Settings table. It is written even when
         ' the insert above fails, because it sits outside the Try.
         My.Settings.PisahkanJasa = chkPisahkanJasa.CheckState
