@@ -54,12 +54,10 @@ Module CreateDSN
                 Dim rule As New RegistryAccessRule(CurrentUser, RegistryRights.FullControl, AccessControlType.Allow)
                 Dim reg As New RegistrySecurity
                 reg.AddAccessRule(rule)
-                Dim rk As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE").
-                                                                                             OpenSubKey("ODBC").
-                                                                                             OpenSubKey("ODBC.INI").
-                                                                                             OpenSubKey(szDSN, RegistryKeyPermissionCheck.ReadWriteSubTree, RegistryRights.FullControl)
-                rk.SetValue("LastUser", My.Settings.UserID)
-                rk.SetValue("Password", My.Settings.Password)
+                Using rk As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\ODBC\ODBC.INI\" & szDSN, RegistryKeyPermissionCheck.ReadWriteSubTree, RegistryRights.FullControl)
+                    rk.SetValue("LastUser", My.Settings.UserID)
+                    rk.SetValue("Password", My.Settings.Password)
+                End Using
             End If
         End If
     End Sub
