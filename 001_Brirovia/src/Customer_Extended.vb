@@ -4,6 +4,7 @@ Public Class Customer_Extended
     Dim SQLCustomer As String
     Dim Relation As Boolean
     Dim Relation2 As Boolean
+    Dim Delete_OK As Boolean
     Public Form_Status As String
 
     Sub New()
@@ -83,26 +84,34 @@ Public Class Customer_Extended
 
     Public Sub DELETE_Customer()
         Dim A As New SqlCommand
+        Delete_OK = False
         Try
             With A
                 ' This removes every row with this Kode. Finding no row is not an error.
                 .CommandText = "DELETE FROM Customer_Extended WHERE Kode=@Kode"
                 .Parameters.AddWithValue("@Kode", txtKode.Text)
-                SQL_Safe.ExecuteNonQuerySafe(A, System.Reflection.MethodBase.GetCurrentMethod.Name, True, True)
+                ' Run directly rather than through ExecuteNonQuerySafe, which reports a failure
+                ' itself and returns normally, so that a failure reaches the Catch below.
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
+                Delete_OK = True
             End With
         Catch ex As Exception
             HandleError(ex, "N/A (Handled by Global)", "", True)
+        Finally
+            CONN.Close()
         End Try
     End Sub
 
     Public Sub CLEAR_TEXT()
         txtKode.Text = ""
         txtCP.Text = ""
+        txtemail.Text = ""
         txtKodePos.Text = ""
         txtKelurahan.Text = ""
         txtKecamatan.Text = ""
         txtKabKota.Text = ""
-        txtProv.Text = 0
+        txtProv.Text = ""
         txtKTP.Text = ""
     End Sub
 
@@ -246,8 +255,10 @@ Public Class Customer_Extended
         Msg = MsgBox("Hapus ?", vbQuestion + vbYesNo)
         If Msg = vbYes Then
             Call DELETE_Customer()
-            MsgBox("Terhapus", vbInformation, Nothing)
-            Me.Close()
+            If Delete_OK Then
+                MsgBox("Terhapus", vbInformation, Nothing)
+                Me.Close()
+            End If
         End If
     End Sub
 End Class
