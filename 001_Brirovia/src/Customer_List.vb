@@ -166,9 +166,9 @@ Public Class Customer_List
         ' Lets the form paint before the blocking load.
         System.Windows.Forms.Application.DoEvents()
         SELECT_Customer()
-        ' Only single quotes are escaped for the RowFilter expression. A % or * typed by the user
-        ' still acts as a wildcard.
-        Filter = "Nama Like '%" + txtCariNama.Text.Replace("'", "''") + "%' And Kode<>'000'"
+        ' Single quotes and the Like wildcard characters are escaped for the RowFilter expression,
+        ' so a % or * typed by the user matches literally.
+        Filter = "Nama Like '%" + EscapeLike(txtCariNama.Text.Replace("'", "''")) + "%' And Kode<>'000'"
         SHOW_DATA()
 
         If My.Settings.Online_Database.Contains("http://") Then
@@ -186,7 +186,7 @@ Public Class Customer_List
     Private Sub txtCariNama_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCariNama.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' TextChanged has already applied this same filter. Enter just re-applies it.
-            Filter = "Nama Like '%" + txtCariNama.Text.Replace("'", "''") + "%' And Kode<>'000'"
+            Filter = "Nama Like '%" + EscapeLike(txtCariNama.Text.Replace("'", "''")) + "%' And Kode<>'000'"
             SHOW_DATA()
         End If
         ' Down hands the keyboard to the grid. Escape and End both close the form.
@@ -196,7 +196,7 @@ Public Class Customer_List
     End Sub
 
     Private Sub txtCariNama_TextChanged(sender As Object, e As EventArgs) Handles txtCariNama.TextChanged
-        Filter = "Nama Like '%" + txtCariNama.Text.Replace("'", "''") + "%' And Kode<>'000'"
+        Filter = "Nama Like '%" + EscapeLike(txtCariNama.Text.Replace("'", "''")) + "%' And Kode<>'000'"
         SHOW_DATA()
     End Sub
 
@@ -216,6 +216,18 @@ Public Class Customer_List
         Filter = "Kode Like '%" + txtCariKode.Text.Replace("'", "''") + "%' And Kode<>'000'"
         SHOW_DATA()
     End Sub
+
+    Private Function EscapeLike(ByVal Text As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In Text
+            If c = "["c OrElse c = "]"c OrElse c = "*"c OrElse c = "%"c Then
+                sb.Append("[").Append(c).Append("]")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString()
+    End Function
 
     Dim Filter As String
     Dim Progress As Integer = 0
@@ -444,7 +456,9 @@ Public Class Customer_List
         ' Maximum.
         PB.Maximum = dtCustomer.Rows.Count
 
-        BackgroundInsert.RunWorkerAsync()
+        ' Lets FormClosing's CancelAsync stop the loop in BackgroundInsert_DoWork.
+        BackgroundInsert.WorkerSupportsCancellation = True
+        BackgroundInsert.RunWorkerAsync(dtCustomer.Copy())
 
     End Sub
 
@@ -455,9 +469,13 @@ Public Class Customer_List
     End Sub
 
     Private Sub BackgroundInsert_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundInsert.DoWork
-        ' This runs on a worker thread while enumerating dtCustomer. Reloading that table from the
-        ' UI during the loop can break the enumeration.
-        For Each Row As DataRow In dtCustomer.Rows
+        ' This runs on a worker thread and enumerates a copy of dtCustomer, so reloading that
+        ' table from the UI during the loop does not affect it.
+        For Each Row As DataRow In DirectCast(e.Argument, DataTable).Rows
+            If BackgroundInsert.CancellationPending Then
+                e.Cancel = True
+                Exit For
+            End If
             Progress += 1
             ' "0.#0" always gives two decimals, e.g. 1500 becomes "1500.00". The decimal separator
             ' follows the current culture.
