@@ -23,7 +23,7 @@ Public Class Customer_Member
         End With
         btnOK.Enabled = False
         btnTukar.Enabled = False
-        btnSimpan.Enabled = True
+        btnSimpan.Enabled = False
         DISABLE_CONTROL()
     End Sub
 
@@ -68,6 +68,7 @@ Public Class Customer_Member
                         ' OK is enabled before the Point lookup, so a customer without a Point
                         ' row, or whose lookup fails, can still be passed to the sale.
                         btnOK.Enabled = True : btnOK.Focus()
+                        Reader.Close()
                         Reader = SQL_Safe.ExecuteReaderSafe(cmd1)
                         If Reader.Read Then
                             Sales.Pointed_Member = True
@@ -75,6 +76,7 @@ Public Class Customer_Member
                             dtJoined.Text = Reader("Joined")
                             dtExpired.Text = Reader("Expired")
                             txtPoint_Conversion.Text = Reader("Conversion")
+                            Reader.Close()
                             ' An expiry date on or before today counts as expired, so a membership
                             ' ending today already asks for renewal.
                             If dtExpired.Value.Date <= Date.Today.Date Then
@@ -93,12 +95,14 @@ Public Class Customer_Member
                                     If Readers.Read Then
                                         With Sales
                                             .txtKodeBarang.Text = Readers.GetValue(0)
+                                            Readers.Close()
                                             .CEK_BARANG(True)
                                         End With
                                     Else
                                         ' Without a renewal item code the routine leaves before
                                         ' the expiry is updated, so the membership is not
                                         ' extended.
+                                        Readers.Close() : Me.Cursor = Cursors.Default
                                         MsgBox("Kode Barang Perpanjang Member Belum Ditentukan. Silahkan Atur di Tools-->Setting-->Member Point-->Kode Barang Perpanjang Member", vbCritical) : Exit Sub
                                     End If
 
@@ -119,6 +123,7 @@ Public Class Customer_Member
                                 Else
                                     ' Declining renewal keeps redemption off. OK stays enabled, so
                                     ' the customer can still be used for the sale.
+                                    Me.Cursor = Cursors.Default
                                     btnTukar.Enabled = False : Exit Sub
                                 End If
 
@@ -128,6 +133,7 @@ Public Class Customer_Member
                         Else
                             ' Having no Point row means the customer is not a points member; the
                             ' display shows 0 points and today's dates.
+                            Reader.Close()
                             Sales.Pointed_Member = False
                             txtPoint.Text = 0
                             dtJoined.Text = Date.Today.Date
@@ -148,6 +154,7 @@ Public Class Customer_Member
             Else
                 ' An empty code does nothing. A code that is not found offers registration, and
                 ' the typed code is kept as the new member's Kode.
+                Reader.Close() : Me.Cursor = Cursors.Default
                 If txtKode.Text <> "" Then 'Jika data pembeli tidak ditemukan
                     Msg = MsgBox("Member Tidak Ditemukan. Register Member Baru?", vbQuestion + vbYesNo)
                     If Msg = vbNo Then
@@ -193,6 +200,8 @@ Public Class Customer_Member
         txtPoint_Conversion.Enabled = True
         ' Enabling the fields also overwrites the conversion box with the default setting.
         txtPoint_Conversion.Text = My.Settings.Point_Conversion
+        ' A new entry can be saved; FIRST_LOAD turns Save off again.
+        btnSimpan.Enabled = True
     End Sub
 
     Private Sub DISABLE_CONTROL()
@@ -221,6 +230,7 @@ Public Class Customer_Member
         " Point      : " & txtPoint.Text & Chr(13) & Chr(10) &
         " Kasir      : " & GlobalVariable.User_Name & Chr(13) & Chr(10) & ""
         If GlobalVariable.dtTelegram_Registered.Rows.Count <= 0 Then
+            TimerBlink.Stop() : lblTelegramAuthorize.Visible = False
             MsgBox("Penerima Telegram Tidak Ada. Silahkan Buka Brirovia Bot, Kemudian Klik Daftar Penerima", vbInformation) : Exit Sub
         Else
             For Each row As DataRow In GlobalVariable.dtTelegram_Registered.Rows
@@ -419,7 +429,7 @@ Public Class Customer_Member
                     SQL_Safe.ExecuteNonQuerySafe(GlobalVariable.cmdCustomer, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
                     Uploader_INS("Point", "Kode", txtKode.Text, "Insert", "", "")
                 End If
-                Sales.Pointed_Member = True : txtPoint.Text = 0
+                Sales.Pointed_Member = Not chkPoint.Checked : txtPoint.Text = 0
                 If My.Settings.Online_Database.Contains("http://") Then
                     Insert_Customer(txtKode.Text, txtNama.Text, txtAlamat.Text, txtTelp.Text, "0.00", "0.00", dtExpired.Value.Date.ToString)
                 End If
@@ -461,8 +471,8 @@ Public Class Customer_Member
                         End If
                     End With
                 Catch ex As Exception
-                    ' Any failure in the lookup is reported to the cashier as "no gift available".
-                    MsgBox("Tidak Ada Hadiah Tersedia Dengan Jumlah Point Kurang Dari " & txtPoint.Text & "", vbInformation + vbOKOnly)
+                    ' Any failure in the lookup is passed to the global error handler.
+                    HandleError(ex, "N/A (Handled by Global)", "", True)
                 End Try
 
             End If
@@ -510,6 +520,7 @@ Public Class Customer_Member
             GlobalVariable.Telegram_Autorizhed = False
             GlobalVariable.Telegram_UnAutorizhed = False
         End If
+        Reader.Close()
         ' Approval stops polling and opens the redemption form.
         If GlobalVariable.Telegram_Autorizhed = True Then TimerBlink.Stop() : lblTelegramAuthorize.Visible = False : ProsesTrx()
         ' Rejection stops polling; the cashier has to press Tukar again to send a new request.
