@@ -201,6 +201,11 @@ Public Class Customer_MultiPayment
     End Sub
 
     Private Sub btnImport_Click(sender As Object, e As EventArgs) Handles btnImport.Click
+        Dim KuponCek As Double
+        If Not Double.TryParse(txtKuponBelanja.Text, KuponCek) Then
+            MsgBox("Kupon Belanja Harus Angka", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
+            Exit Sub
+        End If
         Dim SQL As String = "SELECT * FROM Customer_MultiPayment WHERE Dari='" & dtDari.Value.Date & "' " &
                             "AND Sampai='" & dtSampai.Value.Date & " 23:59:59'"
         Dim dt As New DataTable
@@ -270,8 +275,8 @@ Public Class Customer_MultiPayment
             ' Set Plngn seharga Kupon
             .CommandText = "UPDATE Customer_MultiPayment SET Kupon=" & Convert.ToDouble(txtKuponBelanja.Text) & " WHERE Dari='" & dtDari.Value.Date & "' " &
                            "AND Sampai='" & dtSampai.Value.Date & " 23:59:59' AND Paid=0"
-            ' Kupon must be set before the Potongan steps below read it. If the coupon text is not
-            ' a number, this conversion throws after the insert and stamping have already run.
+            ' Kupon must be set before the Potongan steps below read it. The coupon text is checked
+            ' as a number before the import starts.
             SQL_Safe.ExecuteNonQuerySafe(Cmd, MethodBase.GetCurrentMethod().Name, True, True)
             ' Set Plngn Piutang = 0 & Potongan=Kupon
             .CommandText = "UPDATE Customer_MultiPayment SET Potongan=Kupon WHERE Tagihan<=0 AND Dari='" & dtDari.Value.Date & "' " &
@@ -296,6 +301,7 @@ Public Class Customer_MultiPayment
     Private Sub DGX_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DGX.CellEndEdit
         ' Potongan is the only editable visible column, so Saldo is recomputed from it locally
         ' before the database is updated.
+        If IsDBNull(DGX.Item("Potongan", DGX.CurrentRow.Index).Value) Then DGX.Item("Potongan", DGX.CurrentRow.Index).Value = 0
         Dim Tagihan As Double = DGX.Item("Tagihan", DGX.CurrentRow.Index).Value
         Dim Potongan As Double = DGX.Item("Potongan", DGX.CurrentRow.Index).Value
         Dim Saldo As Double = Tagihan - Potongan
