@@ -51,10 +51,13 @@ Public Class Customer_Point
 
         Catch ex As Exception
             Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
         End Try
 
     End Sub
     Public Sub UPDATE_Customer()
+        Try
         cmdCustomer = New SqlCommand
         With cmdCustomer
             .CommandText = SQLCustomer
@@ -62,12 +65,10 @@ Public Class Customer_Point
             .Parameters.AddWithValue("@Kode", txtKode.Text)
             .Parameters.AddWithValue("@Joined", dtJoined.Value.Date)
             .Parameters.AddWithValue("@Expired", dtExpired.Value.Date)
-            ' Convert.ToDecimal throws on empty or non-numeric text, and these lines sit outside
-            ' the Try below.
+            ' Convert.ToDecimal throws on empty or non-numeric text; the Catch below handles it.
             .Parameters.AddWithValue("@Conversion", Convert.ToDecimal(txtPoint_Conversion.Text))
             .Parameters.AddWithValue("@Point", Convert.ToDecimal(txtPoint.Text))
         End With
-        Try
             SQL_Safe.ExecuteNonQuerySafe(cmdCustomer, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
             Call Fungsi.Uploader_INS("Point", "Kode", txtKode.Text, "Insert", "", "")
 
