@@ -55,10 +55,10 @@ Public Module SQL_Safe
             Dim columnExist As Boolean = msgExc.Contains("already exists") AndAlso ((msgExc.Contains("column") OrElse msgExc.Contains("index")) OrElse (msgExc.Contains("constraint") AndAlso Not msgExc.Contains("PRIMARY KEY")))
             If Not columnExist Then
                 If ShowError Then Fungsi.HandleError(ex, If(includeCommandTex, cmd.CommandText, ""), MethodName, True)
-                If cmd.Connection.State = ConnectionState.Open Then cmd.Connection.Close()
+                If cmd.Connection IsNot Nothing AndAlso cmd.Connection.State = ConnectionState.Open Then cmd.Connection.Close()
             End If
         Finally
-            If cmd.Connection.State = ConnectionState.Open Then cmd.Connection.Close()
+            If cmd.Connection IsNot Nothing AndAlso cmd.Connection.State = ConnectionState.Open Then cmd.Connection.Close()
         End Try
     End Sub
 
