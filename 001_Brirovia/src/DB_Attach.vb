@@ -24,9 +24,8 @@ Public Class DB_Attach
     Sub CEK_Server()
         Dim Koneksi As String
         If chkOnline.Checked = True Then
-            ' The online branch takes the mode from the saved setting, while the local branch
-            ' reads the combo box, so online tests follow the last Save_Setting.
-            If My.Settings.Authentication = "SQL Server Authentication" Then
+            ' Both branches read the mode from the combo box, so tests follow the current choice.
+            If cmbAuthentication.Text = "SQL Server Authentication" Then
                 ' DBMSSOCN selects the TCP/IP network library, and "server,port" is the matching
                 ' form, e.g. "host,1433".
                 Koneksi = "Data Source=" & cmbServer.Text & "," & txtPort.Text & ";Network library=DBMSSOCN;Initial Catalog=" & My.Settings.DBName & ";User ID=" & txtUserID.Text & ";Password=" & txtPassword.Text & ";"
@@ -76,12 +75,11 @@ Public Class DB_Attach
                 HandleError(ex, "N/A (Handled by Global)", "", True)
             Finally
                 System.Windows.Forms.Cursor.Current = Cursors.Default
-                ' dt is created above and is never Nothing, so the first entry is selected on
-                ' every drop-down. With an empty list Items(0) throws, and the outer Catch reports
-                ' it.
+                ' dt is created above and is never Nothing. The first entry is selected only when
+                ' no server name has been typed and the list is not empty.
                 If dt IsNot Nothing Then
                     dt.Dispose()
-                    cmbServer.Text = cmbServer.Items.Item(0)
+                    If cmbServer.Text = "" AndAlso cmbServer.Items.Count > 0 Then cmbServer.Text = cmbServer.Items.Item(0)
                 End If
             End Try
         Catch ex As Exception
@@ -114,9 +112,9 @@ Public Class DB_Attach
             .Items.Add("Windows Authentication")
             .Items.Add("SQL Server Authentication")
         End With
-        ' The saved Authentication is not restored, so the dialog always opens on Windows
+        ' The saved Authentication is restored; any other value opens on Windows
         ' Authentication with the user and password fields disabled.
-        cmbAuthentication.Text = "Windows Authentication"
+        cmbAuthentication.Text = If(My.Settings.Authentication = "SQL Server Authentication", "SQL Server Authentication", "Windows Authentication")
         If cmbAuthentication.Text = "SQL Server Authentication" Then
             txtUserID.Enabled = True
             txtPassword.Enabled = True
