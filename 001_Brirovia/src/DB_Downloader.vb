@@ -1,6 +1,7 @@
 Imports System.Data.SqlClient
 
 Public Class DB_Downloader
+    Private downloadFailed As Boolean
     Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         StyleManager.ManagerStyle = My.Settings.Style
         ' Style values 0 to 9 each map to a back color. Any other value keeps the designer color.
@@ -62,6 +63,7 @@ Public Class DB_Downloader
     End Sub
     Private Sub btnDownload_Click(sender As System.Object, e As System.EventArgs) Handles btnDownload.Click
         PB.Value = 0
+        downloadFailed = False
         If cboData.Text = "Semua Data" Then
             ' This is the number of BulkCopy calls below. Adding a table without raising it pushes
             ' PB.Value past Maximum, which throws.
@@ -163,6 +165,10 @@ Public Class DB_Downloader
             PB.Value += 1
         End If
 
+        If downloadFailed Then
+            lblProcess.Text = "Gagal"
+            Exit Sub
+        End If
         lblProcess.Text = "Sukses"
         MsgBox("Sukses", MsgBoxStyle.Information)
     End Sub
@@ -176,6 +182,8 @@ Public Class DB_Downloader
             DTCreateO("SELECT * FROM " & tblName & "", dt)
             Dim cmd As New SqlCommand
             cmd.Connection = CONN.Open
+            Using trans As SqlTransaction = cmd.Connection.BeginTransaction()
+            cmd.Transaction = trans
             With cmd
                 ' Every local row is removed and the online rows are copied in, making the local
                 ' table a full replacement.
@@ -184,13 +192,16 @@ Public Class DB_Downloader
             End With
             ' With no column mappings set, SqlBulkCopy matches columns by position, so both tables
             ' need the same column order.
-            Using bulkCopier As New SqlBulkCopy(CONN.Open)
+            Using bulkCopier As New SqlBulkCopy(cmd.Connection, SqlBulkCopyOptions.Default, trans)
                 bulkCopier.DestinationTableName = tblName
                 bulkCopier.WriteToServer(dt)
                 bulkCopier.Close()
             End Using
+            trans.Commit()
+            End Using
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            downloadFailed = True
             Me.Cursor = Cursors.Default
             MsgBox(System.Reflection.MethodInfo.GetCurrentMethod.Name + " " + ex.Message, MsgBoxStyle.Critical) : Exit Sub
         End Try
