@@ -33,8 +33,8 @@ Public Class DB_Maintenance
     Public Sub Process(str As String)
         If str = "Backup" Then
             With SaveFileDialog : .InitialDirectory = My.Settings.Backup : .FileName = "Brirovia.Bak"
-                If My.Computer.FileSystem.FileExists(SaveFileDialog.FileName) = True Then : My.Computer.FileSystem.DeleteFile(SaveFileDialog.FileName) : End If
                 If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then : Timer.Enabled = True : PB.Visible = True
+                    If My.Computer.FileSystem.FileExists(SaveFileDialog.FileName) = True Then : My.Computer.FileSystem.DeleteFile(SaveFileDialog.FileName) : End If
                     ' Single quotes in the path are doubled so it stays a valid T-SQL string
                     ' literal. WITH FORMAT writes a new media header, so any backup sets already
                     ' in the chosen file are overwritten rather than appended.
