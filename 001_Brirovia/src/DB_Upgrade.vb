@@ -9,7 +9,7 @@ Public Class DB_Upgrade
     Dim cmd As SqlCommand
 
     Dim LOG As String = Application.StartupPath & "\DB Upgrade\Log.txt"
-    Dim eLOG As String = Application.StartupPath & "\LOG\" & Date.Today.Date & ".log"
+    Dim eLOG As String = Application.StartupPath & "\LOG\" & Date.Today.ToString("yyyy-MM-dd") & ".log"
     Dim SQLFile As String = Application.StartupPath & "\DB Upgrade\"
     Dim ErrorCount As Integer
     ''' <summary>
@@ -55,7 +55,7 @@ Public Class DB_Upgrade
             Try
                 ' Logging is wrapped in its own Try so that a logging failure never aborts the
                 ' upgrade.
-                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & ex.InnerException.StackTrace))
+                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & If(ex.InnerException IsNot Nothing, ex.InnerException.StackTrace, ex.StackTrace)))
             Catch
 
             End Try
@@ -133,7 +133,7 @@ Public Class DB_Upgrade
             ErrorCount += 1
             HandleError(ex, "N/A (Handled by Global)", "", False)
             Try
-                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & ex.InnerException.StackTrace))
+                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & If(ex.InnerException IsNot Nothing, ex.InnerException.StackTrace, ex.StackTrace)))
             Catch
 
             End Try
@@ -163,9 +163,10 @@ Public Class DB_Upgrade
             Next
 
         Catch ex As Exception
+            ErrorCount += 1
             HandleError(ex, "N/A (Handled by Global)", "", False)
             Try
-                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & ex.InnerException.StackTrace))
+                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & If(ex.InnerException IsNot Nothing, ex.InnerException.StackTrace, ex.StackTrace)))
             Catch
 
             End Try
@@ -197,7 +198,7 @@ Public Class DB_Upgrade
             ErrorCount += 1
             HandleError(ex, "N/A (Handled by Global)", "", False)
             Try
-                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & ex.InnerException.StackTrace))
+                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & If(ex.InnerException IsNot Nothing, ex.InnerException.StackTrace, ex.StackTrace)))
             Catch
 
             End Try
@@ -228,7 +229,7 @@ Public Class DB_Upgrade
             ErrorCount += 1
             HandleError(ex, "N/A (Handled by Global)", "", False)
             Try
-                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & ex.InnerException.StackTrace))
+                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & If(ex.InnerException IsNot Nothing, ex.InnerException.StackTrace, ex.StackTrace)))
             Catch
 
             End Try
@@ -259,7 +260,7 @@ Public Class DB_Upgrade
             ErrorCount += 1
             HandleError(ex, "N/A (Handled by Global)", "", False)
             Try
-                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & ex.InnerException.StackTrace))
+                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & If(ex.InnerException IsNot Nothing, ex.InnerException.StackTrace, ex.StackTrace)))
             Catch
 
             End Try
@@ -290,7 +291,7 @@ Public Class DB_Upgrade
             ErrorCount += 1
             HandleError(ex, "N/A (Handled by Global)", "", False)
             Try
-                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & ex.InnerException.StackTrace))
+                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & If(ex.InnerException IsNot Nothing, ex.InnerException.StackTrace, ex.StackTrace)))
             Catch
 
             End Try
@@ -314,16 +315,16 @@ Public Class DB_Upgrade
 
             ' Ambil info Tabel dan View sekaligus
             Dim dtObjects As New DataTable
-            ' In LIKE, _ matches any single character, so these patterns match more than the
-            ' literal names. Every table or view they match is dropped.
+            ' In LIKE, _ matches any single character, so each underscore is written as [_] to
+            ' match only a literal underscore. Every table or view they match is dropped.
             Dim queryObjects As String = "SELECT TABLE_NAME, TABLE_TYPE FROM INFORMATION_SCHEMA.TABLES " &
-                                         "WHERE (TABLE_NAME LIKE '%Lokasi_Qty%' OR TABLE_NAME LIKE '%_AfterPeriod%' OR " &
-                                         "TABLE_NAME LIKE '%_InPeriod%' OR TABLE_NAME LIKE '%Qty_%' OR " &
-                                         "TABLE_NAME LIKE '%Lokasi_Barang_Table%' OR " &
-                                         "TABLE_NAME LIKE '%Lokasi_Stock_Periodic_Table%' OR " &
-                                         "TABLE_NAME LIKE '%Lokasi_Stock_Periodic_Unempty_Table%' OR " &
-                                         "TABLE_NAME LIKE '%Lokasi_Stock_Table%' OR TABLE_NAME LIKE '%Stock_Table%' OR " &
-                                         "TABLE_NAME LIKE '%Stock_Kritis%' OR TABLE_NAME LIKE '%_Before%') " &
+                                         "WHERE (TABLE_NAME LIKE '%Lokasi[_]Qty%' OR TABLE_NAME LIKE '%[_]AfterPeriod%' OR " &
+                                         "TABLE_NAME LIKE '%[_]InPeriod%' OR TABLE_NAME LIKE '%Qty[_]%' OR " &
+                                         "TABLE_NAME LIKE '%Lokasi[_]Barang[_]Table%' OR " &
+                                         "TABLE_NAME LIKE '%Lokasi[_]Stock[_]Periodic[_]Table%' OR " &
+                                         "TABLE_NAME LIKE '%Lokasi[_]Stock[_]Periodic[_]Unempty[_]Table%' OR " &
+                                         "TABLE_NAME LIKE '%Lokasi[_]Stock[_]Table%' OR TABLE_NAME LIKE '%Stock[_]Table%' OR " &
+                                         "TABLE_NAME LIKE '%Stock[_]Kritis%' OR TABLE_NAME LIKE '%[_]Before%') " &
                                          "AND TABLE_TYPE IN ('BASE TABLE', 'VIEW')"
             Dim daObjects As New SqlDataAdapter(queryObjects, GlobalVariable.CONN.Open)
             daObjects.Fill(dtObjects)
@@ -745,11 +746,16 @@ Public Class DB_Upgrade
             ' Errors here come after the version stamp, so they only change the final message.
             ErrorCount += 1
             Try
-                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & ex.InnerException.StackTrace))
+                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & If(ex.InnerException IsNot Nothing, ex.InnerException.StackTrace, ex.StackTrace)))
             Catch
 
             End Try
         End Try
+
+        If e.Error IsNot Nothing Then
+            ErrorCount += 1
+            LogUpgradeError("bgwUpgrade_DoWork", e.Error)
+        End If
 
         If ErrorCount = 0 Then
             MsgBox("Upgrade Database Sukses ", MsgBoxStyle.Information)
