@@ -152,9 +152,12 @@ Public Class DP_Dead_Stock
     Public Sub Print_To_Printer()
         StartPrint()
         If prn.PrinterIsOpen Then
-            PrintHeader()
-            PrintBody()
-            EndPrint()
+            Try
+                PrintHeader()
+                PrintBody()
+            Finally
+                EndPrint()
+            End Try
         End If
     End Sub
 
