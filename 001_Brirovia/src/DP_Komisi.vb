@@ -117,9 +117,9 @@ Public Class DP_Komisi
             If Sat_To_Space <= 5 Then
                 Satuan = Satuan & Space(5 - Sat_To_Space)
             Else
-                ' Unit names longer than five characters are cut to their first four, so "PIECES"
-                ' prints as "PIEC".
-                Satuan = Satuan.Remove(4, Sat_To_Space - 4)
+                ' Unit names longer than five characters are cut to their first five, so "PIECES"
+                ' prints as "PIECE".
+                Satuan = Satuan.Remove(5, Sat_To_Space - 5)
                 
             End If
 
@@ -371,10 +371,13 @@ Public Class DP_Komisi
 
         ' If the printer could not be opened, nothing is printed and no error is raised.
         If prn.PrinterIsOpen Then
-            PrintHeader()
-            PrintBody()
-            PrintFooter()
-            EndPrint()
+            Try
+                PrintHeader()
+                PrintBody()
+                PrintFooter()
+            Finally
+                EndPrint()
+            End Try
         End If
     End Sub
 
