@@ -224,10 +224,13 @@ Public Class DP_Medium_Small
         StartPrint()
         ' If the printer did not open, nothing is printed and no message is shown.
         If prn.PrinterIsOpen = True Then
-            PrintHeader()
-            PrintBody()
-            PrintFooter()
-            EndPrint()
+            Try
+                PrintHeader()
+                PrintBody()
+                PrintFooter()
+            Finally
+                EndPrint()
+            End Try
         End If
     End Sub
 End Class
