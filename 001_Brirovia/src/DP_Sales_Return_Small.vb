@@ -182,13 +182,15 @@ Public Class DP_Sales_Return_Small
     Public Sub Print_To_Printer()
         StartPrint()
         If prn.PrinterIsOpen Then
-            '' Print the receipt to the device
-            PrintHeader()
-            PrintBody()
+            Try
+                '' Print the receipt to the device
+                PrintHeader()
+                PrintBody()
 
-            PrintFooter()
-
-            EndPrint()
+                PrintFooter()
+            Finally
+                EndPrint()
+            End Try
 
         End If
     End Sub
