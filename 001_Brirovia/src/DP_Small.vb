@@ -206,7 +206,7 @@ Public Class DP_Small
             If (lensatuan <= 5) Then
                 Satuan2 = Satuan2 + Space(5 - lensatuan)
             Else
-                Satuan2 = Satuan2.Remove(4, lensatuan - 4)
+                Satuan2 = Satuan2.Remove(5, lensatuan - 5)
             End If
             ' "###,###" formats zero as an empty string, so a zero price prints as a bare "X".
             If (lenHrg <= 9) Then
@@ -469,7 +469,7 @@ Public Class DP_Small
                     If (My.Settings.Width = "80") Then
                         Print(eDblStrk + e12cpi + eRight + "SISA      " + KEM)
                     Else
-                        Print(eDblStrk + e12cpi + eRight + "SISA      " + KEM)
+                        Print(eDblStrk + eSmlText + eRight + "SISA      " + KEM)
                     End If
                 End If
             End If
