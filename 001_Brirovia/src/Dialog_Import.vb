@@ -23,12 +23,9 @@ Public Class Dialog_Import
 
                 Dim _cmd As New SqlCommand
                
-                ' Full Excel replace empties Barang first. The sheet is then copied straight into
+                ' Full Excel replace empties Barang once the sheet has been read. The sheet is then copied straight into
                 ' Barang, skipping the Barang_Temp staging and the TRUE/FALSE conversion used by
                 ' the other imports.
-                _cmd.CommandText = "DELETE FROM Barang"
-                SQL_Safe.ExecuteNonQuerySafe(_cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
-                _cmd = Nothing
 
 
                 Dim strKonek As String
@@ -46,6 +43,10 @@ Public Class Dialog_Import
                 GlobalVariable.DsExcel = New DataSet
                 GlobalVariable.cmdExcel.Fill(GlobalVariable.DsExcel)
                 GlobalVariable.DtExcel = GlobalVariable.DsExcel.Tables("Temp_Excel")
+
+                _cmd.CommandText = "DELETE FROM Barang"
+                SQL_Safe.ExecuteNonQuerySafe(_cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                _cmd = Nothing
 
                 ' An empty sheet skips the copy, so full replace then leaves Barang empty.
                 If GlobalVariable.DtExcel.Rows.Count > 0 Then
@@ -110,6 +111,7 @@ Public Class Dialog_Import
 
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
+                Exit Sub
             End Try
 
             Try
@@ -151,10 +153,12 @@ Public Class Dialog_Import
                 ' Every Barang row whose Kode also appears in the staged file is removed. Its
                 ' place is taken by the insert below.
                 _cmd.CommandText = "Delete Barang From Barang Inner Join Barang_Temp on Barang.Kode = Barang_temp.Kode"
-                SQL_Safe.ExecuteNonQuerySafe(_cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                _cmd.Connection = GlobalVariable.CONN.Open
+                _cmd.ExecuteNonQuery()
                 _cmd = Nothing
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
+                Exit Sub
             End Try
 
             ' Counted after the delete, so this covers both replaced and brand-new codes. Example:
@@ -228,6 +232,7 @@ Public Class Dialog_Import
 
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
+                Exit Sub
             End Try
 
             Try
@@ -341,7 +346,8 @@ Public Class Dialog_Import
                 ' be reachable from its machine. Single quotes are doubled to keep the path a
                 ' valid T-SQL string literal.
                 _cmd.CommandText = "BULK INSERT Barang_Temp FROM '" & Replace(Path.GetDirectoryName(CSVImport.FileName) & "\" & CSVImport.SafeFileName, "'", "''") & "' WITH (FIRSTROW = 2, FIELDTERMINATOR = ',',  ROWTERMINATOR = '\n',KEEPNULLS)"
-                SQL_Safe.ExecuteNonQuerySafe(_cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                _cmd.Connection = GlobalVariable.CONN.Open
+                _cmd.ExecuteNonQuery()
                 _cmd = Nothing
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
@@ -383,20 +389,24 @@ Public Class Dialog_Import
                 ' Barang is emptied only after staging succeeded, so the insert below can copy
                 ' every staged row, including repeated codes when the key was dropped.
                 _cmd.CommandText = "DELETE FROM Barang"
-                SQL_Safe.ExecuteNonQuerySafe(_cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                _cmd.Connection = GlobalVariable.CONN.Open
+                _cmd.ExecuteNonQuery()
                 _cmd = Nothing
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
+                Exit Sub
             End Try
 
             Try
                 Dim _cmd As New SqlCommand
                 ' No NOT EXISTS filter here: after the delete above, every staged row is inserted.
                 _cmd.CommandText = "INSERT INTO Barang SELECT * FROM Barang_Temp"
-                SQL_Safe.ExecuteNonQuerySafe(_cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                _cmd.Connection = GlobalVariable.CONN.Open
+                _cmd.ExecuteNonQuery()
                 _cmd = Nothing
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
+                Exit Sub
             End Try
             MsgBox("Import Sukses", MsgBoxStyle.Information)
         End If
@@ -423,10 +433,12 @@ Public Class Dialog_Import
                 ' containing a comma shifts the columns after it. KEEPNULLS stores empty fields as
                 ' NULL rather than the column defaults.
                 _cmd.CommandText = "BULK INSERT Barang_Temp FROM '" & Replace(Path.GetDirectoryName(CSVImport.FileName) & "\" & CSVImport.SafeFileName, "'", "''") & "' WITH (FIRSTROW = 2, FIELDTERMINATOR = ',',  ROWTERMINATOR = '\n',KEEPNULLS)"
-                SQL_Safe.ExecuteNonQuerySafe(_cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                _cmd.Connection = GlobalVariable.CONN.Open
+                _cmd.ExecuteNonQuery()
                 _cmd = Nothing
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
+                Exit Sub
             End Try
 
             Try
@@ -532,10 +544,12 @@ Public Class Dialog_Import
                 ' The path is resolved on the database server. FIRSTROW = 2 drops the header, and
                 ' KEEPNULLS leaves empty fields NULL.
                 _cmd.CommandText = "BULK INSERT Barang_Temp FROM '" & Replace(Path.GetDirectoryName(CSVImport.FileName) & "\" & CSVImport.SafeFileName, "'", "''") & "' WITH (FIRSTROW = 2, FIELDTERMINATOR = ',',  ROWTERMINATOR = '\n',KEEPNULLS)"
-                SQL_Safe.ExecuteNonQuerySafe(_cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                _cmd.Connection = GlobalVariable.CONN.Open
+                _cmd.ExecuteNonQuery()
                 _cmd = Nothing
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
+                Exit Sub
             End Try
 
             Try
