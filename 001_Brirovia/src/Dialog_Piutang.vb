@@ -3,8 +3,8 @@ Public Class Dialog_Piutang
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
 
-        ' Runs after Close so focus goes back to the customer screen's confirm button.
-        Customer_Member.btnOK.Focus()
+        ' Posted to run once the modal loop has ended, so focus goes back to the customer screen's confirm button.
+        Customer_Member.BeginInvoke(New MethodInvoker(Sub() Customer_Member.btnOK.Focus()))
     End Sub
 
     Private Sub Dialog_Piutang_Load(sender As Object, e As EventArgs) Handles MyBase.Load
