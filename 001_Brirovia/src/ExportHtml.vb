@@ -106,11 +106,11 @@ Module ExportHtml
 
                 Dim pekerjaRaw As String = ""
                 If dt.Columns.Contains("Pekerja") AndAlso Not IsDBNull(r("Pekerja")) Then pekerjaRaw = r("Pekerja").ToString()
-                ' Empty entries are dropped, but whitespace-only parts survive. "A; ;B" gives cnt
-                ' 3, while only A and B are listed later after trimming, so the split divides by
-                ' 3.
+                ' Empty entries are dropped, and whitespace-only parts are not counted. "A; ;B"
+                ' gives cnt 2, matching the A and B listed later after trimming, so the split
+                ' divides by 2.
                 Dim parts = pekerjaRaw.Split(New Char() {";"c, ","c, "|"c}, StringSplitOptions.RemoveEmptyEntries)
-                Dim cnt As Integer = parts.Length
+                Dim cnt As Integer = Array.FindAll(parts, Function(p) p.Trim() <> "").Length
 
                 ' compute amount to distribute per pekerja: use OngkosKerja (per-transaction) then split by cnt
                 ' To avoid accumulating per-row multipliers, use the raw OngkosKerja once and divide by number of pekerja
@@ -352,7 +352,7 @@ Module ExportHtml
             For Each r As DataRow In dt.Rows
                 Dim pekerjaRaw As String = If(dt.Columns.Contains("Pekerja") AndAlso Not IsDBNull(r("Pekerja")), r("Pekerja").ToString(), "")
                 Dim parts = pekerjaRaw.Split(New Char() {";"c, ","c, "|"c}, StringSplitOptions.RemoveEmptyEntries)
-                Dim cnt As Integer = parts.Length
+                Dim cnt As Integer = Array.FindAll(parts, Function(p) p.Trim() <> "").Length
                 ' Hitung ongkos per pekerja (per baris)
                 Dim qty As Decimal = 1D
                 If dt.Columns.Contains("Qty") AndAlso Not IsDBNull(r("Qty")) Then
@@ -465,7 +465,7 @@ Module ExportHtml
                 ' try case-insensitive match
                 Dim found As String = Nothing
                 For Each k In pekerjaMap.Keys
-                    If k.Equals(pekerja, StringComparison.CurrentCultureIgnoreCase) Then
+                    If k.Equals(pekerja, StringComparison.CurrentCultureIgnoreCase) OrElse k.IndexOf(pekerja, StringComparison.CurrentCultureIgnoreCase) >= 0 Then
                         found = k
                         Exit For
                     End If
@@ -657,8 +657,8 @@ Module ExportHtml
                 ' use DocumentCompleted to show print dialog
                 Dim shownFlag = False
                 ' The handler is attached before Navigate so the completion event cannot be
-                ' missed. Finally closes the form whether printing succeeded or failed, which ends
-                ' ShowDialog.
+                ' missed. Finally closes the form only when the print dialog could not be shown,
+                ' which ends ShowDialog; otherwise the user closes it once printing is done.
                 AddHandler wb.DocumentCompleted, Sub(s, e)
                                                       Try
                                                           ' Show the standard print dialog so user can choose the PDF printer
@@ -668,7 +668,7 @@ Module ExportHtml
                                                           MsgBox("Gagal mencetak ke PDF: " & ex.Message, vbCritical, "Export PDF")
                                                       Finally
                                                           Try
-                                                              f.Close()
+                                                              If Not shownFlag Then f.Close()
                                                           Catch
                                                           End Try
                                                       End Try
