@@ -22,14 +22,14 @@ Partial Public Class ExportImport
         cmdExported = New SqlClient.SqlCommand
         cmdExported.Connection = CONN.Open()
         cmdExported.CommandType = CommandType.Text
-        ' @Dari and @Sampai are passed as the picker text, so SQL Server converts the string to a
-        ' date.
-        cmdExported.Parameters.AddWithValue("@Dari", dtDari.Text)
-        cmdExported.Parameters.AddWithValue("@Sampai", dtSampai.Text)
-        ' Adding " 23:59:59" to the end date stretches the range to the last second of the end
+        ' @Dari and @Sampai are passed as the picker dates, so no culture-dependent text conversion
+        ' takes place.
+        cmdExported.Parameters.AddWithValue("@Dari", dtDari.Value.Date)
+        cmdExported.Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
+        ' Setting the end date's time to 23:59:59 stretches the range to the last second of the end
         ' day. BETWEEN includes both ends, so a row stamped 14:30 on the end day falls inside. The
-        ' Date is turned into text with the current culture before the time is appended.
-        cmdExported.Parameters.AddWithValue("@SampaiAkhir", dtSampai.Value.Date & " 23:59:59")
+        ' value is passed as a DateTime, so no culture-dependent text conversion takes place.
+        cmdExported.Parameters.AddWithValue("@SampaiAkhir", dtSampai.Value.Date.AddDays(1).AddSeconds(-1))
         If chkBarang.Checked = True Then
             Try
                 With cmdUpdate
@@ -176,9 +176,9 @@ Partial Public Class ExportImport
             cmdExported.CommandText = "SELECT * FROM JualDetail WHERE TglFak BETWEEN @Dari AND @SampaiAkhir  Order By NoFak ASC"
             daExported = New SqlClient.SqlDataAdapter(cmdExported)
             daExported.Fill(dsExported, "JualDetail")
-            ' Unlike the head and detail above, CardDetail uses @Sampai, the picker text, as its
-            ' end bound rather than the end of that day.
-            cmdExported.CommandText = "SELECT * FROM CardDetail WHERE Tanggal BETWEEN @Dari AND @Sampai"
+            ' Like the head and detail above, CardDetail uses @SampaiAkhir, the end of that day, as
+            ' its end bound.
+            cmdExported.CommandText = "SELECT * FROM CardDetail WHERE Tanggal BETWEEN @Dari AND @SampaiAkhir"
             daExported = New SqlClient.SqlDataAdapter(cmdExported)
             daExported.Fill(dsExported, "CardDetail")
         End If
@@ -192,9 +192,9 @@ Partial Public Class ExportImport
             daExported.Fill(dsExported, "JualDetailOrder")
         End If
         If chkPembelian.Checked = True Then
-            ' BeliHead is bounded by @Sampai while BeliDetail uses @SampaiAkhir, so on the end day
-            ' the two tables can be cut at different points.
-            cmdExported.CommandText = "SELECT * FROM BeliHead WHERE TglFaktur BETWEEN @Dari AND @Sampai"
+            ' BeliHead and BeliDetail are both bounded by @SampaiAkhir, so on the end day the two
+            ' tables are cut at the same point.
+            cmdExported.CommandText = "SELECT * FROM BeliHead WHERE TglFaktur BETWEEN @Dari AND @SampaiAkhir"
             daExported = New SqlClient.SqlDataAdapter(cmdExported)
             daExported.Fill(dsExported, "BeliHead")
             cmdExported.CommandText = "SELECT * FROM BeliDetail WHERE TglFak BETWEEN @Dari AND @SampaiAkhir"
