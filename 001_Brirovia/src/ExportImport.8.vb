@@ -298,7 +298,11 @@ Partial Public Class ExportImport
     End Sub
 
     Private Sub BackgroundImport_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundImport.RunWorkerCompleted
-        MsgBox("Import Data Sukses", MsgBoxStyle.Information)
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message, MsgBoxStyle.Critical)
+        Else
+            MsgBox("Import Data Sukses", MsgBoxStyle.Information)
+        End If
         lblProcess.Text = ""
     End Sub
 
