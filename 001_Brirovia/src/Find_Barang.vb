@@ -569,26 +569,26 @@ Public Class Find_Barang
                     ' match in any order. For example, "SUSU COKLAT" gives Nama like '%SUSU%' AND
                     ' Nama LIKE '%COKLAT%'. Kode and Keterangan must contain the whole text as
                     ' typed.
-                    Filter = "(Nama like '%" & Replace(txtCariNama.Text, " ", "%' AND Nama LIKE '%") & "%' AND Lokasi='" & Lokasi & "' AND Status=1 AND Jenis<>" & My.Settings.Jasa & ") Or (Kode Like '%" & txtCariNama.Text & "%' AND Lokasi='" & Lokasi & "' AND Status=1 AND Jenis<>" & My.Settings.Jasa & ") Or (Keterangan Like '%" & txtCariNama.Text & "%' AND Lokasi='" & Lokasi & "' AND Status=1 AND Jenis<>" & My.Settings.Jasa & ") "
+                    Filter = "(Nama like '%" & Replace(EscapeLike(txtCariNama.Text), " ", "%' AND Nama LIKE '%") & "%' AND Lokasi='" & Lokasi & "' AND Status=1 AND Jenis<>" & My.Settings.Jasa & ") Or (Kode Like '%" & EscapeLike(txtCariNama.Text) & "%' AND Lokasi='" & Lokasi & "' AND Status=1 AND Jenis<>" & My.Settings.Jasa & ") Or (Keterangan Like '%" & EscapeLike(txtCariNama.Text) & "%' AND Lokasi='" & Lokasi & "' AND Status=1 AND Jenis<>" & My.Settings.Jasa & ") "
                 Else
-                    Filter = "(Nama like '%" & Replace(txtCariNama.Text, " ", "%' AND Nama LIKE '%") & "%' AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL) AND Status=1) Or (Kode Like '%" & txtCariNama.Text & "%' AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL) AND Status=1) Or (Keterangan Like '%" & txtCariNama.Text & "%' AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL) AND Status=1) "
+                    Filter = "(Nama like '%" & Replace(EscapeLike(txtCariNama.Text), " ", "%' AND Nama LIKE '%") & "%' AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL) AND Status=1) Or (Kode Like '%" & EscapeLike(txtCariNama.Text) & "%' AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL) AND Status=1) Or (Keterangan Like '%" & EscapeLike(txtCariNama.Text) & "%' AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL) AND Status=1) "
                 End If
             Else
                 ' "Barang" mode includes inactive items and also accepts items with no Lokasi.
                 If My.Settings.Usaha_Jasa = False Then
-                    Filter = "(Nama like '%" & Replace(txtCariNama.Text, " ", "%' AND Nama LIKE '%") & "%' AND Jenis<>" & My.Settings.Jasa & " AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL)) Or (Kode Like '%" & txtCariNama.Text & "%' AND Jenis<>" & My.Settings.Jasa & " AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL)) Or (Keterangan Like '%" & txtCariNama.Text & "%' AND Jenis<>" & My.Settings.Jasa & " AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL)) "
-                    Filter = "(Nama like '%" & Replace(txtCariNama.Text, " ", "%' AND Nama LIKE '%") & "%' AND Jenis<>" & My.Settings.Jasa & " AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL)) Or (Kode Like '%" & txtCariNama.Text & "%' AND Jenis<>" & My.Settings.Jasa & " AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL)) Or (Keterangan Like '%" & txtCariNama.Text & "%' AND Jenis<>" & My.Settings.Jasa & " AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL)) "
+                    Filter = "(Nama like '%" & Replace(EscapeLike(txtCariNama.Text), " ", "%' AND Nama LIKE '%") & "%' AND Jenis<>" & My.Settings.Jasa & " AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL)) Or (Kode Like '%" & EscapeLike(txtCariNama.Text) & "%' AND Jenis<>" & My.Settings.Jasa & " AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL)) Or (Keterangan Like '%" & EscapeLike(txtCariNama.Text) & "%' AND Jenis<>" & My.Settings.Jasa & " AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL)) "
+                    Filter = "(Nama like '%" & Replace(EscapeLike(txtCariNama.Text), " ", "%' AND Nama LIKE '%") & "%' AND Jenis<>" & My.Settings.Jasa & " AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL)) Or (Kode Like '%" & EscapeLike(txtCariNama.Text) & "%' AND Jenis<>" & My.Settings.Jasa & " AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL)) Or (Keterangan Like '%" & EscapeLike(txtCariNama.Text) & "%' AND Jenis<>" & My.Settings.Jasa & " AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL)) "
                 Else
-                    Filter = "(Nama like '%" & Replace(txtCariNama.Text, " ", "%' AND Nama LIKE '%") & "%' AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL)) Or (Kode Like '%" & txtCariNama.Text & "%' AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL)) Or (Keterangan Like '%" & txtCariNama.Text & "%' AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL)) "
+                    Filter = "(Nama like '%" & Replace(EscapeLike(txtCariNama.Text), " ", "%' AND Nama LIKE '%") & "%' AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL)) Or (Kode Like '%" & EscapeLike(txtCariNama.Text) & "%' AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL)) Or (Keterangan Like '%" & EscapeLike(txtCariNama.Text) & "%' AND (Lokasi='" & Lokasi & "' OR Lokasi IS NULL)) "
                 End If
             End If
         Else
             ' The restricted search matches Nama and Kode only, not Keterangan. Items with no
             ' Lokasi never match here.
             If Status <> "Barang" Then
-                Filter = "(Nama like '%" & Replace(txtCariNama.Text, " ", "%' AND Nama LIKE '%") & "%' AND Status=1 AND Jenis IN (" & My.Settings.Batas_Pencarian & ") AND Lokasi='" & Lokasi & "') Or (Kode Like '%" & txtCariNama.Text & "%' AND Status=1 AND Jenis IN (" & My.Settings.Batas_Pencarian & ") AND Lokasi='" & Lokasi & "') "
+                Filter = "(Nama like '%" & Replace(EscapeLike(txtCariNama.Text), " ", "%' AND Nama LIKE '%") & "%' AND Status=1 AND Jenis IN (" & My.Settings.Batas_Pencarian & ") AND Lokasi='" & Lokasi & "') Or (Kode Like '%" & EscapeLike(txtCariNama.Text) & "%' AND Status=1 AND Jenis IN (" & My.Settings.Batas_Pencarian & ") AND Lokasi='" & Lokasi & "') "
             Else
-                Filter = "(Nama like '%" & Replace(txtCariNama.Text, " ", "%' AND Nama LIKE '%") & "%' AND Jenis IN (" & My.Settings.Batas_Pencarian & ") AND Lokasi='" & Lokasi & "') OR (Kode Like '%" & txtCariNama.Text & "%' AND Jenis IN (" & My.Settings.Batas_Pencarian & ") AND Lokasi='" & Lokasi & "') "
+                Filter = "(Nama like '%" & Replace(EscapeLike(txtCariNama.Text), " ", "%' AND Nama LIKE '%") & "%' AND Jenis IN (" & My.Settings.Batas_Pencarian & ") AND Lokasi='" & Lokasi & "') OR (Kode Like '%" & EscapeLike(txtCariNama.Text) & "%' AND Jenis IN (" & My.Settings.Batas_Pencarian & ") AND Lokasi='" & Lokasi & "') "
             End If
 
         End If
@@ -602,6 +602,18 @@ Public Class Find_Barang
         DGX_FBarang()
         FORMAT_DGX()
     End Sub
+
+    Private Function EscapeLike(ByVal Text As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In Text
+            If c = "*"c Or c = "%"c Or c = "["c Or c = "]"c Then
+                sb.Append("[").Append(c).Append("]")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString
+    End Function
 
     ''' <summary>
     ''' Focus returns to the search box every time the dialog is activated.
@@ -742,7 +754,7 @@ Public Class Find_Barang
             ' Stok 120 with a Qty_Min 12 tier shows 10, and the Qty_Min 1 tier shows 120. The
             ' stock value is written into the expression as text, so it is fixed until the next
             ' call.
-            dtFMultiHarga.Columns.Add("Stock", GetType(Decimal), Stok & " / Qty_Min")
+            dtFMultiHarga.Columns.Add("Stock", GetType(Decimal), Convert.ToDecimal(Stok).ToString(System.Globalization.CultureInfo.InvariantCulture) & " / Qty_Min")
 
             ' Tiers are listed from the smallest minimum quantity up.
             dvFMultiHarga = New DataView(dtFMultiHarga, Filter_Multi, "Qty_Min Asc", DataViewRowState.CurrentRows)
@@ -1034,6 +1046,7 @@ Public Class Find_Barang
             End If
 
         Catch ex As Exception
+            RelationJual = True
         End Try
 
     End Sub
@@ -1054,6 +1067,7 @@ Public Class Find_Barang
             End If
 
         Catch ex As Exception
+            RelationBeli = True
         End Try
     End Sub
 
@@ -1073,6 +1087,7 @@ Public Class Find_Barang
             End If
 
         Catch ex As Exception
+            RelationReturJual = True
 
         End Try
 
@@ -1094,6 +1109,7 @@ Public Class Find_Barang
             End If
 
         Catch ex As Exception
+            RelationReturBeli = True
 
         End Try
 
@@ -1116,6 +1132,7 @@ Public Class Find_Barang
             End If
 
         Catch ex As Exception
+            RelationPenyesuaianStok = True
 
         End Try
     End Sub
@@ -1136,6 +1153,7 @@ Public Class Find_Barang
             End If
 
         Catch ex As Exception
+            RelationPerubahanHPP = True
 
         End Try
     End Sub
@@ -1154,13 +1172,21 @@ Public Class Find_Barang
                 .Parameters.AddWithValue("@Kode", Convert.ToString(DGX.Item("Kode", DGX.CurrentRow.Index).Value))
             End With
             Try
-                SQL_Safe.ExecuteNonQuerySafe(CMD, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                ' Run directly, not through ExecuteNonQuerySafe (which only reports an error), so a
+                ' failed delete reaches the Catch and the caller leaves the dependent tables alone.
+                CMD.Connection = CONN.Open
+                CMD.ExecuteNonQuery()
+                CONN.Close()
                 ' The key column given to Uploader_INS must match the one in the WHERE clause.
                 ' Some tables use Kode and others KodeBrg.
                 Uploader_INS("Barang", "Kode", DGX.Item("Kode", DGX.CurrentRow.Index).Value, "Delete", "", "")
+                MsgBox("Data Terhapus", vbInformation)
             Catch ex As Exception
-                HandleError(ex, "N/A (Handled by Global)", "", True) : End Try
-            MsgBox("Data Terhapus", vbInformation)
+                HandleError(ex, "N/A (Handled by Global)", "", True)
+                ' HandleError leaves its own question's answer in Msg, so the No for the caller
+                ' is set after it.
+                Msg = vbNo
+            End Try
         End If
     End Sub
 
@@ -1384,6 +1410,7 @@ Public Class Find_Barang
                 End If
 
             ElseIf e.ColumnIndex = 4 Then
+                HPP = DGX_MultiHarga.Rows(e.RowIndex).Cells("HPP").Value
                 HargaBaru = DGX_MultiHarga.Rows(e.RowIndex).Cells(4).Value
                 Dim Qty_Min As Double = DGX_MultiHarga.Rows(e.RowIndex).Cells(1).Value
                 HargaGab = HargaBaru * Qty_Min
@@ -1396,6 +1423,7 @@ Public Class Find_Barang
                     DGX_MultiHarga.Item("Margin", DGX_MultiHarga.CurrentRow.Index).Value = PersenMargin
                 End If
             ElseIf e.ColumnIndex = 5 Then
+                HPP = DGX_MultiHarga.Rows(e.RowIndex).Cells("HPP").Value
 
                 PersenMargin = DGX_MultiHarga.Rows(e.RowIndex).Cells(5).Value
                 Dim Qty_Min As Double = DGX_MultiHarga.Rows(e.RowIndex).Cells(1).Value
