@@ -218,6 +218,9 @@ Public Class Find_Sales_Order
                     Me.DEL_JualHead()
                     Me.DELETE_DETAIL_JURNAL()
                     Me.DELETE_HEAD_JURNAL()
+                    Me.SELECT_JualHeadOrder()
+                    Me.DGX_JualHeadOrder()
+                    Me.FORMAT_DGX()
                 End If
             ElseIf e.KeyCode = Keys.Enter Then
                 KIRIM()
