@@ -25,7 +25,7 @@ Public Class Find_Supplier
         Try
             Call DTCreate(strSQLSuppliers, dtSuppliers)
         Catch ex As Exception
-            ' A failed query is reported here and the window still opens.
+            ' A failed query is reported here and Load then closes the window.
             Call HandleError(ex, "N/A (Handled by Global)", "", True)
         End Try
     End Sub
@@ -173,6 +173,11 @@ Public Class Find_Supplier
         ' Lets the window paint before the query blocks the UI thread.
         Application.DoEvents()
         Call SELECT_Suppliers()
+        If dtSuppliers.Columns.Count = 0 Then
+            ' Close is posted, not called here: Mono's Show throws when an MDI child closes in Load.
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+            Exit Sub
+        End If
         Call SHOW_DATA()
         Call FORMAT_DGX()
     End Sub
@@ -197,10 +202,22 @@ Public Class Find_Supplier
         e.Handled = "'".Contains(e.KeyChar.ToString())
     End Sub
 
+    Private Function EscapeLike(ByVal s As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In s
+            If c = "*"c OrElse c = "%"c OrElse c = "["c OrElse c = "]"c Then
+                sb.Append("[").Append(c).Append("]")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString()
+    End Function
+
     Private Sub txtCariNama_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCariNama.TextChanged
         ' Each search box overwrites Filter, so only the box edited last applies and the other
         ' box's text is ignored.
-        Filter = "Nama Like '%" & txtCariNama.Text.Replace("'", "''") & "%'"
+        Filter = "Nama Like '%" & EscapeLike(txtCariNama.Text.Replace("'", "''")) & "%'"
         SHOW_DATA()
     End Sub
 
@@ -219,7 +236,7 @@ Public Class Find_Supplier
     End Sub
 
     Private Sub txtCariKode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCariKode.TextChanged
-        Filter = "Kode Like '%" & txtCariKode.Text.Replace("'", "''") & "%'"
+        Filter = "Kode Like '%" & EscapeLike(txtCariKode.Text.Replace("'", "''")) & "%'"
         SHOW_DATA()
     End Sub
 
