@@ -129,7 +129,8 @@ Public Class Find_User
     End Sub
 
     Sub DGX_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGX.CellDoubleClick
-        ' Uses the current row, not e.RowIndex, so a header double-click acts on the current row.
+        ' A header double-click (row index -1) selects nothing; otherwise the current row is used.
+        If e.RowIndex < 0 Then Exit Sub
         GET_KODE()
     End Sub
 
