@@ -199,6 +199,7 @@ Module Fungsi
                 Telpon = Reader("Tlp")
                 Promo = Reader("Promo")
             End While
+            Reader.Close()
 
         Catch ex As Exception
             ' On a read failure, for example a NULL column, the company fields fall back to "-"
@@ -208,6 +209,7 @@ Module Fungsi
             Alamat = "-"
             Telpon = "-"
             Promo = ""
+            If Reader IsNot Nothing AndAlso Not Reader.IsClosed Then Reader.Close()
         End Try
 
     End Sub
@@ -243,13 +245,13 @@ Module Fungsi
         Dim Zeros As String = ""
         Dim Leading As String
         Dim Number As Integer
-        Dim Concat_String As String = Prefix & My.Settings.Terminal_ID & Format(Today, strFormatTanggal)
+        Dim Concat_String As String = Prefix & My.Settings.Terminal_ID & Format(strTanggalDipakai, strFormatTanggal)
         Dim Concat_String_Len As Integer = Concat_String.Length
         ' ColName and tblName are pasted into the SQL text. ColName is bracketed inside MAX but
         ' not inside LEFT, so both must be plain identifiers. The match length equals the stamp
         ' length, so only numbers issued under today's stamp are counted.
         Dim cmdNewNum As New SqlCommand("SELECT MAX([" & ColName & "]) AS MaxID FROM " & tblName & " WITH (UPDLOCK, HOLDLOCK) WHERE LEFT (" & ColName & "," & Concat_String_Len & ")=@Prefix", CONN.Open)
-        cmdNewNum.Parameters.AddWithValue("@Prefix", Prefix & My.Settings.Terminal_ID & Format(Today, strFormatTanggal))
+        cmdNewNum.Parameters.AddWithValue("@Prefix", Prefix & My.Settings.Terminal_ID & Format(strTanggalDipakai, strFormatTanggal))
         Dim result As Object = cmdNewNum.ExecuteScalar
         If result Is DBNull.Value Then
             Number = 1
@@ -269,7 +271,7 @@ Module Fungsi
         ' MaxLenght 12, counter 1000 already fails.
         str.Insert(0, "0", LastNum - LZ)
         Zeros = str.ToString
-        Leading = Prefix & My.Settings.Terminal_ID & Format(Date.Today, strFormatTanggal) & Zeros & Number.ToString()
+        Leading = Prefix & My.Settings.Terminal_ID & Format(strTanggalDipakai, strFormatTanggal) & Zeros & Number.ToString()
         Return Leading
     End Function
     Public Sub DuplicateRemover(ByVal TblName As String, ByVal KeyCol As String, ByVal Keycol2 As String)
@@ -568,6 +570,8 @@ Module Fungsi
                 For Each dt As DataTable In pDataSet.Tables
 
                     TotSheets += 1
+                    i = 0
+                    j = 0
 
                     ' Every table in the set is written to a sheet with the same SheetName.
                     objWorkSheet = New ExcelLibrary.SpreadSheet.Worksheet(SheetName)
@@ -866,6 +870,7 @@ Module Fungsi
                     Telegram_Autorizhed = False
                     Telegram_UnAutorizhed = True
                 End If
+                Reader.Close()
                 Exit Sub
             Else
                 ' When no reply exists yet, both flags are cleared, meaning the request is still
@@ -873,6 +878,7 @@ Module Fungsi
                 Telegram_Autorizhed = False
                 Telegram_UnAutorizhed = False
             End If
+            Reader.Close()
         End With
     End Sub
 
@@ -891,6 +897,7 @@ Module Fungsi
                 Else
                     StatusLokasi = False
                 End If
+                Reader.Close()
             Catch ex As Exception
                 StatusLokasi = False
             End Try
@@ -1084,9 +1091,10 @@ Module Fungsi
                     .Parameters.AddWithValue("@TableName", TableName)
                     .Parameters.AddWithValue("@KeyVal", KeyVal)
                     .Parameters.AddWithValue("@Msg", Msg)
+                    .Parameters.AddWithValue("@Tanggal", Now)
                     ' An identical entry, matching on all five fields, only gets its Date
                     ' refreshed, so repeats do not add new rows.
-                    .CommandText = "IF EXISTS (SELECT * FROM Sync_Log WHERE Tipe=@Tipe AND Action=@Action AND TableName=@TableName AND KeyVal=@KeyVal AND Msg=@Msg) BEGIN UPDATE Sync_Log SET Date='" & Now & "' WHERE Tipe=@Tipe AND Action=@Action AND TableName=@TableName AND KeyVal=@KeyVal AND Msg=@Msg End Else INSERT INTO Sync_Log VALUES('" & Now & "',@Tipe,@Action , @TableName , @KeyVal , @Msg)" 'Debug kode lama
+                    .CommandText = "IF EXISTS (SELECT * FROM Sync_Log WHERE Tipe=@Tipe AND Action=@Action AND TableName=@TableName AND KeyVal=@KeyVal AND Msg=@Msg) BEGIN UPDATE Sync_Log SET Date=@Tanggal WHERE Tipe=@Tipe AND Action=@Action AND TableName=@TableName AND KeyVal=@KeyVal AND Msg=@Msg End Else INSERT INTO Sync_Log VALUES(@Tanggal,@Tipe,@Action , @TableName , @KeyVal , @Msg)" 'Debug kode lama
                     SQL_Safe.ExecuteNonQuerySafe(cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
                 End With
             Catch ex As Exception
@@ -1341,7 +1349,7 @@ Module Fungsi
                     Dim noteStr As String = ExtractJsonValue(obj, "note")
 
                     Dim lattestVal As Double = 0
-                    If Double.TryParse(latttestStr, lattestVal) AndAlso lattestVal > currentVer Then
+                    If Double.TryParse(latttestStr, System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture, lattestVal) AndAlso lattestVal > currentVer Then
                         result.Add(New KeyValuePair(Of Double, String)(lattestVal, noteStr))
                     End If
 
