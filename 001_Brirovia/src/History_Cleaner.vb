@@ -121,9 +121,9 @@ Public Class History_Cleaner
         Dim sqlCmd As New SqlCommand
         With sqlCmd
             .Parameters.AddWithValue("@KodeAkun", MDI_Parent.Laba_Ditahan)
-            ' Sums credits of rows with Posted=0, while Debet_SHU_Posted sums debits of rows with
+            ' Sums credits of rows with Posted=1, as Debet_SHU_Posted sums debits of rows with
             ' Posted=1. A NULL sum ends as 0 the same way.
-            .CommandText = "SELECT SUM(Kredit) FROM Jurnal_Detail WHERE KodeAkun=@KodeAkun AND Posted=0"
+            .CommandText = "SELECT SUM(Kredit) FROM Jurnal_Detail WHERE KodeAkun=@KodeAkun AND Posted=1"
             Try
                 Reader = ExecuteReaderSafe(sqlCmd)
                 While Reader.Read
@@ -254,7 +254,10 @@ Public Class History_Cleaner
                 ' refreshes and reads this copy. On failure the method stops, so Customer is not
                 ' emptied.
                 .CommandText = "SELECT * INTO Customer_Temp FROM Customer_Detail"
-                ExecuteNonQuerySafe(sqlCmd, MethodBase.GetCurrentMethod().Name, True, True)
+                ' Run directly (ExecuteNonQuerySafe only reports an error), so a failed snapshot
+                ' reaches the Catch below.
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
                 PB_All.Value += 10
             Catch ex As Exception
                 HandleError(ex, "N/A (Handled by Global)", "", True)
@@ -292,10 +295,14 @@ Public Class History_Cleaner
                 ' Snapshot taken before history is deleted. Update_Supplier_Lanjutan later
                 ' refreshes and reads this copy.
                 .CommandText = "SELECT * INTO Supplier_Temp FROM Supplier_Detail"
-                ExecuteNonQuerySafe(sqlCmd, MethodBase.GetCurrentMethod().Name, True, True)
+                ' Run directly (ExecuteNonQuerySafe only reports an error), so a failed snapshot
+                ' reaches the Catch below.
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
                 PB_All.Value += 10
             Catch ex As Exception
                 HandleError(ex, "N/A (Handled by Global)", "", True)
+                Exit Sub
             End Try
 
             Try
