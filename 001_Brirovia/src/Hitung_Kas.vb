@@ -636,8 +636,8 @@ Public Class Hitung_Kas
     Sub Print_Body()
         ' Each line pads the quantity to 4 characters and the amount to 15 so the columns line up
         ' on the slip. Space needs a count of zero or more, so a quantity longer than 4 characters
-        ' or an amount longer than 15 raises an ArgumentException here. Nothing in
-        ' Print_To_Printer catches it.
+        ' or an amount longer than 15 raises an ArgumentException here. Print_To_Printer
+        ' catches it and still closes the printer.
         Print(eNormal & eLeft & txtD0_1.Text.ToString & " X " & Space(4 - txtD1_1.Text.Length) & txtD1_1.Text.ToString & " = " & Space(15 - txtD2_1.Text.Length) & txtD2_1.Text.ToString)
         ' The leading spaces pad each denomination label to the 7 characters of "100.000", so the
         ' " X " column stays aligned. For example, " 50.000", "  5.000" and "    500" are all 7
@@ -695,9 +695,15 @@ Public Class Hitung_Kas
         ' The body is printed only when OpenPrint succeeded. EndPrint is reached only on that
         ' branch.
         If prn.PrinterIsOpen Then
-            PrintHeader()
-            Print_Body()
-            EndPrint()
+            Try
+                PrintHeader()
+                Print_Body()
+            Catch ex As Exception
+                HandleError(ex, "N/A (Handled by Global)", "", True)
+                Exit Sub
+            Finally
+                EndPrint()
+            End Try
             ' The count is reported only after the slip has printed and the printer is closed. If
             ' the printer cannot be opened, nothing is reported and only the message appears.
             SendSalesUser()
