@@ -30,7 +30,7 @@ Public Class Jurnal_Kasir
     End Sub
 
     Sub SELECT_Jurnal_Kasir()
-        DTCreate("Select * From Jurnal_Kasir WHERE Tgl_Trx BETWEEN '" & Me.dtDari.Value.Date & "' AND '" & Me.dtSampai.Value.Date & " 23:59:59' Order By No_Trx ASC", dtTemp)
+        DTCreate("Select * From Jurnal_Kasir WHERE Tgl_Trx BETWEEN '" & Me.dtDari.Value.Date.ToString("yyyyMMdd", Globalization.CultureInfo.InvariantCulture) & "' AND '" & Me.dtSampai.Value.Date.ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture) & "T23:59:59' Order By No_Trx ASC", dtTemp)
     End Sub
 
     Sub DG_Jurnal()
@@ -94,6 +94,7 @@ Public Class Jurnal_Kasir
         ' False overwrites any existing file, so each export replaces the previous "Kas
         ' Keluar.csv" in that folder.
         Dim sw As New System.IO.StreamWriter(strFilePath, False)
+        Try
 
         Dim iColCount As Integer = dt.Columns.Count
         For i As Integer = 0 To iColCount - 1
@@ -109,7 +110,7 @@ Public Class Jurnal_Kasir
                 ' A DBNull value is written as an empty field, so every row keeps the same number
                 ' of commas.
                 If Not Convert.IsDBNull(dr(i)) Then
-                    sw.Write(dr(i).ToString())
+                    sw.Write(CsvField(dr(i).ToString()))
                 End If
                 If i < iColCount - 1 Then
                     sw.Write(",")
@@ -117,8 +118,18 @@ Public Class Jurnal_Kasir
             Next
             sw.Write(sw.NewLine)
         Next
-        sw.Close()
+        Finally
+            sw.Close()
+        End Try
     End Sub
+
+    Private Function CsvField(ByVal s As String) As String
+        If s.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & s.Replace("""", """""") & """"
+        End If
+        Return s
+    End Function
+
     Public Sub Export()
         Dim resultDlg As DialogResult
         resultDlg = ExportFolder.ShowDialog()
@@ -127,12 +138,11 @@ Public Class Jurnal_Kasir
             Try
                 CSVPath = ExportFolder.SelectedPath & "\Kas Keluar.csv"
                 CreateCSVFile(dtTemp, System.IO.Path.GetDirectoryName(CSVPath) & System.IO.Path.GetFileName(CSVPath))
+                MsgBox("Export Data Sukses", MsgBoxStyle.Information)
 
             Catch ex As Exception
                 HandleError(ex, "N/A (Handled by Global)", "", True)
             End Try
-
-            MsgBox("Export Data Sukses", MsgBoxStyle.Information)
         End If
     End Sub
 
