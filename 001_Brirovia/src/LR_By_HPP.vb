@@ -5,9 +5,11 @@ Public Class LR_By_HPP
     Public Status_LR_HPP As String
     Dim cmdLR_By_HPP As SqlCommand
     Dim Status_HPP As String
+    Dim Tersimpan As Boolean
 
     Sub FIRST_LOAD()
         txtJurnal_ID.Text = "Auto"
+        Tersimpan = False
         ' The number is taken and a placeholder row is inserted under it at once. The save later
         ' fills that row by NoTrx, and cancel, close or a zero subtotal delete it again.
         txtNoTrx.Text = GET_NEW_NUM("NoTrx", "LR_By_HPP", 12, "L", "yy", "", "")
@@ -133,7 +135,7 @@ Public Class LR_By_HPP
         cmdStock = New SqlCommand
         With cmdStock
             .Parameters.AddWithValue("@KodeBrg", txtKodeBarang.Text)
-            .CommandText = "SELECT  Sum(Stock) as Stock FROM Stock WHERE Kode=@KodeBrg"
+            .CommandText = "SELECT  ISNULL(Sum(Stock),0) as Stock FROM Stock WHERE Kode=@KodeBrg"
         End With
         Reader = ExecuteReaderSafe(cmdStock)
         Do While Reader.Read
@@ -261,10 +263,10 @@ Public Class LR_By_HPP
 
 #Region "EVENT"
     ''' <summary>
-    ''' Closing the form deletes the LR_By_HPP row for the current NoTrx.
+    ''' Closing the form deletes the LR_By_HPP row for the current NoTrx, unless it has been saved.
     ''' </summary>
     Private Sub LR_By_HPP_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        DELETE_LR_By_HPP()
+        If Not Tersimpan Then DELETE_LR_By_HPP()
     End Sub
 
     Private Sub LR_By_HPP_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -390,7 +392,7 @@ Public Class LR_By_HPP
     Private Sub txtHarga_GS_KeyDown(sender As Object, e As KeyEventArgs) Handles txtHarga_GS.KeyDown
         If e.KeyCode = Keys.Enter Then
             txtHarga_GS.Text = Format$(CDec(txtHarga_GS.Text), "###,##0.#0")
-            btnSimpan.Enabled = True
+            btnSimpan.Enabled = (txtSubtotal.Text <> "")
             btnSimpan.Focus()
         End If
     End Sub
@@ -403,6 +405,7 @@ Public Class LR_By_HPP
         If Selisih <> 0 Then
             UPDATE_Barang()
             UPDATE_LR_By_HPP()
+            Tersimpan = True
         Else
             UPDATE_Barang()
             DELETE_LR_By_HPP()
