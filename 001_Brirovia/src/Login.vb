@@ -26,6 +26,7 @@ Public Class Login
         End With
 
         Reader = SQL_Safe.ExecuteReaderSafe(objCommand)
+        Password = Nothing
         Try
             While Reader.Read()
                 User_ID = Reader.GetValue(0)
@@ -34,6 +35,7 @@ Public Class Login
                 Level = Reader.GetValue(3)
             End While
         Catch ex As Exception
+            Password = Nothing
             HandleError(ex, "N/A (Handled by Global)", "", True)
         End Try
 
@@ -144,7 +146,7 @@ Public Class Login
 
         ElseIf objDataTable.Rows.Count > 0 Then
             Find_User()
-            If Trim(txtPassword.Text).ToUpper <> Password.ToUpper Then
+            If Password Is Nothing OrElse Trim(txtPassword.Text).ToUpper <> Password.ToUpper Then
                 Msg = MsgBox("Password salah!", MsgBoxStyle.Critical)
                 txtPassword.Text = ""
                 txtPassword.Select()
@@ -286,6 +288,9 @@ Public Class Login
     End Sub
 
     Private Sub BW_Loader_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BW_Loader.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            HandleError(e.Error, "N/A (Handled by Global)", "", True)
+        End If
         CekMemberPrice()
         TimerLoader.Stop()
         CP.Visible = False
