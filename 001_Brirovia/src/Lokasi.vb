@@ -59,10 +59,11 @@ Public Class Lokasi
         End With
         Reader = SQL_Safe.ExecuteReaderSafe(Cmd)
         If Reader.HasRows Then
-            ' Adding a second binding to the same Text property throws, so existing bindings are
-            ' cleared first.
+            ' Existing bindings are cleared first so edits are not written back into a table row,
+            ' and the name is read from the row found for this code.
             CLEAR_Binding()
-            txtNama.DataBindings.Add("Text", dtLokasi, "Nama")
+            Reader.Read()
+            txtNama.Text = Reader("Nama").ToString()
             btnSave.Visible = True
             btnSave.Text = "Update"
             txtKode.Enabled = False
