@@ -275,6 +275,7 @@ Partial Public Class MDI_Parent
                 End While
                 Reader.Close()
             Catch ex As Exception
+                HandleError(ex, "N/A (Handled by Global)", "", True)
             End Try
 
             .CommandText = "Select * From My_Setting"
@@ -346,15 +347,16 @@ Partial Public Class MDI_Parent
                             ' The updater is started before any process is killed, because Kill_Me
                             ' can end this process too.
                             Process.Start(Application.StartupPath & "\Brirovia Updater.exe", "")
-                            Kill_Me()
                             Kill_BOT()
                             Kill_Sync()
+                            Kill_Me()
                         Else
                             Kill_Me()
                         End If
                     Catch ex As Exception
                     End Try
                 ElseIf Msg = 7 Then
+                    Close_Telegram()
                     If ClosetoUpdate Then
                         Try
                             Process.Start(Application.StartupPath & "\Brirovia Updater.exe", "")
@@ -370,7 +372,6 @@ Partial Public Class MDI_Parent
                         Kill_Me()
                         End
                     End If
-                    Close_Telegram()
                 ElseIf Msg = 2 Then 'Cancel
                     e.Cancel = True
                 Else
