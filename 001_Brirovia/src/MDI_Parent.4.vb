@@ -166,6 +166,7 @@ Partial Public Class MDI_Parent
     Public Sub Change_Image()
         ' Any failure, such as a missing or unreadable file, is swallowed and the previous
         ' background and layout stay.
+        Dim oldImage As Image = Me.BackgroundImage
         Try
             If My.Settings.BckImage <> "" Then
 
@@ -174,6 +175,9 @@ Partial Public Class MDI_Parent
                 ' With no saved image, Background.jpg is loaded from the Gambar folder beside the
                 ' executable.
                 Me.BackgroundImage = Image.FromFile(Application.StartupPath & "\Gambar\" & "Background.jpg")
+            End If
+            If oldImage IsNot Nothing AndAlso oldImage IsNot Me.BackgroundImage Then
+                oldImage.Dispose()
             End If
             ' Any Layout other than "Stretch" or "Center", including empty, gives Tile.
             If My.Settings.Layout = "Stretch" Then
