@@ -20,8 +20,8 @@ Partial Public Class MDI_Parent
             While Reader.Read
                 ' Hak_Akses is read only for the user's Level. Every matching row overwrites the
                 ' same buttons, so the last row wins. With no row, all buttons keep their designer
-                ' state. An exception on any column stops the loop and is swallowed, which leaves
-                ' earlier buttons set and later ones untouched.
+                ' state. An exception on any column stops the loop, and the Catch below then hides
+                ' every button and tab set here.
                 Editing = CBool(Reader("Editing"))
 
                 'MASTER DATA
@@ -190,7 +190,81 @@ Partial Public Class MDI_Parent
                 btnDashboard.Visible = CBool(Reader("BKK"))
             End While
         Catch ex As Exception
-
+            ' When the rights cannot be read, nothing is granted.
+            Editing = False
+            ManualPrice = False
+            btnBarang.Visible = False
+            btnPromoX.Visible = False
+            btnJenis.Visible = False
+            btnCustomer.Visible = False
+            btnSupplier.Visible = False
+            btnSalesman.Visible = False
+            btnLokasi.Visible = False
+            btnUser.Visible = False
+            btnHakAkses.Visible = False
+            btnPerusahaan.Visible = False
+            TabMasterData.Visible = False
+            btnPenjualanPOS.Visible = False
+            btnPenjualanFaktur.Visible = False
+            btnSalesOrder.Visible = False
+            barPenjualan.Visible = False
+            btnPembelian.Visible = False
+            btnPO.Visible = False
+            btnPecahStock.Visible = False
+            btnTransfer.Visible = False
+            btnLTransferStock.Visible = False
+            btnReturJual.Visible = False
+            btnReturBeli.Visible = False
+            btnPiutang.Visible = False
+            btnHutang.Visible = False
+            btnPenggunaan.Visible = False
+            btnPenyesuaian.Visible = False
+            barTransaksi.Visible = False
+            btnSalesSupplier.Visible = False
+            tabTransaksi.Visible = False
+            btnJum.Visible = False
+            btnJurnalProyek.Visible = False
+            btnProsesJurnal.Visible = False
+            tabTransaksiAkuntansi.Visible = False
+            btnLKPenjualan.Visible = False
+            btnLKKasHarian.Visible = False
+            btnLKas.Visible = False
+            btnLPenjualan.Visible = False
+            btnLPembelian.Visible = False
+            btnLPiutang.Visible = False
+            btnLHutang.Visible = False
+            btnLReturJual.Visible = False
+            btnLReturBeli.Visible = False
+            btnLPenyesuaian.Visible = False
+            btnLLRByHPP.Visible = False
+            btnLCustomer.Visible = False
+            btnLSupplier.Visible = False
+            btnLStock.Visible = False
+            btnLDaftarProduk.Visible = False
+            btnStockPeriodic.Visible = False
+            btnLStockKonsinyasi.Visible = False
+            btnL_StockSupplier.Visible = False
+            btnLStockKritis.Visible = False
+            btnDeadStock.Visible = False
+            TabLaporan.Visible = False
+            btnLPPN.Visible = False
+            btnLPPNKeluaran.Visible = False
+            btnLPPNMasukan.Visible = False
+            btnLAKas.Visible = False
+            btnLAJUM.Visible = False
+            btnLABB.Visible = False
+            btnLAKeuangan.Visible = False
+            TabLaporanAkuntansi.Visible = False
+            btnPencarian.Visible = False
+            btnAccountList.Visible = False
+            btnSaldoAwal.Visible = False
+            btnAutoJurnal.Visible = False
+            btnTAkuntansi.Visible = False
+            btnTOther.Visible = False
+            btnSetting.Visible = False
+            btnServerSetting.Visible = False
+            btnMaintenance.Visible = False
+            btnDashboard.Visible = False
         End Try
 
         ' These settings are applied after the rights and also run when the query failed. Setting
