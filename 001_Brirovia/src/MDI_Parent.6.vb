@@ -123,8 +123,9 @@ Partial Public Class MDI_Parent
     Private Sub AccessibilityToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AccessibilityToolStripMenuItem.Click
         ' A new instance is shown modally with this window as owner. It is not made an MDI child
         ' because a modal dialog cannot be one.
-        Dim Form As New Accessibility
-        Form.ShowDialog(Me)
+        Using Form As New Accessibility
+            Form.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub CustomerDetailToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerDetailToolStripMenuItem.Click
