@@ -188,9 +188,10 @@ Partial Public Class MDI_Parent
                 .Process_Stock(False)
             End With
 
-            Cursor = Cursors.Default
         Catch ex As Exception
             HandleError(ex, "N/A (Handled by Global)", "", True)
+        Finally
+            Cursor = Cursors.Default
         End Try
 
         StockKritisToolStripMenuItem.PerformClick()
@@ -535,9 +536,13 @@ Partial Public Class MDI_Parent
                 Debug.WriteLine("CheckUpdate error: " & ex.Message)
                 MsgBox("Gagal cek update: " & ex.Message, MsgBoxStyle.Exclamation, "Update Check")
                 downloadLink = "https://kirana.example/share/updater/Brirovia.exe"
+                Exit Sub
+            Finally
+                wc.Dispose()
             End Try
         Catch ex As Exception
             HandleError(ex, "N/A (Handled by Global)", "", True)
+            Exit Sub
         End Try
 
         If newerVersions.Count > 0 Then
