@@ -389,8 +389,8 @@ Partial Public Class MDI_Parent
                 Dim SP2 As Integer
 
                 If GlobalVariable.Naper.Length < 20 Then
-                    SP1 = (20 - GlobalVariable.Naper.Length) / 2
-                    SP2 = (20 - GlobalVariable.Naper.Length) / 2
+                    SP1 = (20 - GlobalVariable.Naper.Length) \ 2
+                    SP2 = 20 - GlobalVariable.Naper.Length - SP1
                 Else
                     SP1 = 0 : SP2 = 0
                 End If
@@ -408,6 +408,10 @@ Partial Public Class MDI_Parent
                 End With
             Catch ex As Exception
 
+            Finally
+                If SP.IsOpen Then
+                    SP.Close()
+                End If
             End Try
         End If
         If Not Logout And My.Settings.Telegram_Report Then
