@@ -177,6 +177,12 @@ Public Class Marketing_KeikoPOS
                 Dim markerPath As String = Path.Combine(Application.StartupPath, MARKER_FILE)
                 File.WriteAllText(markerPath, Format(Now, "yyyy-MM-dd HH:mm:ss"))
             Catch
+                Try
+                    Dim userMarkerPath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), MARKER_FILE)
+                    File.WriteAllText(userMarkerPath, Format(Now, "yyyy-MM-dd HH:mm:ss"))
+                Catch ex As Exception
+                    MsgBox("Gagal menyimpan pilihan: " & ex.Message, MsgBoxStyle.Exclamation)
+                End Try
             End Try
         End If
     End Sub
@@ -188,7 +194,7 @@ Public Class Marketing_KeikoPOS
     Public Shared Function ShouldShow() As Boolean
         Try
             Dim markerPath As String = Path.Combine(Application.StartupPath, MARKER_FILE)
-            Return Not File.Exists(markerPath)
+            Return Not File.Exists(markerPath) AndAlso Not File.Exists(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), MARKER_FILE))
         Catch
             Return True
         End Try
