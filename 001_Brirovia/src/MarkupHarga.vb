@@ -112,7 +112,7 @@ Public Class MarkupHarga
         If Msg = MsgBoxResult.Yes Then
             ' A zero percentage exits without changing anything. Combined with the default of 0
             ' set on load, Proses does nothing until a percentage is typed.
-            If txtPersentase.Text = "" OrElse txtPersentase.Text = 0 Then Exit Sub
+            If txtPersentase.Text = "" OrElse (IsNumeric(txtPersentase.Text) AndAlso txtPersentase.Text = 0) Then Exit Sub
             If txtPembulatan.Text = "" Then Exit Sub
             Try
                 ' The text is converted implicitly, so 10 becomes 0.1. Non-numeric text throws
