@@ -33,6 +33,10 @@ Public Class Member_Generator
             ' generated.
             PB.Maximum = Convert.ToInt16(txtJumlah.Text)
 
+            DELETE()
+            btnPrint.Enabled = False
+            btnPreview.Enabled = False
+
             Dim Length As Integer
             Dim Tambah As String
 
@@ -72,6 +76,8 @@ Public Class Member_Generator
                         Dim Code As Image = Code128Rendering.MakeBarcodeImage(Seri, Integer.Parse(2), True)
                         Code.Save(stream, System.Drawing.Imaging.ImageFormat.Png)
                         Dim Barcode As Byte() = stream.ToArray()
+                        Code.Dispose()
+                        stream.Dispose()
 
                         '----------------------Picture-----------------------------
                         Dim stream_Picture As New MemoryStream
@@ -81,6 +87,8 @@ Public Class Member_Generator
                         Dim Code_Picture As Image = Image.FromFile(Path.Combine(Application.StartupPath, "Gambar", "Member.png"))
                         Code_Picture.Save(stream_Picture, System.Drawing.Imaging.ImageFormat.Png)
                         Dim Picture As Byte() = stream_Picture.ToArray()
+                        Code_Picture.Dispose()
+                        stream_Picture.Dispose()
 
                         .Parameters.AddWithValue("@Barcode", Barcode)
                         .Parameters.AddWithValue("@Member", Picture)
@@ -97,6 +105,8 @@ Public Class Member_Generator
                 ' Shows the last code generated. This is only reached when every card was
                 ' inserted.
                 txtSeriAkhir.Text = Seri
+                btnPrint.Enabled = True
+                btnPreview.Enabled = True
 
             End With
 
@@ -218,15 +228,9 @@ Public Class Member_Generator
     End Sub
 
     Private Sub btnProses_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProses.Click
-        ' Empties the whole Member table first, so the table and the report built on it hold only
-        ' the latest batch.
-        DELETE()
-
-        intSeriAwal = txtSeriAwal.Text
+        ' Proses empties the whole Member table after its input checks, so the table and the
+        ' report built on it hold only the latest batch.
         Proses()
-
-        btnPrint.Enabled = True
-        btnPreview.Enabled = True
 
     End Sub
 
@@ -252,12 +256,12 @@ Public Class Member_Generator
     Private Sub btnPreview_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreview.Click
         Try
 
-            ' The report must be closed before its print options change and before it is loaded
-            ' again. The database login comes after loading and before the viewer gets the report.
+            ' The report is closed and loaded again before its print options change. The database
+            ' login comes after loading and before the viewer gets the report.
             cryRpt.Close()
+            cryRpt.Load(Application.StartupPath & "\Report\Member.rpt")
             cryRpt.PrintOptions.PrinterName = My.Settings.Printer_Barcode
             cryRpt.PrintOptions.PaperSize = CrystalDecisions.[Shared].PaperSize.PaperA4
-            cryRpt.Load(Application.StartupPath & "\Report\Member.rpt")
             cryRpt.Refresh()
             CrDBLogin()
             CR.ReportSource = cryRpt
