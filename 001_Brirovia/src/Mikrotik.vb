@@ -411,6 +411,9 @@ Public Class Mikrotik
                             Console.WriteLine(connection.CreateCommandAndParameters("/ip/hotspot/user/add", "comment", "SNR " & Now() & "", "name", txtUser, "password", txtPassword, "profile", cboProfileHotspot.Text).ExecuteScalar())
                         End If
                     End Using
+                    ' Printing runs only after the router call above succeeded. It prints this
+                    ' iteration's txtUser.
+                    Print_To_Printer()
                 Catch ex As Exception
                     Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
                 End Try
@@ -419,9 +422,6 @@ Public Class Mikrotik
             End Try
 
             txtJumlahVoucher.Text = txtJumlahVoucher.Text - 1
-            ' Printing runs even when the router call above failed, because it sits outside both
-            ' Try blocks. It prints this iteration's txtUser.
-            Print_To_Printer()
         Next
     End Sub
 
@@ -442,9 +442,10 @@ Public Class Mikrotik
                 Try
                     Dim result = connection.CreateCommandAndParameters("/ip/hotspot/user/profile/print").ExecuteList()
 
+                    cboProfileHotspot.Items.Clear()
                     For Each sentence In result
-                        ' Profiles are appended without clearing, so each successful Connect adds
-                        ' the whole list again.
+                        ' The list is cleared first, so each successful Connect replaces the
+                        ' whole list.
                         cboProfileHotspot.Items.Add(sentence.GetResponseField("name"))
                     Next
                     ' The saved default profile is shown even if it is not among the names
@@ -509,9 +510,12 @@ Public Class Mikrotik
     Public Sub Print_To_Printer()
         StartPrint()
         If prn.PrinterIsOpen Then
-            PrintHeader()
-            Print_Body()
-            EndPrint()
+            Try
+                PrintHeader()
+                Print_Body()
+            Finally
+                EndPrint()
+            End Try
         Else
             MsgBox("Printer " & My.Settings.Printer_POS & " Tidak dapat diakses", MsgBoxStyle.Critical)
             Exit Sub
@@ -523,7 +527,6 @@ Public Class Mikrotik
     ''' path. Any other size leaves CPL unchanged.
     ''' </summary>
     Public Sub StartPrint()
-        prn.OpenPrint(My.Settings.Printer_POS)
         If My.Settings.Ukuran_Nota = "Small" Then
             CPL = My.Settings.CPL_M_Small
             CPL = CPL - 9
@@ -538,6 +541,7 @@ Public Class Mikrotik
             CPL = CInt(Str)
             CPL = CPL - 9
         End If
+        prn.OpenPrint(My.Settings.Printer_POS)
     End Sub
     Public Sub PrintHeader()
         Print(ChrW(27) + "!" + ChrW(16) + eCentre + eNmlText + eBold + "VOUCHER HOTSPOT " & Naper & "")
@@ -546,10 +550,10 @@ Public Class Mikrotik
         Print(eNmlText + "SSID : " + "Toko Contoh")
         ' The same string serves as both user name and password.
         Print(eNmlText + "UserName & Password : " & txtUser & "")
-        ' The quota is the saved Voucher_Data_Limit divided by 1,000,000, so 500000000 prints 500
-        ' Mb. Days are not printed. Both values are printed whatever the uptime and data-limit
-        ' checkboxes say. An empty setting makes ToDecimal throw.
-        Print(eSmlText + "Waktu: " & cboJam.Text & " Jam " & cboMenit.Text & " Menit, Kuota: " & (Convert.ToDecimal(My.Settings.Voucher_Data_Limit) / 1000000D) & " Mb")
+        ' The quota is txtDataLimit divided by 1,000,000, so 500000000 prints 500 Mb. Each value
+        ' is printed only when its checkbox is checked, otherwise "-". An empty field makes
+        ' ToDecimal throw.
+        Print(eSmlText + "Waktu: " & If(uptimeCB.Checked, cboHari.Text & " Hari " & cboJam.Text & " Jam " & cboMenit.Text & " Menit", "-") & ", Kuota: " & If(chkDataLimit.Checked, (Convert.ToDecimal(txtDataLimit.Text) / 1000000D) & " Mb", "-"))
         PrintDashes()
         Print(vbCrLf)
     End Sub
