@@ -283,7 +283,7 @@ Partial Public Class PO
         With cmdSumPODetailTemp
             .Parameters.AddWithValue("@NoFak", txtNoFak.Text)
             ' SUM over no matching rows returns NULL, not 0.
-            .CommandText = "SELECT SUM(Subtotal),SUM(SubDiscount),SUM(Qty) FROM PODetailTemp WHERE NoFak=@NoFak"
+            .CommandText = "SELECT ISNULL(SUM(Subtotal),0),ISNULL(SUM(SubDiscount),0),ISNULL(SUM(Qty),0) FROM PODetailTemp WHERE NoFak=@NoFak"
         End With
 
         Reader = ExecuteReaderSafe(cmdSumPODetailTemp)
@@ -381,7 +381,7 @@ Partial Public Class PO
             .Parameters.AddWithValue("@Bayar", Bayar)
             .Parameters.AddWithValue("@Sisa", Sisa)
             .Parameters.AddWithValue("@PPN", cboPPN.Text)
-            .Parameters.AddWithValue("@Disc_Akhir", Convert.ToDecimal(txtDiscAkhir.Text))
+            .Parameters.AddWithValue("@Disc_Akhir", If(txtDiscAkhir.Text = "", 0D, Convert.ToDecimal(txtDiscAkhir.Text)))
             .Parameters.AddWithValue("@Kas_ID", txtNokun.Text)
             Try
                 ExecuteNonQuerySafe(cmdPOHead, System.Reflection.MethodInfo.GetCurrentMethod.Name, True, True)
