@@ -6,7 +6,7 @@ Imports System.Data.SqlClient
 Partial Public Class PO
     Inherits Office2007Form
 
-    Private Sub txtQty_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtQty_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtQty.KeyPress
         ' Only digits, the dot and backspace pass; any other key is replaced with an empty
         ' character and never reaches the box.
         If InStr("0123456789.", e.KeyChar) = 0 And e.KeyChar <> Chr(8) Then e.KeyChar = ""
@@ -304,7 +304,7 @@ Partial Public Class PO
         txtHPP.Text = DGX.Item("HPP", DGX.CurrentRow.Index).Value
         ' The grid stores the discount as an amount, and this converts it back to a percent of
         ' HPP. For example, a discount of 1,500 on an HPP of 10,000 shows as 15.
-        txtDisc.Text = Convert.ToDecimal(DGX.Item("Discount", DGX.CurrentRow.Index).Value) / Convert.ToDecimal(txtHPP.Text) * 100
+        txtDisc.Text = If(Convert.ToDecimal(txtHPP.Text) = 0, 0D, Convert.ToDecimal(DGX.Item("Discount", DGX.CurrentRow.Index).Value) / Convert.ToDecimal(txtHPP.Text) * 100)
 
         ' This keeps the original quantity of the row being edited. Committing the line resets it
         ' to 0.
@@ -331,6 +331,8 @@ Partial Public Class PO
                     INS_DGX()
                     txtKodeBarang.Select()
                 Else
+                    DGX_DEL = "Del_One"
+                    DEL_PODetailTemp()
                     CLEAR_ALL_TEXT()
                     DELETE_POHead()
                     INS_DGX()
@@ -582,7 +584,7 @@ Partial Public Class PO
         If (dlgResult <> DialogResult.OK) Then
             Exit Sub
         End If
-        DsExcel.Tables.Add(dtPODetailTemp)
+        DsExcel.Tables.Add(dtPODetailTemp.Copy())
         ' Every export writes PO.xls in the chosen folder, whatever the order number.
         ExcelPath = ExportFolder.SelectedPath + "\PO.xls"
         WriteXLSFile(ExcelPath, DsExcel, "PO")
