@@ -106,8 +106,8 @@ Public Class Payment_CashBack
                 'Kodingan Buat Menentukan Spasi di kiri dan kanan,
 
                 If GlobalVariable.Naper.Length < 20 Then
-                    dibagi = (20 - GlobalVariable.Naper.Length) / 2
-                    remainder = (20 - GlobalVariable.Naper.Length) / 2
+                    dibagi = (20 - GlobalVariable.Naper.Length) \ 2
+                    remainder = (20 - GlobalVariable.Naper.Length) - dibagi
                 Else
                     dibagi = 0
                     remainder = 0
@@ -129,6 +129,8 @@ Public Class Payment_CashBack
                 If ex.InnerException IsNot Nothing Then
                     System.IO.File.AppendAllText(logFile, Now & " : " & ex.InnerException.ToString & Environment.NewLine)
                 End If
+            Finally
+                If SP.IsOpen Then SP.Close()
             End Try
 
         End If
@@ -163,6 +165,8 @@ Public Class Payment_CashBack
 
             Catch ex As Exception
 
+            Finally
+                If SP.IsOpen Then SP.Close()
             End Try
         End If
 
@@ -239,9 +243,14 @@ Public Class Payment_CashBack
         StartPrint()
 
         If prn.PrinterIsOpen = True Then
-            Me.PrintHeader()
-            Me.Print_Body()
-            Me.Print_Footer()
+            Try
+                Me.PrintHeader()
+                Me.Print_Body()
+                Me.Print_Footer()
+            Catch
+                prn.ClosePrint()
+                Throw
+            End Try
             Me.EndPrint()
         Else
             MsgBox("Printer " & My.Settings.Printer_POS & " Tidak dapat diakses", MsgBoxStyle.Critical)
@@ -250,7 +259,6 @@ Public Class Payment_CashBack
     End Sub
 
     Sub StartPrint()
-        prn.OpenPrint(My.Settings.Printer_POS)
         If My.Settings.Ukuran_Nota = "Small" Then
             CPL = My.Settings.CPL_M_Small
             CPL = CPL - 9
@@ -261,6 +269,7 @@ Public Class Payment_CashBack
             CPL = System.IO.File.ReadAllText(Application.StartupPath & "\Printer Setting\CPL Medium Small.txt")
             CPL = CPL - 9
         End If
+        prn.OpenPrint(My.Settings.Printer_POS)
 
     End Sub
 
@@ -271,7 +280,10 @@ Public Class Payment_CashBack
         Print(eNmlText & "SSID : Toko Sentosa")
         Print(eNmlText & "UserName : " & Me.txtUser & "")
         Print(eNmlText & "Password : " & Me.txtPassword & "")
-        Print(eSmlText & "Waktu: 1 Jam, Kuota: " & CDec(My.Settings.Voucher_Data_Limit) / 1000000 & " Mb")
+        Dim info As String = ""
+        If My.Settings.Voucher_Uptime = True Then info = "Waktu: 1 Jam"
+        If My.Settings.Voucher_DataLimited = True Then info &= If(info = "", "", ", ") & "Kuota: " & CDec(My.Settings.Voucher_Data_Limit) / 1000000 & " Mb"
+        If info <> "" Then Print(eSmlText & info)
     End Sub
     Sub Print_Footer()
 
