@@ -6,7 +6,7 @@ Public Class Pecah_Stock
     Dim Total, TotalDisc, Subtotal, SubDiscount, Bayar, Sisa As Double
     Public strIDx As String
     Dim DGX_DEL As String
-    Dim Lunas, StatusLokasi, Status_Stock As Boolean
+    Dim Lunas, StatusLokasi, Status_Stock, Simpan_Gagal As Boolean
     Dim Stock_Old, Stock_New As Double
     Dim Stock_Old2, Stock_New2 As Double
 
@@ -145,9 +145,15 @@ Public Class Pecah_Stock
             .Parameters.AddWithValue("@User_ID", User_ID)
         End With
         Try
-            SQL_Safe.ExecuteNonQuerySafe(CmdInsert, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+            ' Run directly: ExecuteNonQuerySafe reports a failure itself and never throws, so the
+            ' Catch below would not see it.
+            CmdInsert.Connection = GlobalVariable.CONN.Open
+            CmdInsert.ExecuteNonQuery()
         Catch ex As Exception
+            Simpan_Gagal = True
             HandleError(ex, "N/A (Handled by Global)", "", True)
+        Finally
+            GlobalVariable.CONN.Close()
         End Try
     End Sub
     ''' <summary>
@@ -299,7 +305,7 @@ Public Class Pecah_Stock
     End Sub
 
     Private Sub txtQty2_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtQty2.KeyDown
-        If e.KeyCode = Keys.Enter And txtQty2.Text <> "" Then
+        If e.KeyCode = Keys.Enter And txtQty2.Text <> "" AndAlso Val(txtQty2.Text) <> 0 Then
             Hitung_HPP2()
         End If
     End Sub
@@ -452,7 +458,13 @@ Public Class Pecah_Stock
         ' Both rows share one NoTrx: the source row with a negative Jumlah and the target row with
         ' a positive one. They must run before CLEAR_ALL_TEXT and FIRST_LOAD, which blank the
         ' boxes they read and put a new number in txtNoTrx.
+        Simpan_Gagal = False
         INSERT()
+        If Simpan_Gagal Then
+            mnuSimpan.Enabled = True
+            btnSimpan.Enabled = True
+            Exit Sub
+        End If
         INSERT2()
 
         Uploader_INS("PecahStock", "NoTrx", txtNoTrx.Text, "Insert", "", "")
