@@ -176,9 +176,14 @@ Public Class Penggunaan_Stock
 
             btnHPP.Visible = True
 
-            ' Searching by name always moves to the location box, whatever the MultiLocation
-            ' setting.
-            cboLocation.Select()
+            ' With multiple locations, the location must be confirmed first. Otherwise quantity
+            ' defaults to 1.
+            If My.Settings.MultiLocation = True Then
+                cboLocation.Select()
+            Else
+                txtQty.Text = 1
+                txtQty.Select()
+            End If
         Else
             Msg = MsgBox("Barang dengan Nama " & txtNamaBrg.Text & " Tidak ditemukan. Masukkan kembali Nama Barang atau tekan F5 Untuk Mencari", MsgBoxStyle.Exclamation)
             txtKodeBrg.SelectAll()
@@ -424,7 +429,7 @@ Public Class Penggunaan_Stock
     End Sub
 
     Sub DEL_All_PStockDetailTemp()
-        cmdPStockHead = New SqlCommand
+        cmdPStockDetailTemp = New SqlCommand
         With cmdPStockDetailTemp
             .CommandText = "DELETE FROM PStockDetailTemp WHERE NoTrx=@NoTrx"
             .Parameters.Clear()
@@ -450,9 +455,7 @@ Public Class Penggunaan_Stock
 
     Sub Otorisasi_Telegram()
         ReadOtorisasi(txtNoTrx.Text, "PenggunaanStock")
-        ' The timer starts before any check, so polling runs even when the grid is empty or no
-        ' recipients are registered.
-        TimerBlink.Start()
+        ' The timer starts only after a request has been sent, or when the approval flags differ.
 
         ' The body runs only when both approval flags are equal, which normally means both are
         ' False. If exactly one flag is set, no new request is sent.
@@ -486,8 +489,7 @@ Public Class Penggunaan_Stock
             Catch ex As Exception
                 MsgBox("Error Req Telegram " & vbCrLf & Err.Description, MsgBoxStyle.Critical)
             End Try
-            ' With no registered recipients nothing is sent, but the timer started above keeps
-            ' polling.
+            ' With no registered recipients nothing is sent and no polling starts.
             If Not GlobalVariable.dtTelegram_Registered.Rows.Count > 0 Then
                 MsgBox("Penerima Telegram Tidak Ada. Silahkan Buka Brirovia Bot, Kemudian Klik Daftar Penerima", MsgBoxStyle.Information)
                 Exit Sub
@@ -497,7 +499,10 @@ Public Class Penggunaan_Stock
                     ' with a YesNo prompt tied to this number.
                     SEND_Telegram(r(0), mytext, "YesNo", txtNoTrx.Text, "PenggunaanStock")
                 Next
+                TimerBlink.Start()
             End If
+        Else
+            TimerBlink.Start()
         End If
     End Sub
     Private Sub txtKodeBarang_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtKodeBrg.KeyDown
@@ -797,7 +802,7 @@ Public Class Penggunaan_Stock
     End Sub
 
     Private Sub TimerBlink_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerBlink.Tick
-        ' Stays empty unless approval arrives. It is captured before Save because Save ends in
+        ' Stays empty unless approval or rejection arrives. It is captured before Save because Save ends in
         ' FIRST_LOAD, which puts a new number into txtNoTrx.
         Dim NoTrx As String = ""
         lblTelegramAuthorize.Text = "Menunggu Konfirmasi Via Telegram"
@@ -829,6 +834,7 @@ Public Class Penggunaan_Stock
             GlobalVariable.Telegram_Autorizhed = False
             GlobalVariable.Telegram_UnAutorizhed = False
         End If
+        dr.Close()
 
         ' Approval stops the timer before Save, so Save runs once per approval rather than on
         ' every tick.
@@ -843,12 +849,13 @@ Public Class Penggunaan_Stock
             lblTelegramAuthorize.Text = "Otorisasi DISETUJUI"
             lblTelegramAuthorize.ForeColor = Color.Green
             TimerBlink.Stop()
+            NoTrx = txtNoTrx.Text
             lblTelegramAuthorize.Visible = True
             lblTelegramAuthorize.Text = "Otorisasi DITOLAK"
             lblTelegramAuthorize.ForeColor = Color.Red
             MsgBox("Otorisasi Ditolak. Silahkan Ulangi Atau Batalkan Transaksi", MsgBoxStyle.Critical)
         End If
-        ' When the request was not approved, NoTrx is still empty here and is passed as such.
+        ' When no reply has arrived, NoTrx is still empty here and is passed as such.
         DELETE_Inbox(NoTrx, "PenggunaanStock")
         ' Both flags are cleared at the end of every tick, so the outcome of one request cannot
         ' carry into the next.
