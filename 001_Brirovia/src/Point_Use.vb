@@ -196,9 +196,13 @@ Public Class Point_Use
             txtHarga_Point.DataBindings.Add("Text", dtBarang_Point, "Harga_Point")
             txtHarga_Point.Text = Format(CDec(txtHarga_Point.Text), "###,##0.#0")
 
-            ' Looking up by name always moves to the location box, whatever the MultiLocation
-            ' setting is.
-            cboLocation.Select()
+            ' With one location, the location box stays disabled and the quantity defaults to 1.
+            If My.Settings.MultiLocation = True Then
+                cboLocation.Select()
+            Else
+                txtQty.Text = 1
+                txtQty.Select()
+            End If
         Else
             Msg = MsgBox("Barang dengan Nama " & txtNamaBrg.Text & " Tidak ditemukan. Masukkan kembali Nama Barang atau tekan F5 Untuk Mencari", MsgBoxStyle.Exclamation)
             txtKodeBrg.SelectAll()
@@ -536,6 +540,7 @@ Public Class Point_Use
             If My.Settings.Auto_Price = False Then
                 txtHarga_Point.Select()
             Else
+                If CekLock(dtTanggal.Value.Date) Then Exit Sub
                 Submit()
                 Exit Sub
             End If
@@ -543,7 +548,7 @@ Public Class Point_Use
     End Sub
     Private Sub txtHarga_Point_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtHarga_Point.KeyDown
         If e.KeyCode = Keys.Enter Then
-            ' A locked date stops the line here. The Auto_Price path submits without this check.
+            ' A locked date stops the line here, as it does on the Auto_Price path.
             If CekLock(dtTanggal.Value.Date) Then Exit Sub
             Submit()
         End If
@@ -652,6 +657,7 @@ Public Class Point_Use
         Msg = MsgBox("Yakin Akan Membatalkan PenPStockan Nomor " & txtNoTrx.Text & "..??", MsgBoxStyle.YesNo, "Konfirmasi")
         If Msg = DialogResult.Yes Then
             CLEAR_ALL_TEXT()
+            DEL_PStockDetailTemp()
             DELETE_PStockHead()
             ' The grid reloads while txtNoTrx still holds the old number, before FIRST_LOAD may
             ' issue a new one.
@@ -677,6 +683,7 @@ Public Class Point_Use
                     txtKodeBrg.Select()
                 Else
                     CLEAR_ALL_TEXT()
+                    DEL_PStockDetailTemp()
                     DELETE_PStockHead()
                     INS_DGX()
                     FIRST_LOAD()
