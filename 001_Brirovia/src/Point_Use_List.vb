@@ -40,12 +40,17 @@ Public Class Point_Use_List
             .Parameters.AddWithValue("@NoTrx", DGX.Item(0, DGX.CurrentRow.Index).Value)
         End With
         Try
-            ExecuteNonQuerySafe(cmdPStockHead, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+            ' Run directly: ExecuteNonQuerySafe reports a failure itself and never throws.
+            cmdPStockHead.Connection = CONN.Open
+            cmdPStockHead.ExecuteNonQuery()
         Catch ex As Exception
             HandleError(ex, "N/A (Handled by Global)", "", True)
+            Exit Sub
+        Finally
+            CONN.Close()
         End Try
 
-        ' This runs after the Try whether or not the delete succeeded.
+        ' This runs after the Try only when the delete succeeded.
         Uploader_INS("PStockHead", "NoTrx", DGX.Item(0, DGX.CurrentRow.Index).Value, "Delete", "", "")
     End Sub
 
@@ -137,12 +142,14 @@ Public Class Point_Use_List
             If Reader.Read Then
                 txtNama.Text = Reader("Nama")
                 txtAlamat.Text = Reader("Alamat")
-                ' For example, 12345.6 is shown as "12,346". CDbl reads this text back later, so
+                ' For example, 12345.6 is shown as "12,345". CDbl reads this text back later, so
                 ' the grouping must parse under the current culture.
-                txtPoint.Text = Format(CDec(Reader("Point")), "###,##0")
+                txtPoint.Text = Format(Math.Floor(CDec(Reader("Point"))), "###,##0")
                 Saldo_Piutang = Reader("Saldo")
 
             Else
+                txtPoint.Text = ""
+                Saldo_Piutang = 0
                 MsgBox("Member/Customer Tidak Terdaftar", MsgBoxStyle.Critical)
             End If
         Catch ex As Exception
@@ -229,9 +236,10 @@ Public Class Point_Use_List
                        " Kasir      : " & User_Name & vbCrLf
 
 
-            ' This exits after the timer has already started, so polling continues even though
-            ' nothing was sent.
+            ' This exits after the timer has already started, so the timer is stopped first
+            ' because nothing was sent.
             If dtTelegram_Registered.Rows.Count <= 0 Then
+                TimerBlink.Stop()
                 MsgBox("Penerima Telegram Tidak Ada. Silahkan Buka Brirovia Bot, Kemudian Klik Daftar Penerima", MsgBoxStyle.Information)
                 Exit Sub
             End If
@@ -292,7 +300,7 @@ Public Class Point_Use_List
                         End If
                     Catch ex As Exception
                         HandleError(ex, "N/A (Handled by Global)", "", True)
-
+                        Exit Sub
                     End Try
 
                     ' Detail rows are removed before their heads, for both stock and journal.
@@ -387,7 +395,7 @@ Public Class Point_Use_List
 
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
         ' Saldo_Piutang is set only when CEK_Customer finds a member. Before any lookup it is 0,
-        ' and an unknown code leaves the previous member's value in place.
+        ' and an unknown code resets it to 0.
         If Saldo_Piutang > 0 Then
             MsgBox("Member Masih Memiliki Hutang. Penukaran Point Tidak Bisa Diproses", MsgBoxStyle.Critical)
             Exit Sub
