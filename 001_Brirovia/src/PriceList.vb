@@ -100,7 +100,7 @@ Public Class PriceList
             DV = New DataView(dtMoPulPriceList, Filter, "Kode ASC,Operator ASC,Harga ASC", DataViewRowState.CurrentRows)
             PopulateDG()
         Catch ex As Exception
-
+            HandleError(ex, "N/A (Handled by Global)", "", True)
         End Try
         Cursor = Cursors.Default
     End Sub
