@@ -78,12 +78,13 @@ Public Class Proses_Jurnal
         ' has a PB.Value += 1), so the maximum is days × 24. A range of 3 days gives 72. Adding or
         ' removing an increment without changing 24 makes the last increments of the range pass
         ' Maximum, which throws.
-        PB.Maximum = (DateDiff(DateInterval.Day, CurrD, endP) + 1) * 24
+        PB.Maximum = Math.Max(0, (DateDiff(DateInterval.Day, CurrD, endP) + 1) * 24)
 
         ' The process button and the pickers stay disabled until the whole range is done, so a
         ' second run cannot be started during the DoEvents calls inside the steps.
         btnProses.Enabled = False 'Disable proses button       
 
+        btnBatal.Enabled = False
         dtDari.Enabled = False
         dtSampai.Enabled = False
 
@@ -181,6 +182,7 @@ Public Class Proses_Jurnal
         Loop
 
         btnProses.Enabled = True
+        btnBatal.Enabled = True
         dtSampai.Enabled = True
         dtDari.Enabled = True
     End Sub
@@ -1357,8 +1359,6 @@ DiLewat:
             ' rebuilt.
             Msg = MsgBox("Anda Yakin?", vbQuestion + vbYesNo)
             If Msg = vbYes Then
-                DELETE_Jurnal()
-
                 startP = dtDari.Value.Date
                 endP = dtSampai.Value.Date & " 23:59:59"
 
