@@ -132,6 +132,7 @@ Public Class Proyek
         txtDiv.Text = ""
         txtDivName.Text = ""
         txtNama.Text = ""
+        btnSimpan.Text = "Simpan"
         txtKode.Select()
     End Sub
 
@@ -149,7 +150,11 @@ Public Class Proyek
         End With
 
         Try
-            SQL_Safe.ExecuteNonQuerySafe(cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+            ' Run directly: ExecuteNonQuerySafe reports a failure itself and never throws.
+            cmd.Connection = CONN.Open
+            cmd.ExecuteNonQuery()
+            ' This is queued only if the insert did not throw.
+            Uploader_INS("Project", "Kode", txtKode.Text, "Insert", "", "")
             MsgBox("Data Tersimpan")
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -172,7 +177,11 @@ Public Class Proyek
         End With
 
         Try
-            SQL_Safe.ExecuteNonQuerySafe(cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+            ' Run directly: ExecuteNonQuerySafe reports a failure itself and never throws.
+            cmd.Connection = CONN.Open
+            cmd.ExecuteNonQuery()
+            ' This is queued only if the update did not throw. Updates are also queued under "Insert".
+            Uploader_INS("Project", "Kode", txtKode.Text, "Insert", "", "")
             MsgBox("Data Terupdate")
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -274,9 +283,6 @@ Public Class Proyek
         Else
             Call UPDATE_Proyek()
         End If
-        ' This must run before txtKode is cleared because it reads the code from that box. Both
-        ' insert and update queue the row under "Insert".
-        Uploader_INS("Project", "Kode", txtKode.Text, "Insert", "", "")
         txtKode.Text = ""
         Call CLEAR_Text()
         ' This reloads the grid with the unfiltered query and disables both buttons again, so any
