@@ -262,11 +262,11 @@ Partial Public Class Purchase
                     If My.Settings.MultiLocation = True Then
                         cboLocation.Select()
                     Else
-                        ' Without multi-location, an empty quantity is filled with the pack
-                        ' multiplier. A scanned pack barcode therefore defaults to one pack in
+                        ' Without multi-location, an empty quantity is filled with 1 of the
+                        ' selected unit. A scanned pack barcode therefore defaults to one pack in
                         ' standard units.
                         If txtQty.Text = "" Then
-                            txtQty.Text = Qty_Multi
+                            txtQty.Text = 1
                         End If
 
                         txtQty.Focus()
@@ -311,7 +311,7 @@ Partial Public Class Purchase
         dt.Rows.Add(txtSatuanStandard.Text, 1)
 
         Dim stringExpression As String
-        stringExpression = "Kode='" & txtKodeBarang.Text & "'"
+        stringExpression = "Kode='" & Replace(txtKodeBarang.Text, "'", "''") & "'"
 
         If Not dtFMultiHarga Is Nothing Then
             dvFMultiHarga = New DataView(dtFMultiHarga, stringExpression, "Qty_Min Asc", DataViewRowState.CurrentRows)
