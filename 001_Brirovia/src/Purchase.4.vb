@@ -79,8 +79,11 @@ Partial Public Class Purchase
         End With
         Reader = SQL_Safe.ExecuteReaderSafe(cmdSumBeliDetailTemp)
         txtGrandTotal.Clear()
+        txtTotal.Text = Format(0D, "###,##0.#0")
+        txtTotalDisc.Text = Format(0D, "###,##0.#0")
+        txtCountItems.Text = "0"
         ' SUM returns one row, and it holds NULLs when the invoice has no temp lines. Those fields
-        ' then keep their old text, and only the grand total is cleared.
+        ' then stay at zero, and the grand total is cleared.
         While Reader.Read
             If Not (IsDBNull(Reader.GetValue(0))) Then
                 txtTotal.Text = Format(CDec(Reader.GetValue(0)), "###,##0.#0")
@@ -95,6 +98,7 @@ Partial Public Class Purchase
                 txtGrandTotal.Text = Format(CDec(Reader.GetValue(0) - Reader.GetValue(1)), "###,##0.#0")
             End If
         End While
+        Reader.Close()
         ' This must run after the totals are filled, because it reads txtTotal and txtTotalDisc
         ' and overwrites the grand total.
         HITUNG_PPN()
@@ -162,10 +166,11 @@ Partial Public Class Purchase
         ' Single quotes are doubled because the invoice number is spliced into the SQL text.
         strSQLBeliDetail = "Select * From BeliDetail Where NoFak=N'" & txtNoFak.Text.Replace("'", "''") & "'"
         SELECT_BeliDetail()
-        ' Status_Trx is only ever set to OK here and is never cleared, so a previous OK stays when
-        ' no rows are found.
+        ' Status_Trx is set to OK when rows are found and cleared when no rows are found.
         If dtBeliDetail.Rows.Count > 0 Then
             Status_Trx = "OK"
+        Else
+            Status_Trx = ""
         End If
     End Sub
     Sub UPDATE_Head()
@@ -196,9 +201,9 @@ Partial Public Class Purchase
             .Parameters.AddWithValue("@Jurnal_ID", txtJurnal_ID.Text)
             .Parameters.AddWithValue("@Lunas", Lunas)
             .Parameters.AddWithValue("@PPN", cboPPN.Text)
-            ' txtDiscAkhir must hold a number. This conversion runs before the Try, so a failure
-            ' here reaches the caller.
-            .Parameters.AddWithValue("@Disc_Akhir", Convert.ToDecimal(txtDiscAkhir.Text))
+            ' An empty txtDiscAkhir counts as zero, and any other text must hold a number. This
+            ' conversion runs before the Try, so a failure here reaches the caller.
+            .Parameters.AddWithValue("@Disc_Akhir", If(txtDiscAkhir.Text = "", 0D, Convert.ToDecimal(txtDiscAkhir.Text)))
             .Parameters.AddWithValue("@Kas_ID", cboAkun.SelectedValue)
             Try
                 SQL_Safe.ExecuteNonQuerySafe(cmdBeliHead, System.Reflection.MethodBase.GetCurrentMethod.Name, True, True)
@@ -485,6 +490,7 @@ Partial Public Class Purchase
                 BayarToolStripMenuItem.Enabled = True
 
             Next
+            HITUNG_PPN()
         End If
     End Sub
 
