@@ -166,7 +166,9 @@ Partial Public Class Purchase
 
                         ' Only items that already have a multi-price row are offered the
                         ' multi-price / wholesale unit screen.
-                        If Reader.Read = True Then
+                        Dim AdaMulti As Boolean = Reader.Read
+                        Reader.Close()
+                        If AdaMulti = True Then
                             Msg = MsgBox("Update Harga Jual Sukses. Ubah Multi Harga / Satuan Grosir ?", MsgBoxStyle.YesNo)
                             If Msg = MsgBoxResult.Yes Then
                                 btnSatGrosir.PerformClick()
