@@ -22,6 +22,8 @@ Public Class Purchase_Itemized
                     btnPreview.Enabled = False
                 End If
             Catch ex As Exception
+                btnPreview.Enabled = False
+                Msg = MsgBox(ex.Message, vbCritical)
             End Try
         End With
     End Sub
