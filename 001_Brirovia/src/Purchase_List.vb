@@ -177,6 +177,8 @@ Public Class Purchase_List
         FORMAT_DGX()
     End Sub
     Private Sub DGX_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGX.CellDoubleClick
+        ' An empty list has no current row to pick, whatever the mode.
+        If DGX.CurrentRow Is Nothing Then Exit Sub
         ' In debt payment mode the picked invoice and its remaining balance go to Hutang_Faktur,
         ' and this list closes.
         If Purchase_State = "From Hutang" Then
@@ -241,7 +243,7 @@ Public Class Purchase_List
     Private Sub DGX_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGX.KeyDown
         If e.KeyCode = Keys.Delete Then
             ' A locked date also blocks deletion, before the rights check runs.
-            If CekLock(DGX("TglFaktur", DGX.CurrentRow.Index).Value) Then Exit Sub
+            If DGX.CurrentRow Is Nothing OrElse CekLock(DGX("TglFaktur", DGX.CurrentRow.Index).Value) Then Exit Sub
             If Editing Then
                 Msg = MsgBox("Apakah Anda Yakin Akan Menghapus Transaksi Pembelian Nomor " & DGX(0, DGX.CurrentRow.Index).Value & "?", MsgBoxStyle.YesNo, "Confirm")
                 If Msg = MsgBoxResult.Yes Then
