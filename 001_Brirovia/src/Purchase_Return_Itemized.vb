@@ -19,6 +19,8 @@ Public Class Purchase_Return_Itemized
                     btnPreview.Enabled = False
                 End If
             Catch ex As Exception
+                btnPreview.Enabled = False
+                Msg = MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
         End With
     End Sub
