@@ -21,7 +21,9 @@ Public Class Purchase_Supplier
                     btnPreview.Enabled = False
                 End If
             Catch ex As Exception
-
+                txtNamaSupplier.Text = ""
+                btnPreview.Enabled = False
+                Msg = MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
         End With
     End Sub
@@ -37,6 +39,10 @@ Public Class Purchase_Supplier
         If e.KeyCode = Keys.F5 Then
             btnCari.PerformClick()
         End If
+    End Sub
+
+    Private Sub txtKodeSupplier_TextChanged(sender As Object, e As EventArgs) Handles txtKodeSupplier.TextChanged
+        btnPreview.Enabled = False
     End Sub
 
     Private Sub Purchase_Itemized_Load(sender As Object, e As EventArgs) Handles MyBase.Load
