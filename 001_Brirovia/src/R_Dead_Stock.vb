@@ -260,6 +260,11 @@ Public Class R_Dead_Stock
     End Sub
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
+        Dim Stok As String = Val(txtStock.Text).ToString(Globalization.CultureInfo.InvariantCulture)
+        If Array.IndexOf(New String() {"=", "<>", "<", ">", "<=", ">="}, cboStokOperator.Text) < 0 Then
+            MsgBox("Silahkan Pilih Operator Stok", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         DGX.SendToBack()
         CR.BringToFront()
         btnLayout.BringToFront()
@@ -270,13 +275,13 @@ Public Class R_Dead_Stock
         GET_PARAMETER()
         If chkAllJenis.Checked = True Then
             If chkIn.Checked = True And chkOut.Checked = True Then
-                cryRpt.RecordSelectionFormula = "{Lokasi_Stock.Lokasi}='" & cboLocation.SelectedValue & "' AND {@Masuk}=0 AND {@Keluar}=0 AND {Lokasi_Stock.Stock}" & cboStokOperator.Text & txtStock.Text & ""
+                cryRpt.RecordSelectionFormula = "{Lokasi_Stock.Lokasi}='" & cboLocation.SelectedValue & "' AND {@Masuk}=0 AND {@Keluar}=0 AND {Lokasi_Stock.Stock}" & cboStokOperator.Text & Stok & ""
             ElseIf chkIn.Checked = True And chkOut.Checked = False Then
-                cryRpt.RecordSelectionFormula = "{Lokasi_Stock.Lokasi}='" & cboLocation.SelectedValue & "' AND {@Masuk}=0 AND {Lokasi_Stock.Stock}" & cboStokOperator.Text & txtStock.Text & ""
+                cryRpt.RecordSelectionFormula = "{Lokasi_Stock.Lokasi}='" & cboLocation.SelectedValue & "' AND {@Masuk}=0 AND {Lokasi_Stock.Stock}" & cboStokOperator.Text & Stok & ""
             ElseIf chkIn.Checked = False And chkOut.Checked = True Then
-                cryRpt.RecordSelectionFormula = "{Lokasi_Stock.Lokasi}='" & cboLocation.SelectedValue & "' AND {@Keluar}=0 AND {Lokasi_Stock.Stock}" & cboStokOperator.Text & txtStock.Text & ""
+                cryRpt.RecordSelectionFormula = "{Lokasi_Stock.Lokasi}='" & cboLocation.SelectedValue & "' AND {@Keluar}=0 AND {Lokasi_Stock.Stock}" & cboStokOperator.Text & Stok & ""
             ElseIf chkIn.Checked = False And chkOut.Checked = False Then
-                cryRpt.RecordSelectionFormula = "{Lokasi_Stock.Lokasi}='" & cboLocation.SelectedValue & "' AND {Lokasi_Stock.Stock}" & cboStokOperator.Text & txtStock.Text & ""
+                cryRpt.RecordSelectionFormula = "{Lokasi_Stock.Lokasi}='" & cboLocation.SelectedValue & "' AND {Lokasi_Stock.Stock}" & cboStokOperator.Text & Stok & ""
             End If
 
         ElseIf chkAllJenis.Checked = False Then
@@ -285,13 +290,13 @@ Public Class R_Dead_Stock
                 Exit Sub
             End If
             If chkIn.Checked = True And chkOut.Checked = True Then
-                cryRpt.RecordSelectionFormula = "{Lokasi_Stock.Lokasi}='" & cboLocation.SelectedValue & "' AND {Lokasi_Stock.Jenis}=" & cboJenis.SelectedValue & " AND {@Masuk}=0 AND {@Keluar}=0 AND {Lokasi_Stock.Stock}" & cboStokOperator.Text & txtStock.Text & ""
+                cryRpt.RecordSelectionFormula = "{Lokasi_Stock.Lokasi}='" & cboLocation.SelectedValue & "' AND {Lokasi_Stock.Jenis}=" & cboJenis.SelectedValue & " AND {@Masuk}=0 AND {@Keluar}=0 AND {Lokasi_Stock.Stock}" & cboStokOperator.Text & Stok & ""
             ElseIf chkIn.Checked = True And chkOut.Checked = False Then
-                cryRpt.RecordSelectionFormula = "{Lokasi_Stock.Lokasi}='" & cboLocation.SelectedValue & "' AND {Lokasi_Stock.Jenis}=" & cboJenis.SelectedValue & " AND {@Masuk}=0 AND {Lokasi_Stock.Stock}" & cboStokOperator.Text & txtStock.Text & ""
+                cryRpt.RecordSelectionFormula = "{Lokasi_Stock.Lokasi}='" & cboLocation.SelectedValue & "' AND {Lokasi_Stock.Jenis}=" & cboJenis.SelectedValue & " AND {@Masuk}=0 AND {Lokasi_Stock.Stock}" & cboStokOperator.Text & Stok & ""
             ElseIf chkIn.Checked = False And chkOut.Checked = True Then
-                cryRpt.RecordSelectionFormula = "{Lokasi_Stock.Lokasi}='" & cboLocation.SelectedValue & "' AND {Lokasi_Stock.Jenis}=" & cboJenis.SelectedValue & " AND {@Keluar}=0 AND {Lokasi_Stock.Stock}" & cboStokOperator.Text & txtStock.Text & ""
+                cryRpt.RecordSelectionFormula = "{Lokasi_Stock.Lokasi}='" & cboLocation.SelectedValue & "' AND {Lokasi_Stock.Jenis}=" & cboJenis.SelectedValue & " AND {@Keluar}=0 AND {Lokasi_Stock.Stock}" & cboStokOperator.Text & Stok & ""
             ElseIf chkIn.Checked = False And chkOut.Checked = False Then
-                cryRpt.RecordSelectionFormula = "{Lokasi_Stock.Lokasi}='" & cboLocation.SelectedValue & "' AND {Lokasi_Stock.Jenis}=" & cboJenis.SelectedValue & " AND {Lokasi_Stock.Stock}" & cboStokOperator.Text & txtStock.Text & ""
+                cryRpt.RecordSelectionFormula = "{Lokasi_Stock.Lokasi}='" & cboLocation.SelectedValue & "' AND {Lokasi_Stock.Jenis}=" & cboJenis.SelectedValue & " AND {Lokasi_Stock.Stock}" & cboStokOperator.Text & Stok & ""
             End If
 
         End If
@@ -303,7 +308,10 @@ Public Class R_Dead_Stock
 
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
         btnShow.PerformClick()
-        If cboStokOperator.Text = "<>" Then
+        If chkAllJenis.Checked = False And cboJenis.Text = "" Then
+            Exit Sub
+        End If
+        If cboStokOperator.Text <> "=" OrElse Val(txtStock.Text) <> 0 Then
             MsgBox("Penghapusan Barang Dengan Kriteria Stok<>0 Tidak Diizinkan.", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
