@@ -74,7 +74,7 @@ Public Class R_PPN_Keluaran
 
     End Sub
 
-    Public Sub SELECT_PPN_Keluaran_FK()
+    Public Function SELECT_PPN_Keluaran_FK() As Boolean
         Dim SqlCommand1 As New SqlClient.SqlCommand
         SqlCommand1.Connection = CONN.Open
         SqlCommand1.CommandType = CommandType.Text
@@ -96,9 +96,15 @@ Public Class R_PPN_Keluaran
             ' This is the end of the last day. For example, 31 Jan becomes 1 Feb 00:00:00 minus
             ' one second, which is 31 Jan 23:59:59.
             SqlCommand1.Parameters.AddWithValue("@Sampai", dtSampai.Value.Date.AddDays(1).AddSeconds(-1))
-            ExecuteNonQuerySafe(SqlCommand1, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+            ' Run directly, not through ExecuteNonQuerySafe, so a failure stops the export instead
+            ' of leaving the previous snapshot in place.
+            SqlCommand1.Connection = CONN.Open
+            SqlCommand1.ExecuteNonQuery()
         Catch ex As Exception
-
+            HandleError(ex, SqlCommand1.CommandText, System.Reflection.MethodBase.GetCurrentMethod().Name, True)
+            Return False
+        Finally
+            CONN.Close()
         End Try
 
         DTCreate("SELECT * FROM PPN_Keluaran_FK_Table", dtExported)
@@ -107,7 +113,8 @@ Public Class R_PPN_Keluaran
         ' runs, or Value would pass Maximum.
         PB.Value = 0
         PB.Maximum = dtExported.Rows.Count
-    End Sub
+        Return True
+    End Function
 
     Public Sub SELECT_PPN_Keluaran_OF()
 
@@ -188,6 +195,7 @@ Public Class R_PPN_Keluaran
         ' before calling.
         strFilePath = CSVPath
         Dim sw As New StreamWriter(strFilePath, False)
+        Try
         Dim niu As Int32
         Dim fak As Int32
         Dim off As Int32
@@ -264,7 +272,9 @@ Public Class R_PPN_Keluaran
             Next
         Next
         ' With zero rows the file holds only the three header lines.
-        sw.Close()
+        Finally
+            sw.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -339,7 +349,7 @@ Public Class R_PPN_Keluaran
 
             ' The FK snapshot and the item lines must both be loaded before CreateCSVFile. It
             ' reads dtExported and dtExported3.
-            SELECT_PPN_Keluaran_FK()
+            If Not SELECT_PPN_Keluaran_FK() Then Exit Sub
             SELECT_PPN_Keluaran_OF()
             dt = dtExported
 
