@@ -1,4 +1,5 @@
 Imports ExcelLibrary
+Imports System.Globalization
 Public Class R_PPN_Keluaran_Exported
 
     Private Sub Stock_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -65,21 +66,21 @@ Public Class R_PPN_Keluaran_Exported
             ' rows up to 31 Mar 23:59:59. The sort by TGL then [NO.FAKTUR] sets the spreadsheet
             ' row order.
             Pencet = "SELECT * FROM PPN_Keluaran_Exported " & _
-                    "WHERE TGL BETWEEN '" & dtDari.Value.Date & "' AND '" & dtSampai.Value.Date & " 23:59:59' " & _
+                    "WHERE TGL BETWEEN '" & dtDari.Value.Date.ToString("yyyyMMdd", CultureInfo.InvariantCulture) & "' AND '" & dtSampai.Value.Date.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture) & "T23:59:59' " & _
                     "Order By TGL ASC,[NO.FAKTUR] ASC"
 
         ElseIf cboType.Text = "Semua" And cboBKP.Text <> "Semua" Then
             Pencet = "SELECT * FROM PPN_Keluaran_Exported " & _
-                    "WHERE BKP='" & cboBKP.Text.Replace("'", "''") & "' AND TGL BETWEEN '" & dtDari.Value.Date & "' AND '" & dtSampai.Value.Date & " 23:59:59' " & _
+                    "WHERE BKP='" & cboBKP.Text.Replace("'", "''") & "' AND TGL BETWEEN '" & dtDari.Value.Date.ToString("yyyyMMdd", CultureInfo.InvariantCulture) & "' AND '" & dtSampai.Value.Date.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture) & "T23:59:59' " & _
                     "Order By TGL ASC,[NO.FAKTUR] ASC"
 
         ElseIf cboType.Text <> "Semua" And cboBKP.Text = "Semua" Then
             Pencet = "SELECT * FROM PPN_Keluaran_Exported " & _
-                   "WHERE SalesType='" & cboType.Text.Replace("'", "''") & "' AND TGL BETWEEN '" & dtDari.Value.Date & "' AND '" & dtSampai.Value.Date & " 23:59:59' " & _
+                   "WHERE SalesType='" & cboType.Text.Replace("'", "''") & "' AND TGL BETWEEN '" & dtDari.Value.Date.ToString("yyyyMMdd", CultureInfo.InvariantCulture) & "' AND '" & dtSampai.Value.Date.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture) & "T23:59:59' " & _
                    "Order By TGL ASC,[NO.FAKTUR] ASC"
         ElseIf cboType.Text <> "Semua" And cboBKP.Text <> "Semua" Then
             Pencet = "SELECT * FROM PPN_Keluaran_Exported " & _
-                   "WHERE BKP='" & cboBKP.Text.Replace("'", "''") & "' AND SalesType='" & cboType.Text.Replace("'", "''") & "' AND TGL BETWEEN '" & dtDari.Value.Date & "' AND '" & dtSampai.Value.Date & " 23:59:59' " & _
+                   "WHERE BKP='" & cboBKP.Text.Replace("'", "''") & "' AND SalesType='" & cboType.Text.Replace("'", "''") & "' AND TGL BETWEEN '" & dtDari.Value.Date.ToString("yyyyMMdd", CultureInfo.InvariantCulture) & "' AND '" & dtSampai.Value.Date.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture) & "T23:59:59' " & _
                    "Order By TGL ASC,[NO.FAKTUR] ASC"
         End If
 
