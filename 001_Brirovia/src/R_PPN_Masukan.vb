@@ -57,7 +57,8 @@ Public Class R_PPN_Masukan
         Try
             Dim strQuery As String = "SELECT Kode,Nama,Harga FROM Barang WHERE BKP=1"
             ' The result lands in the shared GlobalVariable.dtExported, which Export_Barang reads
-            ' right after this call.
+            ' right after this call. A new table keeps no columns or rows of an earlier export.
+            GlobalVariable.dtExported = New DataTable
             Fungsi.DTCreate(strQuery, GlobalVariable.dtExported)
         Catch ex As Exception
             Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
@@ -84,9 +85,10 @@ Public Class R_PPN_Masukan
                                     ",[IS_CREDITABLE] " & _
                                     "FROM PPN_Masukan_CSV " & _
                                     "WHERE TglFaktur Between '" & _
-                                    dtDari.Value.Date & _
+                                    dtDari.Value.Date.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & _
                                     "' AND '" & _
-                                    dtSampai.Value.Date & " 23:59:59'"
+                                    dtSampai.Value.Date.ToString("yyyy-MM-dd", System.Globalization.CultureInfo.InvariantCulture) & "T23:59:59'"
+            GlobalVariable.dtExported = New DataTable
             Fungsi.DTCreate(strQuery, GlobalVariable.dtExported)
         Catch ex As Exception
             Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
@@ -98,7 +100,7 @@ Public Class R_PPN_Masukan
         ' CSVPath before calling.
         strFilePath = CSVPath
         ' Passing False overwrites any existing file of the same name.
-        Dim sw As StreamWriter = New StreamWriter(strFilePath, False)
+        Using sw As StreamWriter = New StreamWriter(strFilePath, False)
         Dim iColCount As Integer = dt.Columns.Count
         ' The header has four columns: the literal OB plus the three columns from SELECT_Barang.
         ' Changing that query's column count breaks this alignment.
@@ -119,11 +121,12 @@ Public Class R_PPN_Masukan
             sw.Write(sw.NewLine)
         Next
         sw.Close()
+        End Using
     End Sub
 
     Sub CreateCSVFile(ByVal dt As DataTable, ByVal strFilePath As String)
         strFilePath = CSVPath
-        Dim sw As StreamWriter = New StreamWriter(strFilePath, False)
+        Using sw As StreamWriter = New StreamWriter(strFilePath, False)
         Dim iColCount As Integer = dt.Columns.Count
         ' The header comes from the DataTable column names, so the column list and order in
         ' SELECT_PPN_Masukan define the layout of PPN Masukan.csv.
@@ -146,11 +149,13 @@ Public Class R_PPN_Masukan
             sw.Write(sw.NewLine)
         Next
         sw.Close()
+        End Using
     End Sub
 
     Sub Export_Barang()
         Dim result As DialogResult = ExportFolder.ShowDialog()
         If result = DialogResult.OK Then
+            Dim bSukses As Boolean = True
             Try
                 ' Both exports write into an e-Faktur subfolder of the chosen folder. If creating
                 ' it fails, the error is reported and the export carries on.
@@ -158,6 +163,7 @@ Public Class R_PPN_Masukan
                     Dim di As DirectoryInfo = Directory.CreateDirectory(ExportFolder.SelectedPath + "\e-Faktur")
                 End If
             Catch ex As Exception
+                bSukses = False
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
             End Try
             Dim tb As New DataTable
@@ -172,12 +178,15 @@ Public Class R_PPN_Masukan
             Try
                 SQL_Safe.ExecuteNonQuerySafe(Command, System.Reflection.MethodBase.GetCurrentMethod.Name, True, True)
             Catch ex As Exception
+                bSukses = False
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
             End Try
 
             ' This must run after the comma replacement above, so the exported names no longer
             ' contain commas.
             SELECT_Barang()
+            ' A failed select leaves the new table without columns.
+            If GlobalVariable.dtExported.Columns.Count = 0 Then bSukses = False
 
             Try
                 tb = GlobalVariable.dtExported
@@ -187,20 +196,23 @@ Public Class R_PPN_Masukan
                 CreateCSVBarang(tb, Path.GetDirectoryName(CSVPath) + _
                                   Path.GetFileName(CSVPath))
             Catch ex As Exception
+                bSukses = False
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
             End Try
-            MsgBox("Sukses", MsgBoxStyle.Information)
+            If bSukses Then MsgBox("Sukses", MsgBoxStyle.Information)
         End If
     End Sub
 
     Sub Export_PPN_Masukan()
         Dim result As DialogResult = ExportFolder.ShowDialog()
         If result = DialogResult.OK Then
+            Dim bSukses As Boolean = True
             Try
                 If (Not System.IO.Directory.Exists(ExportFolder.SelectedPath + "\e-Faktur")) Then
                     Dim di As DirectoryInfo = Directory.CreateDirectory(ExportFolder.SelectedPath + "\e-Faktur")
                 End If
             Catch ex As Exception
+                bSukses = False
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
             End Try
             Try
@@ -214,10 +226,12 @@ Public Class R_PPN_Masukan
 
                 SQL_Safe.ExecuteNonQuerySafe(Command, System.Reflection.MethodBase.GetCurrentMethod.Name, True, True)
             Catch ex As Exception
+                bSukses = False
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
             End Try
             Dim tb As New DataTable
             SELECT_PPN_Masukan()
+            If GlobalVariable.dtExported.Columns.Count = 0 Then bSukses = False
 
             Try
                 tb = GlobalVariable.dtExported
@@ -226,9 +240,10 @@ Public Class R_PPN_Masukan
                 CreateCSVFile(tb, Path.GetDirectoryName(CSVPath) + _
                                   Path.GetFileName(CSVPath))
             Catch ex As Exception
+                bSukses = False
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
             End Try
-            MsgBox("Sukses", MsgBoxStyle.Information)
+            If bSukses Then MsgBox("Sukses", MsgBoxStyle.Information)
         End If
     End Sub
 
