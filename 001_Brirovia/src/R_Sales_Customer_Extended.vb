@@ -152,13 +152,17 @@ Public Class R_Sales_Customer_Extended
     End Sub
     Private Sub btnAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAll.Click
         Application.DoEvents()
+        If chkAllJenis.Checked = False AndAlso cboJenis.Text = "" Then
+            MsgBox("Silahkan Pilih Jenis", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         ' The previous report is closed before another file is loaded into the same cryRpt.
         cryRpt.Close()
         cryRpt.Load(Application.StartupPath & "\Report\rptSales_Sumaries_Extended.rpt")
         Call GET_PARAMETER()
         If chkAllJenis.Checked = False Then
-            ' With a single type requested but none chosen, this exits before ReportSource is set,
-            ' so the viewer keeps showing the previous report.
+            ' With a single type requested but none chosen, the handler exits before the previous
+            ' report is closed, so the viewer keeps showing it.
             If cboJenis.Text = "" Then
                 MsgBox("Silahkan Pilih Jenis", MsgBoxStyle.Information)
                 Exit Sub
@@ -201,6 +205,10 @@ Public Class R_Sales_Customer_Extended
     ''' </summary>
     Private Sub btnKabupaten_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnKabupaten.Click
         Application.DoEvents()
+        If chkAllJenis.Checked = False AndAlso cboJenis.Text = "" Then
+            MsgBox("Silahkan Pilih Jenis", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         cryRpt.Close()
         cryRpt.Load(Application.StartupPath & "\Report\rptSales_Sumaries_Extended_Kabupaten.rpt")
         Call GET_PARAMETER()
@@ -220,6 +228,10 @@ Public Class R_Sales_Customer_Extended
 
     Private Sub btnKecamatan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnKecamatan.Click
         Application.DoEvents()
+        If chkAllJenis.Checked = False AndAlso cboJenis.Text = "" Then
+            MsgBox("Silahkan Pilih Jenis", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         cryRpt.Close()
         cryRpt.Load(Application.StartupPath & "\Report\rptSales_Sumaries_Extended_Kecamatan.rpt")
         Call GET_PARAMETER()
@@ -239,6 +251,10 @@ Public Class R_Sales_Customer_Extended
 
     Private Sub btnKelurahan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnKelurahan.Click
         Application.DoEvents()
+        If chkAllJenis.Checked = False AndAlso cboJenis.Text = "" Then
+            MsgBox("Silahkan Pilih Jenis", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         cryRpt.Close()
         cryRpt.Load(Application.StartupPath & "\Report\rptSales_Sumaries_Extended_Kelurahan.rpt")
         Call GET_PARAMETER()
