@@ -179,7 +179,7 @@ Public Class R_Sales_Detail_Itemized
 
     Private Sub btnLayout_Click(sender As Object, e As EventArgs) Handles btnLayout.Click
         Dim p As New System.Diagnostics.Process()
-        Dim psi As New System.Diagnostics.ProcessStartInfo(Replace(cryRpt.FileName, "rassdk://", ""))
+        Dim psi As New System.Diagnostics.ProcessStartInfo(Application.StartupPath & "\Report\rptSales_Itemized.rpt")
         psi.UseShellExecute = True
         psi.WindowStyle = ProcessWindowStyle.Normal
         p.StartInfo = psi
