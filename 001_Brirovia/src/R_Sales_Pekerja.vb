@@ -129,13 +129,13 @@ Public Class R_Sales_Pekerja
         Try
             ' Jika path relatif, gabungkan dengan base directory aplikasi
             Dim resolved As String = filePath
+            ' Ekspand environment variables kalau ada (mis. %APPDATA%)
+            resolved = Environment.ExpandEnvironmentVariables(resolved)
+
             ' Relative paths resolve against the application folder, not the working directory.
             If Not Path.IsPathRooted(resolved) Then
                 resolved = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, resolved)
             End If
-
-            ' Ekspand environment variables kalau ada (mis. %APPDATA%)
-            resolved = Environment.ExpandEnvironmentVariables(resolved)
             ' This gives an absolute path, which New Uri needs. Any ".." parts are normalised
             ' before the existence check.
             resolved = Path.GetFullPath(resolved)
