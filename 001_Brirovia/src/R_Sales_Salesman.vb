@@ -115,9 +115,10 @@ Public Class R_Sales_Salesman
     Sub Copy()
         Dim CMD As New SqlClient.SqlCommand
         With CMD
-            ' Both bounds are dates at midnight. Between includes both ends.
+            ' Both bounds are dates at midnight. @Sampai is midnight after the end day, so the
+            ' whole end day is included and the upper bound itself is excluded.
             .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
-            .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
+            .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date.AddDays(1))
             Try
                 ' SELECT INTO needs the target table to be absent, so the DROP must come first.
                 ' The table is then rebuilt with JualHead's current columns. If the DROP throws,
@@ -125,7 +126,7 @@ Public Class R_Sales_Salesman
                 .CommandText = "DROP Table [dbo].[Salesman_JualHead]"
                 ExecuteNonQuerySafe(CMD, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
                 .CommandText = "SELECT * INTO Salesman_JualHead FROM JualHead" &
-                " WHERE TglFaktur Between @Dari AND @Sampai"
+                " WHERE TglFaktur >= @Dari AND TglFaktur < @Sampai"
                 ExecuteNonQuerySafe(CMD, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
             Catch ex As Exception
                 HandleError(ex, "N/A (Handled by Global)", "", True)
@@ -135,7 +136,7 @@ Public Class R_Sales_Salesman
                 .CommandText = "DROP Table [dbo].[Salesman_Piutang]"
                 ExecuteNonQuerySafe(CMD, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
                 .CommandText = "SELECT * INTO Salesman_Piutang FROM Piutang" &
-                " WHERE TglFaktur Between @Dari AND @Sampai"
+                " WHERE TglFaktur >= @Dari AND TglFaktur < @Sampai"
                 ExecuteNonQuerySafe(CMD, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
             Catch ex As Exception
                 HandleError(ex, "N/A (Handled by Global)", "", True)
@@ -309,5 +310,6 @@ Public Class R_Sales_Salesman
         myProcInf.WindowStyle = ProcessWindowStyle.Normal
         myProc.StartInfo = myProcInf
         myProc.Start()
+        myProc.Dispose()
     End Sub
 End Class
