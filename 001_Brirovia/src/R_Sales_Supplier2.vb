@@ -242,7 +242,7 @@ Public Class R_Sales_Supplier2
     Private Sub cboSupplier_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSupplier.SelectionChangeCommitted
         ' Any error while reloading after a selection is ignored without a message.
         Try
-            cboSupplier.Text = cboSupplier.SelectedItem.ToString
+            cboSupplier.Text = cboSupplier.GetItemText(cboSupplier.SelectedItem)
             txtCariNama.Select()
             btnSumariesStock.PerformClick()
         Catch ex As Exception
