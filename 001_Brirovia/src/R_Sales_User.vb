@@ -212,9 +212,9 @@ Public Class R_Sales_User
                 Saldo = Modal + Cash
                 Dim cmd As New SqlCommand
                 With cmd
-                    .CommandText = "UPDATE Sales_User SET Jual=" & Jual & ",Discount=" & Discount & ",Charge=" & Charge & ",Piutang_Out=" & _
-                        Piutang_Out & ",Piutang_In=" & Piutang_In & ",Hutang=" & Hutang & ",Beli=" & Beli & ", Kas_Keluar=" & Kas_Keluar & _
-                        ",Retur=" & Retur & ",Pending=" & Pending & ",Card=" & Card & ",Cash=" & Cash & ",Saldo=" & Saldo & _
+                    .CommandText = "UPDATE Sales_User SET Jual=" & SqlNum(Jual) & ",Discount=" & SqlNum(Discount) & ",Charge=" & SqlNum(Charge) & ",Piutang_Out=" & _
+                        SqlNum(Piutang_Out) & ",Piutang_In=" & SqlNum(Piutang_In) & ",Hutang=" & SqlNum(Hutang) & ",Beli=" & SqlNum(Beli) & ", Kas_Keluar=" & SqlNum(Kas_Keluar) & _
+                        ",Retur=" & SqlNum(Retur) & ",Pending=" & SqlNum(Pending) & ",Card=" & SqlNum(Card) & ",Cash=" & SqlNum(Cash) & ",Saldo=" & SqlNum(Saldo) & _
                         " WHERE User_ID='" & R(0) & "'"
                     SQL_Safe.ExecuteNonQuerySafe(cmd, "", True, True)
                 End With
@@ -340,6 +340,10 @@ Public Class R_Sales_User
 
     Private Function RentangSQL(ByVal Kolom As String, ByVal dtDari As Date, ByVal dtSampai As Date) As String
         Return Kolom & " >= '" & dtDari.ToString("yyyy-MM-dd") & "' AND " & Kolom & " < '" & dtSampai.Date.AddDays(1).ToString("yyyy-MM-dd") & "'"
+    End Function
+
+    Private Function SqlNum(ByVal Nilai As Double) As String
+        Return Nilai.ToString(System.Globalization.CultureInfo.InvariantCulture)
     End Function
 
 
@@ -563,6 +567,7 @@ Public Class R_Sales_User
                 SQL = "SELECT * FROM Jurnal_Kasir WHERE " & RentangSQL("Tgl_Trx", dtDari.Value.Date, dtSampai.Value.Date) & " AND UserID='" & ID_User & "'"
             End If
             DTCreate(SQL, dtKasKeluar)
+            TxtMsg = ""
             If dtKasKeluar.Rows.Count > 0 Then
                 TxtMsg = "KAS KELUAR" & vbCrLf & _
                     " -----------------------------" & vbCrLf
@@ -598,6 +603,9 @@ Public Class R_Sales_User
             Dim SQLPembelian As String
             Dim TotalnyaPembelian As String
             SQLPembelian = "SELECT * FROM Beli_Head WHERE " & RentangSQL("TglFaktur", dtDari.Value.Date, dtSampai.Value.Date) & " AND Bayar>0"
+            If txtKodeUser.Text <> "Z_TOTAL" Then
+                SQLPembelian += " AND NoFaktur IN (SELECT NoFaktur FROM Beli_Head_Detail WHERE UserID='" & ID_User & "' AND Kas_ID='" & My.Settings.Kas & "')"
+            End If
             DTCreate(SQLPembelian, DTPembelian)
             If DTPembelian.Rows.Count > 0 Then
                 TxtMsg += vbCrLf & "PEMBELIAN CASH" & vbCrLf &
@@ -967,9 +975,12 @@ Public Class R_Sales_User
     Public Sub Print_To_Printer()
         StartPrint()
         If prn.PrinterIsOpen = True Then
-            PrintHeader()
-            Print_Body()
-            EndPrint()
+            Try
+                PrintHeader()
+                Print_Body()
+            Finally
+                EndPrint()
+            End Try
         Else
             MsgBox("Printer " & My.Settings.Printer_POS & " Tidak dapat diakses", MsgBoxStyle.Critical)
         End If
@@ -1112,9 +1123,9 @@ Public Class R_Sales_User
             Dim TotalCash As Double = 0
             Dim cmdIs As New SqlCommand
             With cmdIs
-                .CommandText = "DELETE FROM Sales_Cash WHERE Tgl='" & Tgl & "'"
+                .CommandText = "DELETE FROM Sales_Cash WHERE Tgl='" & Tgl.ToString("yyyy-MM-dd") & "'"
                 SQL_Safe.ExecuteNonQuerySafe(cmdIs, "", True, True)
-                .CommandText = "INSERT INTO Sales_Cash(Tgl) VALUES('" & Tgl & "')"
+                .CommandText = "INSERT INTO Sales_Cash(Tgl) VALUES('" & Tgl.ToString("yyyy-MM-dd") & "')"
                 SQL_Safe.ExecuteNonQuerySafe(cmdIs, "", True, True)
             End With
             For Each R In dt.Rows
@@ -1133,14 +1144,14 @@ Public Class R_Sales_User
                 TotalCash += Cash
                 Dim cmdUpd As New SqlCommand
                 With cmdUpd
-                    .CommandText = "UPDATE Sales_Cash SET [" & KU & "]=" & Cash & " WHERE Tgl='" & Tgl & "'"
+                    .CommandText = "UPDATE Sales_Cash SET [" & KU & "]=" & SqlNum(Cash) & " WHERE Tgl='" & Tgl.ToString("yyyy-MM-dd") & "'"
                     SQL_Safe.ExecuteNonQuerySafe(cmdUpd, "", True, True)
                 End With
                 PB.Value += 1
             Next
             Dim cmdTot As New SqlCommand
             With cmdTot
-                .CommandText = "UPDATE Sales_Cash SET Total=" & TotalCash & " WHERE Tgl='" & Tgl & "'"
+                .CommandText = "UPDATE Sales_Cash SET Total=" & SqlNum(TotalCash) & " WHERE Tgl='" & Tgl.ToString("yyyy-MM-dd") & "'"
                 SQL_Safe.ExecuteNonQuerySafe(cmdTot, "", True, True)
             End With
             Tgl = Tgl.AddDays(1)
