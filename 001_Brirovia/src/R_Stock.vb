@@ -323,6 +323,7 @@ Public Class R_Stock
         With Proc
             .StartInfo = SI
             .Start()
+            .Dispose()
         End With
     End Sub
 End Class
