@@ -113,15 +113,15 @@ Public Class R_Transfer_Stock
         ' report is then not shown.
         GET_PARAMETER()
         If chkAllTujuan.Checked = False Then
-            If cboTujuan.Text = "" Then
+            If cboTujuan.Text = "" OrElse (cboTujuan.DataSource IsNot Nothing AndAlso cboTujuan.SelectedValue Is Nothing) Then
                 MsgBox("Silahkan Pilih Tujuan Transfer", vbInformation)
                 ' The viewer keeps whatever report it showed before.
                 Exit Sub
             Else
                 ' Quotes in the location code are doubled so they cannot end the formula's string
-                ' literal. The filter uses SelectedValue (Kode), while only Text is checked for
-                ' being empty.
-                cryRpt.RecordSelectionFormula = "{Transfer_Stock.Tanggal} IN #" & dtDari.Value.Date & "# TO #" & dtSampai.Value.Date & " 23:59:59# AND {Transfer_Stock.Ke}='" & Replace(CStr(cboTujuan.SelectedValue), "'", "''") & "'"
+                ' literal. The filter uses SelectedValue (Kode), or Text when the combo has no
+                ' data source.
+                cryRpt.RecordSelectionFormula = "{Transfer_Stock.Tanggal} IN #" & dtDari.Value.Date & "# TO #" & dtSampai.Value.Date & " 23:59:59# AND {Transfer_Stock.Ke}='" & Replace(CStr(If(cboTujuan.SelectedValue, cboTujuan.Text)), "'", "''") & "'"
             End If
         Else
             cryRpt.RecordSelectionFormula = "{Transfer_Stock.Tanggal} IN #" & dtDari.Value.Date & "# TO #" & dtSampai.Value.Date & " 23:59:59#"
