@@ -252,25 +252,14 @@ Public Class Report_Accounting
                 ' reason as above.
                 cryRpt.RecordSelectionFormula = "{Q_Project.Kode} ='" & Replace(Report_Form.FilterProyek, "'", "''") & "'"
 
-                GET_PARAMETER()
-
-                CR.ReportSource = cryRpt
                 ' The project filter is cleared so it applies to this one opening only.
                 Report_Form.FilterProyek = ""
             Case "Rugi Laba Project All"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rpt_RL_Project.rpt")
-
-                GET_PARAMETER()
-
-                CR.ReportSource = cryRpt
             Case "Rugi Laba Divisi"
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rpt_RL_Divisi.rpt")
-
-                GET_PARAMETER()
-
-                CR.ReportSource = cryRpt
         End Select
         ' Runs for every type after the Select, so parameters go into whichever report was just
         ' loaded. For a ReportType with no case, cryRpt stays as it was.
