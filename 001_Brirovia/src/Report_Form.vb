@@ -109,7 +109,8 @@ Public Class Report_Form
         Aktiva = GlobalVariable.Reader.GetValue(1)
       End While
     Catch ex As Exception
-      ' Any failure, including an empty sum, yields 0 without a message.
+      ' Any failure, including an empty sum, is reported and yields 0.
+      HandleError(ex, "N/A (Handled by Global)", "", True)
       Aktiva = 0
     End Try
   End Sub
@@ -125,9 +126,11 @@ Public Class Report_Form
       While GlobalVariable.Reader.Read
         ' Profit/loss is added to liabilities so the two sides can balance. For example,
         ' liabilities of 800 plus RL of 200 give Passiva 1000, matching Aktiva 1000.
-        Passiva = GlobalVariable.Reader.GetValue(1) + RL
+        ' A null sum (no liability rows) counts as 0, so RL is still carried.
+        Passiva = If(GlobalVariable.Reader.IsDBNull(1), 0, GlobalVariable.Reader.GetValue(1)) + RL
       End While
     Catch ex As Exception
+      HandleError(ex, "N/A (Handled by Global)", "", True)
       Passiva = 0
     End Try
   End Sub
@@ -228,9 +231,9 @@ Public Class Report_Form
 
     Tahun = CInt(Format(Date.Today, "yyyy"))
     Bulan = CInt(Format(Date.Today, "MM"))
-    ' Defaults the start date to the first day of the current month, built as a month/day/year
-    ' string.
-    dtDari.Value = Bulan.ToString & "/1/" & Tahun.ToString & ""
+    ' Defaults the start date to the first day of the current month, built from year, month and
+    ' day values.
+    dtDari.Value = New Date(Tahun, Bulan, 1)
     dtSampai.Value = Date.Today
 
     btnPreview.Enabled = False
