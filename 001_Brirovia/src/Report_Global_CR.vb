@@ -2,6 +2,7 @@ Imports CrystalDecisions.Windows.Forms
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 Imports System.Data.SqlClient
+Imports System.Globalization
 
 Public Class Report_Global_CR
     Public Dari As Date
@@ -49,7 +50,7 @@ Public Class Report_Global_CR
                 ' Closing first releases any report already held in cryRpt before the next Load.
                 cryRpt.Close()
                 cryRpt.Load(Application.StartupPath & "\Report\rptCustomer_Tagihan.rpt")
-                cryRpt.RecordSelectionFormula = "{Customer_MultiPayment.Dari} = #" & Dari & "# AND {Customer_MultiPayment.Sampai}= #" & Sampai & "#"
+                cryRpt.RecordSelectionFormula = "{Customer_MultiPayment.Dari} = DateTime(" & Dari.ToString("yyyy, M, d, H, m, s", CultureInfo.InvariantCulture) & ") AND {Customer_MultiPayment.Sampai}= DateTime(" & Sampai.ToString("yyyy, M, d, H, m, s", CultureInfo.InvariantCulture) & ")"
                 ' Parameters and the database login are applied before the viewer gets the report,
                 ' so it does not prompt for them.
                 GET_PARAMETER_DATE()
