@@ -254,7 +254,7 @@ Partial Public Class Sales
                                     " End " &
                                     "Else INSERT INTO MoPulPostpaid VALUES(@tr_id,@code,@hp,@tr_name,@period,@nominal,@admin,@denda,@ref_id,@response_code,@message,@price,@selling_price,@lembar_tagihan,@tgl_bayar,@noref,@tgl_inquiry)"
                 ExecuteNonQuerySafe(SQL_Scalar, GetCurrentMethod.Name, True, True)
-                Uploader_INS("MoPulPostpaid", "tr_id", dr("ref_id"), "Insert", "", "")
+                Uploader_INS("MoPulPostpaid", "ref_id", dr("ref_id"), "Insert", "", "")
             Next
         End With
     End Sub
@@ -272,7 +272,7 @@ Partial Public Class Sales
 
             .CommandText = "UPDATE MoPulPostpaid SET message=@message WHERE ref_id=@ref_id "
             ExecuteNonQuerySafe(SQL_Scalar, GetCurrentMethod.Name, True, True)
-            Uploader_INS("MoPulPostpaid", "tr_id", ref_id, "Insert", "", "")
+            Uploader_INS("MoPulPostpaid", "ref_id", ref_id, "Insert", "", "")
         End With
     End Sub
 
@@ -385,16 +385,18 @@ Partial Public Class Sales
                 End Using
 
 
-                Dim response As HttpWebResponse = DirectCast(httpRequest.GetResponse(), HttpWebResponse)
+                Using response As HttpWebResponse = DirectCast(httpRequest.GetResponse(), HttpWebResponse)
 
-                doc = New XmlDocument()
-                ' With no resolver set on the document or the reader, external DTDs and entities
-                ' are not fetched while loading.
-                doc.XmlResolver = Nothing
-                Dim XmlJabatan As XmlTextReader = Nothing
-                XmlJabatan = New XmlTextReader(response.GetResponseStream())
-                XmlJabatan.XmlResolver = Nothing
-                doc.Load(XmlJabatan)
+                    doc = New XmlDocument()
+                    ' With no resolver set on the document or the reader, external DTDs and entities
+                    ' are not fetched while loading.
+                    doc.XmlResolver = Nothing
+                    Dim XmlJabatan As XmlTextReader = Nothing
+                    XmlJabatan = New XmlTextReader(response.GetResponseStream())
+                    XmlJabatan.XmlResolver = Nothing
+                    doc.Load(XmlJabatan)
+                    XmlJabatan.Close()
+                End Using
 
                 ' The value returned below is whatever InquiryResult holds after
                 ' GET_Inquiry_Result runs.
