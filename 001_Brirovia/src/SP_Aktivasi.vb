@@ -149,6 +149,7 @@ Public Class SP_Aktivasi
             '            Email sudah terverifikasi: minta kode baru sekali lagi.
             Dim KanalOTP As String = Hasil.KanalOtp
             Dim PesanUlang As String = ""
+            Dim GalatUlang As Boolean = False
             ' When PerluKirimUlang says so, Mulai is called a second time with KirimUlang = True.
             ' If that resend fails, the dialog still moves to the OTP step and the error text is
             ' shown.
@@ -159,12 +160,13 @@ Public Class SP_Aktivasi
                     PesanUlang = "Email ini sudah terdaftar di Server Pulsa — kode BARU dikirim ulang."
                 Else
                     PesanUlang = SP_Auth.PesanGalatDaftar(HasilUlang.KodeError, HasilUlang.Pesan)
+                    GalatUlang = True
                 End If
             End If
 
             TampilkanLangkahOtp(KanalOTP)
             If PesanUlang <> "" Then
-                TampilkanStatus(PesanUlang, False)
+                TampilkanStatus(PesanUlang, GalatUlang)
             End If
         Catch ex As Exception
             TampilkanStatus("Gagal meminta kode aktivasi: " & ex.Message, True)
