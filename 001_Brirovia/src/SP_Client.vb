@@ -50,11 +50,10 @@ Public Class SP_Client
         ' Timeout is in milliseconds: 30000 = 30 s.
         tautan.Timeout = 30000
 
-        Using strm As Stream = tautan.GetRequestStream()
-            strm.Write(byteDariJson, 0, byteDariJson.Length)
-        End Using
-
         Try
+            Using strm As Stream = tautan.GetRequestStream()
+                strm.Write(byteDariJson, 0, byteDariJson.Length)
+            End Using
             Dim respon As HttpWebResponse = CType(tautan.GetResponse(), HttpWebResponse)
             Return Parse(respon.GetResponseStream())
         Catch galat As WebException
@@ -136,17 +135,18 @@ Public Class SP_Client
         ' after a restart and never repeat across prepaid, postpaid and deposit. Changing agent
         ' reseeds.
         If (RefSeq < 0 OrElse RefAgen <> agen) Then
-            RefAgen = agen
             RefSeq = Math.Max(MaxSeq("MoPulPrepaid", "Ref_ID", prefix), _
                               Math.Max(MaxSeq("MoPulPostpaid", "ref_id", prefix), MaxSeq("MoPulDeposit", "Ref_ID", prefix)))
+            RefAgen = agen
         End If
         RefSeq += 1
         Return SP_Auth.RefId(agen, RefSeq)
     End Function
 
     ''' <summary>
-    ''' Example: a stored value of prefix + "41" yields 41, so the next ID uses 42. An empty table,
-    ''' an unparseable suffix or any error yields 0.
+    ''' Example: a stored value of prefix + "41" yields 41, so the next ID uses 42. An empty table
+    ''' or an unparseable suffix yields 0; a failed query throws, so no ID is issued from a seed
+    ''' that is too low.
     ''' </summary>
     Private Shared Function MaxSeq(ByVal Tabel As String, ByVal Kolom As String, ByVal Prefix As String) As Long
         Try
@@ -162,7 +162,8 @@ Public Class SP_Client
                 Dim n As Long = 0
                 If (Long.TryParse(s.Substring(Prefix.Length), n)) Then Return n
             End If
-        Catch ex As Exception
+        Finally
+            GlobalVariable.CONN.Close()
         End Try
         Return 0
     End Function
