@@ -67,7 +67,8 @@ Public Class SP_Deposit
         If (hasil.Ok) Then
             Dim d As JToken = env("data")
             hasil.Id = ToLng(d("id"))
-            hasil.RefId = If(Convert.ToString(d("refId")), refId)
+            Dim refIdServer As String = Convert.ToString(d("refId"))
+            hasil.RefId = If(String.IsNullOrEmpty(refIdServer), refId, refIdServer)
             hasil.JumlahTransfer = ToDec(d("jumlahTransfer"))
             hasil.KodeUnik = Convert.ToString(d("kodeUnik"))
             hasil.Kanal = Convert.ToString(d("kanal"))
