@@ -20,14 +20,15 @@ Namespace SQL_DB
                 Me.UserID = My.Settings.UserID
                 Me.Password = My.Settings.Password
                 Me.DBName = My.Settings.DBName
+                Dim DataSource As String = If(My.Settings.TCP AndAlso Not String.IsNullOrWhiteSpace(Me.Port), Me.Server & "," & Me.Port.Trim(), Me.Server)
 
                 If My.Settings.Authentication = "SQL Server Authentication" Then
-                    Conn_String = "Data Source=" & My.Settings.Server &
+                    Conn_String = "Data Source=" & DataSource &
                                           ";Initial Catalog=" & My.Settings.DBName &
                                           ";User ID=" & My.Settings.UserID &
                                           ";Password=" & My.Settings.Password & ";"
                 Else
-                    Conn_String = "Data Source=" & My.Settings.Server &
+                    Conn_String = "Data Source=" & DataSource &
                                             ";Initial Catalog=" & My.Settings.DBName &
                                             ";Integrated Security=True;"
                 End If
