@@ -32,21 +32,26 @@ Public Class Saldo_Awal
     End Sub
 
     ''' <summary>
-    ''' When no account has CID=1, Sum returns NULL. The conversion of that value throws, the empty
-    ''' Catch swallows it, and Aktiva and txtAktiva keep their previous values.
+    ''' When no account has CID=1, Sum returns NULL, and Aktiva and txtAktiva show zero.
     ''' </summary>
     Sub SUM_Aktiva()
         Dim cmd As New SqlCommand
         With cmd
             .CommandText = "Select Sum(Saldo_Awal) From Akun_Daftar Where CID=1"
+            Aktiva = 0
+            txtAktiva.Text = Format(CDec(0), "###,##0.#0")
             Try
                 Reader = SQL_Safe.ExecuteReaderSafe(cmd)
                 While Reader.Read
-                    Aktiva = Reader.GetValue(0)
-                    txtAktiva.Text = Format(CDec(Reader.GetValue(0)), "###,##0.#0")
+                    If Not IsDBNull(Reader.GetValue(0)) Then
+                        Aktiva = Reader.GetValue(0)
+                        txtAktiva.Text = Format(CDec(Reader.GetValue(0)), "###,##0.#0")
+                    End If
                 End While
             Catch ex As Exception
-
+                MsgBox(ex.Message, vbCritical)
+            Finally
+                If Reader IsNot Nothing Then Reader.Close()
             End Try
         End With
     End Sub
@@ -92,21 +97,26 @@ Public Class Saldo_Awal
     End Sub
 
     ''' <summary>
-    ''' When no account has CID=2, the same NULL case leaves Passiva and txtPassiva at their
-    ''' previous values.
+    ''' When no account has CID=2, the same NULL case leaves Passiva and txtPassiva at zero.
     ''' </summary>
     Sub SUM_Passiva()
         Dim cmd As New SqlCommand
         With cmd
             .CommandText = "Select Sum(Saldo_Awal) From Akun_Daftar Where CID=2"
+            Passiva = 0
+            txtPassiva.Text = Format(CDec(0), "###,##0.#0")
             Try
                 Reader = SQL_Safe.ExecuteReaderSafe(cmd)
                 While Reader.Read
-                    Passiva = Reader.GetValue(0)
-                    txtPassiva.Text = Format(CDec(Reader.GetValue(0)), "###,##0.#0")
+                    If Not IsDBNull(Reader.GetValue(0)) Then
+                        Passiva = Reader.GetValue(0)
+                        txtPassiva.Text = Format(CDec(Reader.GetValue(0)), "###,##0.#0")
+                    End If
                 End While
             Catch ex As Exception
-
+                MsgBox(ex.Message, vbCritical)
+            Finally
+                If Reader IsNot Nothing Then Reader.Close()
             End Try
         End With
     End Sub
@@ -143,12 +153,14 @@ Public Class Saldo_Awal
 
 
     ''' <summary>
-    ''' This runs after the form has closed. Balance is whatever the last Get_Balance computed, so
-    ''' edits saved elsewhere count only after a refresh.
+    ''' The user cannot close the form while it does not balance; closing the program still closes
+    ''' it. Balance is whatever the last Get_Balance computed, so edits saved elsewhere count only
+    ''' after a refresh.
     ''' </summary>
-    Private Sub Saldo_Awal_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        If Balance > 0 Or Balance < 0 Then
+    Private Sub Saldo_Awal_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.UserClosing AndAlso (Balance > 0 Or Balance < 0) Then
             MsgBox("Saldo Awal Belum Balance. Form Tidak Bisa Ditutup", vbCritical)
+            e.Cancel = True
         End If
     End Sub
 
@@ -224,6 +236,7 @@ Public Class Saldo_Awal
 
     Private Sub DGXAktiva_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGXAktiva.CellMouseClick
         ' The edit form is filled from the current row before it is shown.
+        If DGXAktiva.CurrentRow Is Nothing Then Exit Sub
         DGX_Aktiva_to_Text()
 
         With Saldo_Update
@@ -234,6 +247,7 @@ Public Class Saldo_Awal
     End Sub
 
     Private Sub DGXPassiva_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGXPassiva.CellMouseClick
+        If DGXPassiva.CurrentRow Is Nothing Then Exit Sub
         DGX_Passiva_to_Text()
 
         With Saldo_Update
