@@ -28,7 +28,7 @@ Partial Public Class Sales
         Dim BaseQty As Double = QtyS * KonversiS
 
         Dim IsGrosir As Double = 0
-        Dim MasterView As New DataView(dtFBarang, "Kode='" & txtKodeBarang.Text & "' ", "Kode ASC", DataViewRowState.CurrentRows)
+        Dim MasterView As New DataView(dtFBarang, "Kode='" & txtKodeBarang.Text.Replace("'", "''") & "' ", "Kode ASC", DataViewRowState.CurrentRows)
 
         If MasterView.Count > 0 Then
             Select Case cboHarga.Text
@@ -89,6 +89,7 @@ Partial Public Class Sales
     ' FILTER MULTI RANGE
     Private Function FilterMultiRange(ByVal Tabel As DataTable, ByVal Kode As String, ByVal Satuan As String, ByVal Qty As Double) As DataView
         Dim StrSatuan As String = ""
+        Kode = Kode.Replace("'", "''")
         ' An empty unit leaves out the unit condition, so rows for all units match.
         If Not String.IsNullOrEmpty(Satuan) Then StrSatuan = " AND Satuan='" & Satuan & "'"
 
@@ -266,8 +267,8 @@ Partial Public Class Sales
                     Dim TextLenght As Integer = Naper.Length
                     ' Naper is centred on a 20-character line. Longer text gets no padding.
                     If Naper.Length < 20 Then
-                        TLeft = (20 - Naper.Length) / 2
-                        TRight = (20 - Naper.Length) / 2
+                        TLeft = (20 - Naper.Length) \ 2
+                        TRight = 20 - Naper.Length - TLeft
                     Else
                         TLeft = 0
                         TRight = 0
@@ -288,6 +289,7 @@ Partial Public Class Sales
                         End If
                     End With
                 Catch ex As Exception
+                    If SP.IsOpen Then SP.Close()
                 End Try
             End If
         End If
@@ -495,6 +497,7 @@ Partial Public Class Sales
                     End If
                 End With
             Catch ex As Exception
+                If SP.IsOpen Then SP.Close()
             End Try
         End If
     End Sub
@@ -587,14 +590,16 @@ Partial Public Class Sales
                 Using xmlStreamTransaction As Stream = wr.GetRequestStream()
                     xmlStreamTransaction.Write(xmlBytesTransaction, 0, xmlBytesTransaction.Length)
                 End Using
-                Dim xmlResponseTransaction As HttpWebResponse = DirectCast(wr.GetResponse(), HttpWebResponse)
-                doc = New XmlDocument()
-                Dim xmlSreamResponseTransaction As XmlTextReader = Nothing
-                xmlSreamResponseTransaction = New XmlTextReader(xmlResponseTransaction.GetResponseStream())
-                ' With no resolver, the reader fetches no external resources while parsing.
-                xmlSreamResponseTransaction.XmlResolver = Nothing
+                Using xmlResponseTransaction As HttpWebResponse = DirectCast(wr.GetResponse(), HttpWebResponse)
+                    doc = New XmlDocument()
+                    Dim xmlSreamResponseTransaction As XmlTextReader = Nothing
+                    xmlSreamResponseTransaction = New XmlTextReader(xmlResponseTransaction.GetResponseStream())
+                    ' With no resolver, the reader fetches no external resources while parsing.
+                    xmlSreamResponseTransaction.XmlResolver = Nothing
 
-                doc.Load(xmlSreamResponseTransaction)
+                    doc.Load(xmlSreamResponseTransaction)
+                    xmlSreamResponseTransaction.Close()
+                End Using
                 Try
                     ' A successful reply is "SUCCESS00" followed by the balance. Anything that
                     ' does not parse as a number is shown as raw text.
