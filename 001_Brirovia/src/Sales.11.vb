@@ -40,6 +40,7 @@ Partial Public Class Sales
         Try
             Dim httpWebRequest As HttpWebRequest = WebRequest.Create(URL)
             Dim data As String = xmlString
+            doc = Nothing
 
             ' ASCII encoding turns any non-ASCII character in the number or code into "?".
             ' ContentLength must match this byte count.
@@ -57,16 +58,16 @@ Partial Public Class Sales
                 requestStream.Write(dataToPost, 0, dataToPost.Length)
             End Using
 
-            Dim httpResponse As HttpWebResponse
-            httpResponse = CType(httpWebRequest.GetResponse(), HttpWebResponse)
+            Using httpResponse As HttpWebResponse = CType(httpWebRequest.GetResponse(), HttpWebResponse)
 
-            doc = New XmlDocument()
-            Dim reader As XmlTextReader = Nothing
-            reader = New XmlTextReader(httpResponse.GetResponseStream())
-            ' With no resolver, the reader does not fetch external DTDs or entities named in the
-            ' reply.
-            reader.XmlResolver = Nothing
-            doc.Load(reader)
+                doc = New XmlDocument()
+                Dim reader As XmlTextReader = Nothing
+                reader = New XmlTextReader(httpResponse.GetResponseStream())
+                ' With no resolver, the reader does not fetch external DTDs or entities named in the
+                ' reply.
+                reader.XmlResolver = Nothing
+                doc.Load(reader)
+            End Using
             GET_Result("Topup")
         Catch ex As Exception
             Try
@@ -97,6 +98,7 @@ Partial Public Class Sales
                        & "<sign>" & signature & "</sign>" & vbNewLine _
                        & "</mp>"
         Try
+            doc = Nothing
             Dim httpWebRequest As HttpWebRequest = WebRequest.Create(URL)
             Dim data As String = xmlString
 
@@ -113,21 +115,21 @@ Partial Public Class Sales
                 requestStream.Write(dataToPost, 0, dataToPost.Length)
             End Using
 
-            Dim httpResponse As HttpWebResponse
-            httpResponse = CType(httpWebRequest.GetResponse(), HttpWebResponse)
+            Using httpResponse As HttpWebResponse = CType(httpWebRequest.GetResponse(), HttpWebResponse)
 
-            doc = New XmlDocument()
-            Dim reader As XmlTextReader = Nothing
-            If httpResponse IsNot Nothing AndAlso httpResponse.GetResponseStream() IsNot Nothing Then
-                reader = New XmlTextReader(httpResponse.GetResponseStream())
-                reader.XmlResolver = Nothing
-                doc.Load(reader)
-            End If
+                doc = New XmlDocument()
+                Dim reader As XmlTextReader = Nothing
+                If httpResponse IsNot Nothing AndAlso httpResponse.GetResponseStream() IsNot Nothing Then
+                    reader = New XmlTextReader(httpResponse.GetResponseStream())
+                    reader.XmlResolver = Nothing
+                    doc.Load(reader)
+                End If
+            End Using
 
             GET_Result(Method)
         Catch ex As Exception
-            ' With no reply document the result is an empty string rather than an error text.
-            Result = If(doc IsNot Nothing, doc.InnerText.ToString, "")
+            ' With no reply document the result is the connection error.
+            Result = If(doc IsNot Nothing, doc.InnerText.ToString, "KONEKSI ERROR")
         End Try
         Return Result
     End Function
@@ -201,6 +203,7 @@ Partial Public Class Sales
                                 If .IsOpen Then .Close()
                             End With
                         Catch ex As Exception
+                            If Me.SP.IsOpen Then Me.SP.Close()
                         End Try
                         txtKodeBarang.Text = txtKodePulsa.Text
                         ' Sumber is "Mopul" only for this CEK_BARANG call and goes back to
@@ -279,10 +282,11 @@ Partial Public Class Sales
                     .PortName = My.Settings.Port_Name
                     If Not .IsOpen Then .Open()
                     .Write(Chr(12))
-                    .WriteLine("BERHASIL..!!")
+                    .WriteLine("MOHON TUNGGU...")
                     If .IsOpen Then .Close()
                 End With
             Catch ex As Exception
+                If Me.SP.IsOpen Then Me.SP.Close()
             End Try
         Else
             ' A failed transaction also ends any automatic checking and resets the counter for the
@@ -334,14 +338,13 @@ Partial Public Class Sales
                 requestStream.Write(dataToPost, 0, dataToPost.Length)
             End Using
 
-            Dim httpResponse As HttpWebResponse
-            httpResponse = CType(httpWebRequest.GetResponse(), HttpWebResponse)
-
             Dim da As XmlDocument = New XmlDocument
-            Dim reader As XmlTextReader = Nothing
-            reader = New XmlTextReader(httpResponse.GetResponseStream())
-            reader.XmlResolver = Nothing
-            da.Load(reader)
+            Using httpResponse As HttpWebResponse = CType(httpWebRequest.GetResponse(), HttpWebResponse)
+                Dim reader As XmlTextReader = Nothing
+                reader = New XmlTextReader(httpResponse.GetResponseStream())
+                reader.XmlResolver = Nothing
+                da.Load(reader)
+            End Using
 
             Dim xmlReader As New XmlNodeReader(da)
             Dim ds As New DataSet()
