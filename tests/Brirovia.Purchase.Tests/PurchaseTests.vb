@@ -94,6 +94,7 @@ Public Class PurchaseTests
         b.Close()
     End Sub
 
+
     <Fact>
     Public Sub ItemWithoutCodeIsRefused()
         Dim b = Opened(App.Forms.Barang)
@@ -115,6 +116,18 @@ Public Class PurchaseTests
         Click(App.Forms.History_HPP.btnRefresh)
         Assert.Contains(App.Forms.History_HPP.DGX.Rows.Cast(Of DataGridViewRow), Function(r) CDec(r.Cells("HPP").Value) = 11000D)
         App.Forms.History_HPP.Close() : b.Close()
+    End Sub
+
+    ' A mistyped opening stock (a second point) is refused; the stored opening stock stays.
+    <Fact>
+    Public Sub MistypedOpeningStockKeepsTheStoredOne()
+        Dim b = LoadedBarang("P105")
+        SalesFixture.Exec(fx.Cs, "DELETE FROM Stock_Awal WHERE KodeBrg='P105'; INSERT INTO Stock_Awal (KodeBrg,Lokasi,Stock_A) VALUES ('P105','" & b.cboLocation.Text & "',5)")
+        fx.Answer("No")
+        Type(b.txtStock_A, "7..")
+        Click(b.btnSimpan)
+        Assert.Equal(5D, Num("SELECT ISNULL(SUM(Stock_A),0) FROM Stock_Awal WHERE KodeBrg='P105'"))
+        b.Close()
     End Sub
 
     <Fact>
