@@ -94,6 +94,23 @@ Public Class PurchaseTests
         b.Close()
     End Sub
 
+    ' A taxable item's cost typed with tax prices the item at the set tax rate (here 11 %).
+    <Fact>
+    Public Sub PriceFromCostWithTaxUsesTheSetRate()
+        Dim ppn = Brirovia.My.Settings.PPN, rate = GlobalVariable.PPN_Val
+        Brirovia.My.Settings.PPN = True : GlobalVariable.PPN_Val = 1.11
+        Try
+            Dim b = Opened(App.Forms.Barang)
+            Click(b.btnBaru)
+            b.chkBKP.Checked = True
+            Raise(b.txtHPPIncl, "OnGotFocus", EventArgs.Empty)
+            Type(b.txtHPPIncl, "11100", Keys.Enter)
+            Assert.Equal(Math.Round(10000 * 1.11 * CDbl(Brirovia.My.Settings.Ratio_HJ), 2), Math.Round(CDbl(b.txtHarga.Text), 2))
+            b.Close()
+        Finally
+            Brirovia.My.Settings.PPN = ppn : GlobalVariable.PPN_Val = rate
+        End Try
+    End Sub
 
     <Fact>
     Public Sub ItemWithoutCodeIsRefused()
