@@ -160,6 +160,28 @@ Public Class PurchaseTests
     End Sub
 
     <Fact>
+    Public Sub CommissionKeptWhenTheNewOneIsMistyped()
+        Dim b = LoadedBarang("P103")
+        SalesFixture.Exec(fx.Cs, "DELETE FROM Barang_Komisi WHERE KodeBrg='P103';INSERT INTO Barang_Komisi VALUES ('P103',5)")
+        Click(b.btnKomisi)
+        Dim k = App.Forms.Barang_Komisi
+        fx.Answer("No")
+        Type(k.txtKomisi, "7..5")
+        Click(k.btnSave)
+        Assert.Equal(5D, Num("SELECT Komisi FROM Barang_Komisi WHERE KodeBrg='P103'"))
+        k.Close() : b.Close()
+    End Sub
+
+    <Fact>
+    Public Sub UnitCostCalculatorFollowsAChangedQuantity()
+        Dim c = Opened(App.Forms.Calculator_Disc)
+        Type(c.txtQty, "10") : Type(c.txtHPP, "1000000") : Type(c.txtDisc1, "10") : Type(c.txtDisc2, "5")
+        Type(c.txtQty, "20")
+        Assert.Equal("42,750.00", c.txtHPP_OK.Text)
+        c.Close()
+    End Sub
+
+    <Fact>
     Public Sub PurchaseOfTwoItemsRaisesTheirStock()
         Dim s1 = Stock("BRG1", "TK"), s2 = Stock("BRG2", "TK")
         Dim p = App.Forms.Purchase
