@@ -203,6 +203,16 @@ Public Class AccountingTests
     End Sub
 
     <Fact>
+    Sub Special_prices_not_added_for_all_items_under_a_code_not_looked_up()
+        Dim csp = MyProject.Forms.CSP
+        csp.MdiParent = MyProject.Forms.MDI_Parent : csp.Show()
+        csp.txtKode.Text = "CSPX"
+        Click(csp.btnAddAll)
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM CSP WHERE Customer=@C", "@C", "CSPX")))
+        csp.Close()
+    End Sub
+
+    <Fact>
     Sub Member_registered_for_a_customer()
         AddCustomer("CAG1")
         MyProject.Forms.MDI_Parent.mnuAnggotaMaster.PerformClick()
@@ -243,5 +253,18 @@ Public Class AccountingTests
         Click(mp.btnRefresh)
         Click(mp.btnProses)
         Assert.Equal(300000D + CDec(MySettings.Default.KuponBelanja), CDec(Scalar("SELECT SUM(Bayar) FROM Piutang WHERE Customer='MP1'")))
+    End Sub
+
+    <Fact>
+    Sub Multi_payment_not_imported_with_a_coupon_that_is_not_a_number()
+        Dim mp = MyProject.Forms.Customer_MultiPayment
+        mp.MdiParent = MyProject.Forms.MDI_Parent : mp.Show()
+        ' A period of its own, a year back.
+        Dim dari = Today.AddYears(-1)
+        mp.dtDari.Value = dari : mp.dtSampai.Value = dari
+        mp.txtKuponBelanja.Text = "Rp 5,000"
+        Click(mp.btnImport)
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Customer_MultiPayment WHERE Dari=@D", "@D", dari)))
+        mp.Close()
     End Sub
 End Class
