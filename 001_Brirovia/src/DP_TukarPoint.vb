@@ -119,14 +119,14 @@ Public Class DP_TukarPoint
             panjang4 = Len(strSatuan)
 
             ' Fixed columns: quantity is right-aligned to 4 and the unit is left-aligned to 5. A
-            ' unit longer than 5 keeps only its first 4 characters.
+            ' unit longer than 5 keeps only its first 5 characters.
             If panjang <= 4 Then
                 strQty = Space(4 - panjang) & strQty
             End If
             If panjang4 <= 5 Then
                 strSatuan = strSatuan & Space(5 - panjang4)
             Else
-                strSatuan = strSatuan.Remove(4, panjang4 - 4)
+                strSatuan = strSatuan.Remove(5, panjang4 - 5)
             End If
 
             ' Points wider than 9 digits are not padded, so that line runs wider than the others.
