@@ -138,6 +138,21 @@ Public Class StartupTests
         WaitFor(Function() MyProject.Forms.Login.Visible)
     End Sub
 
+    ' Server Setting saved as it opened keeps the saved SQL Server authentication the start logs in with.
+    <Fact>
+    Public Sub ServerSettingSavedUnchangedKeepsTheSqlServerAuthentication()
+        Dim a = MyProject.Forms.DB_Attach
+        a.Status = "Setting"
+        a.Show()
+        Try
+            Dialogs(Sub() a.btnSave.PerformClick())
+            Assert.Equal("SQL Server Authentication", MySettings.Default.Authentication)
+        Finally
+            a.Close()
+            MySettings.Default.Authentication = "SQL Server Authentication"
+        End Try
+    End Sub
+
     ' A settings file that can't be read (an unescaped "&") ends the splash in a message that
     ' names the file, instead of a wait with no window.
     <Fact>
