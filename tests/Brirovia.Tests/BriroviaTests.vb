@@ -166,6 +166,46 @@ Public Class BriroviaTests
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Lokasi WHERE Kode='ZZ'")))
     End Sub
 
+    ' A backup cancelled in its file dialog leaves the earlier backup file where it is.
+    <Fact>
+    Public Sub CancelledBackupKeepsTheEarlierBackupFile()
+        Dim bak = Path.Combine(Environment.CurrentDirectory, "Brirovia.Bak")
+        File.WriteAllText(bak, "earlier backup")
+        Dim m = MyProject.Forms.DB_Maintenance
+        m.Show()
+        Answer = Function(f)
+                     If f.GetType().Namespace <> "System.Windows.Forms" OrElse f.GetType().Name = "MessageBoxForm" Then Return False
+                     Dim cancel = Flatten(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Cancel")
+                     If cancel Is Nothing Then Return False
+                     cancel.PerformClick()
+                     Return True
+                 End Function
+        Try
+            Dialogs(Sub() m.btnbackup.PerformClick())
+            Assert.True(File.Exists(bak))
+        Finally
+            Answer = Function(f) False
+            File.Delete(bak)
+        End Try
+    End Sub
+
+    ' A full CSV replace whose load fails (a row without a code) keeps the items.
+    <Fact>
+    Public Sub CsvReplaceWhoseLoadFailsKeepsTheItems()
+        SQL_Safe.ExecuteNonQuerySafe(New SqlCommand("INSERT INTO Barang (Kode,Nama,Jenis,Satuan,Satuan_G,HPP,Harga_G,Harga,Harga_GS,Harga_DO,Stock_A,Disc,Status,Stock_Minimum,Consignor,Stocked,BKP,Gambar,Point_Enabled) VALUES " &
+                                                     "('IMP1','Gula 1kg',1,'PCS',0,10000,12000,13000,12000,12000,0,0,1,0,'-',1,1,'',1)"))
+        Dim csv = Path.Combine(Path.GetTempPath(), StartFixture.Db & ".csv")
+        File.WriteAllText(csv, "Kode,Nama,Jenis,Satuan,Satuan_G,HPP,Harga_G,Harga,Stock_A,Disc,Status,Stock_Minimum,Consignor,Stocked,BKP,Gambar,Harga_GS,Point_Enabled,Harga_DO" & vbLf &
+                               ",Teh 1kg,1,PCS,0,9000,11000,12000,0,0,TRUE,0,-,TRUE,TRUE,,11000,TRUE,11000" & vbLf)
+        AcceptFileDialogs(csv)
+        Try
+            Dialogs(Sub() MyProject.Forms.Dialog_Import.CSV_Replace())
+        Finally
+            Answer = Function(f) False
+        End Try
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Barang WHERE Kode='IMP1'")))
+    End Sub
+
     <Fact>
     Public Sub RightsOfARestrictedLevelHideItsMenusForItsUser()
         Dim h = MyProject.Forms.Hak_AksesFrm
