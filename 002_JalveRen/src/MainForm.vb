@@ -57,10 +57,9 @@ Public Class MainForm
             Windows.Forms.Cursor.Current = Cursors.Default
             If dataSources IsNot Nothing Then
                 dataSources.Dispose()
-                ' The first server found replaces the typed text only when the scan returned a
-                ' table. If the enumeration threw, dataSources is still Nothing and the typed text
-                ' is kept.
-                If cmbServer.Items.Count > 0 Then
+                ' The first server found is selected only when the scan returned a table and no
+                ' server name has been typed. If the enumeration threw, dataSources is still Nothing.
+                If cmbServer.Text = "" AndAlso cmbServer.Items.Count > 0 Then
                     cmbServer.Text = CStr(cmbServer.Items(0))
                 End If
             End If
