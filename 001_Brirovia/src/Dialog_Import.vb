@@ -44,21 +44,27 @@ Public Class Dialog_Import
                 GlobalVariable.cmdExcel.Fill(GlobalVariable.DsExcel)
                 GlobalVariable.DtExcel = GlobalVariable.DsExcel.Tables("Temp_Excel")
 
+                ' The delete and the copy share one transaction, so a failed copy leaves Barang as it was.
+                _cmd.Connection = GlobalVariable.CONN.Open
+                Using trans As SqlTransaction = _cmd.Connection.BeginTransaction()
+                _cmd.Transaction = trans
                 _cmd.CommandText = "DELETE FROM Barang"
-                SQL_Safe.ExecuteNonQuerySafe(_cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                _cmd.ExecuteNonQuery()
                 _cmd = Nothing
 
                 ' An empty sheet skips the copy, so full replace then leaves Barang empty.
                 If GlobalVariable.DtExcel.Rows.Count > 0 Then
                     ' SqlBulkCopy has no column mappings here, so it matches columns by position.
                     ' The sheet's column order must equal the destination table's.
-                    Using bulkCopy As SqlBulkCopy = New SqlBulkCopy(GlobalVariable.CNStr)
+                    Using bulkCopy As SqlBulkCopy = New SqlBulkCopy(trans.Connection, SqlBulkCopyOptions.Default, trans)
                         bulkCopy.DestinationTableName = "Barang"
                         ' Rows are sent to the server in batches of 10000.
                         bulkCopy.BatchSize = 10000
                         bulkCopy.WriteToServer(GlobalVariable.DtExcel)
                     End Using
                 End If
+                trans.Commit()
+                End Using
 
                 GlobalVariable.OleDB.Close()
                 MsgBox("Import Sukses", MsgBoxStyle.Information)
