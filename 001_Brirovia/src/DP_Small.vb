@@ -633,10 +633,13 @@ Public Class DP_Small
     Public Sub Print_To_Printer()
         StartPrint()
         If prn.PrinterIsOpen Then
-            PrintHeader()
-            PrintBody()
-            PrintFooter()
-            EndPrint()
+            Try
+                PrintHeader()
+                PrintBody()
+                PrintFooter()
+            Finally
+                EndPrint()
+            End Try
         End If
     End Sub
 
