@@ -288,13 +288,16 @@ Public Class DP_Medium
         End If
         Call StartPrint()
         If prn.PrinterIsOpen Then
-            Call PrintHeader()
-            Call PrintBody()
+            Try
+                Call PrintHeader()
+                Call PrintBody()
 
 
-            Call PrintFooter()
+                Call PrintFooter()
 
-            Call EndPrint()
+            Finally
+                Call EndPrint()
+            End Try
         End If
     End Sub
 
