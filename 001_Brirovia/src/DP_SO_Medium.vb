@@ -189,10 +189,13 @@ Public Class DP_SO_Medium
     Public Sub Print_To_Printer()
         StartPrint()
         If prn.PrinterIsOpen Then
-            PrintHeader()
-            PrintBody()
-            PrintFooter()
-            EndPrint()
+            Try
+                PrintHeader()
+                PrintBody()
+                PrintFooter()
+            Finally
+                EndPrint()
+            End Try
         End If
     End Sub
 End Class
