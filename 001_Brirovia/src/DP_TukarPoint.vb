@@ -243,11 +243,13 @@ Public Class DP_TukarPoint
     Public Sub Print_To_Printer()
         StartPrint()
         If prn.PrinterIsOpen Then
-            PrintHeader()
-            PrintBody()
-            PrintFooter()
-
-            EndPrint()
+            Try
+                PrintHeader()
+                PrintBody()
+                PrintFooter()
+            Finally
+                EndPrint()
+            End Try
         End If
     End Sub
 
