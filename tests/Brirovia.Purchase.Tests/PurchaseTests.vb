@@ -147,6 +147,24 @@ Public Class PurchaseTests
         b.Close()
     End Sub
 
+    ' A new HPP saved from the item (its HPP button) keeps its profit-or-loss record when the form closes itself.
+    <Fact>
+    Public Sub HppChangeSavedFromTheItemKeepsItsProfitRecord()
+        Dim b = LoadedBarang("P103")
+        SalesFixture.Exec(fx.Cs, "DELETE FROM Stock_Awal WHERE KodeBrg='P103'; INSERT INTO Stock_Awal (KodeBrg,Lokasi,Stock_A) VALUES ('P103','TK',10)")
+        Click(b.btnHPP)
+        Dim l = App.Forms.LR_By_HPP
+        Dim NoTrx = l.txtNoTrx.Text
+        fx.Answer("No")
+        Raise(l.txtHPP_Baru, "OnGotFocus", EventArgs.Empty)
+        Type(l.txtHPP_Baru, "12000", Keys.Enter)
+        Click(l.btnSimpan)
+        ' Under Mono the form stays open after its Close here; its close handler runs as a close would run it.
+        If Not l.IsDisposed Then Raise(l, "OnFormClosed", New FormClosedEventArgs(CloseReason.UserClosing)) : l.Dispose()
+        Assert.Equal(20000D, Num("SELECT Subtotal FROM LR_By_HPP WHERE NoTrx=@p0", NoTrx))
+        b.Close()
+    End Sub
+
     <Fact>
     Public Sub PriceTierSavedForAnItem()
         Dim b = LoadedBarang("P102")
