@@ -127,7 +127,7 @@ Public Class Stock_Kritis
             Dim dsSales As New DataSet
             Dim Directory As String
 
-            dsSales.Tables.Add(dtStock_Kritis)
+            dsSales.Tables.Add(dtStock_Kritis.Copy())
             ' The file name is fixed, e.g. a chosen folder C:\Out gives C:\Out\Stock Kritis.xls.
             Directory = ExportFolder.SelectedPath & "\Stock Kritis.xls"
 
