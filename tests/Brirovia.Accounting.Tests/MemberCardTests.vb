@@ -30,4 +30,16 @@ Public Class MemberCardTests
         Assert.All(cards, Sub(r) Assert.Equal(&H89, CType(r("Member"), Byte())(0)))
         g.Close()
     End Sub
+
+    <Fact>
+    Sub Buat_Member_with_a_zero_count_keeps_the_cards_made_before()
+        Dim g = MyProject.Forms.Member_Generator
+        g.MdiParent = MyProject.Forms.MDI_Parent : g.Show()
+        g.txtJumlah.Text = "2" : g.txtFront.Text = "K" : g.txtSeriAwal.Text = "1"
+        g.btnProses.PerformClick()
+        g.txtJumlah.Text = "0"
+        g.btnProses.PerformClick()
+        Assert.Equal({"K0001", "K0002"}, ParamTable("SELECT Kode FROM Member ORDER BY Kode").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Kode"))))
+        g.Close()
+    End Sub
 End Class
