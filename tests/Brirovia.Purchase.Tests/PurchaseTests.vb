@@ -243,6 +243,27 @@ Public Class PurchaseTests
     End Sub
 
     <Fact>
+    Public Sub PurchaseOrderLeavesNoLineWhenItsOnlyLineIsDeleted()
+        Dim po = App.Forms.PO
+        po.Jenis_PO = "New"
+        po.MdiParent = App.Forms.MDI_Parent
+        Opened(po)
+        Dim NoPO = po.txtNoFak.Text
+        Type(po.txtKode_S, "S01", Keys.Enter)
+        Type(po.txtKodeBarang, "BRG2", Keys.Enter)
+        Type(po.txtQty, "2") : Type(po.txtHPP, "8000") : Type(po.txtDisc, "0")
+        Press(po.txtDisc, Keys.Enter) : Press(po.txtDisc2, Keys.Enter) : Press(po.txtDisc3, Keys.Enter) : Press(po.txtKeterangan, Keys.Enter)
+        Assert.Equal(1, po.DGX.RowCount)
+        po.DGX.CurrentCell = po.DGX.Rows(0).Cells("KodeBrg")
+        fx.Answer("Yes")
+        Press(po.DGX, Keys.Delete)
+        fx.Answer("OK")
+        Assert.Equal(0, CInt(fx.Scalar("SELECT COUNT(*) FROM PODetailTemp WHERE NoFak=@p0", NoPO)))
+        Assert.Equal(0, po.DGX.RowCount)
+        po.Close()
+    End Sub
+
+    <Fact>
     Public Sub PurchaseReturnAndPayablePaymentRecorded()
         SalesFixture.Exec(fx.Cs, "DELETE FROM BeliHead WHERE NoFaktur='BX1'; DELETE FROM BeliDetail WHERE NoFak='BX1';" &
                                  "INSERT INTO BeliHead (NoFaktur,TglFaktur,JTempo,Supplier,Total,Discount,Disc_Akhir,Bayar,Sisa,Lunas,Sisa_Faktur,Jurnal_ID,PPN) VALUES ('BX1',CAST(GETDATE() AS date),CAST(GETDATE() AS date),'S01',30000,0,0,0,30000,0,30000,'Auto','Non PPN');" &
