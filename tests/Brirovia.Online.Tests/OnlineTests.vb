@@ -197,4 +197,22 @@ Public Class OnlineTests
         End Using
         m.Close()
     End Sub
+
+    <Fact>
+    Public Sub HotspotVoucherIsNotPrintedWhenTheRouterRefusesIt()
+        MySettings.Default.Hotspot_Host = "127.0.0.1" : MySettings.Default.Hotspot_UserName = "" : MySettings.Default.Hotspot_DefaultProfile = "default"
+        Dim slip = Path.Combine(fx.Spool, "POS58.prn")
+        Dim before = If(File.Exists(slip), File.ReadAllText(slip).Length, 0)
+        Dim m = App.Mikrotik
+        m.Show()
+        m.txtJumlahVoucher.Text = "1" : m.txtPanjangVoucher.Text = "6" : m.cboProfileHotspot.Text = "default"
+        fx.Answer("No")
+        Try
+            GetType(Mikrotik).GetMethod("Proses_Print", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m, Nothing)
+        Finally
+            MySettings.Default.Hotspot_UserName = "admin"
+            m.Close()
+        End Try
+        Assert.DoesNotContain("VOUCHER HOTSPOT", If(File.Exists(slip), File.ReadAllText(slip).Substring(before), ""))
+    End Sub
 End Class
