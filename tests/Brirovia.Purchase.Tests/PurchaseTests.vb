@@ -222,6 +222,27 @@ Public Class PurchaseTests
         p.Close()
     End Sub
 
+    ' A scanned pack barcode (DUS of 12) selects the pack unit and fills the quantity with one pack: 12 items.
+    <Fact>
+    Public Sub PackBarcodeFillsOnePack()
+        SalesFixture.Exec(fx.Cs, "DELETE FROM Barang_Multi_Harga WHERE Kode='BRG2';" &
+                                 "INSERT INTO Barang_Multi_Harga (Kode,Qty_Min,Harga,Harga_Gab,Margin,Keterangan,Barcode) VALUES ('BRG2',12,9000,108000,0,'DUS','PK12')")
+        Refresh_Barang()
+        Dim p = App.Forms.Purchase
+        Try
+            p.Jenis_Purchase = "New"
+            p.MdiParent = App.Forms.MDI_Parent
+            Opened(p)
+            Type(p.txtKodeBarang, "PK12", Keys.Enter)
+            Press(p.txtDisc, Keys.Enter) : Press(p.txtDisc2, Keys.Enter) : Press(p.txtDisc3, Keys.Enter)
+            Assert.Equal(12D, Num("SELECT Qty FROM BeliDetailTemp WHERE NoFak=@p0 AND KodeBrg='BRG2'", p.txtNoFak.Text))
+        Finally
+            p.Close()
+            SalesFixture.Exec(fx.Cs, "DELETE FROM Barang_Multi_Harga WHERE Kode='BRG2'")
+            Refresh_Barang()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub PurchaseOrderMadeAndListed()
         Dim po = App.Forms.PO
@@ -333,6 +354,21 @@ Public Class PurchaseTests
         Click(ps.btnSimpan)
         Assert.Equal(s1 - 8, Stock("BRG1", "TK"))
         Assert.Equal(s2 + 3, Stock("BRG2", "TK"))
+        ps.Close()
+    End Sub
+
+    ' A target quantity of 0 is not calculated, so no HPP update divides by it.
+    <Fact>
+    Public Sub StockSplitToZeroQuantityIsNotCalculated()
+        Dim hpp = Num("SELECT HPP FROM Barang WHERE Kode='BRG2'")
+        Dim ps = Opened(App.Forms.Pecah_Stock)
+        Type(ps.txtKodeBrg, "BRG1", Keys.Enter)
+        Type(ps.txtQty, "8", Keys.Enter)
+        Type(ps.txtKodeBrg2, "BRG2", Keys.Enter)
+        fx.Answer("Yes")
+        Type(ps.txtQty2, "0", Keys.Enter)
+        Assert.Equal(hpp, Num("SELECT HPP FROM Barang WHERE Kode='BRG2'"))
+        Assert.False(ps.btnSimpan.Enabled)
         ps.Close()
     End Sub
 
