@@ -64,6 +64,22 @@ Public Class PostedTests
         Assert.Equal(lines, Count("SELECT COUNT(*) FROM Jurnal_Closed WHERE No_Trx=@J"))
     End Sub
 
+    ' Cancelling a range deletes only that range's journals: the day processed before, outside it, keeps its own.
+    <Fact>
+    Sub Cancelling_a_range_keeps_the_journal_of_a_day_outside_it()
+        Dim d11 = D.AddDays(1)
+        Dim heads = Function() CInt(ParamTable("SELECT COUNT(*) FROM Jurnal_Head WHERE No_Trx=@J", "@J", "2602111000").Rows(0)(0))
+        Dim mdi = MyProject.Forms.MDI_Parent
+        mdi.btnProsesJurnal.GetType().GetMethod("OnViewClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(mdi.btnProsesJurnal, Nothing)
+        Dim pj = MyProject.Forms.Proses_Jurnal
+        pj.dtDari.Value = d11 : pj.dtSampai.Value = d11
+        Dialogs(Sub() pj.btnProses.PerformClick())
+        Assert.Equal(1, heads())
+        pj.dtDari.Value = d11.AddDays(-5) : pj.dtSampai.Value = d11.AddDays(-5)
+        Dialogs(Sub() pj.btnBatal.PerformClick())
+        Assert.Equal(1, heads())
+    End Sub
+
     ' Laporan Keuangan for 14/12 and Tutup Buku to 14/12 take the journal of 14/12 (Kas -400,000) and leave out that
     ' of 15/12 (Kas +100,000): the statement's Kas opens at the last closing's balance and ends 400,000 lower, and
     ' the closing stores that.
