@@ -151,6 +151,24 @@ Public Class AccountingTests
         Assert.Contains("Pilih Proyek", String.Join("", Click(tp.btnSave)))
     End Sub
 
+    ' After an update, a new code typed without Enter in the code box is saved as a new project.
+    <Fact>
+    Sub Project_added_after_an_update()
+        ParamExec("DELETE FROM Project WHERE Kode IN ('PRA','PRB'); INSERT INTO Project (Kode,Divisi,Nama_Proyek,Nilai_Proyek,Selesai) VALUES ('PRA','D1','Gedung',1000,0)")
+        Dim btn = MyProject.Forms.MDI_Parent.btnProyek
+        btn.GetType().GetMethod("OnViewClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(btn, Nothing)
+        Dim pr = MyProject.Forms.Proyek
+        pr.txtKode.Text = "PRA"
+        Key(pr.txtKode, Keys.Enter)
+        pr.txtNama.Text = "Gedung Baru"
+        Click(pr.btnSimpan)
+        pr.txtKode.Text = "PRB" : pr.txtDiv.Text = "D1" : pr.txtNama.Text = "Jembatan" : pr.txtNilai.Text = "2000"
+        Key(pr.txtNilai, Keys.Enter)
+        Click(pr.btnSimpan)
+        Assert.Equal("Jembatan", Scalar("SELECT Nama_Proyek FROM Project WHERE Kode='PRB'"))
+        pr.Close()
+    End Sub
+
     <Fact>
     Sub Period_closed_and_reopened()
         Dim no = EnterJournal(MyProject.Forms.MDI_Parent.mnuKasMasuk, "4141011002", "30000", kredit:=True)
