@@ -163,6 +163,39 @@ Public Class ReportsTests
         f.Close()
     End Sub
 
+    ' Dead stock with criteria "= 7" selects an item that still has 7 in stock: the delete is refused.
+    <Fact>
+    Public Sub DeadStockDeleteIsRefusedForItemsThatHaveStock()
+        Dim sql = Sub(q As String)
+                      Using c As New SqlConnection(fx.Cs), cmd As New SqlCommand(q, c)
+                          c.Open()
+                          cmd.ExecuteNonQuery()
+                      End Using
+                  End Sub
+        sql("INSERT INTO Lokasi (Kode,Nama) VALUES ('TK','Toko');INSERT INTO Barang (Kode,Nama,Jenis,Satuan,HPP,Harga,Status,Stocked) VALUES ('BRG9','Sikat',1,'PCS',1000,2000,1,1);" &
+            "INSERT INTO Stock_Awal (KodeBrg,Lokasi,Stock_A) VALUES ('BRG9','TK',7)")
+        SELECT_Lokasi_Startup()
+        Dim f As New R_Dead_Stock
+        Try
+            f.Show()
+            Application.DoEvents()
+            f.txtStock.Text = "7"
+            f.btnDelete.PerformClick()
+            Application.DoEvents()
+            Assert.Equal("BRG9", CStr(CType(f.DGX.DataSource, DataTable).Rows.Cast(Of DataRow).Single()("Kode")))
+            Assert.Contains(fx.Messages, Function(m) m.Contains("Tidak Diizinkan"))
+            Using c As New SqlConnection(fx.Cs), cmd As New SqlCommand("SELECT COUNT(*) FROM Barang WHERE Kode='BRG9'", c)
+                c.Open()
+                Assert.Equal(1, CInt(cmd.ExecuteScalar()))
+            End Using
+        Finally
+            f.Close()
+            fx.Messages.Clear()
+            sql("DELETE FROM Barang WHERE Kode='BRG9';DELETE FROM Stock_Awal WHERE KodeBrg='BRG9';DELETE FROM Lokasi WHERE Kode='TK'")
+            SELECT_Lokasi_Startup()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ReportsHandsTheCrystalViewerItsReportParametersAndFormula()
         With Global.Brirovia.My.MyProject.Forms.Reports
@@ -182,6 +215,19 @@ Public Class ReportsTests
             .btnPreview.PerformClick()
             Assert.Contains("Selection: {Supplier_Detail.Kode}='S''01'", cryRpt.ToText())
             Assert.Empty(fx.Messages)
+            .Close()
+        End With
+    End Sub
+
+    ' Rugi Laba Divisi fills the report's parameters once, so each holds a single value.
+    <Fact>
+    Public Sub AccountingReportGetsEachParameterOnce()
+        ReportType = "Rugi Laba Divisi"
+        With Global.Brirovia.My.MyProject.Forms.Report_Accounting
+            .Show()
+            Dim text = cryRpt.ToText()
+            Assert.StartsWith("Report: rpt_RL_Divisi.rpt", text)
+            Assert.Contains("Naper = Toko Uji" & Environment.NewLine, text)
             .Close()
         End With
     End Sub
