@@ -43,4 +43,21 @@ Public Class SalesmanTests
             .Close()
         End With
     End Sub
+
+    ' An invoice timed in the afternoon of the period's last day is copied for the reports.
+    <Fact>
+    Public Sub SalesmanCopyTakesTheWholeLastDay()
+        Dim d As New Date(2025, 2, 10)
+        SalesFixture.Exec(fx.Cs, "INSERT INTO JualHead (NoFaktur,TglFaktur,Customer,Total,Salesman) VALUES ('SLM-END','2025-02-10T15:30:00','C01',1000,'Andi')")
+        With App.R_Sales_Salesman
+            .Show()
+            SalesFixture.Pump()
+            .dtDari.Value = d : .dtSampai.Value = d
+            .btnProcess.PerformClick()
+            SalesFixture.Pump()
+            Assert.Equal(1, CInt(fx.Scalar("SELECT COUNT(*) FROM Salesman_JualHead WHERE NoFaktur='SLM-END'")))
+            .Close()
+        End With
+        SalesFixture.Exec(fx.Cs, "DELETE FROM JualHead WHERE NoFaktur='SLM-END'")
+    End Sub
 End Class
