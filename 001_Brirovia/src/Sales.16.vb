@@ -106,11 +106,10 @@ Partial Public Class Sales
             Dim SpaceToAdd1, SpaceToAdd2 As Integer
             Dim Len_Nama_SL As Integer = Naper.Length
             If Naper.Length < 20 Then
-                ' An odd gap gives a half (for example 15 / 2 = 7.5), and assigning it to Integer
-                ' rounds to the nearest even number, so the two pads can add up to one more than
-                ' the gap. A name of 6 characters gives 7 spaces on each side, 20 in all.
-                SpaceToAdd1 = (20 - Naper.Length) / 2
-                SpaceToAdd2 = (20 - Naper.Length) / 2
+                ' An odd gap puts the extra space on the right, so the line is always 20
+                ' characters. A name of 5 characters gives 7 spaces before it and 8 after.
+                SpaceToAdd1 = (20 - Naper.Length) \ 2
+                SpaceToAdd2 = 20 - Naper.Length - SpaceToAdd1
             Else
                 SpaceToAdd1 = 0
                 SpaceToAdd2 = 0
@@ -135,6 +134,7 @@ Partial Public Class Sales
             End With
 
         Catch ex As Exception
+            If SP.IsOpen Then SP.Close()
         End Try
 
         EditMode = False
