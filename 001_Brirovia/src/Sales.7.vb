@@ -504,6 +504,7 @@ Partial Public Class Sales
                     End With
                 End If
             Catch
+                If SP.IsOpen Then SP.Close()
             End Try
         End If
 
