@@ -91,7 +91,7 @@ Partial Public Class Sales
                     End With
                 End If
             Catch ex As Exception
-
+                If SP IsNot Nothing AndAlso SP.IsOpen Then SP.Close()
             End Try
         Else
             ' An empty number only clears the display.
@@ -105,7 +105,7 @@ Partial Public Class Sales
                     End With
                 End If
             Catch ex As Exception
-
+                If SP IsNot Nothing AndAlso SP.IsOpen Then SP.Close()
             End Try
         End If
     End Sub
