@@ -118,7 +118,7 @@ Partial Public Class Sales
                     If .IsOpen = True Then .Close()
                 End With
             Catch ex As Exception
-
+                If SP.IsOpen Then SP.Close()
             End Try
         End If
 
