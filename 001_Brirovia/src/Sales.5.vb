@@ -33,7 +33,7 @@ Partial Public Class Sales
         Try
             If Not txtKodeBarang Is Nothing AndAlso Not String.IsNullOrEmpty(txtKodeBarang.Text) AndAlso Not GlobalVariable.dtFMultiHarga Is Nothing Then
                 If Qty_Multi = 0 Then Qty_Multi = 1
-                Dim Str2 As String = "Barcode='" & txtKodeBarang.Text & "'"
+                Dim Str2 As String = "Barcode='" & txtKodeBarang.Text.Replace("'", "''") & "'"
                 GlobalVariable.dvFMultiHarga = New DataView(GlobalVariable.dtFMultiHarga, Str2, "Barcode Asc", DataViewRowState.CurrentRows)
 
                 If Not GlobalVariable.dvFMultiHarga Is Nothing AndAlso GlobalVariable.dvFMultiHarga.Count > 0 Then
@@ -85,7 +85,7 @@ Partial Public Class Sales
             If Not txtKodeBarang Is Nothing AndAlso Not String.IsNullOrEmpty(txtKodeBarang.Text) AndAlso Not GlobalVariable.dtFBarang Is Nothing Then
                 If Qty_Multi = 0 Then Qty_Multi = 1
 
-                Dim Str As String = "Kode='" & txtKodeBarang.Text & "'  AND Status=1"
+                Dim Str As String = "Kode='" & txtKodeBarang.Text.Replace("'", "''") & "'  AND Status=1"
                 GlobalVariable.dvFBarang = New DataView(GlobalVariable.dtFBarang, Str, "Nama Asc", DataViewRowState.CurrentRows)
 
                 If Not GlobalVariable.dvFBarang Is Nothing AndAlso GlobalVariable.dvFBarang.Count > 0 Then
@@ -318,7 +318,7 @@ Partial Public Class Sales
 
         dt.Rows.Add(txtSatuanStandard.Text, 1)
 
-        Dim Str As String = "Kode='" & txtKodeBarang.Text & "'"
+        Dim Str As String = "Kode='" & txtKodeBarang.Text.Replace("'", "''") & "'"
         GlobalVariable.dvFMultiHarga = New DataView(GlobalVariable.dtFMultiHarga, Str, "Qty_Min Asc", DataViewRowState.CurrentRows)
         Dim dtFMultiHarga2 As New DataTable
         dtFMultiHarga2 = GlobalVariable.dvFMultiHarga.ToTable
@@ -393,9 +393,9 @@ Partial Public Class Sales
 
         Dim StrX As String
         If Qty >= 1 Then
-            StrX = "Kode='" & txtKodeBarang.Text & "' AND Qty_Min<=" & Convert.ToDecimal(Qty) & " AND Qty_Min >=1"
+            StrX = "Kode='" & txtKodeBarang.Text.Replace("'", "''") & "' AND Qty_Min<=" & Convert.ToDecimal(Qty) & " AND Qty_Min >=1"
         Else
-            StrX = "Kode='" & txtKodeBarang.Text & "' AND Qty_Min<=" & Convert.ToDecimal(Qty)
+            StrX = "Kode='" & txtKodeBarang.Text.Replace("'", "''") & "' AND Qty_Min<=" & Convert.ToDecimal(Qty)
         End If
 
         GlobalVariable.dvFMultiHarga = New DataView(GlobalVariable.dtFMultiHarga, StrX, "Qty_Min DESC", DataViewRowState.CurrentRows)
@@ -414,7 +414,7 @@ Partial Public Class Sales
     ''' </summary>
     Private Sub CEK_Harga_Standard(ByVal KodeBrg As String)
         'ini dipanggil di method CEK_Harga dan Beri Harga Standard.
-        Dim Str As String = "Kode='" & KodeBrg & "'"
+        Dim Str As String = "Kode='" & KodeBrg.Replace("'", "''") & "'"
         GlobalVariable.dvFBarang = New DataView(GlobalVariable.dtFBarang, Str, "Nama Asc", DataViewRowState.CurrentRows)
         If Not GlobalVariable.dvFBarang Is Nothing AndAlso GlobalVariable.dvFBarang.Count > 0 Then
             If Not IsDBNull(GlobalVariable.dvFBarang(0).Item("Harga")) Then
