@@ -351,8 +351,8 @@ Partial Public Class Sales_Multi
                     If Naper.Length < 20 Then
                         ' Centres the name on a 20-character line. A length of 10 gives 5 spaces
                         ' on each side.
-                        padStart = (20 - Naper.Length) / 2
-                        padEnd = (20 - Naper.Length) / 2
+                        padStart = (20 - Naper.Length) \ 2
+                        padEnd = 20 - Naper.Length - padStart
                     Else
                         padStart = 0
                         padEnd = 0
@@ -370,7 +370,7 @@ Partial Public Class Sales_Multi
                     End With
 
                 Catch ex As Exception
-
+                    If SP.IsOpen Then SP.Close()
                 End Try
             End If
         End If
