@@ -43,7 +43,7 @@ Partial Public Class Sales_Multi
                     End If
                 End With
             Catch ex As Exception
-
+                If SP.IsOpen Then SP.Close()
             End Try
         End If
     End Sub
@@ -150,8 +150,8 @@ Partial Public Class Sales_Multi
             If GlobalVariable.Naper.Length < 20 Then
                 ' Centers the name in 20 columns, e.g. 14 characters gives 3 spaces on each side.
                 ' Names of 20 or more characters get no padding.
-                Lw = (20 - GlobalVariable.Naper.Length) / 2
-                Rw = (20 - GlobalVariable.Naper.Length) / 2
+                Lw = (20 - GlobalVariable.Naper.Length) \ 2
+                Rw = 20 - GlobalVariable.Naper.Length - Lw
             Else
                 Lw = 0
                 Rw = 0
@@ -169,7 +169,7 @@ Partial Public Class Sales_Multi
                 End If
             End With
         Catch ex As Exception
-
+            If SP.IsOpen Then SP.Close()
         End Try
         EditMode = False
     End Sub
@@ -399,6 +399,7 @@ Partial Public Class Sales_Multi
                     End If
                 End With
             Catch ex As Exception
+                If SP.IsOpen Then SP.Close()
             End Try
         End If
 
