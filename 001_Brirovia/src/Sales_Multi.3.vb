@@ -255,7 +255,7 @@ Partial Public Class Sales_Multi
                 End If
               End With
             Catch ex As Exception
-
+                If SP.IsOpen Then SP.Close()
             End Try
             txtKodeBarang.Text = txtKodePulsa.Text
             Sumber = "Mopul"
@@ -356,7 +356,7 @@ Partial Public Class Sales_Multi
           End If
         End With
       Catch ex As Exception
-
+        If SP.IsOpen Then SP.Close()
       End Try
     Else
       ' Any status other than 1 or 0 ends polling and resets CekCount before the failure is
