@@ -338,7 +338,7 @@ TOPUP_SHOPEE:
                     If .IsOpen Then .Close()
                 End With
             Catch ex As Exception
-
+                If SP.IsOpen Then SP.Close()
             End Try
 
         Else
@@ -356,7 +356,7 @@ TOPUP_SHOPEE:
                     If .IsOpen Then .Close()
                 End With
             Catch ex As Exception
-
+                If SP.IsOpen Then SP.Close()
             End Try
 
         End If
