@@ -386,7 +386,7 @@ Partial Public Class Sales_Multi
                     If .IsOpen Then .Close()
                 End With
             Catch ex As Exception
-
+                If SP.IsOpen Then SP.Close()
             End Try
         End If
         If Not Source_CEK_Barang = "Promo" Then
