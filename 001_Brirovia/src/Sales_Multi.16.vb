@@ -117,6 +117,7 @@ Partial Public Class Sales_Multi
             If txtMsg.Text <> "" Then SP.WriteLine(txtMsg.Text)
             SP.Close()
         Catch ex As Exception
+            If SP.IsOpen Then SP.Close()
         End Try
     End Sub
 
