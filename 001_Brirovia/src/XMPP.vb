@@ -220,6 +220,7 @@ Public Class XMPP
                     .Close()
                 End With
             Catch ex As Exception
+                If SP.IsOpen Then SP.Close()
             End Try
         Else
             Try
@@ -230,6 +231,7 @@ Public Class XMPP
                     .Close()
                 End With
             Catch ex As Exception
+                If SP.IsOpen Then SP.Close()
             End Try
         End If
 
