@@ -53,6 +53,23 @@ Public Class SalesTests
         Assert.NotEqual(noFak, App.Sales.txtNoFak.Text)
     End Sub
 
+    ' An item whose code has an apostrophe is found, priced and sold like any other.
+    <Fact>
+    Public Sub ItemWithAnApostropheInItsCodeIsSoldAtItsPrice()
+        If CInt(fx.Scalar("SELECT COUNT(*) FROM Barang WHERE Kode='BRG''3'")) = 0 Then
+            SalesFixture.Exec(fx.Cs, "INSERT INTO Barang (Kode,Nama,Jenis,Satuan,Satuan_G,HPP,Harga_G,Harga,Harga_GS,Harga_DO,Stock_A,Disc,Status,Stock_Minimum,Consignor,Stocked,BKP,Gambar,Point_Enabled) VALUES " &
+                                  "('BRG''3','Sisir',1,'PCS',0,2000,3000,4000,3000,3000,0,0,1,0,'-',1,1,'',1);INSERT INTO Stock_Awal (KodeBrg,Lokasi,Stock_A) VALUES ('BRG''3','TK',10)")
+            Refresh_Barang()
+        End If
+        OpenPos()
+        Dim noFak = App.Sales.txtNoFak.Text
+        ScanPos("BRG'3")
+        Assert.Equal(1, App.Sales.DGX.RowCount)
+        Pay("5000")
+        Assert.Equal(4000D, CDec(fx.Scalar("SELECT Total FROM JualHead WHERE NoFaktur=@p0", noFak)))
+        App.Payment_CashBack.OK_Button.PerformClick()
+    End Sub
+
     ' The cash of a POS sale is the Kas account's: JualHead.Kas_ID, which Proses Penjurnalan debits
     ' with the sale's total; the change given back is neither cash kept nor a (negative) receivable.
     <Fact>
