@@ -109,6 +109,17 @@ Public Class OnlineTests
         Assert.Equal("2", CStr(fx.Scalar("SELECT Status FROM MoPulPrepaid WHERE Ref_ID=@p0", ref)).Trim())
     End Sub
 
+    ' A top-up that cannot reach the provider shows the connection error, not the reply to the top-up before it.
+    <Fact>
+    Public Sub TopUpThatCannotReachTheProviderShowsAConnectionError()
+        OpenPpob(99999999)
+        Prepaid("5300098")
+        Assert.StartsWith("SALDO TIDAK CUKUP", App.Sales.RTBResponse.Text)
+        GetType(Sales).GetField("URL", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(App.Sales, "http://127.0.0.1:9/prepaid")
+        Prepaid("5300098")
+        Assert.Equal("KONEKSI ERROR", App.Sales.RTBResponse.Text)
+    End Sub
+
     <Fact>
     Public Sub BillInquiredFromSalesIsPaidSavedAndPrinted()
         Http("http://127.0.0.1:8081/deposit?amount=200000", "")
@@ -124,6 +135,25 @@ Public Class OnlineTests
         Dim slip = File.ReadAllText(Path.Combine(fx.Spool, "POS58.prn"))
         Assert.Contains("TAGIHAN : 100,000", slip)
         Assert.Contains("NR" & App.Postpaid_Result.str_id, slip)
+    End Sub
+
+    ' With the online copy on, the bill inquired is queued for upload under a key that finds its row.
+    <Fact>
+    Public Sub InquiredBillIsQueuedForUploadUnderItsOwnRow()
+        MySettings.Default.SemiOnlineDB = True
+        Try
+            OpenPpob(20500)
+            App.Sales.btnPascaBayar.PerformClick()
+            App.Sales.cboTipe.Text = "PLN Pasca Bayar"
+            App.Sales.txtNumber.Text = "5300001"
+            Dim ref = App.Sales.txtReff_ID_Postpaid.Text
+            App.Sales.btnTopup.PerformClick()
+            Dim col = CStr(fx.Scalar("SELECT TOP 1 KeyCol FROM DataUploader WHERE TableName='MoPulPostpaid' AND KeyVal=@p0", ref))
+            Assert.Equal(1, CInt(fx.Scalar("SELECT COUNT(*) FROM MoPulPostpaid WHERE " & col & "=@p0", ref)))
+        Finally
+            MySettings.Default.SemiOnlineDB = False
+            App.Postpaid_Result.Close()
+        End Try
     End Sub
 
     ' A bill inquiry the provider refuses (an unknown number) shows its answer code and description
