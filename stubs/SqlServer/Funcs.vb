@@ -231,11 +231,19 @@ Public Module Funcs
     End Function
 
     Private Function PatternRegex(p As String) As String
-        Dim sb As New StringBuilder
-        For Each ch In p
+        Dim sb As New StringBuilder, skip = 0
+        For i = 0 To p.Length - 1
+            Dim ch = p(i)
+            If skip > 0 Then skip -= 1 : Continue For
             Select Case ch
                 Case "%"c : sb.Append(".*")
                 Case "_"c : sb.Append(".")
+                Case "["c
+                    ' [abc], [a-z], [^a] and [_] are classes, as in SQL Server.
+                    Dim close = p.IndexOf("]"c, i + 1)
+                    If close < 0 Then sb.Append("\[") : Exit Select
+                    sb.Append("[" & p.Substring(i + 1, close - i - 1).Replace("\", "\\") & "]")
+                    skip = close - i
                 Case Else : sb.Append(Regex.Escape(ch.ToString()))
             End Select
         Next
@@ -331,6 +339,9 @@ Public Module Funcs
                                      Dim m = Regex.Match(Str(a(1)), PatternRegex(p), RegexOptions.IgnoreCase)
                                      Return If(m.Success, CLng(m.Index + 1), 0L)
                                  End Function)
+        ' X LIKE Y calls like(Y, X): SQL Server's LIKE, with [ ] classes and case ignored.
+        F(conn, "like", Function(a) If(IsNul(a(0)) OrElse IsNul(a(1)), DBNull.Value,
+                                       CObj(If(Regex.IsMatch(Str(a(1)), "^(?:" & PatternRegex(Str(a(0))) & ")$", RegexOptions.IgnoreCase Or RegexOptions.Singleline), 1L, 0L))))
         F(conn, "tsql_replicate", Function(a) If(IsNul(a(0)) OrElse IsNul(a(1)), DBNull.Value, String.Concat(Enumerable.Repeat(Str(a(0)), Math.Max(0, CInt(Num(a(1))))))))
         F1(conn, "tsql_space", Function(v) New String(" "c, Math.Max(0, CInt(Num(v)))))
         F1(conn, "tsql_reverse", Function(v) New String(Str(v).Reverse().ToArray()))
