@@ -217,18 +217,6 @@ Public Class Customer_List
         SHOW_DATA()
     End Sub
 
-    Private Function EscapeLike(ByVal Text As String) As String
-        Dim sb As New System.Text.StringBuilder
-        For Each c As Char In Text
-            If c = "["c OrElse c = "]"c OrElse c = "*"c OrElse c = "%"c Then
-                sb.Append("[").Append(c).Append("]")
-            Else
-                sb.Append(c)
-            End If
-        Next
-        Return sb.ToString()
-    End Function
-
     Dim Filter As String
     Dim Progress As Integer = 0
     ''' <summary>

@@ -285,7 +285,7 @@ Public Class Find_Account
         ' Doubling single quotes keeps names with an apostrophe valid in the DataView expression.
         ' The % on both sides matches the typed text anywhere in NamaAkun, so an empty box gives
         ' '%%' and any name matches.
-        Filter = "NamaAkun Like '%" & txtCari.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%'"
+        Filter = "NamaAkun Like '%" & EscapeLike(txtCari.Text.Replace("'", "''")) & "%'"
         DGX_FAkun()
         FORMAT_DGX()
     End Sub

@@ -603,18 +603,6 @@ Public Class Find_Barang
         FORMAT_DGX()
     End Sub
 
-    Private Function EscapeLike(ByVal Text As String) As String
-        Dim sb As New System.Text.StringBuilder
-        For Each c As Char In Text
-            If c = "*"c Or c = "%"c Or c = "["c Or c = "]"c Then
-                sb.Append("[").Append(c).Append("]")
-            Else
-                sb.Append(c)
-            End If
-        Next
-        Return sb.ToString
-    End Function
-
     ''' <summary>
     ''' Focus returns to the search box every time the dialog is activated.
     ''' </summary>

@@ -278,7 +278,7 @@ Public Class Find_Customer
     End Sub
 
     Private Sub txtCariNama_TextChanged(sender As Object, e As EventArgs) Handles txtCariNama.TextChanged
-        Filter = "Nama Like '%" & txtCariNama.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") & "%' And Kode<>'000'"
+        Filter = "Nama Like '%" & EscapeLike(txtCariNama.Text.Replace("'", "''")) & "%' And Kode<>'000'"
         SHOW_DATA()
     End Sub
 

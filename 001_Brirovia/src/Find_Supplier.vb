@@ -202,18 +202,6 @@ Public Class Find_Supplier
         e.Handled = "'".Contains(e.KeyChar.ToString())
     End Sub
 
-    Private Function EscapeLike(ByVal s As String) As String
-        Dim sb As New System.Text.StringBuilder()
-        For Each c As Char In s
-            If c = "*"c OrElse c = "%"c OrElse c = "["c OrElse c = "]"c Then
-                sb.Append("[").Append(c).Append("]")
-            Else
-                sb.Append(c)
-            End If
-        Next
-        Return sb.ToString()
-    End Function
-
     Private Sub txtCariNama_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCariNama.TextChanged
         ' Each search box overwrites Filter, so only the box edited last applies and the other
         ' box's text is ignored.

@@ -30,6 +30,20 @@ Module Fungsi
         End If
     End Function
 
+    ' Text for a DataView RowFilter LIKE pattern: [, ], * and % are wrapped in brackets so they match
+    ' themselves (the apostrophe is the caller's).
+    Public Function EscapeLike(ByVal Text As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In Text
+            If c = "["c OrElse c = "]"c OrElse c = "*"c OrElse c = "%"c Then
+                sb.Append("[").Append(c).Append("]")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString()
+    End Function
+
 
     ''' <summary>
     ''' Spells a whole number in Indonesian words for amounts. Each word carries a leading space,

@@ -179,7 +179,7 @@ Public Class Supplier_List
         SELECT_Supplier()
         ' Quotes are doubled so the text stays inside the Like literal. Code 000 is excluded here
         ' as well as in the SQL.
-        Filter = "Nama Like '%" + txtCariNama.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") + "%' And Kode<>'000'"
+        Filter = "Nama Like '%" + EscapeLike(txtCariNama.Text.Replace("'", "''")) + "%' And Kode<>'000'"
         SHOW_DATA()
     End Sub
 
@@ -208,7 +208,7 @@ Public Class Supplier_List
 
     Private Sub txtCariNama_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCariNama.TextChanged
         ' The name filter replaces any code filter, so only one search applies at a time.
-        Filter = "Nama Like '%" + txtCariNama.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") + "%' And Kode<>'000'"
+        Filter = "Nama Like '%" + EscapeLike(txtCariNama.Text.Replace("'", "''")) + "%' And Kode<>'000'"
         SHOW_DATA()
     End Sub
 
@@ -232,7 +232,7 @@ Public Class Supplier_List
     End Sub
 
     Private Sub txtCariKode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCariKode.TextChanged
-        Filter = "Kode Like '%" + txtCariKode.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") + "%' And Kode<>'000'"
+        Filter = "Kode Like '%" + EscapeLike(txtCariKode.Text.Replace("'", "''")) + "%' And Kode<>'000'"
         SHOW_DATA()
     End Sub
 
@@ -248,7 +248,7 @@ Public Class Supplier_List
         strSQLSupplier = "Select * From Supplier_Detail Where Kode<>'000' Order By Kode"
         SELECT_Supplier()
         ' Refresh reloads from the database and reapplies the code search, not the name search.
-        Filter = "Kode Like '%" + txtCariKode.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]") + "%' And Kode<>'000'"
+        Filter = "Kode Like '%" + EscapeLike(txtCariKode.Text.Replace("'", "''")) + "%' And Kode<>'000'"
         SHOW_DATA()
     End Sub
 
