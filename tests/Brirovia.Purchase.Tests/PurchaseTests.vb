@@ -243,17 +243,23 @@ Public Class PurchaseTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub PurchaseOrderMadeAndListed()
+    ' A new purchase order for supplier S01 with one line of BRG2 at 8,000, entered as a user does.
+    Private Function NewPurchaseOrderWithALine(Qty As String) As PO
         Dim po = App.Forms.PO
         po.Jenis_PO = "New"
         po.MdiParent = App.Forms.MDI_Parent
         Opened(po)
-        Dim NoPO = po.txtNoFak.Text
         Type(po.txtKode_S, "S01", Keys.Enter)
         Type(po.txtKodeBarang, "BRG2", Keys.Enter)
-        Type(po.txtQty, "6") : Type(po.txtHPP, "8000") : Type(po.txtDisc, "0")
+        Type(po.txtQty, Qty) : Type(po.txtHPP, "8000") : Type(po.txtDisc, "0")
         Press(po.txtDisc, Keys.Enter) : Press(po.txtDisc2, Keys.Enter) : Press(po.txtDisc3, Keys.Enter) : Press(po.txtKeterangan, Keys.Enter)
+        Return po
+    End Function
+
+    <Fact>
+    Public Sub PurchaseOrderMadeAndListed()
+        Dim po = NewPurchaseOrderWithALine("6")
+        Dim NoPO = po.txtNoFak.Text
         Type(po.txtBayar, "48000")
         Click(po.btnSimpan)
         Assert.Equal(48000D, Num("SELECT Total FROM POHead WHERE NoFaktur=@p0", NoPO))
@@ -265,15 +271,8 @@ Public Class PurchaseTests
 
     <Fact>
     Public Sub PurchaseOrderLeavesNoLineWhenItsOnlyLineIsDeleted()
-        Dim po = App.Forms.PO
-        po.Jenis_PO = "New"
-        po.MdiParent = App.Forms.MDI_Parent
-        Opened(po)
+        Dim po = NewPurchaseOrderWithALine("2")
         Dim NoPO = po.txtNoFak.Text
-        Type(po.txtKode_S, "S01", Keys.Enter)
-        Type(po.txtKodeBarang, "BRG2", Keys.Enter)
-        Type(po.txtQty, "2") : Type(po.txtHPP, "8000") : Type(po.txtDisc, "0")
-        Press(po.txtDisc, Keys.Enter) : Press(po.txtDisc2, Keys.Enter) : Press(po.txtDisc3, Keys.Enter) : Press(po.txtKeterangan, Keys.Enter)
         Assert.Equal(1, po.DGX.RowCount)
         po.DGX.CurrentCell = po.DGX.Rows(0).Cells("KodeBrg")
         fx.Answer("Yes")
