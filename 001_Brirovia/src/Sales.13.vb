@@ -28,7 +28,7 @@ Partial Public Class Sales
         End If
         ' The comparison with 0 is numeric, so "0", "00" and "000" all count as success. "00" is
         ' also matched as text.
-        If response_code = 0 Or response_code = "00" Then
+        If (IsNumeric(response_code) AndAlso response_code = 0) Or response_code = "00" Then
             tr_id = ""
             If doc IsNot Nothing Then
                 If doc.DocumentElement IsNot Nothing Then
@@ -145,7 +145,7 @@ Partial Public Class Sales
                 dataStream.Write(byteArray, 0, byteArray.Length)
             End Using
 
-            Dim resp As HttpWebResponse = req.GetResponse()
+            Using resp As HttpWebResponse = req.GetResponse()
 
             doc = New XmlDocument
             Dim stm As System.IO.Stream = Nothing
@@ -156,6 +156,7 @@ Partial Public Class Sales
             ' reply.
             xmlTextReader.XmlResolver = Nothing
             doc.Load(xmlTextReader)
+            End Using
             ' GET_Payment_Result reads the class-level doc, so it must run after Load replaces it.
             GET_Payment_Result(ref_id_pending)
             Return PaymentResponse
@@ -165,10 +166,11 @@ Partial Public Class Sales
 
     ''' <summary>
     ''' Sets PaymentResponse to "SUKSES", "PENDING" or "code: description". If the reply cannot be
-    ''' read or the code has no row, PaymentResponse keeps its previous value.
+    ''' read or the code has no row, PaymentResponse is left empty.
     ''' </summary>
     Private Sub GET_Payment_Result(ref_id_pending As String)
         response_code = ""
+        PaymentResponse = ""
         If doc IsNot Nothing Then
             If doc.DocumentElement IsNot Nothing Then
                 Dim xmlNodeList As XmlNodeList = doc.DocumentElement.GetElementsByTagName("response_code")
@@ -179,7 +181,7 @@ Partial Public Class Sales
             End If
         End If
 
-        If response_code = 0 Or response_code = "00" Then
+        If (IsNumeric(response_code) AndAlso response_code = 0) Or response_code = "00" Then
             tr_id = ""
             If doc IsNot Nothing Then
                 If doc.DocumentElement IsNot Nothing Then
@@ -207,8 +209,8 @@ Partial Public Class Sales
                 End If
             End If
 
-        ElseIf response_code = 5 Or response_code = "05" _
-                Or response_code = 39 Or response_code = 201 Then
+        ElseIf (IsNumeric(response_code) AndAlso (response_code = 5 Or response_code = 39 _
+                Or response_code = 201)) Or response_code = "05" Then
             PaymentResponse = "PENDING"
             ' The pending record is keyed by the caller's reference. The status check passes "",
             ' so a pending result from there is saved with an empty reference.
@@ -278,7 +280,7 @@ Partial Public Class Sales
                     dataStream.Write(byteArray, 0, byteArray.Length)
                 End Using
 
-                Dim resp As HttpWebResponse = req.GetResponse()
+                Using resp As HttpWebResponse = req.GetResponse()
 
                 doc = New XmlDocument
                 Dim stm As System.IO.Stream = Nothing
@@ -287,6 +289,7 @@ Partial Public Class Sales
                 xmlTextReader = New XmlTextReader(stm)
                 xmlTextReader.XmlResolver = Nothing
                 doc.Load(xmlTextReader)
+                End Using
                 ' No pending reference is passed, so this check never updates a stored pending row
                 ' by its own reference.
                 GET_Payment_Result("")
