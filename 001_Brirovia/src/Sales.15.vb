@@ -633,8 +633,9 @@ Partial Public Class Sales
                            "VALUES (@NoFaktur,@TglFaktur,@JTempo,@Customer,@Total,@Discount,@Bayar,@Sisa," &
                            "@Jurnal_ID,@SalesType,@Lunas,@Sisa,@Salesman,@Kas_ID,@Disc_Akhir,@Charge) END"
 
+            Dim Conn As SqlConnection = Nothing
             Try
-                Dim Conn As SqlConnection = GlobalVariable.CONN.Open()
+                Conn = GlobalVariable.CONN.Open()
                 .Connection = Conn
                 Dim affectedRows As Integer = .ExecuteNonQuery()
                 If Conn.State = ConnectionState.Open Then Conn.Close()
@@ -642,6 +643,7 @@ Partial Public Class Sales
                 ' update or insert returns True.
                 Return affectedRows > 0
             Catch ex As Exception
+                If Conn IsNot Nothing AndAlso Conn.State = ConnectionState.Open Then Conn.Close()
                 Fungsi.HandleError(ex, .CommandText, System.Reflection.MethodBase.GetCurrentMethod().Name, True)
                 Return False
             End Try
