@@ -22,6 +22,7 @@ Partial Public Class Sales
             ' A price below HPP is not rejected. The Harga cell is raised to HPP and the edit
             ' continues.
             If HJ < HP Then MsgBox("Harga Jual Minimum yang diizinkan adalah " & Format(CDec(DGX.Item("HPP", DGX.CurrentRow.Index + PromoIdx).Value), "###,##0") & "", vbCritical) : DGX.Item("Harga", DGX.CurrentRow.Index + PromoIdx).Value = DGX.Item("HPP", DGX.CurrentRow.Index + PromoIdx).Value
+            If HJ < HP AndAlso Hrg <> 0 Then Hrg = HP
         End If
 
         Qty = DGX.Item("Qty", DGX.CurrentRow.Index + PromoIdx).Value
