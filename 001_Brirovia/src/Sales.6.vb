@@ -559,7 +559,7 @@ Partial Public Class Sales
             Disc2 = ((txtDisc2.Text * (Harga2 / Konversi)) / 100)
         End If
 
-        Harga2 = txtHarga.Text - Disc
+        Harga2 = txtHarga.Text - (Disc * Konversi)
         ' The line's total discount is the first discount plus the second, both scaled by quantity
         ' and unit factor. For example, 2,400 + 2 * 45 * 12 = 3,480.
         SubDiscount = (SubDiscount1 + (txtQty.Text * Disc2) * Konversi)
