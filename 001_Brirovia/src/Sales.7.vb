@@ -126,6 +126,8 @@ Partial Public Class Sales
             End While
         Catch
             txtTotalBrg.Text = Format(0D, "###,##0")
+        Finally
+            If Not Reader Is Nothing Then Reader.Close()
         End Try
     End Sub
 
@@ -152,6 +154,8 @@ Partial Public Class Sales
             End While
         Catch
             txtTotalJasa.Text = Format(0D, "###,##0")
+        Finally
+            If Not Reader Is Nothing Then Reader.Close()
         End Try
     End Sub
 
@@ -178,6 +182,8 @@ Partial Public Class Sales
         Catch
 
             NonBKP = 0
+        Finally
+            If Not Reader Is Nothing Then Reader.Close()
         End Try
     End Sub
 
@@ -206,6 +212,8 @@ Partial Public Class Sales
             End If
         Catch
             Non_Point = 0
+        Finally
+            If Not Reader Is Nothing Then Reader.Close()
         End Try
     End Sub
 
