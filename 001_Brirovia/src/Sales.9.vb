@@ -99,6 +99,7 @@ Partial Public Class Sales
             End If
             Verification.ReqText = "PERMINTAAN PEMBATALAN" & vbNewLine & " " & Me.lblDate.Text & " " & FormatDateTime(Now, DateFormat.LongTime) & " " & vbNewLine & vbNewLine & " No Trx   : " & Me.txtNoFak.Text & vbNewLine & " Barang   : " & namabrg & vbNewLine & " Harga    : " & Format(DGX.Item("Harga", DGX.CurrentRow.Index).Value, "###,##0") & vbNewLine & " Qty      : " & Format(DGX.Item("Qty", DGX.CurrentRow.Index).Value, "###,##0") & vbNewLine & " Subtotal : " & Format(DGX.Item("SubTotal", DGX.CurrentRow.Index).Value, "###,##0") & vbNewLine & " Kasir    : " & User_Name & vbNewLine & ""
         Catch ex As Exception
+            Fungsi.HandleError(ex)
         End Try
     End Sub
     Public Sub Req_Many()
@@ -177,6 +178,7 @@ Partial Public Class Sales
                     .Parameters.AddWithValue("@Kode", Kode_Stock)
                     .Parameters.AddWithValue("@Lokasi", Me.cboLocation.Text)
 
+                    Stock = 0
                     Try
                         Reader = SQL_Safe.ExecuteReaderSafe(cmdSelectStock)
                         If Reader IsNot Nothing Then
@@ -205,7 +207,7 @@ Partial Public Class Sales
         With cmdTemp_Stock
             .CommandText = "SELECT Stock FROM Lokasi_Stock WHERE Kode=@Kode AND Lokasi=@Lokasi"
             .Parameters.AddWithValue("@Kode", Kode_Stock)
-            .Parameters.AddWithValue("@Lokasi", My.Settings.Location)
+            .Parameters.AddWithValue("@Lokasi", Me.cboLocation.Text)
             Try
                 Reader = SQL_Safe.ExecuteReaderSafe(cmdTemp_Stock)
                 While Reader.Read
@@ -377,6 +379,7 @@ Partial Public Class Sales
     End Sub
 
     Public Sub Authorized_Cancel()
+        If Not DGX.RowCount > 0 Then Exit Sub
         GlobalVariable.Msg = MsgBox("Hapus " & DGX.Item("NamaBrg", DGX.CurrentRow.Index).Value & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Konfirmasi")
         If GlobalVariable.Msg = MsgBoxResult.Yes Then
             If DGX.RowCount > 0 Then
