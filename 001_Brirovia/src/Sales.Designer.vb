@@ -343,7 +343,7 @@ Partial Class Sales
         'AutoQtyOffToolStripMenuItem
         '
         Me.AutoQtyOffToolStripMenuItem.Name = "AutoQtyOffToolStripMenuItem"
-        Me.AutoQtyOffToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F1
+        Me.AutoQtyOffToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.None
         Me.AutoQtyOffToolStripMenuItem.Size = New System.Drawing.Size(223, 22)
         Me.AutoQtyOffToolStripMenuItem.Text = "Auto Qty Off"
         '
