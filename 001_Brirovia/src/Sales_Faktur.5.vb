@@ -307,7 +307,6 @@ Partial Public Class Sales_Faktur
                     cboLocation.DroppedDown = True
                 End If
             End If
-            Harga_Entered()
         End If
     End Sub
     Private Sub txtHarga_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtHarga.KeyPress
@@ -360,14 +359,14 @@ Partial Public Class Sales_Faktur
         End If
     End Sub
     Private Sub txtDisc2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDisc2.KeyDown
-        If e.KeyCode = Keys.Enter And txtDisc.Text <> "" Then
+        If e.KeyCode = Keys.Enter And txtDisc2.Text <> "" Then
             If rdoPercent.Checked = True Then
                 Dim Dsc_Now, Dsc_Maks As Double
-                Dsc_Now = txtDisc.Text
+                Dsc_Now = txtDisc2.Text
                 Dsc_Maks = My.Settings.MaxDisc
                 If Dsc_Now > Dsc_Maks Then
                     MsgBox("Discount Maximum yang diizinkan adalah " & Dsc_Maks & "%", MsgBoxStyle.OkOnly)
-                    txtDisc.Text = Dsc_Maks
+                    txtDisc2.Text = Dsc_Maks
                 Else
                     Disc_Entered_2()
                 End If
@@ -375,11 +374,11 @@ Partial Public Class Sales_Faktur
             ElseIf rdoRP.Checked = True Then
                 Dim Dsc_Now, Dsc_Maks, Harga As Double
                 Harga = txtHarga.Text
-                Dsc_Now = txtDisc.Text
+                Dsc_Now = txtDisc2.Text
                 Dsc_Maks = (My.Settings.MaxDisc / 100) * Harga
                 If Dsc_Now > Dsc_Maks Then
                     MsgBox("Discount Maximum yang diizinkan adalah " & Format(CDec(Dsc_Maks), "###,##0") & "", MsgBoxStyle.OkOnly)
-                    txtDisc.Text = Dsc_Maks
+                    txtDisc2.Text = Dsc_Maks
                 Else
                     Disc_Entered_2()
                 End If
