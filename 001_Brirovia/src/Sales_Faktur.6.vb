@@ -114,6 +114,7 @@ Partial Public Class Sales_Faktur
                 ' If Kas_ID cannot be selected, the default cash account from MDI_Parent is used.
                 Try
                     .SelectedValue = Kas_ID
+                    If .SelectedIndex = -1 Then .SelectedValue = MDI_Parent.Kas
                 Catch ex As Exception
                     .SelectedValue = MDI_Parent.Kas
                 End Try
@@ -381,7 +382,7 @@ Partial Public Class Sales_Faktur
             LANJUT()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Nothing)
         End Try
 
     End Sub
