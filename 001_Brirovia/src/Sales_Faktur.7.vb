@@ -114,8 +114,8 @@ Partial Public Class Sales_Faktur
             INS_DETAIL_Order()
         End If
 
-        ' Yes prints and then saves, and No saves without printing. Cancel skips both, but the
-        ' state reset below still runs.
+        ' Yes prints and then saves, and No saves without printing. Cancel skips both and
+        ' keeps the saved invoice on the form as an edit, so a later save replaces its lines.
         Msg = MsgBox("Cetak Faktur Penjualan?", MsgBoxStyle.YesNoCancel)
         If Msg = vbYes Then
             ReportType = My.Settings.Ukuran_Faktur
@@ -229,8 +229,11 @@ Partial Public Class Sales_Faktur
         ElseIf Msg = vbNo Then
             SimpanToolStripMenuItem.Enabled = True
             SimpanToolStripMenuItem.PerformClick()
+        Else
+            Jenis_Sales = "Edit"
+            Exit Sub
         End If
-        ' The form returns to a new plain sale whatever answer was given to the print prompt.
+        ' The form returns to a new plain sale after Yes or No at the print prompt.
         Jenis_Sales = "New"
         Status_Sales = "Sales"
     End Sub
