@@ -205,7 +205,8 @@ Partial Public Class Sales_Faktur
             lblPersen.Text = Format(PersenLaba, "###,##0.##") & " %"
 
         Catch ex As Exception
-
+            lblPersen.Text = ""
+            Debug.WriteLine(ex.Message)
         End Try
     End Sub
 
