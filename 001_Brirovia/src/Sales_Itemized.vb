@@ -1,7 +1,7 @@
 Public Class Sales_Itemized
     ''' <summary>
     ''' Looks up the typed code. A match fills the name and enables Preview; no match warns and
-    ''' disables it. Any exception is caught and leaves both unchanged.
+    ''' disables it. Any exception is reported, clears the name and disables Preview.
     ''' </summary>
     Public Sub CEK_BARANG()
         Dim cmd As New SqlClient.SqlCommand
@@ -21,6 +21,9 @@ Public Class Sales_Itemized
                 btnPreview.Enabled = False
             End If
         Catch ex As Exception
+            txtNamaBarang.Text = ""
+            btnPreview.Enabled = False
+            Msg = MsgBox(ex.Message, vbCritical)
         End Try
     End Sub
 
