@@ -4,7 +4,7 @@ Imports Brirovia.GlobalVariable
 Public Class Sales_Jenis
     ''' <summary>
     ''' Looks up the typed code and enables Preview only when a row is found. If the query throws,
-    ''' the name field and Preview stay as they were.
+    ''' the name field is cleared, Preview is disabled and the error is shown.
     ''' </summary>
     Public Sub CEK_JENIS()
 
@@ -25,6 +25,9 @@ Public Class Sales_Jenis
                     btnPreview.Enabled = False
                 End If
             Catch ex As Exception
+                txtNamaJenis.Text = ""
+                btnPreview.Enabled = False
+                Msg = MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
         End With
     End Sub
