@@ -327,21 +327,26 @@ Public Class Sales_List
                 Kode_Stock = dr.Item(3)
                 Dim cmd As New SqlCommand
                 With cmd
-                    .CommandText = "SELECT Stock FROM Barangs WHERE Kode=@Kode AND Stocked=1"
+                    .CommandText = "SELECT Stock, Lokasi FROM Lokasi_Stock WHERE Kode=@Kode AND Lokasi=@Lokasi AND Stocked=1"
                     .Parameters.AddWithValue("@Kode", Kode_Stock)
+                    .Parameters.AddWithValue("@Lokasi", dr.Item(15))
                 End With
 
+                Dim Found As Boolean = False
                 Try
                     Reader = ExecuteReaderSafe(cmd)
                     While Reader.Read
                         Stock = CDbl(Reader("Stock"))
                         Lokasi = CStr(Reader("Lokasi"))
+                        Found = True
                     End While
                 Catch ex As Exception
                     Exit Sub
                 End Try
-                Stock_New = Stock + dr.Item(8)
-                Update_Stock(Kode_Stock, Lokasi, Stock_New)
+                If Found Then
+                    Stock_New = Stock + dr.Item(8)
+                    Update_Stock(Kode_Stock, Lokasi, Stock_New)
+                End If
             Next
         Catch ex As Exception
             HandleError(ex, "N/A (Handled by Global)", "", True)
