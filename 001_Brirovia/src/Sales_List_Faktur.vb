@@ -507,6 +507,7 @@ Public Class Sales_List_Faktur
             For Each r In dt.Rows
                 Application.DoEvents()
                 Kode_Stock = r.Item(3)
+                Dim Found As Boolean = False
                 Dim cmd2 As New SqlClient.SqlCommand
                 With cmd2
                     .CommandText = "SELECT Stock FROM Barangs WHERE Kode=@Kode AND Stocked=1"
@@ -515,14 +516,17 @@ Public Class Sales_List_Faktur
                         Reader = ExecuteReaderSafe(cmd2)
                         Do While Reader.Read()
                             Stock = Reader.Item("Stock")
+                            Found = True
                         Loop
                     Catch ex As Exception
                         Exit Sub
                     End Try
                 End With
                 ' Old stock plus returned quantity. For example, 10 + 3 = 13.
-                Stock_New = Stock + r.Item(8)
-                Update_Stock()
+                If Found Then
+                    Stock_New = Stock + r.Item(8)
+                    Update_Stock()
+                End If
             Next
         Catch ex As Exception
             HandleError(ex, "N/A (Handled by Global)", "", True)
