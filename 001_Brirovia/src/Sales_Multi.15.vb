@@ -192,7 +192,7 @@ Partial Public Class Sales_Multi
             .DataSource = New BindingSource(cboTypeSource, Nothing)
             .DisplayMember = "Value"
             .ValueMember = "Key"
-            .SelectedIndex = 0
+            If .Items.Count > 0 Then .SelectedIndex = 0
         End With
     End Sub
 
