@@ -292,8 +292,7 @@ Partial Public Class Sales_Multi
                 requestStream.Write(requestBuffer, 0, requestBuffer.Length)
             End Using
 
-            Dim response As HttpWebResponse
-            response = CType(request.GetResponse(), HttpWebResponse)
+            Using response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
             doc = New XmlDocument
 
@@ -302,12 +301,16 @@ Partial Public Class Sales_Multi
             reader = New XmlTextReader(response.GetResponseStream)
             reader.XmlResolver = Nothing
             doc.Load(reader)
+            End Using
 
             GET_Inquiry_Result(CODE)
 
-        Catch ex As Exception
+        Catch ex As WebException
             InquiryResult = Nothing
             RTBResponse.Text = "KONEKSI ERROR"
+        Catch ex As Exception
+            InquiryResult = Nothing
+            RTBResponse.Text = ex.Message
         End Try
 
         Return InquiryResult
@@ -340,6 +343,7 @@ Partial Public Class Sales_Multi
 
         Else
             tr_id = ""
+            InquiryResult = Nothing
             Dim drResponse() As DataRow = dtResponse.Select("Code='" & response_code & "'")
             For Each dr As DataRow In drResponse
                 Result = dr("Code") & ": " & dr("Description") & vbCrLf & "Status : " & dr("Status")
@@ -404,8 +408,7 @@ Partial Public Class Sales_Multi
             requestStream.Write(requestBuffer, 0, requestBuffer.Length)
         End Using
 
-        Dim response As HttpWebResponse
-        response = CType(request.GetResponse(), HttpWebResponse)
+        Using response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
         doc = New XmlDocument
 
@@ -414,6 +417,7 @@ Partial Public Class Sales_Multi
         reader = New XmlTextReader(response.GetResponseStream)
         reader.XmlResolver = Nothing
         doc.Load(reader)
+        End Using
 
         GET_Payment_Result(ref_id_pending)
 
@@ -442,6 +446,7 @@ Partial Public Class Sales_Multi
 
         Else
             tr_id = ""
+            PaymentResponse = response_code
 
             Dim drResponse() As DataRow = dtResponse.Select("Code='" & response_code & "'")
             For Each dr As DataRow In drResponse
@@ -504,8 +509,7 @@ Partial Public Class Sales_Multi
                 requestStream.Write(requestBuffer, 0, requestBuffer.Length)
             End Using
 
-            Dim response As HttpWebResponse
-            response = CType(request.GetResponse(), HttpWebResponse)
+            Using response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
             doc = New XmlDocument
 
@@ -514,8 +518,9 @@ Partial Public Class Sales_Multi
             reader = New XmlTextReader(response.GetResponseStream)
             reader.XmlResolver = Nothing
             doc.Load(reader)
+            End Using
 
-            GET_Payment_Result("")
+            GET_Payment_Result(ref_id)
 
         Catch ex As Exception
 
