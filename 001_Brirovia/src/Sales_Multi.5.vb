@@ -120,6 +120,7 @@ TOPUP_PLN:
             ' This line is reached only when neither 100 nor 200 matched. Unlike the other
             ' branches, E-Toll stops here without buying.
             MsgBox("Mandiri E-Toll Nominal Hanya 100 dan 200", MsgBoxStyle.Information)
+            Cursor = Cursors.Default
             Return
 TOPUP_ETOLL:
             Tipe = cboTipe.Text
@@ -204,12 +205,12 @@ TOPUP_DRIVER:
             Dim KodeCabang As String = cboTipe.SelectedValue
             STR_Product_Code = txtKodePulsa.Text
             If STR_Product_Code = "" Then Return
-            If STR_Product_Code = "10" Then txtKodePulsa.Text = "shopeepay20" : GoTo TOPUP_SHOPEE
-            If STR_Product_Code = "15" Then txtKodePulsa.Text = "shopeepay25" : GoTo TOPUP_SHOPEE
-            If STR_Product_Code = "20" Then txtKodePulsa.Text = "shopeepay30" : GoTo TOPUP_SHOPEE
-            If STR_Product_Code = "25" Then txtKodePulsa.Text = "shopeepay40" : GoTo TOPUP_SHOPEE
-            If STR_Product_Code = "30" Then txtKodePulsa.Text = "shopeepay50" : GoTo TOPUP_SHOPEE
-            If STR_Product_Code = "35" Then txtKodePulsa.Text = "shopeepay75" : GoTo TOPUP_SHOPEE
+            If STR_Product_Code = "20" Then txtKodePulsa.Text = "shopeepay20" : GoTo TOPUP_SHOPEE
+            If STR_Product_Code = "25" Then txtKodePulsa.Text = "shopeepay25" : GoTo TOPUP_SHOPEE
+            If STR_Product_Code = "30" Then txtKodePulsa.Text = "shopeepay30" : GoTo TOPUP_SHOPEE
+            If STR_Product_Code = "40" Then txtKodePulsa.Text = "shopeepay40" : GoTo TOPUP_SHOPEE
+            If STR_Product_Code = "50" Then txtKodePulsa.Text = "shopeepay50" : GoTo TOPUP_SHOPEE
+            If STR_Product_Code = "75" Then txtKodePulsa.Text = "shopeepay75" : GoTo TOPUP_SHOPEE
             If STR_Product_Code = "100" Then txtKodePulsa.Text = "shopeepay100" : GoTo TOPUP_SHOPEE
 TOPUP_SHOPEE:
 
@@ -291,7 +292,7 @@ TOPUP_SHOPEE:
             lblKodePulsa.Text = "Nominal"
         End If
 
-        If cboTipe.Text = "Pulsa/Data" Or cboTipe.Text = "PLN Prepaid" Or cboTipe.Text = "Mandiri E-Toll" Or cboTipe.Text = "DANA" Or cboTipe.Text = "OVO" Or cboTipe.Text = "GoPay" Or cboTipe.Text = "GoPay Khusus Driver" Then
+        If cboTipe.Text = "Pulsa/Data" Or cboTipe.Text = "PLN Prepaid" Or cboTipe.Text = "Mandiri E-Toll" Or cboTipe.Text = "DANA" Or cboTipe.Text = "OVO" Or cboTipe.Text = "GoPay" Or cboTipe.Text = "GoPay Khusus Driver" Or cboTipe.Text = "Shopee Pay" Then
             btnTopup.Text = "Beli"
             txtKodePulsa.Enabled = True
         Else
