@@ -221,6 +221,8 @@ Partial Public Class Sales_Multi
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
         End Try
     End Sub
 
@@ -248,8 +250,9 @@ Partial Public Class Sales_Multi
                     Alamat_C = Reader.Item("Alamat")
                     Regions = Reader.Item("Telepon")
                     cboHarga.Text = Reader.Item("TipeHarga")
-                    My.Forms.DP_SO_Medium.NPWP_C = Reader.Item("NPWP")
+                    My.Forms.DP_Medium.NPWP_C = Reader.Item("NPWP")
                     Saldo_Piutang = Reader.Item("Saldo")
+                    Reader.Close()
 
                     If My.Settings.Point_Enabled = True Then
                         CEK_Point()
@@ -309,6 +312,8 @@ Partial Public Class Sales_Multi
             End If
         Catch ex As Exception
             MsgBox(System.Reflection.MethodInfo.GetCurrentMethod.Name() & " " & ex.Message, MsgBoxStyle.Critical)
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
         End Try
 
     End Sub
@@ -316,6 +321,7 @@ Partial Public Class Sales_Multi
     Public Sub CEK_Point()
         Me.Cursor = Cursors.WaitCursor
         Dim CMD As New SqlCommand
+        Try
         With CMD
             .Connection = CONN.Open
             .CommandText = "SELECT * From Point WHERE Kode=@Kode"
@@ -333,7 +339,10 @@ Partial Public Class Sales_Multi
                 Point_Conversion_Individual = 0
             End If
         End With
-        Me.Cursor = Cursors.Default
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Public Sub CEK_Extended()
