@@ -104,20 +104,8 @@ Partial Public Class Sales_Multi
                     Qty_Entered()
                 Else
                     Jasa = False
-                    If chkQty.CheckState = CheckState.Checked Then
-                        ' With auto quantity on, the line is committed immediately, except for
-                        ' Grosir Special under Auto_Grosir, where the quantity must be typed.
-                        If cboHarga.Text = "Grosir Special" And My.Settings.Auto_Grosir = True Then
-                            txtQty.Focus()
-                        Else
-                            Qty_Entered()
-                        End If
-                    Else
-                        txtQty.Focus()
-                    End If
-                    ' This runs after Qty_Entered in the branch above. A match does not read
-                    ' prices from the CSP row. It sets the item's standard Harga and marks
-                    ' StatusHarga as CSP.
+                    ' This runs before the line is committed. A match takes the price from the CSP
+                    ' row and marks StatusHarga as CSP.
                     If My.Settings.Customer_Special_Price = True Then
                         Dim cmdCSP As New SqlCommand
                         With cmdCSP
@@ -128,14 +116,26 @@ Partial Public Class Sales_Multi
                             Try
                                 Reader = cmdCSP.ExecuteReader
                                 If Reader.Read = True Then
-                                    txtHarga.Text = Format(CDec(dvFBarang.Item(0).Item("Harga").ToString), "###,##0")
+                                    txtHarga.Text = Format(CDec(Reader.Item("Harga").ToString), "###,##0")
                                     StatusHarga = "CSP"
-                                    HargaLama = CDbl(dvFBarang.Item(0).Item("Harga").ToString)
+                                    HargaLama = CDbl(Reader.Item("Harga").ToString)
                                 End If
+                                Reader.Close()
                             Catch ex As Exception
                                 MsgBox(System.Reflection.MethodBase.GetCurrentMethod().Name() & " " & ex.Message, MsgBoxStyle.Critical)
                             End Try
                         End With
+                    End If
+                    If chkQty.CheckState = CheckState.Checked Then
+                        ' With auto quantity on, the line is committed immediately, except for
+                        ' Grosir Special under Auto_Grosir, where the quantity must be typed.
+                        If cboHarga.Text = "Grosir Special" And My.Settings.Auto_Grosir = True Then
+                            txtQty.Focus()
+                        Else
+                            Qty_Entered()
+                        End If
+                    Else
+                        txtQty.Focus()
                     End If
                 End If
             Else
