@@ -11,7 +11,8 @@ Partial Public Class Sales_Multi
                     .Connection = CONN.Open
                     .Parameters.AddWithValue("@Kode", txtKode_C.Text)
                     ' Setting Expired to today ends the membership.
-                    .CommandText = "UPDATE Point SET Expired='" + Date.Today.Date + "' WHERE Kode=@Kode"
+                    .Parameters.AddWithValue("@Expired", Date.Today.Date)
+                    .CommandText = "UPDATE Point SET Expired=@Expired WHERE Kode=@Kode"
                     .ExecuteNonQuery()
                     MsgBox("Perpanjangan Member Dihapus, Member Tidak Berlaku", MsgBoxStyle.Information)
                     ' The customer code is reset to "000" and CEK_Customer is run again on it.
@@ -80,6 +81,9 @@ Partial Public Class Sales_Multi
             Loop
         Catch ex As Exception
             txtTotalBrg.Text = Format(0D, "###,##0")
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
+            CONN.Close()
         End Try
     End Sub
 
@@ -98,6 +102,9 @@ Partial Public Class Sales_Multi
             Loop
         Catch ex As Exception
             txtTotalJasa.Text = Format(0D, "###,##0")
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
+            CONN.Close()
         End Try
     End Sub
 
@@ -118,6 +125,9 @@ Partial Public Class Sales_Multi
             Loop
         Catch ex As Exception
             NonBKP = 0
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
+            CONN.Close()
         End Try
     End Sub
 
@@ -139,6 +149,9 @@ Partial Public Class Sales_Multi
             End If
         Catch ex As Exception
             Non_Point = 0
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
+            CONN.Close()
         End Try
     End Sub
 
@@ -509,6 +522,9 @@ Partial Public Class Sales_Multi
             End If
         Catch ex As Exception
             MsgBox("Error CEK_BARANG_PROMO" + ex.Message, MsgBoxStyle.Critical)
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
+            CONN.Close()
         End Try
     End Sub
 
