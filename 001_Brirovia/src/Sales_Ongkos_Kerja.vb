@@ -538,11 +538,12 @@ Public Class Sales_Ongkos_Kerja
 			Try
 				' Jika tidak ada pekerja lagi di grid, hapus baris di temp (untuk cart lama)
 				If String.IsNullOrEmpty(pekerjaStr) Then
-					' Deletes only rows of this NoTrx whose Idx is 0 or NULL and whose KodeBrg is
-					' empty. The row for the current Idx is not touched by this statement.
-					Dim sDel As String = "DELETE FROM Sales_Ongkos_Kerja_Temp WHERE NoTrx=@NoTrx AND (Idx=0 OR Idx IS NULL) AND (KodeBrg='' OR KodeBrg IS NULL)"
+					' Deletes the row for the current Idx of this NoTrx, together with rows whose Idx
+					' is 0 or NULL and whose KodeBrg is empty.
+					Dim sDel As String = "DELETE FROM Sales_Ongkos_Kerja_Temp WHERE NoTrx=@NoTrx AND (Idx=@Idx OR ((Idx=0 OR Idx IS NULL) AND (KodeBrg='' OR KodeBrg IS NULL)))"
 					Using cmd As New SqlCommand(sDel)
 						cmd.Parameters.AddWithValue("@NoTrx", NoTrx)
+						cmd.Parameters.AddWithValue("@Idx", Idx)
 						SQL_Safe.ExecuteNonQuerySafe(cmd, System.Reflection.MethodBase.GetCurrentMethod.Name, True, True)
 					End Using
 				Else
