@@ -111,6 +111,8 @@ Partial Class Sales_Order
             If Reader.Read Then Berat = Reader.GetValue(0) Else Berat = 0
         Catch ex As Exception
             Berat = 0
+        Finally
+            If Reader IsNot Nothing AndAlso Not Reader.IsClosed Then Reader.Close()
         End Try
     End Sub
 
@@ -132,6 +134,8 @@ Partial Class Sales_Order
         Catch ex As Exception
             ' Any query failure shows a zero goods total rather than stopping the screen.
             txtTotalBrg.Text = Format(0D, "###,##0")
+        Finally
+            If Reader IsNot Nothing AndAlso Not Reader.IsClosed Then Reader.Close()
         End Try
     End Sub
 
@@ -152,6 +156,8 @@ Partial Class Sales_Order
             End While
         Catch ex As Exception
             txtTotalJasa.Text = Format(0D, "###,##0")
+        Finally
+            If Reader IsNot Nothing AndAlso Not Reader.IsClosed Then Reader.Close()
         End Try
     End Sub
 
@@ -384,13 +390,13 @@ Partial Class Sales_Order
     Sub JualDetailTemp_QGS()
         Dim cmdJDTemp As New SqlCommand
         With cmdJDTemp
-            ' This join uses NoFak alone, so every temp line of the invoice can match any
-            ' JualDetailTemp_QGS row for it, not one per Idx.
+            ' This join pairs lines by NoFak and Idx, so each temp line of the invoice takes its
+            ' own JualDetailTemp_QGS row.
             .CommandText = "UPDATE JualDetailTemp " &
                            "SET  JualDetailTemp.Harga = JualDetailTemp_QGS.Harga," &
                            "JualDetailTemp.SubTotal=JualDetailTemp_QGS.SubTotal " &
                            "FROM JualDetailTemp_QGS " &
-                           "join JualDetailTemp on JualDetailTemp.NoFak = JualDetailTemp_QGS.NoFak " &
+                           "join JualDetailTemp on JualDetailTemp.NoFak = JualDetailTemp_QGS.NoFak AND JualDetailTemp.Idx = JualDetailTemp_QGS.Idx " &
                            "WHERE JualDetailTemp_QGS.NoFak = @NoFak"
             .Parameters.AddWithValue("@NoFak", txtNoFak.Text)
             SQL_Safe.ExecuteNonQuerySafe(cmdJDTemp, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
@@ -400,12 +406,12 @@ Partial Class Sales_Order
     Sub JualDetailTemp_QG()
         Dim cmdJDTemp As New SqlCommand
         With cmdJDTemp
-            ' This join also uses NoFak alone, as in JualDetailTemp_QGS.
+            ' This join also pairs lines by NoFak and Idx, as in JualDetailTemp_QGS.
             .CommandText = "UPDATE JualDetailTemp " &
                            "SET  JualDetailTemp.Harga = JualDetailTemp_QG.Harga," &
                            "JualDetailTemp.SubTotal=JualDetailTemp_QG.SubTotal " &
                            "FROM JualDetailTemp_QG " &
-                           "join JualDetailTemp on JualDetailTemp.NoFak = JualDetailTemp_QG.NoFak " &
+                           "join JualDetailTemp on JualDetailTemp.NoFak = JualDetailTemp_QG.NoFak AND JualDetailTemp.Idx = JualDetailTemp_QG.Idx " &
                            "WHERE JualDetailTemp_QG.NoFak = @NoFak"
             .Parameters.AddWithValue("@NoFak", txtNoFak.Text)
             SQL_Safe.ExecuteNonQuerySafe(cmdJDTemp, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
@@ -415,12 +421,12 @@ Partial Class Sales_Order
     Sub JualDetailTemp_Q()
         Dim cmdJDTemp As New SqlCommand
         With cmdJDTemp
-            ' This join also uses NoFak alone, as in JualDetailTemp_QGS.
+            ' This join also pairs lines by NoFak and Idx, as in JualDetailTemp_QGS.
             .CommandText = "UPDATE JualDetailTemp " &
                            "SET  JualDetailTemp.Harga = JualDetailTemp_Q.Harga," &
                            "JualDetailTemp.SubTotal=JualDetailTemp_Q.SubTotal " &
                            "FROM JualDetailTemp_Q " &
-                           "join JualDetailTemp on JualDetailTemp.NoFak = JualDetailTemp_Q.NoFak " &
+                           "join JualDetailTemp on JualDetailTemp.NoFak = JualDetailTemp_Q.NoFak AND JualDetailTemp.Idx = JualDetailTemp_Q.Idx " &
                            "WHERE JualDetailTemp_Q.NoFak = @NoFak"
             .Parameters.AddWithValue("@NoFak", txtNoFak.Text)
             SQL_Safe.ExecuteNonQuerySafe(cmdJDTemp, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
