@@ -303,16 +303,16 @@ Partial Public Class Sales_Order
     End Sub
 
     Private Sub txtDisc2_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles txtDisc2.KeyDown
-        If e.KeyCode = Keys.Enter And txtDisc.Text <> "" Then
+        If e.KeyCode = Keys.Enter And txtDisc2.Text <> "" Then
             If rdoPercent.Checked = True Then
                 Dim Disc, Max As Double
 
-                Disc = txtDisc.Text
+                Disc = txtDisc2.Text
                 Max = My.Settings.MaxDisc
 
                 If Disc > Max Then
                     MsgBox("Discount Maximum yang diizinkan adalah " & Max & "%")
-                    txtDisc.Text = Max
+                    txtDisc2.Text = Max
                     Exit Sub
                 Else
                     Disc_Entered_2()
@@ -321,12 +321,12 @@ Partial Public Class Sales_Order
                 Dim Disc, Harga, Max As Double
 
                 Harga = txtHarga.Text
-                Disc = txtDisc.Text
+                Disc = txtDisc2.Text
                 Max = (My.Settings.MaxDisc / 100) * Harga
 
                 If Disc > Max Then
                     MsgBox("Discount Maximum yang diizinkan adalah " & Format(CDec(Max), "###,##0") & "")
-                    txtDisc.Text = Max
+                    txtDisc2.Text = Max
                     Exit Sub
                 Else
                     Disc_Entered_2()
