@@ -18,6 +18,9 @@ Public Class Sales_Return_Itemized
                     btnPreview.Enabled = False
                 End If
             Catch ex As Exception
+                txtNamaBarang.Text = ""
+                btnPreview.Enabled = False
+                Msg = MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
         End With
     End Sub
