@@ -148,6 +148,10 @@ Public Class ServerOnline
     ''' </summary>
     Private Sub cboDBName_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDBName.DropDown
         cboDBName.Items.Clear()
-        GetDatabaseNames()
+        Try
+            GetDatabaseNames()
+        Catch ex As Exception
+            MsgBox("Koneksi Gagal" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+        End Try
     End Sub
 End Class
