@@ -60,10 +60,10 @@ Partial Public Class Settings
 
         Try
             ' The tool is looked up beside the program executable, and a failure to start it shows
-            ' no message.
+            ' a message.
             Process.Start(Application.StartupPath & "\Sync\Brirovia-Sync.exe", "")
         Catch ex As Exception
-
+            MsgBox("Tidak bisa menjalankan sync: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
