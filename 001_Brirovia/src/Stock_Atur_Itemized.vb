@@ -4,7 +4,7 @@ Public Class Stock_Atur_Itemized
         With CMD
             .CommandText = "Select * From Barang WHERE Kode=@Kode"
             .Parameters.AddWithValue("@Kode", txtKodeBarang.Text)
-            ' Any query error is swallowed, so btnPreview keeps whatever state it had before.
+            ' Any query error is reported, the item name is cleared and btnPreview is disabled.
             Try
                 GlobalVariable.Reader = SQL_Safe.ExecuteReaderSafe(CMD)
                 ' Preview is enabled only when a matching item row is found.
@@ -19,6 +19,9 @@ Public Class Stock_Atur_Itemized
                     btnPreview.Enabled = False
                 End If
             Catch ex As Exception
+                GlobalVariable.Msg = MsgBox(ex.Message, MsgBoxStyle.Critical)
+                txtNamaBarang.Text = ""
+                btnPreview.Enabled = False
             End Try
         End With
     End Sub
