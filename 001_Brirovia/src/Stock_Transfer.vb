@@ -117,7 +117,7 @@ Public Class Stock_Transfer
                 txtQty.Focus()
             Else
                 Msg = MsgBox("Barang dengan Nama " & txtNamaBrg.Text & " Tidak ditemukan. Masukkan kembali Nama Barang atau tekan F5 Untuk Mencari", vbExclamation)
-                txtKodeBrg.SelectAll()
+                txtNamaBrg.SelectAll()
             End If
         Catch ex As Exception
             HandleError(ex, "N/A (Handled by Global)", "", True)
@@ -577,6 +577,11 @@ Public Class Stock_Transfer
         End If
 
         If txtQty.Text = "" Then
+            Return
+        End If
+
+        Dim qtyValue As Decimal
+        If Not Decimal.TryParse(txtQty.Text, qtyValue) Then
             Return
         End If
 
