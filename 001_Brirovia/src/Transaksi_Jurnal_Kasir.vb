@@ -71,9 +71,9 @@ Public Class Transaksi_Jurnal_Kasir
     End Sub
     Sub SELECT_Jurnal_Kasir()
         If chkShowAll.Checked = False Then
-            DTCreate("Select * From Jurnal_Kasir WHERE Tgl_Trx='" & dtTanggal.Value.Date & "' AND UserID='" & GlobalVariable.User_ID & "' Order By No_Trx ASC", GlobalVariable.dtTemp)
+            DTCreate("Select * From Jurnal_Kasir WHERE Tgl_Trx='" & dtTanggal.Value.Date.ToString("yyyyMMdd") & "' AND UserID='" & GlobalVariable.User_ID & "' Order By No_Trx ASC", GlobalVariable.dtTemp)
         Else
-            DTCreate("Select * From Jurnal_Kasir WHERE Tgl_Trx='" & dtTanggal.Value.Date & "'  Order By No_Trx ASC", GlobalVariable.dtTemp)
+            DTCreate("Select * From Jurnal_Kasir WHERE Tgl_Trx='" & dtTanggal.Value.Date.ToString("yyyyMMdd") & "'  Order By No_Trx ASC", GlobalVariable.dtTemp)
         End If
     End Sub
     Sub DG_Jurnal()
@@ -160,6 +160,7 @@ Public Class Transaksi_Jurnal_Kasir
         btnSave.Text = "Update"
     End Sub
     Sub DEL_Jurnal()
+        If DG.CurrentRow Is Nothing Then Exit Sub
         GlobalVariable.cmdTemp = New SqlCommand
         With GlobalVariable.cmdTemp
             .CommandText = "DELETE FROM Jurnal_Kasir WHERE No_Trx=@No_Trx"
@@ -315,10 +316,11 @@ Public Class Transaksi_Jurnal_Kasir
     End Sub
 
     Private Sub txtNominal_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNominal.KeyDown
-        ' Enter on a non-empty amount reformats it with thousand separators and two decimals, then
-        ' enables Save.
-        If e.KeyCode = Keys.Enter And txtNominal.Text <> "" Then
-            txtNominal.Text = Format(CDec(txtNominal.Text), "###,##0.#0")
+        ' Enter on an amount that reads as a number reformats it with thousand separators and two
+        ' decimals, then enables Save.
+        Dim nominal As Decimal
+        If e.KeyCode = Keys.Enter And Decimal.TryParse(txtNominal.Text, nominal) Then
+            txtNominal.Text = Format(nominal, "###,##0.#0")
             btnSave.Enabled = True
             btnSave.Focus()
         End If
