@@ -9,8 +9,13 @@ Public Class Tutup_Buku
             .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
             .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
             Try
-                SQL_Safe.ExecuteNonQuerySafe(cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
             Catch ex As Exception
+                HandleError(ex, "N/A (Handled by Global)", "", True)
+                Throw
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -21,8 +26,13 @@ Public Class Tutup_Buku
             .Parameters.AddWithValue("@Dari", dtDari.Value.Date)
             .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
             Try
-                SQL_Safe.ExecuteNonQuerySafe(cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
             Catch ex As Exception
+                HandleError(ex, "N/A (Handled by Global)", "", True)
+                Throw
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -43,9 +53,13 @@ Public Class Tutup_Buku
             .Parameters.AddWithValue("@Sampai", dtSampai.Value.Date)
 
             Try
-                SQL_Safe.ExecuteNonQuerySafe(cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
             Catch ex As Exception
                 HandleError(ex, "N/A (Handled by Global)", "", True)
+                Throw
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -66,8 +80,13 @@ Public Class Tutup_Buku
             "(CID,GID,HID,KodeAkun,NamaAkun,Normal_Post,Saldo_Awal,CF,MT,NR,LR,PM)" & _
             "SELECT CID,GID,HID,KodeAkun,NamaAkun,Normal_Post,Saldo_Awal,CF,MT,NR,LR,PM FROM Akun_Awal WHERE LR=0"
             Try
-                SQL_Safe.ExecuteNonQuerySafe(cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
             Catch ex As Exception
+                HandleError(ex, "N/A (Handled by Global)", "", True)
+                Throw
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -82,8 +101,13 @@ Public Class Tutup_Buku
             "(CID,GID,HID,KodeAkun,NamaAkun,Normal_Post,Saldo_Awal,CF,MT,NR,LR,PM)" & _
             "SELECT CID,GID,HID,KodeAkun,NamaAkun,Normal_Post,0,CF,MT,NR,LR,PM FROM Akun_Awal WHERE LR=1"
             Try
-                SQL_Safe.ExecuteNonQuerySafe(cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
             Catch ex As Exception
+                HandleError(ex, "N/A (Handled by Global)", "", True)
+                Throw
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -93,11 +117,16 @@ Public Class Tutup_Buku
             .Parameters.AddWithValue("@KodeAkun", MDI_Parent.Laba_Ditahan)
             .CommandText = "SELECT (Saldo_Awal) FROM Akun_Daftar Where KodeAkun=@KodeAkun"
             Try
-                Reader = SQL_Safe.ExecuteReaderSafe(cmd)
+                .Connection = CONN.Open
+                Reader = .ExecuteReader()
                 While Reader.Read
-                    SHU_Awal = Reader.GetValue(0)
+                    SHU_Awal = If(IsDBNull(Reader.GetValue(0)), 0, Reader.GetValue(0))
                 End While
             Catch ex As Exception
+                HandleError(ex, "N/A (Handled by Global)", "", True)
+                Throw
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -138,7 +167,7 @@ Public Class Tutup_Buku
     End Sub
     ''' <summary>
     ''' SHU = opening profit and loss total - retained earnings debits + credits, e.g. 1000 - 200 +
-    ''' 350 = 1150. If the query fails, SHU keeps the value it already had.
+    ''' 350 = 1150. An empty RL_Awal counts as 0; if the query fails, the error is reported and thrown.
     ''' </summary>
     Public Sub SUM_SHU()
         Debet_SHU_Posted()
@@ -147,11 +176,16 @@ Public Class Tutup_Buku
         With cmd
             .CommandText = "SELECT SUM(Saldo_Awal) FROM RL_Awal"
             Try
-                Reader = SQL_Safe.ExecuteReaderSafe(cmd)
+                .Connection = CONN.Open
+                Reader = .ExecuteReader()
                 While Reader.Read
-                    SHU = Reader.GetValue(0) - Debet + Kredit
+                    SHU = If(IsDBNull(Reader.GetValue(0)), 0, Reader.GetValue(0)) - Debet + Kredit
                 End While
             Catch ex As Exception
+                HandleError(ex, "N/A (Handled by Global)", "", True)
+                Throw
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -166,8 +200,13 @@ Public Class Tutup_Buku
             .Parameters.AddWithValue("@KodeAkun", MDI_Parent.Laba_Ditahan)
             .CommandText = "UPDATE Akun_Awal_Closed SET Saldo_Awal=@SHU Where KodeAkun=@KodeAkun"
             Try
-                SQL_Safe.ExecuteNonQuerySafe(cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
             Catch ex As Exception
+                HandleError(ex, "N/A (Handled by Global)", "", True)
+                Throw
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -200,28 +239,34 @@ Public Class Tutup_Buku
         If Msg = vbYes Then
             Me.Cursor = Cursors.WaitCursor
             PB.Value = 0
-            ' This must run before UPDATE_JURNAL_Detail, because it copies only lines still at
-            ' Posted=0; once they are posted, nothing in the period would be archived.
-            COPY_Detail()
-            PB.Value += 10
-            UPDATE_JURNAL_Head()
-            PB.Value += 10
-            UPDATE_JURNAL_Detail()
-            PB.Value += 10
-            ' Akun_Awal_Closed is rebuilt from scratch on every run, so it has to be emptied
-            ' before COPY_NR and COPY_LR or their rows would be added a second time.
-            DELETE_Akun_Awal_Closed()
-            PB.Value += 10
-            COPY_NR()
-            PB.Value += 10
-            COPY_LR()
-            PB.Value += 10
-            ' These three must run in this order and after COPY_NR and COPY_LR: UPDATE_SHU writes
-            ' the fields they fill into the row COPY_NR or COPY_LR created.
-            SELECT_SHU_Awal()
-            SUM_SHU()
-            UPDATE_SHU()
-            PB.Value += 10
+            Try
+                ' This must run before UPDATE_JURNAL_Detail, because it copies only lines still at
+                ' Posted=0; once they are posted, nothing in the period would be archived.
+                COPY_Detail()
+                PB.Value += 10
+                UPDATE_JURNAL_Head()
+                PB.Value += 10
+                UPDATE_JURNAL_Detail()
+                PB.Value += 10
+                ' Akun_Awal_Closed is rebuilt from scratch on every run, so it has to be emptied
+                ' before COPY_NR and COPY_LR or their rows would be added a second time.
+                DELETE_Akun_Awal_Closed()
+                PB.Value += 10
+                COPY_NR()
+                PB.Value += 10
+                COPY_LR()
+                PB.Value += 10
+                ' These three must run in this order and after COPY_NR and COPY_LR: UPDATE_SHU writes
+                ' the fields they fill into the row COPY_NR or COPY_LR created.
+                SELECT_SHU_Awal()
+                SUM_SHU()
+                UPDATE_SHU()
+                PB.Value += 10
+            Catch ex As Exception
+                ' The failing step has already reported its error; the closing stops here.
+                Me.Cursor = Cursors.Default
+                Exit Sub
+            End Try
             ' The steps above only reach 70, so the bar is set to full here.
             PB.Value = 100
             Me.Cursor = Cursors.Default
