@@ -4,7 +4,7 @@ Imports System.Data.SqlClient
 Imports System.Reflection
 Public Class Tutup_Buku_Batal
     ''' <summary>
-    ''' These fields are kept on the form and carry over between runs.
+    ''' These fields are kept on the form; each run sets them again before they are used.
     ''' </summary>
     Dim SHU, SHU_Awal, Debet, Kredit As Double
 
@@ -18,10 +18,10 @@ Public Class Tutup_Buku_Batal
             .Parameters.AddWithValue("@Sampai", Me.dtSampai.Value.Date)
             .CommandText = "UPDATE Jurnal_Detail Set Posted=0 WHERE Posted=1 And Tanggal BETWEEN @Dari AND @Sampai"
             Try
-                ExecuteNonQuerySafe(CMD, MethodBase.GetCurrentMethod.Name, True, True)
-
-            Catch ex As Exception
-
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -63,8 +63,10 @@ Public Class Tutup_Buku_Batal
             ' rebuild it from Akun_Awal.
             .CommandText = "DELETE  FROM Akun_Awal_Closed"
             Try
-                ExecuteNonQuerySafe(CMD, MethodBase.GetCurrentMethod.Name, True, True)
-            Catch ex As Exception
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -74,9 +76,10 @@ Public Class Tutup_Buku_Batal
             .CommandText = "INSERT INTO Akun_Awal_Closed (CID,GID,HID,KodeAkun,NamaAkun,Normal_Post,Saldo_Awal,CF,MT,NR,LR,PM)" & _
                            "SELECT CID,GID,HID,KodeAkun,NamaAkun,Normal_Post,Saldo_Awal,CF,MT,NR,LR,PM FROM Akun_Awal WHERE LR=0"
             Try
-                ExecuteNonQuerySafe(CMD, MethodBase.GetCurrentMethod.Name, True, True)
-            Catch ex As Exception
-
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -99,6 +102,7 @@ Public Class Tutup_Buku_Batal
         With CMD
             .Parameters.AddWithValue("@KodeAkun", My.Forms.MDI_Parent.Laba_Ditahan)
             .CommandText = "SELECT (Saldo_Awal) FROM Akun_Daftar Where KodeAkun=@KodeAkun"
+            SHU_Awal = 0
             Try
                 Reader = ExecuteReaderSafe(CMD)
                 While Reader.Read
@@ -149,15 +153,15 @@ Public Class Tutup_Buku_Batal
         Dim CMD As New SqlCommand
         With CMD
             .CommandText = "SELECT SUM(Saldo_Awal) FROM RL_Awal"
+            SHU = 0
             Try
-                ' If reading the sum fails, the catch leaves SHU holding whatever value it had
-                ' before.
+                ' If reading the sum fails, the catch leaves SHU at 0.
                 Reader = ExecuteReaderSafe(CMD)
                 While Reader.Read
                     ' SHU is the opening profit-and-loss total minus posted debits plus posted
                     ' credits on the retained-earnings account. Only journals still posted are
                     ' counted, so journals in the reversed range are left out.
-                    SHU = (Reader.GetValue(0) - Debet) + Kredit
+                    SHU = (If(IsDBNull(Reader.GetValue(0)), 0, Reader.GetValue(0)) - Debet) + Kredit
                 End While
             Catch ex As Exception
             End Try
@@ -237,6 +241,7 @@ Public Class Tutup_Buku_Batal
         Msg = MsgBox("Apakah anda yakin akan membatalkan tutup buku pada periode tersebut.?", MsgBoxStyle.YesNo)
         If Msg = vbYes Then
 
+            Try
             PB.Value = 0
             Me.Cursor = Cursors.WaitCursor
             ' Unposting must run before SUM_SHU, or the reversed range's journals would still be
@@ -263,6 +268,10 @@ Public Class Tutup_Buku_Batal
             PB.Value = 100
             Me.Cursor = Cursors.Default
             MsgBox("Proses Batal Tutup Buku Selesai", MsgBoxStyle.Information)
+            Catch ex As Exception
+                Me.Cursor = Cursors.Default
+                HandleError(ex, "N/A (Handled by Global)", "", True)
+            End Try
 
         End If
     End Sub
