@@ -19,6 +19,10 @@ Public Class Update_Downloader
 
         PB.Value = 0
         btnDownload.Text = "Download Sekarang"
+        ' Added once here, not on each click: the button can start a download again after a cancel.
+        AddHandler WC.DownloadProgressChanged, AddressOf ProgChanged
+        AddHandler WC.DownloadFileCompleted, AddressOf WC_CheckResult
+        AddHandler WC.DownloadFileCompleted, AddressOf wc_DownloadCompleted
     End Sub
 
     Private Sub wc_DownloadCompleted()
@@ -39,13 +43,6 @@ Public Class Update_Downloader
 
             btnDownload.Text = "Batalkan"
 
-            Try
-                AddHandler WC.DownloadProgressChanged, AddressOf ProgChanged
-                AddHandler WC.DownloadFileCompleted, AddressOf wc_DownloadCompleted
-            Catch ex As Exception
-                MsgBox("Download Gagal")
-            End Try
-
             Dim SFD As New SaveFileDialog
             Try
                 Dim strExeFilePath As String = Application.StartupPath & "\Brirovia Updater.exe"
@@ -60,14 +57,20 @@ Public Class Update_Downloader
             Catch ex As Exception
                 HandleError(ex, "N/A (Handled by Global)", "", True)
                 Completed = False
+                btnDownload.Text = "Download Sekarang"
             End Try
 
 
         Else
             Completed = False
             WC.CancelAsync()
+            btnDownload.Text = "Download Sekarang"
         End If
 
+    End Sub
+
+    Private Sub WC_CheckResult(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+        If e.Error IsNot Nothing OrElse e.Cancelled Then Completed = False
     End Sub
     Private Sub ProgChanged(ByVal sender As Object, ByVal e As Net.DownloadProgressChangedEventArgs)
         PB.Value = e.ProgressPercentage
