@@ -82,10 +82,10 @@ Public Class Uploader
                     .CommandText = "SELECT CASE WHEN OBJECT_ID(@TableName) IS NOT NULL AND COL_LENGTH(@TableName, @KeyCol) IS NOT NULL THEN 1 ELSE 0 END"
                     .Parameters.AddWithValue("@TableName", tablename)
                     .Parameters.AddWithValue("@KeyCol", keycol)
-                    ' A throw ends the whole batch. This queue entry and all later ones stay in
-                    ' DataUploader and are read again on the next tick.
+                    ' An unknown table or key column skips only this entry. It stays in
+                    ' DataUploader and is read again on the next tick.
                     If CInt(.ExecuteScalar()) <> 1 Then
-                        Throw New InvalidOperationException("Unknown table or key column: " & tablename & "." & keycol)
+                        Continue For
                     End If
                     .Parameters.Clear()
                     .Parameters.AddWithValue("@KeyVal", dr("KeyVal"))
@@ -132,8 +132,8 @@ Public Class Uploader
                     .Parameters.AddWithValue("@KeyVal", keyval)
                     .ExecuteNonQuery()
                 End With
+                BackgroundInsert.ReportProgress(0)
             Next
-            BackgroundInsert.ReportProgress(0)
         Catch ex As Exception
 
         End Try
