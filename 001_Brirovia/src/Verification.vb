@@ -34,7 +34,8 @@ Public Class Verification
                 Password = Reader.GetValue(2)
             Loop
         Catch ex As Exception
-            MsgBox("Error")
+            Password = Nothing
+            HandleError(ex, "N/A (Handled by Global)", "", True)
         End Try
     End Sub
 
@@ -198,6 +199,7 @@ Public Class Verification
             GlobalVariable.Telegram_Autorizhed = False
             GlobalVariable.Telegram_UnAutorizhed = False
         End If
+        d.Close()
         If GlobalVariable.Telegram_Autorizhed Then
             TimerBlink.Stop()
             If Source = "Sales" Then
