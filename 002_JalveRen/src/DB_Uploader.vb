@@ -45,7 +45,7 @@ Public Class DB_Uploader
             BulkCopy("JualHead", "TglFaktur Between '" & dtDari.Text & "' AND '" & dtSampai.Text & "'", "NoFaktur")
             ' This filter pads the bounds to whole days, so JualDetail rows stamped with a time of
             ' day on the last date are still selected.
-            BulkCopy("JualDetail", "TglFak Between '" & dtDari.Text & " 00:00:00.000' AND '" & dtSampai.Text & " 23:59:59.999'", "NoFak")
+            BulkCopy("JualDetail", "TglFak Between '" & dtDari.Text & " 00:00:00.000' AND '" & dtSampai.Text & " 23:59:59.997'", "NoFak")
             BulkCopy("BeliHead", "TglFaktur Between '" & dtDari.Text & "' AND '" & dtSampai.Text & "'", "NoFaktur")
             BulkCopy("BeliDetail", "TglFak Between '" & dtDari.Text & "' AND '" & dtSampai.Text & "'", "NoFak")
             BulkCopy("PStockHead", "Tanggal Between '" & dtDari.Text & "' AND '" & dtSampai.Text & "'", "NoTrx")
@@ -64,7 +64,7 @@ Public Class DB_Uploader
             BulkCopy("Jurnal_Detail", "Tanggal Between '" & dtDari.Text & "' AND '" & dtSampai.Text & "'", "No_Trx")
         ElseIf cboData.Text = "Penjualan" Then
             BulkCopy("JualHead", "TglFaktur Between '" & dtDari.Text & "' AND '" & dtSampai.Text & "'", "NoFaktur")
-            BulkCopy("JualDetail", "TglFak Between '" & dtDari.Text & " 00:00:00.000' AND '" & dtSampai.Text & " 23:59:59.999'", "NoFak")
+            BulkCopy("JualDetail", "TglFak Between '" & dtDari.Text & " 00:00:00.000' AND '" & dtSampai.Text & " 23:59:59.997'", "NoFak")
         ElseIf cboData.Text = "Pembelian" Then
             BulkCopy("BeliHead", "TglFaktur Between '" & dtDari.Text & "' AND '" & dtSampai.Text & "'", "NoFaktur")
             BulkCopy("BeliDetail", "TglFak Between '" & dtDari.Text & "' AND '" & dtSampai.Text & "'", "NoFak")
@@ -122,7 +122,7 @@ Public Class DB_Uploader
             DTCreateO("SELECT * FROM " & tblName & " WHERE " & Filter & "", dtO)
             For Each r As DataRow In dtL.Rows
                 ' The key is compared as a quoted string literal in the DataTable filter.
-                If dtO.Select(KeyCol & "= '" & r(0).ToString & "'").Length = 0 Then
+                If dtO.Select(KeyCol & "= '" & r(0).ToString.Replace("'", "''") & "'").Length = 0 Then
                     Uploader_INS(tblName, KeyCol, r(0))
                 End If
             Next
