@@ -19,9 +19,12 @@ Public Class MainForm
         My.Settings.DBNameL = cboDBNameL.Text
 
         My.Settings.Location = cboLokasi.Text
-        ' CInt throws on empty or non-numeric text. The combo is editable, so typed text reaches
-        ' this line, and a throw here stops the method before My.Settings.Save runs.
-        My.Settings.AutosyncTimer = CInt(cboAutosyncTimer.Text)
+        ' The combo is editable, so typed text reaches this line. Empty or non-numeric text keeps
+        ' the stored timer value, and the other settings are still saved.
+        Dim timerMinutes As Integer
+        If Integer.TryParse(cboAutosyncTimer.Text, timerMinutes) Then
+            My.Settings.AutosyncTimer = timerMinutes
+        End If
         My.Settings.Save()
         MsgBox("Save Sucess", MsgBoxStyle.Information)
     End Sub
@@ -75,11 +78,13 @@ Public Class MainForm
         If cmbAuthentication.Text = "SQL Server Authentication" Then
             ' The remote test waits up to 10 seconds. The local test waits only 2, so an
             ' unreachable local server fails quickly.
-            Connection = "Data Source=" & cmbServer.Text & _
-                              ";Initial Catalog=" & cboDBName.Text & _
-                              ";User ID=" & txtUserID.Text & _
-                              ";Password=" & txtPassword.Text & _
-                              ";Connect Timeout=10"
+            Dim csb As New SqlConnectionStringBuilder()
+            csb.DataSource = cmbServer.Text
+            csb.InitialCatalog = cboDBName.Text
+            csb.UserID = txtUserID.Text
+            csb.Password = txtPassword.Text
+            csb.ConnectTimeout = 10
+            Connection = csb.ConnectionString
         Else
             Connection = "Data Source=" & cmbServer.Text & _
                               ";Initial Catalog=" & cboDBName.Text & _
@@ -208,12 +213,20 @@ Public Class MainForm
         ' The list is cleared before each refill so that opening it again does not add the names
         ' twice.
         cboDBName.Items.Clear()
-        GetDatabaseNames()
+        Try
+            GetDatabaseNames()
+        Catch ex As Exception
+            MsgBox("ERROR GET Database" & vbNewLine & ex.Message, MsgBoxStyle.Critical)
+        End Try
     End Sub
 
     Private Sub cboDBNameL_DropDown(sender As Object, e As EventArgs) Handles cboDBNameL.DropDown
         cboDBNameL.Items.Clear()
-        GetDatabaseNamesL()
+        Try
+            GetDatabaseNamesL()
+        Catch ex As Exception
+            MsgBox("ERROR GET Database" & vbNewLine & ex.Message, MsgBoxStyle.Critical)
+        End Try
     End Sub
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnTutup.Click

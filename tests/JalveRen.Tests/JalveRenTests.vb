@@ -115,12 +115,12 @@ Public Class JalveRenTests
     End Sub
 
     <Fact>
-    Public Sub NonNumericAutosyncStopsTheSave()
+    Public Sub NonNumericAutosyncKeepsTheTimerAndSaves()
         Settings.AutosyncTimer = 2
         Using f As New MainForm
             f.Show()
             f.cboAutosyncTimer.Text = "lima"
-            Assert.Throws(Of InvalidCastException)(Sub() f.Save_Setting())
+            Assert.Equal({"Save Sucess"}, Dialogs(Sub() f.Save_Setting()))
         End Using
         Assert.Equal(2, Settings.AutosyncTimer)
     End Sub
