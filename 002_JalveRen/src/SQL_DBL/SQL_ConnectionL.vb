@@ -40,8 +40,8 @@ Public Class SQL_ConnectionL
             KoneksiL.Open()
             Return KoneksiL
         Catch ex As Exception
-            ' Any failure returns Nothing rather than throwing.
-            Return Nothing
+            ' Any failure is passed on to the caller with its original error.
+            Throw
 
         End Try
     End Function
