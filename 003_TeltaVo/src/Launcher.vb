@@ -235,26 +235,40 @@ Public Class Launcher
         Dim downloadUrl As String = UpdateUrl.Replace("manifest.xml", "") & entry.RelativePath.Replace("\"c, "/"c)
         Dim localPath As String = Path.Combine(AppDir, entry.RelativePath)
         Dim localDir As String = Path.GetDirectoryName(localPath)
+        Dim tempPath As String = localPath & ".download"
         Try
             If Not Directory.Exists(localDir) Then Directory.CreateDirectory(localDir)
             Using client As New WebClient()
                 client.Headers.Add("User-Agent", "TeltaVo/1.0")
-                client.DownloadFile(downloadUrl, localPath)
+                client.DownloadFile(downloadUrl, tempPath)
             End Using
 
-            Dim downloadedHash As String = ComputeHash(localPath)
-            If downloadedHash IsNot Nothing AndAlso downloadedHash.Equals(entry.Hash, StringComparison.OrdinalIgnoreCase) Then Return True
+            Dim downloadedHash As String = ComputeHash(tempPath)
+            If downloadedHash IsNot Nothing AndAlso downloadedHash.Equals(entry.Hash, StringComparison.OrdinalIgnoreCase) Then Return CommitDownload(tempPath, localPath)
 
             Using client As New WebClient()
                 client.Headers.Add("User-Agent", "TeltaVo/1.0")
-                client.DownloadFile(downloadUrl, localPath)
+                client.DownloadFile(downloadUrl, tempPath)
             End Using
-            downloadedHash = ComputeHash(localPath)
-            Return (downloadedHash IsNot Nothing AndAlso downloadedHash.Equals(entry.Hash, StringComparison.OrdinalIgnoreCase))
+            downloadedHash = ComputeHash(tempPath)
+            If downloadedHash IsNot Nothing AndAlso downloadedHash.Equals(entry.Hash, StringComparison.OrdinalIgnoreCase) Then Return CommitDownload(tempPath, localPath)
+            Return False
         Catch ex As Exception
             Debug.WriteLine("DownloadFile: " & ex.Message & " URL: " & downloadUrl)
             Return False
+        Finally
+            Try
+                If File.Exists(tempPath) Then File.Delete(tempPath)
+            Catch ex As Exception
+                Debug.WriteLine("DownloadFile cleanup: " & ex.Message)
+            End Try
         End Try
+    End Function
+
+    Private Function CommitDownload(tempPath As String, localPath As String) As Boolean
+        If File.Exists(localPath) Then File.Delete(localPath)
+        File.Move(tempPath, localPath)
+        Return True
     End Function
 
     Private Sub CleanEmptyDirectories(root As String)
