@@ -34,6 +34,7 @@ Public Class Barang
                 Else
                     Qty_Multi = 1
                 End If
+                Reader.Close()
             Catch ex As Exception
                 Qty_Multi = 1
             End Try
@@ -61,6 +62,7 @@ Public Class Barang
                     txtSatuan.Text = Reader("Satuan")
                     txtHarga_G.Text = Format(CDec(Reader("Harga_G")), "###,##0")
                     txtHarga.Text = Format(CDec(Reader("Harga")), "###,##0")
+                    Reader.Close()
                     ' The base prices are shown first so that CEK_HARGA can override them. It runs
                     ' while txtKodeBrg still holds the Kode, which is cleared only after the grid
                     ' is loaded.
@@ -76,6 +78,7 @@ Public Class Barang
 
                     txtKodeBrg.Select()
                 Else
+                    Reader.Close()
                     MsgBox("Barang Tidak Ditemukan", vbCritical)
                     Clear_Text()
                 End If
