@@ -26,13 +26,13 @@ Public Class SQL_Connection
                 Conn_String = My.Settings.Web_Conn
             ElseIf My.Settings.TCP = True Then
                 If My.Settings.Authentication = "SQL Server Authentication" Then
-                    Conn_String = "Data Source=" & My.Settings.Server & "," & My.Settings.Port & ";Network library=DBMSSOCN;Initial Catalog=" & My.Settings.DBName & ";User ID=" & My.Settings.UserID & ";Password=" & My.Settings.Password & ";"
+                    Conn_String = "Data Source=" & My.Settings.Server & "," & My.Settings.Port & ";Network library=DBMSSOCN;Initial Catalog=" & My.Settings.DBName & ";" & CredPart(My.Settings.UserID, My.Settings.Password)
                 Else
                     Conn_String = "Data Source=" & My.Settings.Server & "," & My.Settings.Port & ";Network library=DBMSSOCN;Initial Catalog=" & My.Settings.DBName & ";Integrated Security=True;"
                 End If
             Else
                 If My.Settings.Authentication = "SQL Server Authentication" Then
-                    Conn_String = "Data Source=" & My.Settings.Server & ";Initial Catalog=" & My.Settings.DBName & ";User ID=" & My.Settings.UserID & ";Password=" & My.Settings.Password & ";"
+                    Conn_String = "Data Source=" & My.Settings.Server & ";Initial Catalog=" & My.Settings.DBName & ";" & CredPart(My.Settings.UserID, My.Settings.Password)
                 Else
                     Conn_String = "Data Source=" & My.Settings.Server & ";Initial Catalog=" & My.Settings.DBName & ";Integrated Security=True;"
                 End If
@@ -54,6 +54,13 @@ Public Class SQL_Connection
     Public Function Close() As SqlClient.SqlConnection
         Koneksi.Close()
         Return Koneksi
+    End Function
+
+    Private Shared Function CredPart(userId As String, password As String) As String
+        Dim csb As New SqlClient.SqlConnectionStringBuilder()
+        csb.UserID = If(userId, "")
+        csb.Password = If(password, "")
+        Return csb.ConnectionString & ";"
     End Function
 
     Sub New()
