@@ -158,12 +158,14 @@ Public Class Server
     Public Function GetDatabaseNames() As List(Of String)
         Dim databaseNames As New List(Of String)
         Dim ConnectionString As String
+        Dim DataSource As String = cmbServer.Text
+        If chkOnline.Checked = True Then DataSource = cmbServer.Text & "," & txtPort.Text & ";Network library=DBMSSOCN"
         If cmbAuthentication.Text = "SQL Server Authentication" Then
-            ' No catalog or port is given here, because this connection only lists the databases
+            ' No catalog is given here, because this connection only lists the databases
             ' on the server.
-            ConnectionString = "Data Source=" & cmbServer.Text & ";User ID=" & txtUserID.Text & ";Password=" & txtPassword.Text & ";"
+            ConnectionString = "Data Source=" & DataSource & ";User ID=" & txtUserID.Text & ";Password=" & txtPassword.Text & ";"
         Else
-            ConnectionString = "Data Source=" & cmbServer.Text & ";Integrated Security=True;"
+            ConnectionString = "Data Source=" & DataSource & ";Integrated Security=True;"
         End If
 
 
@@ -175,7 +177,7 @@ Public Class Server
                 cmd.CommandText = "sp_databases"
                 Using r As System.Data.SqlClient.SqlDataReader = cmd.ExecuteReader
                     While r.Read
-                        cboDBName.Items.Add(r.GetString(0))
+                        databaseNames.Add(r.GetString(0))
                     End While
                 End Using
             End Using
@@ -186,6 +188,9 @@ Public Class Server
     Private Sub cboDBName_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDBName.DropDown
         ' The list is cleared first so that opening it again does not add duplicates.
         cboDBName.Items.Clear()
-        GetDatabaseNames()
+        Try
+            cboDBName.Items.AddRange(GetDatabaseNames().ToArray())
+        Catch ex As Exception : MsgBox(ex.Message)
+        End Try
     End Sub
 End Class
