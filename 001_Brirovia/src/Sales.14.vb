@@ -52,7 +52,8 @@ Partial Public Class Sales
             Or cboTipe.Text = "DANA" _
             Or cboTipe.Text = "OVO" _
             Or cboTipe.Text = "GoPay" _
-            Or cboTipe.Text = "GoPay Khusus Driver" Then
+            Or cboTipe.Text = "GoPay Khusus Driver" _
+            Or cboTipe.Text = "Shopee Pay" Then
             btnTopup.Text = "Beli"
             txtKodePulsa.Enabled = True
         Else
