@@ -417,16 +417,16 @@ Partial Public Class Sales
     Private Sub txtDisc2_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDisc2.KeyDown
 
 
-        If e.KeyCode = Keys.Enter And txtDisc.Text <> "" Then
+        If e.KeyCode = Keys.Enter And txtDisc2.Text <> "" Then
 
             If rdoPercent.Checked = True Then
 
-                Dim Disc1 As Double = txtDisc.Text
+                Dim Disc1 As Double = txtDisc2.Text
                 Dim MaxDisc As Double = My.Settings.MaxDisc
 
                 If Disc1 > MaxDisc Then
                     MsgBox("Discount Maximum yang diizinkan adalah " & MaxDisc & "%", MsgBoxStyle.OkOnly)
-                    txtDisc.Text = MaxDisc
+                    txtDisc2.Text = MaxDisc
                 Else
                     Disc_Entered_2()
                 End If
@@ -435,13 +435,13 @@ Partial Public Class Sales
 
                 Dim Harga As Double = txtHarga.Text
 
-                Dim Disc_Nominal As Double = txtDisc.Text
+                Dim Disc_Nominal As Double = txtDisc2.Text
 
                 Dim DiskonMaksimal As Double = (My.Settings.MaxDisc / 100) * Harga
 
                 If Disc_Nominal > DiskonMaksimal Then
                     MsgBox("Discount Maximum yang diizinkan adalah " & Format(CDec(DiskonMaksimal), "###,##0") & "", MsgBoxStyle.OkOnly)
-                    txtDisc.Text = DiskonMaksimal
+                    txtDisc2.Text = DiskonMaksimal
                 Else
                     Disc_Entered_2()
                 End If
