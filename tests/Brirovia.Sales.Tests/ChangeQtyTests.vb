@@ -52,4 +52,31 @@ Public Class ChangeQtyTests
             Refresh_Barang()
         End Try
     End Sub
+
+    ' A pack whose multi-price falls below cost (12 for 30,000: 2,500 each, HPP 3,000) is sold at cost while
+    ' sales under cost are off.
+    <Fact>
+    Public Sub PackPricedBelowCostIsSavedAtCost()
+        fx.Scalar("INSERT INTO Barang_Multi_Harga (Kode,Qty_Min,Harga,Harga_Gab,Margin,Keterangan,Barcode) VALUES ('BRG1',12,2500,30000,0,'LSN','')")
+        Refresh_Barang()
+        Try
+            App.Sales.Show()
+            SalesFixture.Pump()
+            Dim noFak = App.Sales.txtNoFak.Text
+            App.Sales.txtKodeBarang.Text = "BRG1"
+            Enter(App.Sales.txtKodeBarang)
+            Enter(App.Sales.cboSatuan)
+            App.Sales.UbahQtyToolStripMenuItem.PerformClick()
+            SalesFixture.Pump()
+            App.Sales_Change_Qty.cboSatuan.SelectedValue = 12.0
+            App.Sales_Change_Qty.txtNewQty.Text = "1"
+            App.Sales_Change_Qty.btnOK.PerformClick()
+            SalesFixture.Pump()
+            Assert.Equal(3000D, CDec(fx.Scalar("SELECT Harga FROM JualDetailTemp WHERE NoFak=@p0", noFak)))
+        Finally
+            App.Sales.BARU()
+            fx.Scalar("DELETE FROM Barang_Multi_Harga WHERE Kode='BRG1'")
+            Refresh_Barang()
+        End Try
+    End Sub
 End Class
