@@ -143,6 +143,7 @@ Partial Public Class Sales
             .CommandText = "SELECT Stock FROM Lokasi_Stock WHERE Kode=@Kode AND Lokasi=@Lokasi"
             .Parameters.AddWithValue("@Kode", Kode_Stock)
             .Parameters.AddWithValue("@Lokasi", cboLocation.Text)
+            Stock = 0
             Try
                 Reader = SQL_Safe.ExecuteReaderSafe(cmdTemp_Stock)
                 While Reader.Read
@@ -208,6 +209,7 @@ Partial Public Class Sales
             .CommandText = "SELECT Stock FROM Lokasi_Stock WHERE Kode=@Kode AND Lokasi=@Lokasi"
             .Parameters.AddWithValue("@Kode", Kode_Stock)
             .Parameters.AddWithValue("@Lokasi", Me.cboLocation.Text)
+            Stock = 0
             Try
                 Reader = SQL_Safe.ExecuteReaderSafe(cmdTemp_Stock)
                 While Reader.Read
