@@ -516,6 +516,7 @@ Partial Public Class Sales
                 Berat = Reader.GetValue(0)
             End If
         End While
+        Reader.Close()
 
     End Sub
 
