@@ -244,16 +244,14 @@ Partial Public Class Sales
                 Else
                     ' The search window gets the current location, the "Sales" status and the
                     ' typed text, then searches at once.
-                    If Not My.Forms.m_Find_Barang Is Nothing Then
-                        With Find_Barang
-                            .Lokasi = cboLocation.Text
-                            .Status = "Sales"
-                            .txtCariNama.Text = txtKodeBarang.Text
-                            .Show()
-                            .Focus()
-                            .SEARCH()
-                        End With
-                    End If
+                    With Find_Barang
+                        .Lokasi = cboLocation.Text
+                        .Status = "Sales"
+                        .txtCariNama.Text = txtKodeBarang.Text
+                        .Show()
+                        .Focus()
+                        .SEARCH()
+                    End With
                 End If
             End If
         Catch ex As Exception
@@ -393,9 +391,9 @@ Partial Public Class Sales
 
         Dim StrX As String
         If Qty >= 1 Then
-            StrX = "Kode='" & txtKodeBarang.Text.Replace("'", "''") & "' AND Qty_Min<=" & Convert.ToDecimal(Qty) & " AND Qty_Min >=1"
+            StrX = "Kode='" & txtKodeBarang.Text.Replace("'", "''") & "' AND Qty_Min<=" & Convert.ToDecimal(Qty).ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND Qty_Min >=1"
         Else
-            StrX = "Kode='" & txtKodeBarang.Text.Replace("'", "''") & "' AND Qty_Min<=" & Convert.ToDecimal(Qty)
+            StrX = "Kode='" & txtKodeBarang.Text.Replace("'", "''") & "' AND Qty_Min<=" & Convert.ToDecimal(Qty).ToString(System.Globalization.CultureInfo.InvariantCulture)
         End If
 
         GlobalVariable.dvFMultiHarga = New DataView(GlobalVariable.dtFMultiHarga, StrX, "Qty_Min DESC", DataViewRowState.CurrentRows)
