@@ -128,6 +128,20 @@ Public Class SalesTests
         App.Sales_Faktur.Close()
     End Sub
 
+    ' A code that is no item opens the item search with the code as its search text, also when the
+    ' search has not been opened before.
+    <Fact>
+    Public Sub UnknownItemCodeOpensTheItemSearchWithIt()
+        App.Find_Barang = Nothing
+        OpenPos()
+        ScanPos("Sikat")
+        Assert.Equal(0, App.Sales.DGX.RowCount)
+        Assert.True(App.Find_Barang.Visible)
+        Assert.Equal("Sikat", App.Find_Barang.txtCariNama.Text)
+        App.Find_Barang.Close()
+        App.Find_Barang = Nothing
+    End Sub
+
     <Fact>
     Public Sub PendingSaleIsRecalledAndPaid()
         OpenPos()
