@@ -60,4 +60,29 @@ Public Class FakturTests
         Assert.Equal(5000D, CDec(fx.Scalar("SELECT Bayar FROM JualHeadOrder WHERE NoFaktur=@p0", noFak)))
         Assert.Equal(15000D, CDec(fx.Scalar("SELECT Sisa FROM JualHeadOrder WHERE NoFaktur=@p0", noFak)))
     End Sub
+
+    ' A new invoice saved with Cancel at the print prompt stays on the form; saving it again keeps
+    ' its line once.
+    <Fact>
+    Public Sub InvoiceSavedAgainAfterCancelledPrintKeepsItsLineOnce()
+        Dim noFak As String
+        With App.Sales_Faktur
+            .Jenis_Sales = "New"
+            .Status_Sales = "Sales"
+            .Show()
+            SalesFixture.Pump()
+            Type(.txtKode_C, "C01")
+            Type(.txtKodeBarang, "BRG2")
+            noFak = .txtNoFak.Text
+            Type(.txtBayar, "0")
+            Type(.txtJW, "30")
+            fx.Answer("Cancel")
+            .btnSimpan.PerformClick()
+            fx.Answer("No")
+            .btnSimpan.PerformClick()
+            fx.Answer("OK")
+            .Close()
+        End With
+        Assert.Equal(1, CInt(fx.Scalar("SELECT COUNT(*) FROM JualDetail WHERE NoFak=@p0", noFak)))
+    End Sub
 End Class
