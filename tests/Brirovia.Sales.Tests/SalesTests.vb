@@ -167,6 +167,31 @@ Public Class SalesTests
         App.Payment_CashBack.OK_Button.PerformClick()
     End Sub
 
+    ' Deleting a saved sale from the POS sales list removes it and gives its stock back to the POS.
+    <Fact>
+    Public Sub DeletedSaleIsRemovedAndItsStockGivenBackToThePos()
+        OpenPos()
+        Dim noFak = App.Sales.txtNoFak.Text
+        ScanPos("BRG1")
+        Pay("5000")
+        App.Payment_CashBack.OK_Button.PerformClick()
+        Refresh_Barang()
+        Dim pos = Function() CDbl(dtFBarang.Select("Kode='BRG1' AND Lokasi='TK'")(0)("Stock"))
+        Dim s1 = pos()
+        With App.Sales_List
+            .Show()
+            .dtDari.Value = Today
+            .btnRefresh.PerformClick()
+            .DGX.CurrentCell = .DGX.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = noFak).Cells(0)
+            fx.Answer("Yes")
+            Press(.DGX, Keys.Delete)
+            fx.Answer("OK")
+            .Close()
+        End With
+        Assert.Equal(0, CInt(fx.Scalar("SELECT COUNT(*) FROM JualHead WHERE NoFaktur=@p0", noFak)))
+        Assert.Equal(s1 + 1, pos())
+    End Sub
+
     ' Makes a credit invoice for customer C01 of two Sikat Gigi with nothing paid; returns its number.
     Private Function MakeInvoice() As String
         With App.Sales_Faktur
