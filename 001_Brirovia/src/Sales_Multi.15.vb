@@ -208,7 +208,7 @@ Partial Public Class Sales_Multi
             .DataSource = New BindingSource(cboTypeSource, Nothing)
             .DisplayMember = "Value"
             .ValueMember = "Key"
-            .SelectedIndex = 0
+            If .Items.Count > 0 Then .SelectedIndex = 0
         End With
     End Sub
 
@@ -224,7 +224,7 @@ Partial Public Class Sales_Multi
             .DataSource = New BindingSource(cboTypeSource, Nothing)
             .DisplayMember = "Value"
             .ValueMember = "Key"
-            .SelectedIndex = 0
+            If .Items.Count > 0 Then .SelectedIndex = 0
         End With
     End Sub
 
@@ -240,7 +240,7 @@ Partial Public Class Sales_Multi
             .DataSource = New BindingSource(cboTypeSource, Nothing)
             .DisplayMember = "Value"
             .ValueMember = "Key"
-            .SelectedIndex = 0
+            If .Items.Count > 0 Then .SelectedIndex = 0
         End With
     End Sub
 
@@ -256,7 +256,7 @@ Partial Public Class Sales_Multi
             .DataSource = New BindingSource(cboTypeSource, Nothing)
             .DisplayMember = "Value"
             .ValueMember = "Key"
-            .SelectedIndex = 0
+            If .Items.Count > 0 Then .SelectedIndex = 0
         End With
     End Sub
 
