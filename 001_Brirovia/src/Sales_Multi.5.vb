@@ -75,7 +75,7 @@ Partial Public Class Sales_Multi
             Next
 
             STR_Product_Code = txtKodePulsa.Text
-            If STR_Product_Code = "" Then Return
+            If STR_Product_Code = "" Then Cursor = Cursors.Default : Return
             ' Only these bare nominals, in thousands, are expanded. For example, prefix "0812"
             ' with "10" becomes "htelkomsel10000". Any other text is kept as typed, so a full
             ' product code can be entered directly.
@@ -96,7 +96,7 @@ Partial Public Class Sales_Multi
 
             Dim STR_Product_Code As String
             STR_Product_Code = txtKodePulsa.Text
-            If STR_Product_Code = "" Then Return
+            If STR_Product_Code = "" Then Cursor = Cursors.Default : Return
             ' GoTo skips the remaining checks. For example, "20" becomes "hpln20000". A nominal
             ' not listed here reaches the label with the text unchanged.
             If STR_Product_Code = "20" Then txtKodePulsa.Text = "hpln20000" : GoTo TOPUP_PLN
@@ -113,7 +113,7 @@ TOPUP_PLN:
 
             Dim STR_Product_Code As String
             STR_Product_Code = txtKodePulsa.Text
-            If STR_Product_Code = "" Then Return
+            If STR_Product_Code = "" Then Cursor = Cursors.Default : Return
             If STR_Product_Code = "100" Then txtKodePulsa.Text = "etoll100000" : GoTo TOPUP_ETOLL
             If STR_Product_Code = "200" Then txtKodePulsa.Text = "etoll200000" : GoTo TOPUP_ETOLL
 
@@ -131,7 +131,7 @@ TOPUP_ETOLL:
 
             Dim STR_Product_Code As String
             STR_Product_Code = txtKodePulsa.Text
-            If STR_Product_Code = "" Then Return
+            If STR_Product_Code = "" Then Cursor = Cursors.Default : Return
             ' E-wallet codes keep the nominal in thousands with no "000" added. For example, "50"
             ' becomes "dana50".
             If STR_Product_Code = "10" Then txtKodePulsa.Text = "dana10" : GoTo TOPUP_DANA
@@ -152,7 +152,7 @@ TOPUP_DANA:
 
             Dim STR_Product_Code As String
             STR_Product_Code = txtKodePulsa.Text
-            If STR_Product_Code = "" Then Return
+            If STR_Product_Code = "" Then Cursor = Cursors.Default : Return
             If STR_Product_Code = "20" Then txtKodePulsa.Text = "ovo20" : GoTo TOPUP_OVO
             If STR_Product_Code = "25" Then txtKodePulsa.Text = "ovo25" : GoTo TOPUP_OVO
             If STR_Product_Code = "30" Then txtKodePulsa.Text = "ovo30" : GoTo TOPUP_OVO
@@ -170,7 +170,7 @@ TOPUP_OVO:
         ElseIf cboTipe.Text = "GoPay" Then
             Dim STR_Product_Code As String
             STR_Product_Code = txtKodePulsa.Text
-            If STR_Product_Code = "" Then Return
+            If STR_Product_Code = "" Then Cursor = Cursors.Default : Return
             If STR_Product_Code = "10" Then txtKodePulsa.Text = "go10" : GoTo TOPUP_GOPAY
             If STR_Product_Code = "20" Then txtKodePulsa.Text = "go20" : GoTo TOPUP_GOPAY
             If STR_Product_Code = "25" Then txtKodePulsa.Text = "go25" : GoTo TOPUP_GOPAY
@@ -188,7 +188,7 @@ TOPUP_GOPAY:
             Dim STR_Product_Code As String
             Dim KodeCabang As String = cboTipe.SelectedValue
             STR_Product_Code = txtKodePulsa.Text
-            If STR_Product_Code = "" Then Return
+            If STR_Product_Code = "" Then Cursor = Cursors.Default : Return
             If STR_Product_Code = "25" Then txtKodePulsa.Text = "godv25" : GoTo TOPUP_DRIVER
             If STR_Product_Code = "50" Then txtKodePulsa.Text = "godv50" : GoTo TOPUP_DRIVER
             If STR_Product_Code = "100" Then txtKodePulsa.Text = "godv100" : GoTo TOPUP_DRIVER
@@ -204,7 +204,7 @@ TOPUP_DRIVER:
             Dim STR_Product_Code As String
             Dim KodeCabang As String = cboTipe.SelectedValue
             STR_Product_Code = txtKodePulsa.Text
-            If STR_Product_Code = "" Then Return
+            If STR_Product_Code = "" Then Cursor = Cursors.Default : Return
             If STR_Product_Code = "20" Then txtKodePulsa.Text = "shopeepay20" : GoTo TOPUP_SHOPEE
             If STR_Product_Code = "25" Then txtKodePulsa.Text = "shopeepay25" : GoTo TOPUP_SHOPEE
             If STR_Product_Code = "30" Then txtKodePulsa.Text = "shopeepay30" : GoTo TOPUP_SHOPEE
