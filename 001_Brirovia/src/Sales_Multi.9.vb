@@ -35,7 +35,8 @@ Partial Public Class Sales_Multi
                     Try
                         .Connection = CONN.Open
                         .Parameters.AddWithValue("@Kode", txtKode_C.Text)
-                        .CommandText = "UPDATE Point SET Expired='" + Date.Today.Date + "' WHERE Kode=@Kode"
+                        .Parameters.AddWithValue("@Expired", Date.Today.Date)
+                        .CommandText = "UPDATE Point SET Expired=@Expired WHERE Kode=@Kode"
                         .ExecuteNonQuery()
                     Catch ex As Exception
                         MsgBox(Reflection.MethodBase.GetCurrentMethod().Name + " " + ex.Message, MsgBoxStyle.Critical)
