@@ -75,7 +75,8 @@ Partial Public Class Sales_Multi
     Private Sub txtQty_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtQty.KeyDown
         If e.KeyCode = Keys.Enter And txtQty.Text <> "" Then
             ' A quantity of 0 is cleared rather than entered.
-            If txtQty.Text > 0 Then
+            Dim Qty As Double
+            If Double.TryParse(txtQty.Text, Qty) AndAlso Qty > 0 Then
                 ' Qty_Lost_Focus is False only while Qty_Entered runs, and is set back to True
                 ' afterwards.
                 Qty_Lost_Focus = False
@@ -203,23 +204,23 @@ Partial Public Class Sales_Multi
     End Sub
 
     Private Sub txtDisc2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDisc2.KeyDown
-        If e.KeyCode = Keys.Enter And txtDisc.Text <> "" Then
+        If e.KeyCode = Keys.Enter And txtDisc2.Text <> "" Then
             If rdoPercent.Checked = True Then
-                Dim Disc As Double = txtDisc.Text
+                Dim Disc As Double = txtDisc2.Text
                 Dim MaxDisc As Double = My.Settings.MaxDisc
                 If Disc > MaxDisc Then
                     MsgBox("Discount Maximum yang diizinkan adalah " & MaxDisc & "%")
-                    txtDisc.Text = MaxDisc
+                    txtDisc2.Text = MaxDisc
                 Else
                     Disc_Entered_2()
                 End If
             ElseIf rdoRP.Checked = True Then
                 Dim Harga As Double = txtHarga.Text
-                Dim Disc As Double = txtDisc.Text
+                Dim Disc As Double = txtDisc2.Text
                 Dim MaxDisc As Double = My.Settings.MaxDisc / 100 * Harga
                 If Disc > MaxDisc Then
                     MsgBox("Discount Maximum yang diizinkan adalah " & Format(CDec(MaxDisc), "###,##0") & "")
-                    txtDisc.Text = MaxDisc
+                    txtDisc2.Text = MaxDisc
                 Else
                     Disc_Entered_2()
                 End If
