@@ -201,7 +201,7 @@ Partial Public Class Sales_Multi
                 End If
 
             Catch ex As Exception
-
+                e.Cancel = True
             End Try
         End If
     End Sub
@@ -264,6 +264,7 @@ Partial Public Class Sales_Multi
             If Harga < JasaHPP Then
                 MsgBox("Harga Jual Minimum yang diizinkan adalah " & Format(CDec(DGX.Item("HPP", DGX.CurrentRow.Index + PromoIdx).Value), "###,##0") & "", MsgBoxStyle.Critical)
                 DGX.Item("Harga", DGX.CurrentRow.Index + PromoIdx).Value = DGX.Item("HPP", DGX.CurrentRow.Index + PromoIdx).Value
+                If Hrg <> 0 Then Hrg = JasaHPP
             End If
         End If
 
