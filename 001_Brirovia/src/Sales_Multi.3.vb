@@ -66,15 +66,17 @@ Partial Public Class Sales_Multi
         reqStream.Write(byteArray, 0, byteArray.Length)
       End Using
 
-      Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
+      Using response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
-      '==============================================================================================
-      doc = New XmlDocument()
-      Dim reader As XmlTextReader = Nothing
-      reader = New XmlTextReader(response.GetResponseStream)
-      ' With no resolver, external DTDs and entities in the reply are not fetched.
-      reader.XmlResolver = Nothing
-      doc.Load(reader)
+        '==============================================================================================
+        doc = New XmlDocument()
+        Dim reader As XmlTextReader = Nothing
+        reader = New XmlTextReader(response.GetResponseStream)
+        ' With no resolver, external DTDs and entities in the reply are not fetched.
+        reader.XmlResolver = Nothing
+        doc.Load(reader)
+        reader.Close()
+      End Using
       Try
         ' The balance reply's inner text has "SUCCESS00" removed and the rest is formatted with
         ' group separators, so "SUCCESS001500000" becomes "1,500,000". If the rest is not a
@@ -135,14 +137,16 @@ Partial Public Class Sales_Multi
         reqStream.Write(byteArray, 0, byteArray.Length)
       End Using
 
-      Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
+      Using response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
-      '==============================================================================================
-      doc = New XmlDocument()
-      Dim reader As XmlTextReader = Nothing
-      reader = New XmlTextReader(response.GetResponseStream)
-      reader.XmlResolver = Nothing
-      doc.Load(reader)
+        '==============================================================================================
+        doc = New XmlDocument()
+        Dim reader As XmlTextReader = Nothing
+        reader = New XmlTextReader(response.GetResponseStream)
+        reader.XmlResolver = Nothing
+        doc.Load(reader)
+        reader.Close()
+      End Using
       GET_Result("Topup")
     Catch ex As Exception
       Try
@@ -199,17 +203,19 @@ Partial Public Class Sales_Multi
         reqStream.Write(byteArray, 0, byteArray.Length)
       End Using
 
-      Dim response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
+      Using response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)
 
-      '==============================================================================================
-      doc = New XmlDocument()
-      Dim reader As XmlTextReader = Nothing
-      reader = New XmlTextReader(response.GetResponseStream)
-      reader.XmlResolver = Nothing
-      doc.Load(reader)
+        '==============================================================================================
+        doc = New XmlDocument()
+        Dim reader As XmlTextReader = Nothing
+        reader = New XmlTextReader(response.GetResponseStream)
+        reader.XmlResolver = Nothing
+        doc.Load(reader)
+        reader.Close()
+      End Using
       GET_Result(Method)
     Catch ex As Exception
-      Result = doc.InnerText.ToString()
+      Result = "KONEKSI ERROR"
     End Try
 
     Return Result
@@ -287,7 +293,16 @@ Partial Public Class Sales_Multi
         End With
 
       Else
-        SAVE_Trx("UPDATE")
+        If Source = "Topup" Then
+          txtKodeBarang.Text = txtKodePulsa.Text
+          Sumber = "Mopul"
+          Qty_Multi = 1
+          CEK_BARANG()
+          Sumber = "Standard"
+          SAVE_Trx("SAVE")
+        Else
+          SAVE_Trx("UPDATE")
+        End If
       End If
 
       Result = message & "SN : " & sn & vbCrLf & "TR_ID : " & tr_id & "SALDO : " & balance
@@ -310,9 +325,10 @@ Partial Public Class Sales_Multi
         CEK_BARANG()
         Sumber = "Standard"
         If Tipe = "PLN Prepaid" Then
-          ' A pending PLN Prepaid top-up only starts the polling timer. Clear_MopulText and
+          ' A pending PLN Prepaid top-up sets Result and starts the polling timer. Clear_MopulText and
           ' GET_Reff are skipped, so txtReff_ID and txtNumber keep the values that
           ' CekStatusPrepaid signs and sends on each poll.
+          Result = message & "SN : " & sn & vbCrLf & "TR_ID : " & tr_id & "SALDO : " & balance
           TimerCekStatus.Start()
 
         Else
