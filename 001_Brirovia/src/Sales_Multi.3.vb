@@ -117,6 +117,7 @@ Partial Public Class Sales_Multi
                 "<sign>" & signature & "</sign>" + vbCrLf + _
                 "</mp>"
     Try
+      doc = Nothing
       Dim request As HttpWebRequest = WebRequest.Create(URL)
 
       Dim DataStream As String = post_data
