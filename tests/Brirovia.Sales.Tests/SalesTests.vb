@@ -324,4 +324,27 @@ Public Class SalesTests
         Assert.True(CBool(fx.Scalar("SELECT Lunas FROM JualHead WHERE NoFaktur=@p0", noFak)))
         Assert.True(CBool(fx.Scalar("SELECT Terkirim FROM JualHeadOrder WHERE NoFaktur=@p0", noFak)))
     End Sub
+
+    ' With customer special prices on, the multi POS enters the item at the customer's CSP price.
+    <Fact>
+    Public Sub MultiPosSellsAtTheCustomersSpecialPrice()
+        fx.Scalar("INSERT INTO CSP (CSP,Customer,KodeBrg,NamaBrg,Harga) VALUES ('1','C01','BRG1','Sabun',4500)")
+        Brirovia.My.MySettings.Default.Customer_Special_Price = True
+        Try
+            With App.Sales_Multi
+                .Show()
+                SalesFixture.Pump()
+                Dim noFak = .txtNoFak.Text
+                .txtKode_C.Text = "C01"
+                Press(.txtKode_C, Keys.Enter)
+                .txtKodeBarang.Text = "BRG1"
+                Press(.txtKodeBarang, Keys.Enter)
+                Assert.Equal(4500D, CDec(fx.Scalar("SELECT Harga FROM JualDetailTemp WHERE NoFak=@p0", noFak)))
+                .BARU()
+            End With
+        Finally
+            Brirovia.My.MySettings.Default.Customer_Special_Price = False
+            fx.Scalar("DELETE FROM CSP")
+        End Try
+    End Sub
 End Class
