@@ -347,4 +347,29 @@ Public Class SalesTests
             fx.Scalar("DELETE FROM CSP")
         End Try
     End Sub
+
+    ' Re-entering the customer reprices the lines already in the order, each at its own item's price.
+    <Fact>
+    Public Sub SalesOrderRepricedForItsCustomerKeepsEachItemsPrice()
+        With App.Sales_Order
+            .Jenis_Sales = "New"
+            .Show()
+            SalesFixture.Pump()
+            .txtKode_C.Text = "C01"
+            Press(.txtKode_C, Keys.Enter)
+            For Each kode In {"BRG1", "BRG2"}
+                .txtKodeBarang.Text = kode
+                Press(.txtKodeBarang, Keys.Enter)
+                .txtQty.Text = "1"
+                Press(.txtQty, Keys.Enter)
+            Next
+            fx.Answer("Yes")
+            .txtKode_C.Text = "C01"
+            Press(.txtKode_C, Keys.Enter)
+            fx.Answer("OK")
+            Assert.Equal(12000D, CDec(fx.Scalar("SELECT Harga FROM JualDetailTemp WHERE NoFak=@p0 AND KodeBrg='BRG2'", .txtNoFak.Text)))
+            Assert.Equal(17000D, CDec(.txtTotal.Text))
+            .Close()
+        End With
+    End Sub
 End Class
