@@ -106,11 +106,13 @@ Public Class MainForm
         Dim Connection As String
 
         If cmbAuthenticationL.Text = "SQL Server Authentication" Then
-            Connection = "Data Source=" & cmbServerL.Text & _
-                              ";Initial Catalog=" & cboDBNameL.Text & _
-                              ";User ID=" & txtUserIDL.Text & _
-                              ";Password=" & txtPasswordL.Text & _
-                              ";Connect Timeout=2"
+            Dim csb As New SqlConnectionStringBuilder()
+            csb.DataSource = cmbServerL.Text
+            csb.InitialCatalog = cboDBNameL.Text
+            csb.UserID = txtUserIDL.Text
+            csb.Password = txtPasswordL.Text
+            csb.ConnectTimeout = 2
+            Connection = csb.ConnectionString
         Else
             Connection = "Data Source=" & cmbServerL.Text & _
                               ";Initial Catalog=" & cboDBNameL.Text & _
@@ -133,9 +135,11 @@ Public Class MainForm
         Dim Connection As String
 
         If cmbAuthentication.Text = "SQL Server Authentication" Then
-            Connection = "Data Source=" & cmbServer.Text & _
-                              ";User ID=" & txtUserID.Text & _
-                              ";Password=" & txtPassword.Text & ";"
+            Dim csb As New SqlConnectionStringBuilder()
+            csb.DataSource = cmbServer.Text
+            csb.UserID = txtUserID.Text
+            csb.Password = txtPassword.Text
+            Connection = csb.ConnectionString
         Else
             Connection = "Data Source=" & cmbServer.Text & _
                               ";Integrated Security=True;"
@@ -173,9 +177,11 @@ Public Class MainForm
         Dim Connection As String
 
         If cmbAuthenticationL.Text = "SQL Server Authentication" Then
-            Connection = "Data Source=" & cmbServerL.Text & _
-                              ";User ID=" & txtUserIDL.Text & _
-                              ";Password=" & txtPasswordL.Text & ";"
+            Dim csb As New SqlConnectionStringBuilder()
+            csb.DataSource = cmbServerL.Text
+            csb.UserID = txtUserIDL.Text
+            csb.Password = txtPasswordL.Text
+            Connection = csb.ConnectionString
         Else
             Connection = "Data Source=" & cmbServerL.Text & _
                               ";Integrated Security=True;"
