@@ -25,7 +25,7 @@ Public Class SQL_Connection
 
             ' Only this exact text selects SQL login; other values use Windows authentication.
             If My.Settings.Authentication = "SQL Server Authentication" Then
-                Conn_String = "Data Source=" & My.Settings.Server & ";Initial Catalog=" & My.Settings.DBName & ";User ID=" & My.Settings.UserID & ";Password=" & My.Settings.Password & ";Pooling=True"
+                Conn_String = "Data Source=" & My.Settings.Server & ";Initial Catalog=" & My.Settings.DBName & ";" & (New SqlConnectionStringBuilder With {.UserID = My.Settings.UserID, .Password = My.Settings.Password}).ConnectionString & ";Pooling=True"
             Else
                 Conn_String = "Data Source=" & My.Settings.Server & ";Initial Catalog=" & My.Settings.DBName & ";Integrated Security=True" & ";Pooling=True"
             End If
