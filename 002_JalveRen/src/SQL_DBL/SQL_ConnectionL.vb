@@ -25,7 +25,7 @@ Public Class SQL_ConnectionL
 
             ' Only this exact text selects SQL login; any other value uses Windows authentication.
             If My.Settings.AuthenticationL = "SQL Server Authentication" Then
-                Conn_StringL = "Data Source=" & My.Settings.ServerL & ";Initial Catalog=" & My.Settings.DBNameL & ";User ID=" & My.Settings.UserIDL & ";Password=" & My.Settings.PasswordL & ";Pooling=True"
+                Conn_StringL = "Data Source=" & My.Settings.ServerL & ";Initial Catalog=" & My.Settings.DBNameL & ";" & (New SqlConnectionStringBuilder With {.UserID = My.Settings.UserIDL, .Password = My.Settings.PasswordL}).ConnectionString & ";Pooling=True"
             Else
                 Conn_StringL = "Data Source=" & My.Settings.ServerL & ";Initial Catalog=" & My.Settings.DBNameL & ";Integrated Security=True" & ";Pooling=True"
             End If
