@@ -28,13 +28,13 @@ Public Class Server
                 ' A comma after the server name sets the TCP port, and DBMSSOCN selects the TCP/IP
                 ' network library. For example, SRV01 with port 1433 gives "Data
                 ' Source=SRV01,1433".
-                ConnectionString = "Data Source=" & cmbServer.Text & "," & txtPort.Text & ";Network library=DBMSSOCN;Initial Catalog=" & cboDBName.Text & ";User ID=" & txtUserID.Text & ";Password=" & txtPassword.Text & ";"
+                ConnectionString = "Data Source=" & cmbServer.Text & "," & txtPort.Text & ";Network library=DBMSSOCN;Initial Catalog=" & cboDBName.Text & ";" & (New System.Data.SqlClient.SqlConnectionStringBuilder With {.UserID = txtUserID.Text, .Password = txtPassword.Text}).ConnectionString & ";"
             Else
                 ConnectionString = "Data Source=" & cmbServer.Text & "," & txtPort.Text & ";Network library=DBMSSOCN;Initial Catalog=" & cboDBName.Text & ";Integrated Security=True;"
             End If
         Else
             If cmbAuthentication.Text = "SQL Server Authentication" Then
-                ConnectionString = "Data Source=" & cmbServer.Text & ";Initial Catalog=" & cboDBName.Text & ";User ID=" & txtUserID.Text & ";Password=" & txtPassword.Text & ";"
+                ConnectionString = "Data Source=" & cmbServer.Text & ";Initial Catalog=" & cboDBName.Text & ";" & (New System.Data.SqlClient.SqlConnectionStringBuilder With {.UserID = txtUserID.Text, .Password = txtPassword.Text}).ConnectionString & ";"
             Else
                 ConnectionString = "Data Source=" & cmbServer.Text & ";Initial Catalog=" & cboDBName.Text & ";Integrated Security=True;"
             End If
@@ -163,7 +163,7 @@ Public Class Server
         If cmbAuthentication.Text = "SQL Server Authentication" Then
             ' No catalog is given here, because this connection only lists the databases
             ' on the server.
-            ConnectionString = "Data Source=" & DataSource & ";User ID=" & txtUserID.Text & ";Password=" & txtPassword.Text & ";"
+            ConnectionString = "Data Source=" & DataSource & ";" & (New System.Data.SqlClient.SqlConnectionStringBuilder With {.UserID = txtUserID.Text, .Password = txtPassword.Text}).ConnectionString & ";"
         Else
             ConnectionString = "Data Source=" & DataSource & ";Integrated Security=True;"
         End If
