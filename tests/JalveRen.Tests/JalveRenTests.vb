@@ -175,6 +175,20 @@ Public Class JalveRenTests
     End Sub
 
     <Fact>
+    Public Sub QueueingOnlyMissingTakesACompanyNameWithAnApostrophe()
+        For Each db In {Local, Online}
+            Exec(db, "DELETE FROM System")
+        Next
+        Exec(Local, "INSERT INTO System (NamaPerusahaan) VALUES (@p0)", "Toko Bu'Ani")
+        Using f As New DB_Uploader
+            f.Show()
+            f.cboData.Text = "System"
+            Assert.Equal({"Sukses"}, Dialogs(Sub() f.btnUpload.PerformClick()))
+        End Using
+        Assert.Equal({"Toko Bu'Ani"}, Col(Local, "SELECT KeyVal FROM DataUploader WHERE TableName='System'"))
+    End Sub
+
+    <Fact>
     Public Sub UploadCopiesQueuedRowsOnlineAndEmptiesTheQueue()
         Sale(Local, "F1", #12/2/2026#, 15) : Sale(Local, "F2", #12/20/2026#, 20)
         Sale(Online, "F1", #12/2/2026#, 10) : Sale(Online, "F9", #12/9/2026#, 9)
