@@ -79,6 +79,44 @@ Public Class LauncherTests
         Assert.True(File.Exists(Path.Combine(app, "started")))
     End Sub
 
+    ' The server's copy is cut short, so it fails the manifest's hash on both tries: the working copy stays.
+    <Fact>
+    Public Sub DownloadFailingTheHashKeepsTheLocalFile()
+        Dim srv = Path.Combine(Path.GetTempPath(), "teltavo-srv-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(srv)
+        File.WriteAllText(Path.Combine(srv, "data.txt"), "new version")
+        Dim good = Sha(Path.Combine(srv, "data.txt"))
+        File.WriteAllText(Path.Combine(srv, "data.txt"), "new ver")
+        Dim listener As New Net.HttpListener()
+        Dim port = 20000 + New Random().Next(1000)
+        listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
+        listener.Start()
+        Dim app = MakeApp("http://127.0.0.1:" & port & "/manifest.xml")
+        File.WriteAllText(Path.Combine(srv, "manifest.xml"),
+            "<manifest><file path=""data.txt"" hash=""" & good & """ size=""11""/>" &
+            "<file path=""Brirovia.exe"" hash=""" & Sha(Path.Combine(app, "Brirovia.exe")) & """ size=""1""/></manifest>")
+        Dim server As New Threading.Thread(
+            Sub()
+                Try
+                    While listener.IsListening
+                        Dim ctx = listener.GetContext()
+                        Dim b = File.ReadAllBytes(Path.Combine(srv, ctx.Request.Url.AbsolutePath.TrimStart("/"c)))
+                        ctx.Response.OutputStream.Write(b, 0, b.Length)
+                        ctx.Response.Close()
+                    End While
+                Catch
+                End Try
+            End Sub) With {.IsBackground = True}
+        server.Start()
+        Try
+            RunLauncher(app)
+        Finally
+            listener.Stop()
+        End Try
+        Assert.Equal("old", File.ReadAllText(Path.Combine(app, "data.txt")))
+        Assert.True(File.Exists(Path.Combine(app, "started")))
+    End Sub
+
     <Fact>
     Public Sub UnreachableManifestChangesNothingAndStillStartsMainProgram()
         Dim app = MakeApp("http://127.0.0.1:9/manifest.xml")
