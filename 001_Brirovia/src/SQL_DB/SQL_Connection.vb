@@ -25,8 +25,7 @@ Namespace SQL_DB
                 If My.Settings.Authentication = "SQL Server Authentication" Then
                     Conn_String = "Data Source=" & DataSource &
                                           ";Initial Catalog=" & My.Settings.DBName &
-                                          ";User ID=" & My.Settings.UserID &
-                                          ";Password=" & My.Settings.Password & ";"
+                                          ";" & (New SqlConnectionStringBuilder With {.UserID = My.Settings.UserID, .Password = My.Settings.Password}).ConnectionString & ";"
                 Else
                     Conn_String = "Data Source=" & DataSource &
                                             ";Initial Catalog=" & My.Settings.DBName &
