@@ -40,7 +40,7 @@ Namespace SQL_DBO
             ' Only this exact text selects SQL sign-in. Any other value, even an empty one, uses
             ' Windows integrated security.
             If My.Settings.OAuthentication = "SQL Server Authentication" Then
-                Conn_String = "Data Source=" & My.Settings.OServer & ";Initial Catalog=" & My.Settings.ODBName & ";User ID=" & My.Settings.OUserID & ";Password=" & My.Settings.OPassword & ";Pooling=True"
+                Conn_String = "Data Source=" & My.Settings.OServer & ";Initial Catalog=" & My.Settings.ODBName & ";" & (New SqlConnectionStringBuilder With {.UserID = My.Settings.OUserID, .Password = My.Settings.OPassword}).ConnectionString & ";Pooling=True"
             Else
                 Conn_String = "Data Source=" & My.Settings.OServer & ";Initial Catalog=" & My.Settings.ODBName & ";Integrated Security=True;Pooling=True"
             End If
