@@ -28,14 +28,14 @@ Public Class DB_Attach
             If cmbAuthentication.Text = "SQL Server Authentication" Then
                 ' DBMSSOCN selects the TCP/IP network library, and "server,port" is the matching
                 ' form, e.g. "host,1433".
-                Koneksi = "Data Source=" & cmbServer.Text & "," & txtPort.Text & ";Network library=DBMSSOCN;Initial Catalog=" & My.Settings.DBName & ";User ID=" & txtUserID.Text & ";Password=" & txtPassword.Text & ";"
+                Koneksi = "Data Source=" & cmbServer.Text & "," & txtPort.Text & ";Network library=DBMSSOCN;Initial Catalog=" & My.Settings.DBName & ";" & (New SqlConnectionStringBuilder With {.UserID = txtUserID.Text, .Password = txtPassword.Text}).ConnectionString & ";"
             Else
                 Koneksi = "Data Source=" & cmbServer.Text & "," & txtPort.Text & ";Network library=DBMSSOCN;Initial Catalog=" & My.Settings.DBName & ";Integrated Security=True;"
             End If
         Else
             If cmbAuthentication.Text = "SQL Server Authentication" Then
                 ' Initial Catalog comes from the saved DBName, not from txtDBName.
-                Koneksi = "Data Source=" & cmbServer.Text & ";Initial Catalog=" & My.Settings.DBName & ";User ID=" & txtUserID.Text & ";Password=" & txtPassword.Text & ";"
+                Koneksi = "Data Source=" & cmbServer.Text & ";Initial Catalog=" & My.Settings.DBName & ";" & (New SqlConnectionStringBuilder With {.UserID = txtUserID.Text, .Password = txtPassword.Text}).ConnectionString & ";"
             Else
                 Koneksi = "Data Source=" & cmbServer.Text & ";Initial Catalog=" & My.Settings.DBName & ";Integrated Security=True;"
             End If
@@ -179,7 +179,7 @@ Public Class DB_Attach
         If cmbAuthentication.Text = "SQL Server Authentication" Then
             ' With AttachDbFilename and Database, opening the connection attaches the MDF under
             ' that name. It stays attached after Close.
-            Conn.ConnectionString = "Data Source=" & cmbServer.Text & ";AttachDbFilename=" & txtLocation.Text & ";User ID=" & txtUserID.Text & ";Password=" & txtPassword.Text & ";Database='" & txtDBName.Text & "';Connect Timeout=30"
+            Conn.ConnectionString = "Data Source=" & cmbServer.Text & ";AttachDbFilename=" & txtLocation.Text & ";" & (New SqlConnectionStringBuilder With {.UserID = txtUserID.Text, .Password = txtPassword.Text}).ConnectionString & ";Database='" & txtDBName.Text & "';Connect Timeout=30"
         Else
             Conn.ConnectionString = "Data Source=" & cmbServer.Text & ";AttachDbFilename=" & txtLocation.Text & ";Integrated Security=True;Database='" & txtDBName.Text & "';Connect Timeout=30"
         End If
