@@ -229,6 +229,13 @@ Partial Public Class Sales
                     End If
 
                 End With
+            ElseIf Source = "Topup" Then
+                txtKodeBarang.Text = txtKodePulsa.Text
+                Sumber = "Mopul"
+                Qty_Multi = 1
+                CEK_BARANG(False)
+                Sumber = "Standard"
+                SAVE_Trx("SAVE")
             Else
                 SAVE_Trx("UPDATE")
             End If
