@@ -256,12 +256,12 @@ Partial Public Class Sales
                 Qty_Multi = 1
                 CEK_BARANG(False)
                 Sumber = "Standard"
+                Result = message & "SN : " & sn & vbNewLine & "TR_ID : " & tr_id & "SALDO : " & balance
                 ' A pending PLN top-up skips Clear_MopulText and GET_Reff, so txtReff_ID keeps the
                 ' same ref id for the timed inquiries that follow.
                 If Tipe = "PLN Prepaid" Then
                     TimerCekStatus.Start()
                 Else
-                    Result = message & "SN : " & sn & vbNewLine & "TR_ID : " & tr_id & "SALDO : " & balance
                     Clear_MopulText()
                     GET_Reff()
                 End If
