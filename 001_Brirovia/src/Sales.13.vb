@@ -605,20 +605,18 @@ Partial Public Class Sales
                 RTBResponse.Text = Topup()
             ElseIf cboTipe.Text = "Shopee Pay" Then
                 Dim brand As String = cboTipe.SelectedValue
-                ' Here the typed number is not the code suffix. "10" becomes "shopeepay20" and
-                ' "35" becomes "shopeepay75"; only "100" keeps its value.
                 Select Case txtKodePulsa.Text
-                    Case "10"
-                        txtKodePulsa.Text = "shopeepay20"
-                    Case "15"
-                        txtKodePulsa.Text = "shopeepay25"
                     Case "20"
-                        txtKodePulsa.Text = "shopeepay30"
+                        txtKodePulsa.Text = "shopeepay20"
                     Case "25"
-                        txtKodePulsa.Text = "shopeepay40"
+                        txtKodePulsa.Text = "shopeepay25"
                     Case "30"
+                        txtKodePulsa.Text = "shopeepay30"
+                    Case "40"
+                        txtKodePulsa.Text = "shopeepay40"
+                    Case "50"
                         txtKodePulsa.Text = "shopeepay50"
-                    Case "35"
+                    Case "75"
                         txtKodePulsa.Text = "shopeepay75"
                     Case "100"
                         txtKodePulsa.Text = "shopeepay100"
