@@ -35,6 +35,23 @@ Partial Public Class OnlineTests
         Next
     End Sub
 
+    ' A Shopee Pay top-up buys the nominal typed, not the next larger one.
+    <Fact>
+    Public Sub ShopeePayTopUpBuysTheNominalTyped()
+        Http("http://127.0.0.1:8081/deposit?amount=50000", "")
+        OpenPpob(20500)
+        Http("http://127.0.0.1:8081/pricelist", "{""products"":[{""code"":""shopeepay20"",""op"":""SHOPEEPAY"",""nominal"":""20000"",""type"":""etoll"",""price"":20200}," &
+             "{""code"":""shopeepay30"",""op"":""SHOPEEPAY"",""nominal"":""30000"",""type"":""etoll"",""price"":30200}]}")
+        App.Sales.btnReload.PerformClick()
+        App.Sales.btnPrabayar.PerformClick()
+        App.Sales.cboTipe.Text = "Shopee Pay"
+        App.Sales.txtNumber.Text = "081234567890"
+        App.Sales.txtKodePulsa.Text = "20"
+        Dim ref = App.Sales.txtReff_ID.Text
+        App.Sales.btnTopup.PerformClick()
+        Assert.Equal("shopeepay20", CStr(fx.Scalar("SELECT Code FROM MoPulPrepaid WHERE Ref_ID=@p0", ref)).Trim())
+    End Sub
+
     ' The token names the customer the provider has for the meter; a meter it doesn't know is refused.
     <Fact>
     Public Sub TokenNamesTheMetersCustomerAndAnUnknownMeterIsRefused()
