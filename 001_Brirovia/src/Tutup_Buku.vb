@@ -68,8 +68,13 @@ Public Class Tutup_Buku
         With cmd
             .CommandText = "DELETE  FROM Akun_Awal_Closed"
             Try
-                SQL_Safe.ExecuteNonQuerySafe(cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
             Catch ex As Exception
+                HandleError(ex, "N/A (Handled by Global)", "", True)
+                Throw
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
