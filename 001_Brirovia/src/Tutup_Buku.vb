@@ -121,6 +121,7 @@ Public Class Tutup_Buku
         With cmd
             .Parameters.AddWithValue("@KodeAkun", MDI_Parent.Laba_Ditahan)
             .CommandText = "SELECT (Saldo_Awal) FROM Akun_Daftar Where KodeAkun=@KodeAkun"
+            SHU_Awal = 0
             Try
                 .Connection = CONN.Open
                 Reader = .ExecuteReader()
