@@ -32,10 +32,10 @@ Public Class Tutup_Buku_Batal
             .Parameters.AddWithValue("@Sampai", Me.dtSampai.Value.Date)
             .CommandText = "UPDATE Jurnal_Head Set Posted=0 WHERE Posted=1 and Tanggal BETWEEN @Dari AND @Sampai"
             Try
-                ExecuteNonQuerySafe(CMD, MethodBase.GetCurrentMethod.Name, True, True)
-
-            Catch ex As Exception
-
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -46,13 +46,10 @@ Public Class Tutup_Buku_Batal
             .Parameters.AddWithValue("@Sampai", Me.dtSampai.Value.Date)
             .CommandText = "Delete From Jurnal_Closed WHERE Tanggal BETWEEN @Dari AND @Sampai"
             Try
-                ExecuteNonQuerySafe(CMD, MethodBase.GetCurrentMethod.Name, True, True)
-
-            Catch ex As Exception
-                ' This is the only step whose errors go to HandleError. The other steps ignore
-                ' failures and carry on.
-                HandleError(ex, "N/A (Handled by Global)", "", True)
-
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -89,9 +86,10 @@ Public Class Tutup_Buku_Batal
             .CommandText = "INSERT INTO Akun_Awal_Closed (CID,GID,HID,KodeAkun,NamaAkun,Normal_Post,Saldo_Awal,CF,MT,NR,LR,PM)" & _
                            "SELECT CID,GID,HID,KodeAkun,NamaAkun,Normal_Post,0,CF,MT,NR,LR,PM FROM Akun_Awal WHERE LR=1"
             Try
-                ExecuteNonQuerySafe(CMD, MethodBase.GetCurrentMethod.Name, True, True)
-            Catch ex As Exception
-
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -176,9 +174,10 @@ Public Class Tutup_Buku_Batal
             .Parameters.AddWithValue("@KodeAkun", My.Forms.MDI_Parent.Laba_Ditahan)
             .CommandText = "UPDATE Akun_Awal_Closed SET Saldo_Awal=@SHU Where KodeAkun=@KodeAkun"
             Try
-                ExecuteNonQuerySafe(CMD, MethodBase.GetCurrentMethod.Name, True, True)
-            Catch ex As Exception
-
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
