@@ -186,14 +186,14 @@ Public Class XMPP
     End Sub
 
     Private Sub Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerIncoming.Tick
-        If Incoming <> "" Then
+        Dim reply As String = Threading.Interlocked.Exchange(Incoming, Nothing)
+        If reply <> "" Then
             With RTB
                 .SelectionColor = Color.Red
-                .AppendText(Incoming & Environment.NewLine & Environment.NewLine)
+                .AppendText(reply & Environment.NewLine & Environment.NewLine)
                 .ScrollToCaret()
             End With
-            File.AppendAllText(FileName, Incoming & Environment.NewLine & Environment.NewLine)
-            Incoming = ""
+            File.AppendAllText(FileName, reply & Environment.NewLine & Environment.NewLine)
         End If
     End Sub
 
