@@ -204,6 +204,20 @@ Public Class JalveRenTests
         Assert.Equal(15D, CDec(Exec(Online, "SELECT Total FROM JualHead WHERE NoFaktur=@p0", "F1")))
     End Sub
 
+    ' A queue row for a table the online database lacks stays queued; the rows after it are uploaded.
+    <Fact>
+    Public Sub UploadGoesOnPastARowForATableMissingOnline()
+        Sale(Local, "F1", #12/2/2026#, 15)
+        Uploader_INS("JualHeadBaru", "NoFaktur", "F0") : Uploader_INS("JualHead", "NoFaktur", "F1")
+        Using up As New Uploader
+            up.TimerInsert.Interval = 100 : up.TimerInsert.Start()
+            WaitFor(Function() CInt(Exec(Local, "SELECT COUNT(*) FROM DataUploader")) = 1 AndAlso Not up.BackgroundInsert.IsBusy)
+            up.TimerInsert.Stop()
+        End Using
+        Assert.Equal({"F1"}, Col(Online, "SELECT NoFaktur FROM JualHead"))
+        Assert.Equal({"JualHeadBaru"}, Col(Local, "SELECT TableName FROM DataUploader"))
+    End Sub
+
     <Fact>
     Public Sub DownloadReplacesTheLocalTableWithTheOnlineOne()
         Exec(Online, "INSERT INTO Lokasi (Kode, Nama) VALUES (@p0, @p1)", "ON", "Online")
