@@ -189,6 +189,18 @@ Public Class AccountingTests
         Assert.False(CBool(Scalar("SELECT Posted FROM Jurnal_Head WHERE No_Trx=@N", "@N", no)))
     End Sub
 
+    ' Delete, confirmed, on the cash journal's list before anything is listed leaves the form working.
+    <Fact>
+    Sub Cash_journal_delete_on_an_empty_list_does_nothing()
+        Dim btn = MyProject.Forms.MDI_Parent.btnJK
+        btn.GetType().GetMethod("OnViewClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(btn, Nothing)
+        Dim jk = MyProject.Forms.Transaksi_Jurnal_Kasir
+        Assert.Equal(0, jk.DG.RowCount)
+        Key(jk.DG, Keys.Delete)
+        Assert.True(jk.Visible)
+        jk.Close()
+    End Sub
+
     ' A customer row of its own (members are Customer rows too; CID is kept in Region).
     Private Shared Sub AddCustomer(kode As String, Optional cid As String = "-")
         ParamExec("DELETE FROM Customer WHERE Kode=@K", "@K", kode)
