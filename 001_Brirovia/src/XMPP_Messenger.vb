@@ -54,12 +54,13 @@ Public Class XMPP_Messenger
 
     Private Sub TimerIncoming_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerIncoming.Tick
         ' Incoming2 acts as a one-slot mailbox polled by the timer. Empty means nothing is
-        ' waiting, and it is cleared after handling so each message is shown only once.
-        If GlobalVariable.Incoming2 <> "" Then
+        ' waiting; it is taken and cleared in one step, so each message is shown only once and
+        ' one arriving meanwhile waits for the next tick.
+        Dim reply As String = Threading.Interlocked.Exchange(GlobalVariable.Incoming2, "")
+        If reply <> "" Then
             ' Any message containing "CEK", in any letter case, is discarded with no sound, no
             ' window and no log entry.
-            If GlobalVariable.Incoming2.ToUpper.Contains("CEK") Then
-                GlobalVariable.Incoming2 = ""
+            If reply.ToUpper.Contains("CEK") Then
                 Exit Sub
             End If
             ' Background mode plays the sound without blocking the timer tick.
@@ -69,13 +70,12 @@ Public Class XMPP_Messenger
             Me.Show()
             With RTB
                 .SelectionColor = Color.Red
-                .AppendText("BOS--> " & GlobalVariable.Incoming2 & Environment.NewLine)
+                .AppendText("BOS--> " & reply & Environment.NewLine)
                 .Focus()
                 .Select(RTB.TextLength, 0)
                 .ScrollToCaret()
             End With
             txtMsg.Select()
-            GlobalVariable.Incoming2 = ""
         End If
     End Sub
 
