@@ -37,19 +37,8 @@ Public Class LauncherTests
         Next
     End Sub
 
-    <Fact>
-    Public Sub DownloadsChangedFilesRemovesUnlistedAndStartsMainProgram()
-        Dim srv = Path.Combine(Path.GetTempPath(), "teltavo-srv-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(srv)
-        File.WriteAllText(Path.Combine(srv, "data.txt"), "new version")
-        Dim listener As New Net.HttpListener()
-        Dim port = 18000 + New Random().Next(1000)
-        listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
-        listener.Start()
-        Dim app = MakeApp("http://127.0.0.1:" & port & "/manifest.xml")
-        File.WriteAllText(Path.Combine(srv, "manifest.xml"),
-            "<manifest><file path=""data.txt"" hash=""" & Sha(Path.Combine(srv, "data.txt")) & """ size=""11""/>" &
-            "<file path=""Brirovia.exe"" hash=""" & Sha(Path.Combine(app, "Brirovia.exe")) & """ size=""1""/></manifest>")
+    ' Serves the files of srv on the listener while the launcher runs in app.
+    Private Shared Sub ServeAndRun(srv As String, listener As Net.HttpListener, app As String)
         Dim server As New Threading.Thread(
             Sub()
                 Try
@@ -73,6 +62,22 @@ Public Class LauncherTests
         Finally
             listener.Stop()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub DownloadsChangedFilesRemovesUnlistedAndStartsMainProgram()
+        Dim srv = Path.Combine(Path.GetTempPath(), "teltavo-srv-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(srv)
+        File.WriteAllText(Path.Combine(srv, "data.txt"), "new version")
+        Dim listener As New Net.HttpListener()
+        Dim port = 18000 + New Random().Next(1000)
+        listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
+        listener.Start()
+        Dim app = MakeApp("http://127.0.0.1:" & port & "/manifest.xml")
+        File.WriteAllText(Path.Combine(srv, "manifest.xml"),
+            "<manifest><file path=""data.txt"" hash=""" & Sha(Path.Combine(srv, "data.txt")) & """ size=""11""/>" &
+            "<file path=""Brirovia.exe"" hash=""" & Sha(Path.Combine(app, "Brirovia.exe")) & """ size=""1""/></manifest>")
+        ServeAndRun(srv, listener, app)
         Assert.Equal("new version", File.ReadAllText(Path.Combine(app, "data.txt")))
         Assert.False(File.Exists(Path.Combine(app, "stale.txt")))
         Assert.True(File.Exists(Path.Combine(app, "Launcher.exe.config")))
@@ -95,24 +100,7 @@ Public Class LauncherTests
         File.WriteAllText(Path.Combine(srv, "manifest.xml"),
             "<manifest><file path=""data.txt"" hash=""" & good & """ size=""11""/>" &
             "<file path=""Brirovia.exe"" hash=""" & Sha(Path.Combine(app, "Brirovia.exe")) & """ size=""1""/></manifest>")
-        Dim server As New Threading.Thread(
-            Sub()
-                Try
-                    While listener.IsListening
-                        Dim ctx = listener.GetContext()
-                        Dim b = File.ReadAllBytes(Path.Combine(srv, ctx.Request.Url.AbsolutePath.TrimStart("/"c)))
-                        ctx.Response.OutputStream.Write(b, 0, b.Length)
-                        ctx.Response.Close()
-                    End While
-                Catch
-                End Try
-            End Sub) With {.IsBackground = True}
-        server.Start()
-        Try
-            RunLauncher(app)
-        Finally
-            listener.Stop()
-        End Try
+        ServeAndRun(srv, listener, app)
         Assert.Equal("old", File.ReadAllText(Path.Combine(app, "data.txt")))
         Assert.True(File.Exists(Path.Combine(app, "started")))
     End Sub
