@@ -330,7 +330,7 @@ Module Fungsi
             HandleError(ex)
         End Try
     End Sub
-    Public Sub Process_Stock_Unused(ByVal AllTrx As Boolean, ByVal Refresh As Boolean, ByVal RemoveDuplicate As Boolean)
+    Public Sub Process_Stock(ByVal AllTrx As Boolean, ByVal Refresh As Boolean, ByVal RemoveDuplicate As Boolean)
         Try
             Dim cmd As New SqlCommand
             With cmd
@@ -350,7 +350,7 @@ Module Fungsi
             HandleError(ex)
         End Try
     End Sub
-    Public Sub Update_Lokasi_Stock_Unused(ByVal dt As DataTable, ByVal Param As String)
+    Public Sub Update_Lokasi_Stock(ByVal dt As DataTable, ByVal Param As String)
         Dim cmd As New SqlCommand
         With cmd
             For Each Drow As DataRow In dt.Rows

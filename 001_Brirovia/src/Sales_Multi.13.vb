@@ -64,7 +64,7 @@ Partial Public Class Sales_Multi
 
         ' Stock by location is only deducted here for new sales.
         If Jenis_Sales = "New" Then
-            Update_Lokasi_Stock_Unused(dtJualDetailTemp, "Jual")
+            Update_Lokasi_Stock(dtJualDetailTemp, "Jual")
         End If
 
         If My.Settings.Apotek Then
@@ -139,7 +139,7 @@ Partial Public Class Sales_Multi
             ' Location quantities are recalculated only when stock is shown or selling on empty
             ' stock is not simply allowed.
             If My.Settings.Show_Stock = True Or My.Settings.Sale_Empty_Stock <> "Izinkan" Then
-                Process_Stock_Unused(False, True, False)
+                Process_Stock(False, True, False)
             End If
         End If
 
