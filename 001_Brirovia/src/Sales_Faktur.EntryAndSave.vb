@@ -1,8 +1,9 @@
 Imports System.Data.SqlClient
 
 ' The invoice's core piece: item lookup, line entry into JualDetailTemp, totals and the JualHead /
-' JualDetail / order writes that btnSimpan runs. Written after the twins in Sales_Order.2-.4 and
-' Sales.5-.7, with Sales_Faktur's units (cboSatuan, Konversi, Satuan2) and final discount.
+' JualDetail / order writes that btnSimpan runs. Written after the twins in Sales_Order's Loading,
+' ItemLookup and Saving pieces and Sales' ItemLookup, DetailTemp and Entry pieces, with Sales_Faktur's
+' units (cboSatuan, Konversi, Satuan2) and final discount.
 Partial Public Class Sales_Faktur
     Inherits DevComponents.DotNetBar.Office2007Form
 
