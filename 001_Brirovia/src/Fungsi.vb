@@ -330,7 +330,7 @@ Module Fungsi
             HandleError(ex)
         End Try
     End Sub
-    Public Sub Process_Stock(ByVal AllTrx As Boolean, ByVal Refresh As Boolean, ByVal RemoveDuplicate As Boolean)
+    Public Sub Process_Stock_Unused(ByVal AllTrx As Boolean, ByVal Refresh As Boolean, ByVal RemoveDuplicate As Boolean)
         Try
             Dim cmd As New SqlCommand
             With cmd

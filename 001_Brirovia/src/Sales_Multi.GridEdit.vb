@@ -136,10 +136,10 @@ Partial Public Class Sales_Multi
             INS_DGX()
             CLEAR_ALL_TEXT()
             FIRST_LOAD()
-            ' Location quantities are recalculated only when stock is shown or selling on empty
-            ' stock is not simply allowed.
+            ' Location stock is computed from the saved sales, so only the POS item list is reloaded, and
+            ' only when stock is shown or selling on empty stock is not simply allowed.
             If My.Settings.Show_Stock = True Or My.Settings.Sale_Empty_Stock <> "Izinkan" Then
-                Process_Stock(False, True, False)
+                Refresh_Barang()
             End If
         End If
 
