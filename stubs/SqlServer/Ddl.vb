@@ -356,7 +356,7 @@ Partial Public Class Executor
         End Using
         NonQuery("PRAGMA legacy_alter_table=ON", False)
         Try
-            Using tx = _db.Conn.BeginTransaction()
+            Using tx = OwnTx()
                 For Each s In {newSql}
                     NonQueryTx(s, tx)
                 Next
@@ -372,7 +372,7 @@ Partial Public Class Executor
                     Catch ex As SqliteException
                     End Try
                 Next
-                tx.Commit()
+                If tx IsNot Nothing Then tx.Commit()
             End Using
         Finally
             NonQuery("PRAGMA legacy_alter_table=OFF", False)

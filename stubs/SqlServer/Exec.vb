@@ -73,9 +73,37 @@ Partial Public Class Executor
     End Sub
 
     Public Sub Reset(loginDb As String)
+        Transaction(TranRollback)
         _db = Dbs.GetDb(loginDb, True)
         _fmtOnly = False : _noCount = False
     End Sub
+
+    ' A transaction SqlClient begins (a TDS transaction manager request: 5 begin, 7 commit, 8 rollback) is a
+    ' savepoint on the database's connection: a commit releases it, a rollback undoes what was written since.
+    Private _tranDb As Db
+    Public Const TranBegin As Integer = 5, TranCommit As Integer = 7, TranRollback As Integer = 8
+
+    Public Sub Transaction(request As Integer)
+        Dim db = If(_tranDb, _db)
+        If db Is Nothing OrElse (request = TranBegin) <> (_tranDb Is Nothing) Then Return
+        SyncLock db.Lock
+            Using c = db.Conn.CreateCommand()
+                Select Case request
+                    Case TranBegin : c.CommandText = "SAVEPOINT tsql_tran" : _tranDb = db
+                    Case TranCommit : c.CommandText = "RELEASE tsql_tran" : _tranDb = Nothing
+                    Case TranRollback : c.CommandText = "ROLLBACK TO tsql_tran; RELEASE tsql_tran" : _tranDb = Nothing
+                    Case Else : Return
+                End Select
+                c.ExecuteNonQuery()
+            End Using
+        End SyncLock
+    End Sub
+
+    ' A transaction of its own for a write of many rows, or none inside a session's transaction: SQLite does not
+    ' nest BEGIN.
+    Private Function OwnTx() As SqliteTransaction
+        Return If(SQLitePCL.raw.sqlite3_get_autocommit(_db.Conn.Handle) = 0, Nothing, _db.Conn.BeginTransaction())
+    End Function
 
     Private Function Ctx(t As List(Of Tok)) As TxCtx
         Dim c As New TxCtx With {.Db = _db, .Params = _params}
@@ -839,7 +867,7 @@ Partial Public Class Executor
         Dim cols = ti.Cols.Select(Function(c, k) k).Where(Function(k) keepId OrElse Not ti.Cols(k).Name.Equals(ti.Identity, StringComparison.OrdinalIgnoreCase)).ToList()
         Dim sqlText = "INSERT INTO " & Q(ti.Name) & " (" & String.Join(", ", cols.Select(Function(k) Q(ti.Cols(k).Name))) & ") VALUES (" & String.Join(", ", cols.Select(Function(k) "@p" & k)) & ")"
         Dim n = 0
-        Using tx = _db.Conn.BeginTransaction()
+        Using tx = OwnTx()
             Using c = _db.Conn.CreateCommand()
                 c.CommandText = sqlText : c.Transaction = tx
                 For Each k In cols : c.Parameters.Add(New SqliteParameter("@p" & k, DBNull.Value)) : Next
@@ -860,7 +888,7 @@ Partial Public Class Executor
                     c.ExecuteNonQuery() : n += 1
                 Next
             End Using
-            tx.Commit()
+            If tx IsNot Nothing Then tx.Commit()
         End Using
         If Not _noCount Then _outs.Add(New OutItem With {.Kind = OutKind.Count, .Number = n})
     End Sub
@@ -885,7 +913,7 @@ Partial Public Class Executor
             SyncLock _db.Lock
                 Dim cols = _bulkCols
                 Dim sqlText = "INSERT INTO " & Q(_bulkTable) & " (" & String.Join(", ", cols.Select(Function(c) Q(c))) & ") VALUES (" & String.Join(", ", cols.Select(Function(c, k) "@p" & k)) & ")"
-                Using tx = _db.Conn.BeginTransaction()
+                Using tx = OwnTx()
                     Using c = _db.Conn.CreateCommand()
                         c.CommandText = sqlText
                         c.Transaction = tx
@@ -895,7 +923,7 @@ Partial Public Class Executor
                             c.ExecuteNonQuery()
                         Next
                     End Using
-                    tx.Commit()
+                    If tx IsNot Nothing Then tx.Commit()
                 End Using
             End SyncLock
             _outs.Add(New OutItem With {.Kind = OutKind.Count, .Number = rows.Count})

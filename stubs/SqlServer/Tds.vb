@@ -32,6 +32,7 @@ Public Class TdsSession
                     Case 6
                         Dim w As New TdsWriter : w.Done(&HFD, &H20, 0, 0) : Send(w)
                     Case &HE
+                        _exec.Transaction(BitConverter.ToUInt16(msg, BitConverter.ToInt32(msg, 0)))
                         Dim w As New TdsWriter : w.Done(&HFD, 0, 0, 0) : Send(w)
                 End Select
             Loop
@@ -39,6 +40,7 @@ Public Class TdsSession
         Catch ex As Exception
             Console.Error.WriteLine("session error: " & ex.ToString())
         Finally
+            If _exec IsNot Nothing Then _exec.Transaction(Executor.TranRollback)
             _client.Close()
         End Try
     End Sub
