@@ -460,6 +460,8 @@ Public Class Customer_Member
                         .CommandText = "SELECT * FROM Barang_Point WHERE Harga_Point<=@Poin"
                         .Parameters.AddWithValue("@Poin", Poin)
                         Reader = SQL_Safe.ExecuteReaderSafe(cmd_C)
+                        ' A failed query was already reported by ExecuteReaderSafe, which then returns Nothing.
+                        If Reader Is Nothing Then Exit Sub
                         If Reader.Read Then
                             If My.Settings.TelegramAutorizeTukarPoint = True Then
                                 Otorisasi_Telegram()
