@@ -47,12 +47,7 @@ Partial Public Class Barang
                 txtHPPIncl.Text = 0
             End If
             txtHPPIncl.Text = Format(CDec(txtHPPIncl.Text), "###,##0.#0")
-            If chkBKP.Checked = True And My.Settings.PPN = True Then
-                HPP = CDbl(txtHPPIncl.Text) / PPN_Val
-            Else
-                HPP = CDbl(txtHPPIncl.Text)
-            End If
-            txtHPP.Text = Format(CDec(HPP), "###,##0.#0")
+            HPP = CDbl(txtHPP.Text)
             If btnSimpan.Text = "Simpan" Then
                 If My.Settings.PPN Then
                     ' PPN Included
