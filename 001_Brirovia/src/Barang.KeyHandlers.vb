@@ -199,23 +199,14 @@ Partial Public Class Barang
     Private Sub txtConsignor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtConsignor.KeyDown
         If e.KeyCode = Keys.Enter And txtConsignor.Text <> "" And txtConsignor.Text <> "-" Then
             CEK_Consignor()
-        ElseIf e.KeyCode = Keys.Enter And txtConsignor.Text = "" Then
-            ' A blank consignor is stored as "000" with name "None". This enables saving without a
-            ' consignor lookup.
+        ElseIf e.KeyCode = Keys.Enter And (txtConsignor.Text = "" Or txtConsignor.Text = "-") Then
+            ' A blank or "-" consignor is stored as "000" with name "None". This enables saving
+            ' without a consignor lookup.
             txtConsignor.Text = "000"
             txtConsignorName.Text = "None"
             btnSimpan.Enabled = True
             ' Stock entry is skipped when the initial-stock box is disabled, going straight to the
             ' save button.
-            If txtStock_A.Enabled Then
-                txtStock_A.Select()
-            Else
-                btnSimpan.Select()
-            End If
-        ElseIf e.KeyCode = Keys.Enter And txtConsignor.Text = "-" Then
-            txtConsignor.Text = "000"
-            txtConsignorName.Text = "None"
-            btnSimpan.Enabled = True
             If txtStock_A.Enabled Then
                 txtStock_A.Select()
             Else
