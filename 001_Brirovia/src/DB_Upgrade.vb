@@ -52,13 +52,7 @@ Public Class DB_Upgrade
             ' UPDATE_VER from stamping the new version.
             ErrorCount += 1
             HandleError(ex, "N/A (Handled by Global)", "", False)
-            Try
-                ' Logging is wrapped in its own Try so that a logging failure never aborts the
-                ' upgrade.
-                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & If(ex.InnerException IsNot Nothing, ex.InnerException.StackTrace, ex.StackTrace)))
-            Catch
-
-            End Try
+            LogUpgradeError("createTable", ex)
         End Try
 
     End Sub
@@ -132,11 +126,7 @@ Public Class DB_Upgrade
             ' Handle any general errors
             ErrorCount += 1
             HandleError(ex, "N/A (Handled by Global)", "", False)
-            Try
-                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & If(ex.InnerException IsNot Nothing, ex.InnerException.StackTrace, ex.StackTrace)))
-            Catch
-
-            End Try
+            LogUpgradeError("updateTable", ex)
 
         End Try
     End Sub
@@ -165,11 +155,7 @@ Public Class DB_Upgrade
         Catch ex As Exception
             ErrorCount += 1
             HandleError(ex, "N/A (Handled by Global)", "", False)
-            Try
-                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & If(ex.InnerException IsNot Nothing, ex.InnerException.StackTrace, ex.StackTrace)))
-            Catch
-
-            End Try
+            LogUpgradeError("createTrigger", ex)
         End Try
 
     End Sub
@@ -197,11 +183,7 @@ Public Class DB_Upgrade
         Catch ex As Exception
             ErrorCount += 1
             HandleError(ex, "N/A (Handled by Global)", "", False)
-            Try
-                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & If(ex.InnerException IsNot Nothing, ex.InnerException.StackTrace, ex.StackTrace)))
-            Catch
-
-            End Try
+            LogUpgradeError("createView", ex)
         End Try
     End Sub
 
@@ -228,11 +210,7 @@ Public Class DB_Upgrade
         Catch ex As Exception
             ErrorCount += 1
             HandleError(ex, "N/A (Handled by Global)", "", False)
-            Try
-                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & If(ex.InnerException IsNot Nothing, ex.InnerException.StackTrace, ex.StackTrace)))
-            Catch
-
-            End Try
+            LogUpgradeError("optimizeStock", ex)
         End Try
     End Sub
 
@@ -259,11 +237,7 @@ Public Class DB_Upgrade
         Catch ex As Exception
             ErrorCount += 1
             HandleError(ex, "N/A (Handled by Global)", "", False)
-            Try
-                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & If(ex.InnerException IsNot Nothing, ex.InnerException.StackTrace, ex.StackTrace)))
-            Catch
-
-            End Try
+            LogUpgradeError("optimizeCustomer", ex)
         End Try
     End Sub
 
@@ -290,11 +264,7 @@ Public Class DB_Upgrade
         Catch ex As Exception
             ErrorCount += 1
             HandleError(ex, "N/A (Handled by Global)", "", False)
-            Try
-                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & If(ex.InnerException IsNot Nothing, ex.InnerException.StackTrace, ex.StackTrace)))
-            Catch
-
-            End Try
+            LogUpgradeError("optimizeSupplier", ex)
         End Try
     End Sub
     ' END OF LEGACY ROUTINES
@@ -745,11 +715,7 @@ Public Class DB_Upgrade
         Catch ex As Exception
             ' Errors here come after the version stamp, so they only change the final message.
             ErrorCount += 1
-            Try
-                File.AppendAllText(LOG, String.Format("{0}{1}", Environment.NewLine, "Error : " & ex.Message & vbCrLf & "Detail : " & If(ex.InnerException IsNot Nothing, ex.InnerException.StackTrace, ex.StackTrace)))
-            Catch
-
-            End Try
+            LogUpgradeError("CreateDSN.SQL", ex)
         End Try
 
         If e.Error IsNot Nothing Then
