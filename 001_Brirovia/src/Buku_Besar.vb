@@ -112,11 +112,7 @@ Public Class Buku_Besar
             While Reader.Read = True
                 ' An aggregate query returns exactly one row, so the progress bar gains 10 per
                 ' call.
-                If IsDBNull(Reader.GetValue(0)) Then
-                    D_Before = 0
-                Else
-                    D_Before = Reader.GetValue(0)
-                End If
+                D_Before = SafeDecimal(Reader.GetValue(0))
                 Progress.Value += 10
             End While
         Catch ex As Exception
@@ -175,11 +171,7 @@ Public Class Buku_Besar
             Reader = SQL_Safe.ExecuteReaderSafe(cmdSumJurnal)
             While Reader.Read = True
                 ' An empty period yields NULL, which is read and shown as 0.
-                If IsDBNull(Reader.GetValue(0)) Then
-                    Debet = 0
-                Else
-                    Debet = Reader.GetValue(0)
-                End If
+                Debet = SafeDecimal(Reader.GetValue(0))
                 Progress.Value += 10
             End While
         Catch ex As Exception
