@@ -23,7 +23,7 @@ Public Class Buku_Besar
         Catch ex As Exception
             dtJurnal = New System.Data.DataTable
             ' A failed query was already reported by ExecuteReaderSafe, which then returns Nothing.
-            If Reader IsNot Nothing Then MsgBox(ex.Message)
+            If Reader IsNot Nothing Then HandleError(ex, "N/A (Handled by Global)", "", True)
         End Try
     End Sub
     Sub DGX_Jurnal()
@@ -117,7 +117,7 @@ Public Class Buku_Besar
             End While
         Catch ex As Exception
             D_Before = Nothing
-            If Reader IsNot Nothing Then MsgBox(ex.Message)
+            If Reader IsNot Nothing Then HandleError(ex, "N/A (Handled by Global)", "", True)
         End Try
 
     End Sub
@@ -176,7 +176,7 @@ Public Class Buku_Besar
             End While
         Catch ex As Exception
             Debet = Nothing
-            If Reader IsNot Nothing Then MsgBox(ex.Message)
+            If Reader IsNot Nothing Then HandleError(ex, "N/A (Handled by Global)", "", True)
         End Try
         txtSumDebet.Text = Format(CDec(Debet), "###,##0.#0")
 
@@ -239,7 +239,7 @@ Public Class Buku_Besar
             End If
         Catch ex As Exception
             txtNakun.Text = ""
-            If Reader IsNot Nothing Then MsgBox(ex.Message)
+            If Reader IsNot Nothing Then HandleError(ex, "N/A (Handled by Global)", "", True)
         End Try
 
     End Sub
