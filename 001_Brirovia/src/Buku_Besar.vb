@@ -134,11 +134,12 @@ Public Class Buku_Besar
         Try
             Reader = SQL_Safe.ExecuteReaderSafe(cmdSumJurnal)
             While Reader.Read = True
-                K_Before = Reader.GetValue(0)
+                K_Before = SafeDecimal(Reader.GetValue(0))
                 Progress.Value += 10
             End While
-        Catch
+        Catch ex As Exception
             K_Before = Nothing
+            If Reader IsNot Nothing Then HandleError(ex, "N/A (Handled by Global)", "", True)
         End Try
 
     End Sub
@@ -195,11 +196,12 @@ Public Class Buku_Besar
         Try
             Reader = SQL_Safe.ExecuteReaderSafe(cmdSumJurnal)
             While Reader.Read = True
-                Kredit = Reader.GetValue(0)
+                Kredit = SafeDecimal(Reader.GetValue(0))
                 Progress.Value += 10
             End While
-        Catch
+        Catch ex As Exception
             Kredit = Nothing
+            If Reader IsNot Nothing Then HandleError(ex, "N/A (Handled by Global)", "", True)
         End Try
         txtSumKredit.Text = Format(CDec(Kredit), "###,##0.#0")
 
