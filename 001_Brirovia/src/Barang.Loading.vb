@@ -347,15 +347,10 @@ Partial Public Class Barang
             Reader = ExecuteReaderSafe(cmdStock)
             While Reader.Read
                 ' SUM gives NULL when the item has no Stock rows; that shows as zero stock.
-                If IsDBNull(Reader.GetValue(0)) Then
-                    txtStock.Text = "0"
-                    btnHPP.Enabled = False
-                    Continue While
-                End If
-                txtStock.Text = Reader.GetValue(0)
+                txtStock.Text = SafeDecimal(Reader.GetValue(0))
                 ' Moving-average cost recalculation is offered only when the total stock is
                 ' non-zero.
-                If Reader.GetValue(0) <> 0 Then
+                If SafeDecimal(Reader.GetValue(0)) <> 0 Then
                     btnHPP.Enabled = True 'Hitung HPP MOVE AVERAGE
                 Else
                     btnHPP.Enabled = False
