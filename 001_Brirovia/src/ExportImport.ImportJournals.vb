@@ -299,7 +299,7 @@ Partial Public Class ExportImport
 
     Private Sub BackgroundImport_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundImport.RunWorkerCompleted
         If e.Error IsNot Nothing Then
-            MsgBox(e.Error.Message, MsgBoxStyle.Critical)
+            HandleError(e.Error, "N/A (Handled by Global)", "", True)
         Else
             MsgBox("Import Data Sukses", MsgBoxStyle.Information)
         End If
