@@ -125,9 +125,6 @@ Public Class Conected_Account
         Try
             SQL_Safe.ExecuteNonQuerySafe(cmdSettings, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
             MsgBox("Pengaturan Tersimpan", vbInformation)
-
-            My.Settings.Auto_Journal = SwitchAutoJurnal.Value
-            My.Settings.Save()
         Catch ex As Exception
             HandleError(ex, "N/A (Handled by Global)", "", True)
         End Try
