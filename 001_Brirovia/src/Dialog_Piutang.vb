@@ -2,9 +2,6 @@ Public Class Dialog_Piutang
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
-
-        ' Posted to run once the modal loop has ended, so focus goes back to the customer screen's confirm button.
-        Customer_Member.BeginInvoke(New MethodInvoker(Sub() Customer_Member.btnOK.Focus()))
     End Sub
 
     Private Sub Dialog_Piutang_Load(sender As Object, e As EventArgs) Handles MyBase.Load
