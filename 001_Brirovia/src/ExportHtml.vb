@@ -460,21 +460,10 @@ Module ExportHtml
                 sb.AppendLine("<p>Filter Pekerja: " & HtmlEncode(pekerja) & "</p>")
             End If
 
-            ' Jika ada filter pekerja dan data tidak mengandung key tersebut, tampilkan pesan singkat
-            If Not String.IsNullOrEmpty(pekerja) AndAlso Not pekerjaMap.ContainsKey(pekerja) Then
-                ' try case-insensitive match
-                Dim found As String = Nothing
-                For Each k In pekerjaMap.Keys
-                    If k.Equals(pekerja, StringComparison.CurrentCultureIgnoreCase) OrElse k.IndexOf(pekerja, StringComparison.CurrentCultureIgnoreCase) >= 0 Then
-                        found = k
-                        Exit For
-                    End If
-                Next
-                If Not String.IsNullOrEmpty(found) Then
-                    Dim foundList = pekerjaMap(found)
-                Else
-                    sb.AppendLine("<p>Tidak ada data untuk pekerja: " & HtmlEncode(pekerja) & "</p>")
-                End If
+            ' Jika ada filter pekerja dan tidak ada pekerja yang cocok, tampilkan pesan singkat. Every
+            ' key in pekerjaMap already passed the filter while collecting.
+            If Not String.IsNullOrEmpty(pekerja) AndAlso pekerjaMap.Count = 0 Then
+                sb.AppendLine("<p>Tidak ada data untuk pekerja: " & HtmlEncode(pekerja) & "</p>")
             End If
 
             Dim grand As Decimal = 0D
