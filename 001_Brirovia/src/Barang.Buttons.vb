@@ -167,8 +167,6 @@ Partial Public Class Barang
         OFDAmbil_Gambar.Filter = "Image File (*.jpg;*.jpeg;*.bmp;*.png)|*.jpg;*.jpeg;*.bmp;*.png"
         OFDAmbil_Gambar.RestoreDirectory = True
         If OFDAmbil_Gambar.ShowDialog() <> DialogResult.OK Then Exit Sub
-        ' An empty file name means no file was chosen, so the current picture stays.
-        If OFDAmbil_Gambar.FileName = "" Then Exit Sub
         PicGambar.SizeMode = PictureBoxSizeMode.StretchImage
         PicGambar.ImageLocation = OFDAmbil_Gambar.FileName
         LblLokasiGambar.Text = OFDAmbil_Gambar.FileName
