@@ -95,15 +95,19 @@ Public Class Account_Group
         End With
     End Sub
     Public Sub DELETE_Group()
+        groupSaved = False
         cmdGroup = New SqlCommand
         With cmdGroup
             .Parameters.AddWithValue("@GID", txtGID.Text)
             .CommandText = "Delete FROM Akun_Group Where GID=@GID"
             Try
-                SQL_Safe.ExecuteNonQuerySafe(cmdGroup, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                .Connection = CONN.Open
+                .ExecuteNonQuery()
                 Uploader_INS("Akun_Group", "GID", txtGID.Text, "Delete", "", "")
+                groupSaved = True
             Catch ex As Exception
                 HandleError(ex, "N/A (Handled by Global)", "", True)
+                Exit Sub
 
             End Try
         End With
@@ -177,6 +181,7 @@ Public Class Account_Group
         Msg = MsgBox("Yakin Akan Menghapus Group " & txtGID.Text & "  " & txtGroupName.Text & "?", MsgBoxStyle.YesNo)
         If Msg = vbYes Then
             DELETE_Group()
+            If Not groupSaved Then Exit Sub
             Account.EXPAND_Selection()
             CLEAR_TEXT()
             Me.Close()
