@@ -238,6 +238,7 @@ Public Class Customer_Extended
         ' The stored row is replaced, not updated. Every row for this Kode is removed first, so
         ' the INSERT below never adds a second row for the same customer.
         Call DELETE_Customer()
+        If Not Delete_OK Then Exit Sub
         ' The statement text is set here, just before UPDATE_Customer runs, because
         ' UPDATE_Customer uses SQLCustomer as its command text and nothing else in this form
         ' assigns it.
