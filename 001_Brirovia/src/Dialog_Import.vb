@@ -393,22 +393,18 @@ Public Class Dialog_Import
             Try
                 Dim _cmd As New SqlCommand
                 ' Barang is emptied only after staging succeeded, so the insert below can copy
-                ' every staged row, including repeated codes when the key was dropped.
-                _cmd.CommandText = "DELETE FROM Barang"
+                ' every staged row, including repeated codes when the key was dropped. The delete
+                ' and the insert share one transaction, so a failed insert leaves Barang as it was.
                 _cmd.Connection = GlobalVariable.CONN.Open
+                Using trans As SqlTransaction = _cmd.Connection.BeginTransaction()
+                _cmd.Transaction = trans
+                _cmd.CommandText = "DELETE FROM Barang"
                 _cmd.ExecuteNonQuery()
-                _cmd = Nothing
-            Catch ex As Exception
-                Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
-                Exit Sub
-            End Try
-
-            Try
-                Dim _cmd As New SqlCommand
                 ' No NOT EXISTS filter here: after the delete above, every staged row is inserted.
                 _cmd.CommandText = "INSERT INTO Barang SELECT * FROM Barang_Temp"
-                _cmd.Connection = GlobalVariable.CONN.Open
                 _cmd.ExecuteNonQuery()
+                trans.Commit()
+                End Using
                 _cmd = Nothing
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
