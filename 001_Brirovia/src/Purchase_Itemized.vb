@@ -23,7 +23,7 @@ Public Class Purchase_Itemized
                 End If
             Catch ex As Exception
                 btnPreview.Enabled = False
-                Msg = MsgBox(ex.Message, vbCritical)
+                If Reader IsNot Nothing Then Msg = MsgBox(ex.Message, vbCritical)
             End Try
         End With
     End Sub

@@ -20,7 +20,7 @@ Public Class Purchase_Return_Itemized
                 End If
             Catch ex As Exception
                 btnPreview.Enabled = False
-                Msg = MsgBox(ex.Message, MsgBoxStyle.Critical)
+                If Reader IsNot Nothing Then Msg = MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
         End With
     End Sub

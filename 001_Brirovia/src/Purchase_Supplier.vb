@@ -23,7 +23,7 @@ Public Class Purchase_Supplier
             Catch ex As Exception
                 txtNamaSupplier.Text = ""
                 btnPreview.Enabled = False
-                Msg = MsgBox(ex.Message, MsgBoxStyle.Critical)
+                If Reader IsNot Nothing Then Msg = MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
         End With
     End Sub
