@@ -275,7 +275,7 @@ Partial Public Class MDI_Parent
                 End While
                 Reader.Close()
             Catch ex As Exception
-                HandleError(ex, "N/A (Handled by Global)", "", True)
+                If Reader IsNot Nothing Then HandleError(ex, "N/A (Handled by Global)", "", True)
             End Try
 
             .CommandText = "Select * From My_Setting"
