@@ -172,9 +172,13 @@ Public Class Pecah_Stock
             .Parameters.AddWithValue("@User_ID", User_ID)
         End With
         Try
-            SQL_Safe.ExecuteNonQuerySafe(CmdInsert, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+            CmdInsert.Connection = GlobalVariable.CONN.Open
+            CmdInsert.ExecuteNonQuery()
         Catch ex As Exception
+            Simpan_Gagal = True
             HandleError(ex, "N/A (Handled by Global)", "", True)
+        Finally
+            GlobalVariable.CONN.Close()
         End Try
     End Sub
     Sub CLEAR_ALL_TEXT()
@@ -460,12 +464,12 @@ Public Class Pecah_Stock
         ' boxes they read and put a new number in txtNoTrx.
         Simpan_Gagal = False
         INSERT()
+        If Not Simpan_Gagal Then INSERT2()
         If Simpan_Gagal Then
             mnuSimpan.Enabled = True
             btnSimpan.Enabled = True
             Exit Sub
         End If
-        INSERT2()
 
         Uploader_INS("PecahStock", "NoTrx", txtNoTrx.Text, "Insert", "", "")
         CLEAR_ALL_TEXT()
