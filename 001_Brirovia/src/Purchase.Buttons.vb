@@ -124,8 +124,8 @@ Partial Public Class Purchase
             ' after the call.
             StatusLokasi = GlobalVariable.StatusLokasi
             If StatusLokasi = True Then
-                ' The quantity is prefilled with Qty_Multi for the next entry.
-                txtQty.Text = Qty_Multi
+                ' The quantity is prefilled with 1 of the selected unit for the next entry.
+                txtQty.Text = 1
                 txtQty.Focus()
             Else
                 MsgBox("Lokasi Tidak Tersedia", MsgBoxStyle.Critical)

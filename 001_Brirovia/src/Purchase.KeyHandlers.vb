@@ -59,12 +59,12 @@ Partial Public Class Purchase
                 End If
             Else
                 ' With multi-location on, the next stop is the location. Otherwise it is quantity,
-                ' prefilled from Qty_Multi when empty.
+                ' prefilled with 1 of the selected unit when empty.
                 If My.Settings.MultiLocation = True Then
                     cboLocation.Select()
                 Else
                     If txtQty.Text = "" Then
-                        txtQty.Text = Qty_Multi
+                        txtQty.Text = 1
                     End If
                     txtQty.Focus()
                 End If
