@@ -222,22 +222,28 @@ Public Class PurchaseTests
         p.Close()
     End Sub
 
-    ' A scanned pack barcode (DUS of 12) selects the pack unit and fills the quantity with one pack: 12 items.
-    <Fact>
-    Public Sub PackBarcodeFillsOnePack()
+    ' A scanned pack barcode (DUS of 12) selects the pack unit and fills the quantity with one pack: 12 items,
+    ' also when the location is asked for first (multi-location).
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub PackBarcodeFillsOnePack(multi As Boolean)
         SalesFixture.Exec(fx.Cs, "DELETE FROM Barang_Multi_Harga WHERE Kode='BRG2';" &
                                  "INSERT INTO Barang_Multi_Harga (Kode,Qty_Min,Harga,Harga_Gab,Margin,Keterangan,Barcode) VALUES ('BRG2',12,9000,108000,0,'DUS','PK12')")
         Refresh_Barang()
         Dim p = App.Forms.Purchase
+        Brirovia.My.Settings.MultiLocation = multi
         Try
             p.Jenis_Purchase = "New"
             p.MdiParent = App.Forms.MDI_Parent
             Opened(p)
             Type(p.txtKodeBarang, "PK12", Keys.Enter)
+            If multi Then Type(p.cboLocation, "TK", Keys.Enter)
             Press(p.txtDisc, Keys.Enter) : Press(p.txtDisc2, Keys.Enter) : Press(p.txtDisc3, Keys.Enter)
             Assert.Equal(12D, Num("SELECT Qty FROM BeliDetailTemp WHERE NoFak=@p0 AND KodeBrg='BRG2'", p.txtNoFak.Text))
         Finally
             p.Close()
+            Brirovia.My.Settings.MultiLocation = False
             SalesFixture.Exec(fx.Cs, "DELETE FROM Barang_Multi_Harga WHERE Kode='BRG2'")
             Refresh_Barang()
         End Try
