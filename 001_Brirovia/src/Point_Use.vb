@@ -447,9 +447,7 @@ Public Class Point_Use
         End With
     End Sub
     Public Sub DEL_All_PStockDetailTemp()
-        cmdPStockHead = New SqlCommand
-        ' This reuses the last temp-table command. Its parameters are cleared first so that an
-        ' @Idx left over from an earlier call is dropped.
+        cmdPStockDetailTemp = New SqlCommand
         With cmdPStockDetailTemp
             .CommandText = "DELETE FROM PStockDetailTemp WHERE NoTrx=@NoTrx"
             .Parameters.Clear()
