@@ -331,8 +331,7 @@ Partial Public Class PO
                     INS_DGX()
                     txtKodeBarang.Select()
                 Else
-                    DGX_DEL = "Del_One"
-                    DEL_PODetailTemp()
+                    DEL_All_PODetailTemp()
                     CLEAR_ALL_TEXT()
                     DELETE_POHead()
                     INS_DGX()
