@@ -282,7 +282,7 @@ Partial Public Class PO
         cmdSumPODetailTemp = New SqlCommand
         With cmdSumPODetailTemp
             .Parameters.AddWithValue("@NoFak", txtNoFak.Text)
-            ' SUM over no matching rows returns NULL, not 0.
+            ' SUM over no matching rows returns NULL, so ISNULL turns an empty draft into 0.
             .CommandText = "SELECT ISNULL(SUM(Subtotal),0),ISNULL(SUM(SubDiscount),0),ISNULL(SUM(Qty),0) FROM PODetailTemp WHERE NoFak=@NoFak"
         End With
 
