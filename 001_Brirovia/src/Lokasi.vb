@@ -44,11 +44,6 @@ Public Class Lokasi
         btnSave.Visible = True
     End Sub
 
-    Sub CLEAR_Binding()
-        txtKode.DataBindings.Clear()
-        txtNama.DataBindings.Clear()
-    End Sub
-
     Sub CEK_Lokasi()
         strSQLLokasi = "Select * From Lokasi WHERE Kode=@Kode"
         Dim Cmd As New SqlClient.SqlCommand
@@ -59,9 +54,7 @@ Public Class Lokasi
         End With
         Reader = SQL_Safe.ExecuteReaderSafe(Cmd)
         If Reader.HasRows Then
-            ' Existing bindings are cleared first so edits are not written back into a table row,
-            ' and the name is read from the row found for this code.
-            CLEAR_Binding()
+            ' The name is read from the row found for this code.
             Reader.Read()
             txtNama.Text = Reader("Nama").ToString()
             btnSave.Visible = True
@@ -72,6 +65,7 @@ Public Class Lokasi
             btnSave.Visible = True
             btnSave.Text = "Simpan"
         End If
+        Reader.Close()
         txtNama.Select()
     End Sub
 
@@ -202,7 +196,6 @@ Public Class Lokasi
             ' Runs before FIRST_LOAD, which rebinds the grid to dtLokasi.
             Call SELECT_Lokasi_Startup()
             Call CLEAR_TEXT()
-            Call CLEAR_Binding()
             txtKode.Enabled = True
             txtKode.Select()
             Call FIRST_LOAD()
