@@ -535,7 +535,6 @@ Partial Public Class MDI_Parent
             Catch ex As Exception
                 Debug.WriteLine("CheckUpdate error: " & ex.Message)
                 MsgBox("Gagal cek update: " & ex.Message, MsgBoxStyle.Exclamation, "Update Check")
-                downloadLink = "https://kirana.example/share/updater/Brirovia.exe"
                 Exit Sub
             Finally
                 wc.Dispose()
