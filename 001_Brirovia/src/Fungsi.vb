@@ -229,11 +229,11 @@ Module Fungsi
     End Sub
 
     ''' <summary>
-    ''' Builds the next document number as Prefix, then Terminal_ID, then today's date stamp, then a
-    ''' zero-padded counter, all padded out to MaxLenght characters. For example, Prefix "J",
-    ''' Terminal_ID "01" and a six-character yyMMdd stamp give a nine-character stamp part; with
-    ''' MaxLenght 12, three digits remain, so after "...007" the next number is "...008". When
-    ''' nothing matches yet, the counter starts at 1.
+    ''' Builds the next document number as Prefix, then Terminal_ID, then the date stamp of strTanggal
+    ''' (today when empty), then a zero-padded counter, all padded out to MaxLenght characters. For
+    ''' example, Prefix "J", Terminal_ID "01" and a six-character yyMMdd stamp give a nine-character
+    ''' stamp part; with MaxLenght 12, three digits remain, so after "...007" the next number is
+    ''' "...008". When nothing matches yet, the counter starts at 1.
     ''' </summary>
     Public Function GET_NEW_NUM(ByVal ColName As String, ByVal tblName As String, Optional ByVal MaxLenght As Integer = 12, Optional ByVal Prefix As String = "", Optional ByVal YearFormat As String = "yy", Optional ByVal strTanggal As String = "", Optional ByVal CustomDateFormat As String = "")
         Dim strFormatTanggal As String
@@ -263,9 +263,9 @@ Module Fungsi
         Dim Concat_String_Len As Integer = Concat_String.Length
         ' ColName and tblName are pasted into the SQL text. ColName is bracketed inside MAX but
         ' not inside LEFT, so both must be plain identifiers. The match length equals the stamp
-        ' length, so only numbers issued under today's stamp are counted.
+        ' length, so only numbers issued under this stamp are counted.
         Dim cmdNewNum As New SqlCommand("SELECT MAX([" & ColName & "]) AS MaxID FROM " & tblName & " WITH (UPDLOCK, HOLDLOCK) WHERE LEFT (" & ColName & "," & Concat_String_Len & ")=@Prefix", CONN.Open)
-        cmdNewNum.Parameters.AddWithValue("@Prefix", Prefix & My.Settings.Terminal_ID & Format(strTanggalDipakai, strFormatTanggal))
+        cmdNewNum.Parameters.AddWithValue("@Prefix", Concat_String)
         Dim result As Object = cmdNewNum.ExecuteScalar
         If result Is DBNull.Value Then
             Number = 1
@@ -285,7 +285,7 @@ Module Fungsi
         ' MaxLenght 12, counter 1000 already fails.
         str.Insert(0, "0", LastNum - LZ)
         Zeros = str.ToString
-        Leading = Prefix & My.Settings.Terminal_ID & Format(strTanggalDipakai, strFormatTanggal) & Zeros & Number.ToString()
+        Leading = Concat_String & Zeros & Number.ToString()
         Return Leading
     End Function
     Public Sub DuplicateRemover(ByVal TblName As String, ByVal KeyCol As String, ByVal Keycol2 As String)
