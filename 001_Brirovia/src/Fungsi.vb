@@ -884,8 +884,6 @@ Module Fungsi
                     Telegram_Autorizhed = False
                     Telegram_UnAutorizhed = True
                 End If
-                Reader.Close()
-                Exit Sub
             Else
                 ' When no reply exists yet, both flags are cleared, meaning the request is still
                 ' undecided.
