@@ -25,7 +25,7 @@ Public Class Find_Supplier
         Try
             Call DTCreate(strSQLSuppliers, dtSuppliers)
         Catch ex As Exception
-            ' A failed query is reported here and Load then closes the window.
+            ' DTCreate reports a failed query itself and does not throw; Load then closes the window.
             Call HandleError(ex, "N/A (Handled by Global)", "", True)
         End Try
     End Sub
