@@ -120,7 +120,6 @@ Public Class R_PPN_Masukan
             Next
             sw.Write(sw.NewLine)
         Next
-        sw.Close()
         End Using
     End Sub
 
@@ -148,7 +147,6 @@ Public Class R_PPN_Masukan
             Next
             sw.Write(sw.NewLine)
         Next
-        sw.Close()
         End Using
     End Sub
 
@@ -178,7 +176,6 @@ Public Class R_PPN_Masukan
             Try
                 SQL_Safe.ExecuteNonQuerySafe(Command, System.Reflection.MethodBase.GetCurrentMethod.Name, True, True)
             Catch ex As Exception
-                bSukses = False
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
             End Try
 
@@ -226,7 +223,6 @@ Public Class R_PPN_Masukan
 
                 SQL_Safe.ExecuteNonQuerySafe(Command, System.Reflection.MethodBase.GetCurrentMethod.Name, True, True)
             Catch ex As Exception
-                bSukses = False
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
             End Try
             Dim tb As New DataTable
