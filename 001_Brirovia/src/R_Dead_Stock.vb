@@ -261,10 +261,6 @@ Public Class R_Dead_Stock
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
         Dim Stok As String = Val(txtStock.Text).ToString(Globalization.CultureInfo.InvariantCulture)
-        If Array.IndexOf(New String() {"=", "<>", "<", ">", "<=", ">="}, cboStokOperator.Text) < 0 Then
-            MsgBox("Silahkan Pilih Operator Stok", MsgBoxStyle.Information)
-            Exit Sub
-        End If
         DGX.SendToBack()
         CR.BringToFront()
         btnLayout.BringToFront()
