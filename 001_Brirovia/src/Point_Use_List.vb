@@ -224,11 +224,11 @@ Public Class Point_Use_List
 
     Public Sub Otorisasi_Telegram()
         ReadOtorisasi(txtKode.Text, "TukarPoint")
-        TimerBlink.Start()
 
         ' When exactly one flag is already set, an answer is known and no new request is sent. The
-        ' timer started above acts on it.
+        ' timer acts on it.
         If (Telegram_Autorizhed = True And Telegram_UnAutorizhed = False) Or (Telegram_Autorizhed = False And Telegram_UnAutorizhed = True) Then
+            TimerBlink.Start()
         Else
             ReqText = "PERMINTAAN TRANSAKSI TUKAR POINT" & vbCrLf & " " & Date.Today.Date & " " & FormatDateTime(Now, DateFormat.LongTime) & " " & vbCrLf & vbCrLf &
                        " Member     : " & txtNama.Text & vbCrLf &
@@ -236,10 +236,8 @@ Public Class Point_Use_List
                        " Kasir      : " & User_Name & vbCrLf
 
 
-            ' This exits after the timer has already started, so the timer is stopped first
-            ' because nothing was sent.
+            ' With no registered recipients nothing is sent and no polling starts.
             If dtTelegram_Registered.Rows.Count <= 0 Then
-                TimerBlink.Stop()
                 MsgBox("Penerima Telegram Tidak Ada. Silahkan Buka Brirovia Bot, Kemudian Klik Daftar Penerima", MsgBoxStyle.Information)
                 Exit Sub
             End If
@@ -249,6 +247,7 @@ Public Class Point_Use_List
                 ' reply in Telegram_Inbox, so both sides must use the same pair.
                 SEND_Telegram(dataRow(0), ReqText, "YesNo", txtKode.Text, "TukarPoint")
             Next
+            TimerBlink.Start()
 
 
         End If
