@@ -402,9 +402,6 @@ Partial Public Class MDI_Parent
                     .Write(Chr(12)) ' Clear Field
                     .WriteLine(Space(3) + "SELAMAT DATANG" + Space(3) + Chr(13))
                     .WriteLine(Space(SP1) + GlobalVariable.Naper + Space(SP2))
-                    If .IsOpen Then
-                        .Close()
-                    End If
                 End With
             Catch ex As Exception
 

@@ -120,7 +120,6 @@ Public Class Payment_CashBack
                     .Write(Chr(12)) 'Clear Customer Display
                     .WriteLine(Space(3) & "SELAMAT DATANG" & Space(3) & vbCr)
                     .WriteLine(Space(dibagi) & GlobalVariable.Naper & Space(remainder) & "")
-                    .Close()
                 End With
 
             Catch ex As Exception
@@ -159,8 +158,6 @@ Public Class Payment_CashBack
                     .WriteLine("KEMBALI :" & Space(remainder) & LineKembali & vbCr)
                     remainder = 20 - Len(Me.lblPoint.Text)
                     .WriteLine(Me.lblPoint.Text)
-
-                    .Close()
                 End With
 
             Catch ex As Exception
