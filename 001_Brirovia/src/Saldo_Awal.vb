@@ -49,7 +49,7 @@ Public Class Saldo_Awal
                     End If
                 End While
             Catch ex As Exception
-                MsgBox(ex.Message, vbCritical)
+                If Reader IsNot Nothing Then MsgBox(ex.Message, vbCritical)
             Finally
                 If Reader IsNot Nothing Then Reader.Close()
             End Try
@@ -114,7 +114,7 @@ Public Class Saldo_Awal
                     End If
                 End While
             Catch ex As Exception
-                MsgBox(ex.Message, vbCritical)
+                If Reader IsNot Nothing Then MsgBox(ex.Message, vbCritical)
             Finally
                 If Reader IsNot Nothing Then Reader.Close()
             End Try

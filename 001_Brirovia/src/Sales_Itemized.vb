@@ -23,7 +23,7 @@ Public Class Sales_Itemized
         Catch ex As Exception
             txtNamaBarang.Text = ""
             btnPreview.Enabled = False
-            Msg = MsgBox(ex.Message, vbCritical)
+            If Reader IsNot Nothing Then Msg = MsgBox(ex.Message, vbCritical)
         End Try
     End Sub
 

@@ -27,7 +27,7 @@ Public Class Sales_Jenis
             Catch ex As Exception
                 txtNamaJenis.Text = ""
                 btnPreview.Enabled = False
-                Msg = MsgBox(ex.Message, MsgBoxStyle.Critical)
+                If Reader IsNot Nothing Then Msg = MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
         End With
     End Sub
