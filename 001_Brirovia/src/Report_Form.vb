@@ -106,11 +106,12 @@ Public Class Report_Form
     Try
       GlobalVariable.Reader = ExecuteReaderSafe(command)
       While GlobalVariable.Reader.Read
-        Aktiva = GlobalVariable.Reader.GetValue(1)
+        Aktiva = If(GlobalVariable.Reader.IsDBNull(1), 0, GlobalVariable.Reader.GetValue(1))
       End While
     Catch ex As Exception
-      ' Any failure, including an empty sum, is reported and yields 0.
-      HandleError(ex, "N/A (Handled by Global)", "", True)
+      ' A null sum (no asset rows) counts as 0 above; a failed query was already reported by
+      ' ExecuteReaderSafe, which then returns Nothing.
+      If GlobalVariable.Reader IsNot Nothing Then HandleError(ex, "N/A (Handled by Global)", "", True)
       Aktiva = 0
     End Try
   End Sub
@@ -130,7 +131,7 @@ Public Class Report_Form
         Passiva = If(GlobalVariable.Reader.IsDBNull(1), 0, GlobalVariable.Reader.GetValue(1)) + RL
       End While
     Catch ex As Exception
-      HandleError(ex, "N/A (Handled by Global)", "", True)
+      If GlobalVariable.Reader IsNot Nothing Then HandleError(ex, "N/A (Handled by Global)", "", True)
       Passiva = 0
     End Try
   End Sub
