@@ -210,14 +210,10 @@ Public Class R_Sales_User
                 Hitung_Saldo()
                 Cash = Jual - Discount + Charge + Piutang_In - Piutang_Out - Hutang - Kas_Keluar - Retur - Card + Pending - Beli
                 Saldo = Modal + Cash
-                Dim cmd As New SqlCommand
-                With cmd
-                    .CommandText = "UPDATE Sales_User SET Jual=" & SqlNum(Jual) & ",Discount=" & SqlNum(Discount) & ",Charge=" & SqlNum(Charge) & ",Piutang_Out=" & _
-                        SqlNum(Piutang_Out) & ",Piutang_In=" & SqlNum(Piutang_In) & ",Hutang=" & SqlNum(Hutang) & ",Beli=" & SqlNum(Beli) & ", Kas_Keluar=" & SqlNum(Kas_Keluar) & _
-                        ",Retur=" & SqlNum(Retur) & ",Pending=" & SqlNum(Pending) & ",Card=" & SqlNum(Card) & ",Cash=" & SqlNum(Cash) & ",Saldo=" & SqlNum(Saldo) & _
-                        " WHERE User_ID='" & R(0) & "'"
-                    SQL_Safe.ExecuteNonQuerySafe(cmd, "", True, True)
-                End With
+                ParamExec("UPDATE Sales_User SET Jual=@Jual,Discount=@Discount,Charge=@Charge,Piutang_Out=@Piutang_Out,Piutang_In=@Piutang_In,Hutang=@Hutang,Beli=@Beli," & _
+                    "Kas_Keluar=@Kas_Keluar,Retur=@Retur,Pending=@Pending,Card=@Card,Cash=@Cash,Saldo=@Saldo WHERE User_ID=@User_ID", "@Jual", Jual, "@Discount", Discount, _
+                    "@Charge", Charge, "@Piutang_Out", Piutang_Out, "@Piutang_In", Piutang_In, "@Hutang", Hutang, "@Beli", Beli, "@Kas_Keluar", Kas_Keluar, _
+                    "@Retur", Retur, "@Pending", Pending, "@Card", Card, "@Cash", Cash, "@Saldo", Saldo, "@User_ID", R(0))
             Next
         Catch ex As Exception
             HandleError(ex, "N/A (Handled by Global)", "", True)
@@ -340,10 +336,6 @@ Public Class R_Sales_User
 
     Private Function RentangSQL(ByVal Kolom As String, ByVal dtDari As Date, ByVal dtSampai As Date) As String
         Return Kolom & " >= '" & dtDari.ToString("yyyy-MM-dd") & "' AND " & Kolom & " < '" & dtSampai.Date.AddDays(1).ToString("yyyy-MM-dd") & "'"
-    End Function
-
-    Private Function SqlNum(ByVal Nilai As Double) As String
-        Return Nilai.ToString(System.Globalization.CultureInfo.InvariantCulture)
     End Function
 
 
@@ -1121,13 +1113,8 @@ Public Class R_Sales_User
         PB.Maximum = dt.Rows.Count * (DateDiff(DateInterval.Day, Tgl, DS) + 1)
         Do Until Tgl > DS
             Dim TotalCash As Double = 0
-            Dim cmdIs As New SqlCommand
-            With cmdIs
-                .CommandText = "DELETE FROM Sales_Cash WHERE Tgl='" & Tgl.ToString("yyyy-MM-dd") & "'"
-                SQL_Safe.ExecuteNonQuerySafe(cmdIs, "", True, True)
-                .CommandText = "INSERT INTO Sales_Cash(Tgl) VALUES('" & Tgl.ToString("yyyy-MM-dd") & "')"
-                SQL_Safe.ExecuteNonQuerySafe(cmdIs, "", True, True)
-            End With
+            ParamExec("DELETE FROM Sales_Cash WHERE Tgl=@Tgl", "@Tgl", Tgl)
+            ParamExec("INSERT INTO Sales_Cash(Tgl) VALUES(@Tgl)", "@Tgl", Tgl)
             For Each R In dt.Rows
                 ID_User = R(0)
                 Dim KU As String = R("UserName").ToString.Replace(" ", "")
@@ -1142,18 +1129,10 @@ Public Class R_Sales_User
                 SUM_Pending(Tgl, Tgl)
                 Cash = Jual - Discount + Charge + Piutang_In - Piutang_Out - Hutang - Kas_Keluar - Retur - Card + Pending - Beli
                 TotalCash += Cash
-                Dim cmdUpd As New SqlCommand
-                With cmdUpd
-                    .CommandText = "UPDATE Sales_Cash SET [" & KU & "]=" & SqlNum(Cash) & " WHERE Tgl='" & Tgl.ToString("yyyy-MM-dd") & "'"
-                    SQL_Safe.ExecuteNonQuerySafe(cmdUpd, "", True, True)
-                End With
+                ParamExec("UPDATE Sales_Cash SET [" & KU & "]=@Cash WHERE Tgl=@Tgl", "@Cash", Cash, "@Tgl", Tgl)
                 PB.Value += 1
             Next
-            Dim cmdTot As New SqlCommand
-            With cmdTot
-                .CommandText = "UPDATE Sales_Cash SET Total=" & SqlNum(TotalCash) & " WHERE Tgl='" & Tgl.ToString("yyyy-MM-dd") & "'"
-                SQL_Safe.ExecuteNonQuerySafe(cmdTot, "", True, True)
-            End With
+            ParamExec("UPDATE Sales_Cash SET Total=@Total WHERE Tgl=@Tgl", "@Total", TotalCash, "@Tgl", Tgl)
             Tgl = Tgl.AddDays(1)
         Loop
         Me.Cursor = Cursors.Default
