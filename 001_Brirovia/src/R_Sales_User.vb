@@ -659,7 +659,7 @@ Public Class R_Sales_User
     Public Sub Send_Other()
         If My.Settings.Telegram_Report Then
             For Each R In dtTelegram_Registered.Rows
-                SEND_Telegram(R(0), TxtMsg, "Default", "", "")
+                If TxtMsg <> "" Then SEND_Telegram(R(0), TxtMsg, "Default", "", "")
             Next
             If Hidden Then
                 Me.Close()
