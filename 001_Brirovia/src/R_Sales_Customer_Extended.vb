@@ -152,6 +152,8 @@ Public Class R_Sales_Customer_Extended
     End Sub
     Private Sub btnAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAll.Click
         Application.DoEvents()
+        ' With a single type requested but none chosen, the handler exits before the previous
+        ' report is closed, so the viewer keeps showing it.
         If chkAllJenis.Checked = False AndAlso cboJenis.Text = "" Then
             MsgBox("Silahkan Pilih Jenis", MsgBoxStyle.Information)
             Exit Sub
@@ -161,16 +163,8 @@ Public Class R_Sales_Customer_Extended
         cryRpt.Load(Application.StartupPath & "\Report\rptSales_Sumaries_Extended.rpt")
         Call GET_PARAMETER()
         If chkAllJenis.Checked = False Then
-            ' With a single type requested but none chosen, the handler exits before the previous
-            ' report is closed, so the viewer keeps showing it.
-            If cboJenis.Text = "" Then
-                MsgBox("Silahkan Pilih Jenis", MsgBoxStyle.Information)
-                Exit Sub
-            Else
-                ' SelectedValue is placed without quotes, so the Jenis field is compared as a
-                ' number.
-                cryRpt.RecordSelectionFormula = "{Jual_Detail.Jenis}=" & cboJenis.SelectedValue & " AND {Jual_Detail.TglFak} IN #" & CStr(dtDari.Value.Date) & "# TO #" & CStr(dtSampai.Value.Date) + " 23:59:59" & "#"
-            End If
+            ' SelectedValue is placed without quotes, so the Jenis field is compared as a number.
+            cryRpt.RecordSelectionFormula = "{Jual_Detail.Jenis}=" & cboJenis.SelectedValue & " AND {Jual_Detail.TglFak} IN #" & CStr(dtDari.Value.Date) & "# TO #" & CStr(dtSampai.Value.Date) + " 23:59:59" & "#"
         Else
             cryRpt.RecordSelectionFormula = "{Jual_Detail.TglFak} IN #" & CStr(dtDari.Value.Date) & "# TO #" & CStr(dtSampai.Value.Date) + " 23:59:59" & "#"
         End If
@@ -213,12 +207,7 @@ Public Class R_Sales_Customer_Extended
         cryRpt.Load(Application.StartupPath & "\Report\rptSales_Sumaries_Extended_Kabupaten.rpt")
         Call GET_PARAMETER()
         If chkAllJenis.Checked = False Then
-            If cboJenis.Text = "" Then
-                MsgBox("Silahkan Pilih Jenis", MsgBoxStyle.Information)
-                Exit Sub
-            Else
-                cryRpt.RecordSelectionFormula = "{Jual_Detail.Jenis}=" & cboJenis.SelectedValue & " AND {Jual_Detail.TglFak} IN #" & CStr(dtDari.Value.Date) & "# TO #" & CStr(dtSampai.Value.Date) + " 23:59:59" & "#"
-            End If
+            cryRpt.RecordSelectionFormula = "{Jual_Detail.Jenis}=" & cboJenis.SelectedValue & " AND {Jual_Detail.TglFak} IN #" & CStr(dtDari.Value.Date) & "# TO #" & CStr(dtSampai.Value.Date) + " 23:59:59" & "#"
         Else
             cryRpt.RecordSelectionFormula = "{Jual_Detail.TglFak} IN #" & CStr(dtDari.Value.Date) & "# TO #" & CStr(dtSampai.Value.Date) + " 23:59:59" & "#"
         End If
@@ -236,12 +225,7 @@ Public Class R_Sales_Customer_Extended
         cryRpt.Load(Application.StartupPath & "\Report\rptSales_Sumaries_Extended_Kecamatan.rpt")
         Call GET_PARAMETER()
         If chkAllJenis.Checked = False Then
-            If cboJenis.Text = "" Then
-                MsgBox("Silahkan Pilih Jenis", MsgBoxStyle.Information)
-                Exit Sub
-            Else
-                cryRpt.RecordSelectionFormula = "{Jual_Detail.Jenis}=" & cboJenis.SelectedValue & " AND {Jual_Detail.TglFak} IN #" & CStr(dtDari.Value.Date) & "# TO #" & CStr(dtSampai.Value.Date) + " 23:59:59" & "#"
-            End If
+            cryRpt.RecordSelectionFormula = "{Jual_Detail.Jenis}=" & cboJenis.SelectedValue & " AND {Jual_Detail.TglFak} IN #" & CStr(dtDari.Value.Date) & "# TO #" & CStr(dtSampai.Value.Date) + " 23:59:59" & "#"
         Else
             cryRpt.RecordSelectionFormula = "{Jual_Detail.TglFak} IN #" & CStr(dtDari.Value.Date) & "# TO #" & CStr(dtSampai.Value.Date) + " 23:59:59" & "#"
         End If
@@ -259,12 +243,7 @@ Public Class R_Sales_Customer_Extended
         cryRpt.Load(Application.StartupPath & "\Report\rptSales_Sumaries_Extended_Kelurahan.rpt")
         Call GET_PARAMETER()
         If chkAllJenis.Checked = False Then
-            If cboJenis.Text = "" Then
-                MsgBox("Silahkan Pilih Jenis", MsgBoxStyle.Information)
-                Exit Sub
-            Else
-                cryRpt.RecordSelectionFormula = "{Jual_Detail.Jenis}=" & cboJenis.SelectedValue & " AND {Jual_Detail.TglFak} IN #" & CStr(dtDari.Value.Date) & "# TO #" & CStr(dtSampai.Value.Date) + " 23:59:59" & "#"
-            End If
+            cryRpt.RecordSelectionFormula = "{Jual_Detail.Jenis}=" & cboJenis.SelectedValue & " AND {Jual_Detail.TglFak} IN #" & CStr(dtDari.Value.Date) & "# TO #" & CStr(dtSampai.Value.Date) + " 23:59:59" & "#"
         Else
             cryRpt.RecordSelectionFormula = "{Jual_Detail.TglFak} IN #" & CStr(dtDari.Value.Date) & "# TO #" & CStr(dtSampai.Value.Date) + " 23:59:59" & "#"
         End If
