@@ -384,27 +384,25 @@ Partial Public Class Sales
         If Not DGX.RowCount > 0 Then Exit Sub
         GlobalVariable.Msg = MsgBox("Hapus " & DGX.Item("NamaBrg", DGX.CurrentRow.Index).Value & "?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Konfirmasi")
         If GlobalVariable.Msg = MsgBoxResult.Yes Then
-            If DGX.RowCount > 0 Then
-                ' INS_ONE_History and Update_One read the selected grid row, so they must run
-                ' before DEL_JualDetailTemp and INS_DGX rebuild the grid.
-                DGX_DEL = "Del_One"
-                INS_ONE_History()
-                Update_One()
-                DEL_JualDetailTemp()
-                SUM_DB()
-                INS_DGX()
-                SUM_NonBKP()
-                If My.Settings.Point_Enabled Then
-                    SUM_Non_Pointed()
-                End If
-                ' Focus goes to the location list only when multiple locations are enabled,
-                ' otherwise to the item code box.
-                If My.Settings.MultiLocation = False Then
-                    Me.txtKodeBarang.Select()
-                Else
-                    Me.cboLocation.Select()
-                    Me.cboLocation.DroppedDown = True
-                End If
+            ' INS_ONE_History and Update_One read the selected grid row, so they must run
+            ' before DEL_JualDetailTemp and INS_DGX rebuild the grid.
+            DGX_DEL = "Del_One"
+            INS_ONE_History()
+            Update_One()
+            DEL_JualDetailTemp()
+            SUM_DB()
+            INS_DGX()
+            SUM_NonBKP()
+            If My.Settings.Point_Enabled Then
+                SUM_Non_Pointed()
+            End If
+            ' Focus goes to the location list only when multiple locations are enabled,
+            ' otherwise to the item code box.
+            If My.Settings.MultiLocation = False Then
+                Me.txtKodeBarang.Select()
+            Else
+                Me.cboLocation.Select()
+                Me.cboLocation.DroppedDown = True
             End If
         End If
     End Sub
