@@ -864,7 +864,7 @@ Partial Class Sales
         Me.chkQty.Name = "chkQty"
         Me.chkQty.Size = New System.Drawing.Size(112, 17)
         Me.chkQty.TabIndex = 0
-        Me.chkQty.Text = "F1 : Auto Qty = 1"
+        Me.chkQty.Text = "/ : Auto Qty = 1"
         Me.chkQty.UseVisualStyleBackColor = True
         Me.chkQty.Visible = False
         '
