@@ -57,8 +57,7 @@ Public Class _SplashScreen
     ' Result: the DB_Ver of the database, 0 when it has none yet, -1 when it cannot be reached.
     Private Sub BW_Loader_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BW_Loader.DoWork
         ' The same connection string as SQL_Connection.Open, tried without its message box.
-        Dim Conn_String As String = "Data Source=" & My.Settings.Server & ";Initial Catalog=" & My.Settings.DBName &
-            If(My.Settings.Authentication = "SQL Server Authentication", ";" & (New SqlConnectionStringBuilder With {.UserID = My.Settings.UserID, .Password = My.Settings.Password}).ConnectionString & ";", ";Integrated Security=True;")
+        Dim Conn_String As String = SQL_DB.SQL_Connection.ConnString()
         e.Result = -1.0
         Try
             Using Conn As New SqlConnection(Conn_String)

@@ -20,17 +20,7 @@ Namespace SQL_DB
                 Me.UserID = My.Settings.UserID
                 Me.Password = My.Settings.Password
                 Me.DBName = My.Settings.DBName
-                Dim DataSource As String = If(My.Settings.TCP AndAlso Not String.IsNullOrWhiteSpace(Me.Port), Me.Server & "," & Me.Port.Trim(), Me.Server)
-
-                If My.Settings.Authentication = "SQL Server Authentication" Then
-                    Conn_String = "Data Source=" & DataSource &
-                                          ";Initial Catalog=" & My.Settings.DBName &
-                                          ";" & (New SqlConnectionStringBuilder With {.UserID = My.Settings.UserID, .Password = My.Settings.Password}).ConnectionString & ";"
-                Else
-                    Conn_String = "Data Source=" & DataSource &
-                                            ";Initial Catalog=" & My.Settings.DBName &
-                                            ";Integrated Security=True;"
-                End If
+                Conn_String = ConnString()
 
                 If Me.Koneksi.State = ConnectionState.Open Then
                     Me.Koneksi.Close()
@@ -48,6 +38,14 @@ Namespace SQL_DB
                 MsgBox(ex.Message.ToString, MsgBoxStyle.Critical, "SQL Connection Error")
                 Return Nothing
             End Try
+        End Function
+
+        ' The connection string of the settings ("Server,Port" when TCP is on), shared by Open and
+        ' the splash's probe.
+        Friend Shared Function ConnString() As String
+            Dim DataSource As String = If(My.Settings.TCP AndAlso Not String.IsNullOrWhiteSpace(My.Settings.Port), My.Settings.Server & "," & My.Settings.Port.Trim(), My.Settings.Server)
+            Return "Data Source=" & DataSource & ";Initial Catalog=" & My.Settings.DBName &
+                If(My.Settings.Authentication = "SQL Server Authentication", ";" & (New SqlConnectionStringBuilder With {.UserID = My.Settings.UserID, .Password = My.Settings.Password}).ConnectionString & ";", ";Integrated Security=True;")
         End Function
 
         Public Function Close() As SqlConnection
