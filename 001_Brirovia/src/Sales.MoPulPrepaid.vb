@@ -205,13 +205,7 @@ Partial Public Class Sales
                         Catch ex As Exception
                             If Me.SP.IsOpen Then Me.SP.Close()
                         End Try
-                        txtKodeBarang.Text = txtKodePulsa.Text
-                        ' Sumber is "Mopul" only for this CEK_BARANG call and goes back to
-                        ' "Standard" right after it.
-                        Sumber = "Mopul"
-                        Qty_Multi = 1
-                        CEK_BARANG(False)
-                        Sumber = "Standard"
+                        ADD_Pulsa()
                         .Print_To_Printer()
                         SAVE_Trx("SAVE")
                     ElseIf Source = "Auto" Then
@@ -230,11 +224,7 @@ Partial Public Class Sales
 
                 End With
             ElseIf Source = "Topup" Then
-                txtKodeBarang.Text = txtKodePulsa.Text
-                Sumber = "Mopul"
-                Qty_Multi = 1
-                CEK_BARANG(False)
-                Sumber = "Standard"
+                ADD_Pulsa()
                 SAVE_Trx("SAVE")
             Else
                 SAVE_Trx("UPDATE")
@@ -251,11 +241,7 @@ Partial Public Class Sales
             tr_id = doc.DocumentElement.GetElementsByTagName("tr_id")(0).InnerText.ToString + vbNewLine
             If Source = "Topup" Then
                 SAVE_Trx("SAVE")
-                txtKodeBarang.Text = txtKodePulsa.Text
-                Sumber = "Mopul"
-                Qty_Multi = 1
-                CEK_BARANG(False)
-                Sumber = "Standard"
+                ADD_Pulsa()
                 Result = message & "SN : " & sn & vbNewLine & "TR_ID : " & tr_id & "SALDO : " & balance
                 ' A pending PLN top-up skips Clear_MopulText and GET_Reff, so txtReff_ID keeps the
                 ' same ref id for the timed inquiries that follow.
@@ -311,6 +297,16 @@ Partial Public Class Sales
         End If
         ' Focus returns to the item code box after every reply, whatever its status.
         txtKodeBarang.Select()
+    End Sub
+
+    ' Adds the top-up's item. Sumber is "Mopul" only for this CEK_BARANG call and goes back to
+    ' "Standard" right after it.
+    Private Sub ADD_Pulsa()
+        txtKodeBarang.Text = txtKodePulsa.Text
+        Sumber = "Mopul"
+        Qty_Multi = 1
+        CEK_BARANG(False)
+        Sumber = "Standard"
     End Sub
 
     Public Function GetPriceList()

@@ -264,13 +264,7 @@ Partial Public Class Sales_Multi
             Catch ex As Exception
                 If SP.IsOpen Then SP.Close()
             End Try
-            txtKodeBarang.Text = txtKodePulsa.Text
-            Sumber = "Mopul"
-            ' Sumber is "Mopul" only while CEK_BARANG runs, with the top-up code as the item code
-            ' and a quantity of 1. It is reset to "Standard" right after the call.
-            Qty_Multi = 1
-            CEK_BARANG()
-            Sumber = "Standard"
+            ADD_Pulsa()
             .Print_To_Printer()
 
             SAVE_Trx("SAVE")
@@ -295,11 +289,7 @@ Partial Public Class Sales_Multi
 
       Else
         If Source = "Topup" Then
-          txtKodeBarang.Text = txtKodePulsa.Text
-          Sumber = "Mopul"
-          Qty_Multi = 1
-          CEK_BARANG()
-          Sumber = "Standard"
+          ADD_Pulsa()
           SAVE_Trx("SAVE")
         Else
           SAVE_Trx("UPDATE")
@@ -320,20 +310,15 @@ Partial Public Class Sales_Multi
         ' The row is saved with "SAVE" before polling starts, because every later poll writes with
         ' "UPDATE". Only Source "Topup" ever uses "SAVE".
         SAVE_Trx("SAVE")
-        txtKodeBarang.Text = txtKodePulsa.Text
-        Sumber = "Mopul"
-        Qty_Multi = 1
-        CEK_BARANG()
-        Sumber = "Standard"
+        ADD_Pulsa()
+        Result = message & "SN : " & sn & vbCrLf & "TR_ID : " & tr_id & "SALDO : " & balance
         If Tipe = "PLN Prepaid" Then
-          ' A pending PLN Prepaid top-up sets Result and starts the polling timer. Clear_MopulText and
+          ' A pending PLN Prepaid top-up starts the polling timer. Clear_MopulText and
           ' GET_Reff are skipped, so txtReff_ID and txtNumber keep the values that
           ' CekStatusPrepaid signs and sends on each poll.
-          Result = message & "SN : " & sn & vbCrLf & "TR_ID : " & tr_id & "SALDO : " & balance
           TimerCekStatus.Start()
 
         Else
-          Result = message & "SN : " & sn & vbCrLf & "TR_ID : " & tr_id & "SALDO : " & balance
           Clear_MopulText()
           GET_Reff()
         End If
@@ -398,6 +383,16 @@ Partial Public Class Sales_Multi
 
     End If
     txtKodeBarang.Select()
+  End Sub
+
+  ' Adds the top-up's item: Sumber is "Mopul" only while CEK_BARANG runs, with the top-up code as
+  ' the item code and a quantity of 1. It is reset to "Standard" right after the call.
+  Private Sub ADD_Pulsa()
+    txtKodeBarang.Text = txtKodePulsa.Text
+    Sumber = "Mopul"
+    Qty_Multi = 1
+    CEK_BARANG()
+    Sumber = "Standard"
   End Sub
 
 End Class
