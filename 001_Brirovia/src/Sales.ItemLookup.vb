@@ -490,7 +490,7 @@ Partial Public Class Sales
                     GlobalVariable.Alamat_C = GlobalVariable.Reader!Alamat
                     GlobalVariable.Regions = GlobalVariable.Reader!Telepon
                     cboHarga.Text = GlobalVariable.Reader!TipeHarga
-                    DP_SO_Medium.NPWP_C = GlobalVariable.Reader!NPWP
+                    DP_Medium.NPWP_C = GlobalVariable.Reader!NPWP
                     Saldo_Piutang = CDbl(GlobalVariable.Reader!Saldo)
                     If My.Settings.Point_Enabled Then CEK_Point()
                     CEK_Extended()
