@@ -91,22 +91,22 @@ Partial Public Class Sales
         Dim StrSatuan As String = ""
         Kode = Kode.Replace("'", "''")
         ' An empty unit leaves out the unit condition, so rows for all units match.
-        If Not String.IsNullOrEmpty(Satuan) Then StrSatuan = " AND Satuan='" & Satuan & "'"
+        If Not String.IsNullOrEmpty(Satuan) Then StrSatuan = " AND Satuan='" & Satuan.Replace("'", "''") & "'"
 
         Dim Filter As String
         Dim View As DataView
 
         ' 1. CEK HARGA GROSIR RANGE TERTINGGI (Prioritas)
         If Qty >= 1 Then
-            Filter = "Kode='" & Kode & "'" & StrSatuan & " AND Qty_Min<=" & Qty & " AND Qty_Min>=1 "
+            Filter = "Kode='" & Kode & "'" & StrSatuan & " AND Qty_Min<=" & Qty.ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND Qty_Min>=1 "
             View = New DataView(Tabel, Filter, "Qty_Min DESC", DataViewRowState.CurrentRows)
         Else
-            Filter = "Kode='" & Kode & "'" & StrSatuan & " AND Qty_Min<=" & Qty & " "
+            Filter = "Kode='" & Kode & "'" & StrSatuan & " AND Qty_Min<=" & Qty.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
             View = New DataView(Tabel, Filter, "Qty_Min DESC", DataViewRowState.CurrentRows)
             ' For a fractional qty with no tier at or below it, this falls back to the smallest
             ' tier above it.
             If View.Count = 0 Then
-                Filter = "Kode='" & Kode & "'" & StrSatuan & " AND Qty_Min>=" & Qty & " "
+                Filter = "Kode='" & Kode & "'" & StrSatuan & " AND Qty_Min>=" & Qty.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                 View = New DataView(Tabel, Filter, "Qty_Min ASC", DataViewRowState.CurrentRows)
             End If
         End If
