@@ -20,7 +20,8 @@ Public Class Sales_Return_Itemized
             Catch ex As Exception
                 txtNamaBarang.Text = ""
                 btnPreview.Enabled = False
-                Msg = MsgBox(ex.Message, MsgBoxStyle.Critical)
+                ' A failed query was already reported by ExecuteReaderSafe, which then returns Nothing.
+                If Reader IsNot Nothing Then Msg = MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
         End With
     End Sub

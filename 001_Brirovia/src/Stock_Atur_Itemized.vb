@@ -19,7 +19,8 @@ Public Class Stock_Atur_Itemized
                     btnPreview.Enabled = False
                 End If
             Catch ex As Exception
-                GlobalVariable.Msg = MsgBox(ex.Message, MsgBoxStyle.Critical)
+                ' A failed query was already reported by ExecuteReaderSafe, which then returns Nothing.
+                If GlobalVariable.Reader IsNot Nothing Then GlobalVariable.Msg = MsgBox(ex.Message, MsgBoxStyle.Critical)
                 txtNamaBarang.Text = ""
                 btnPreview.Enabled = False
             End Try
