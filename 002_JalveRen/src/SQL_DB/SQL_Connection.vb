@@ -17,34 +17,28 @@ Public Class SQL_Connection
     Public Koneksi As New SqlConnection
 
     Public Function Open() As SqlConnection
-        Try
-            Server = My.Settings.Server
-            UserID = My.Settings.UserID
-            Password = My.Settings.Password
+        Server = My.Settings.Server
+        UserID = My.Settings.UserID
+        Password = My.Settings.Password
 
 
-            ' Only this exact text selects SQL login; other values use Windows authentication.
-            If My.Settings.Authentication = "SQL Server Authentication" Then
-                Conn_String = "Data Source=" & My.Settings.Server & ";Initial Catalog=" & My.Settings.DBName & ";" & (New SqlConnectionStringBuilder With {.UserID = My.Settings.UserID, .Password = My.Settings.Password}).ConnectionString & ";Pooling=True"
-            Else
-                Conn_String = "Data Source=" & My.Settings.Server & ";Initial Catalog=" & My.Settings.DBName & ";Integrated Security=True" & ";Pooling=True"
-            End If
+        ' Only this exact text selects SQL login; other values use Windows authentication.
+        If My.Settings.Authentication = "SQL Server Authentication" Then
+            Conn_String = "Data Source=" & My.Settings.Server & ";Initial Catalog=" & My.Settings.DBName & ";" & (New SqlConnectionStringBuilder With {.UserID = My.Settings.UserID, .Password = My.Settings.Password}).ConnectionString & ";Pooling=True"
+        Else
+            Conn_String = "Data Source=" & My.Settings.Server & ";Initial Catalog=" & My.Settings.DBName & ";Integrated Security=True" & ";Pooling=True"
+        End If
 
 
-            ' Closing first is required because ConnectionString cannot be changed on an open
-            ' connection.
-            If Koneksi.State = ConnectionState.Open Then
-                Koneksi.Close()
-            End If
+        ' Closing first is required because ConnectionString cannot be changed on an open
+        ' connection.
+        If Koneksi.State = ConnectionState.Open Then
+            Koneksi.Close()
+        End If
 
-            Koneksi.ConnectionString = Conn_String
-            Koneksi.Open()
-            Return Koneksi
-        Catch ex As Exception
-            ' Any failure is passed on to the caller with its original error.
-            Throw
-
-        End Try
+        Koneksi.ConnectionString = Conn_String
+        Koneksi.Open()
+        Return Koneksi
     End Function
     Public Function Close() As SqlConnection
         Koneksi.Close()

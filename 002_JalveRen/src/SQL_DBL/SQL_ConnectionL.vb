@@ -17,33 +17,27 @@ Public Class SQL_ConnectionL
     Public KoneksiL As New SqlConnection
 
     Public Function Open() As SqlConnection
-        Try
-            ServerL = My.Settings.ServerL
-            UserIDL = My.Settings.UserIDL
-            PasswordL = My.Settings.PasswordL
+        ServerL = My.Settings.ServerL
+        UserIDL = My.Settings.UserIDL
+        PasswordL = My.Settings.PasswordL
 
 
-            ' Only this exact text selects SQL login; any other value uses Windows authentication.
-            If My.Settings.AuthenticationL = "SQL Server Authentication" Then
-                Conn_StringL = "Data Source=" & My.Settings.ServerL & ";Initial Catalog=" & My.Settings.DBNameL & ";" & (New SqlConnectionStringBuilder With {.UserID = My.Settings.UserIDL, .Password = My.Settings.PasswordL}).ConnectionString & ";Pooling=True"
-            Else
-                Conn_StringL = "Data Source=" & My.Settings.ServerL & ";Initial Catalog=" & My.Settings.DBNameL & ";Integrated Security=True" & ";Pooling=True"
-            End If
+        ' Only this exact text selects SQL login; any other value uses Windows authentication.
+        If My.Settings.AuthenticationL = "SQL Server Authentication" Then
+            Conn_StringL = "Data Source=" & My.Settings.ServerL & ";Initial Catalog=" & My.Settings.DBNameL & ";" & (New SqlConnectionStringBuilder With {.UserID = My.Settings.UserIDL, .Password = My.Settings.PasswordL}).ConnectionString & ";Pooling=True"
+        Else
+            Conn_StringL = "Data Source=" & My.Settings.ServerL & ";Initial Catalog=" & My.Settings.DBNameL & ";Integrated Security=True" & ";Pooling=True"
+        End If
 
 
-            ' ConnectionString can only be set while the connection is closed.
-            If KoneksiL.State = ConnectionState.Open Then
-                KoneksiL.Close()
-            End If
+        ' ConnectionString can only be set while the connection is closed.
+        If KoneksiL.State = ConnectionState.Open Then
+            KoneksiL.Close()
+        End If
 
-            KoneksiL.ConnectionString = Conn_StringL
-            KoneksiL.Open()
-            Return KoneksiL
-        Catch ex As Exception
-            ' Any failure is passed on to the caller with its original error.
-            Throw
-
-        End Try
+        KoneksiL.ConnectionString = Conn_StringL
+        KoneksiL.Open()
+        Return KoneksiL
     End Function
     Public Function Close() As SqlConnection
         KoneksiL.Close()
