@@ -2,7 +2,6 @@ Imports System.Net
 Public Class Update_Downloader
     Dim WC As New WebClient
     Public FileURL As String
-    Dim Completed As Boolean = False
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         StyleManager.ManagerStyle = My.Settings.Style
@@ -21,12 +20,11 @@ Public Class Update_Downloader
         btnDownload.Text = "Download Sekarang"
         ' Added once here, not on each click: the button can start a download again after a cancel.
         AddHandler WC.DownloadProgressChanged, AddressOf ProgChanged
-        AddHandler WC.DownloadFileCompleted, AddressOf WC_CheckResult
         AddHandler WC.DownloadFileCompleted, AddressOf wc_DownloadCompleted
     End Sub
 
-    Private Sub wc_DownloadCompleted()
-        If Completed = True Then
+    Private Sub wc_DownloadCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+        If e.Error Is Nothing AndAlso Not e.Cancelled Then
             Msg = MsgBox("Download Sukses. Jalankan Update Sekarang ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
             If Msg = MsgBoxResult.Yes Then
                 MDI_Parent.ClosetoUpdate = True
@@ -52,25 +50,18 @@ Public Class Update_Downloader
                 End If
 
                 WC.DownloadFileAsync(New Uri(FileURL), strExeFilePath)
-                Completed = True
 
             Catch ex As Exception
                 HandleError(ex, "N/A (Handled by Global)", "", True)
-                Completed = False
                 btnDownload.Text = "Download Sekarang"
             End Try
 
 
         Else
-            Completed = False
             WC.CancelAsync()
             btnDownload.Text = "Download Sekarang"
         End If
 
-    End Sub
-
-    Private Sub WC_CheckResult(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
-        If e.Error IsNot Nothing OrElse e.Cancelled Then Completed = False
     End Sub
     Private Sub ProgChanged(ByVal sender As Object, ByVal e As Net.DownloadProgressChangedEventArgs)
         PB.Value = e.ProgressPercentage
