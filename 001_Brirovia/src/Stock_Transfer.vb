@@ -576,10 +576,6 @@ Public Class Stock_Transfer
             Exit Sub
         End If
 
-        If txtQty.Text = "" Then
-            Return
-        End If
-
         Dim qtyValue As Decimal
         If Not Decimal.TryParse(txtQty.Text, qtyValue) Then
             Return
