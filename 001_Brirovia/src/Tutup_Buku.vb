@@ -138,8 +138,8 @@ Public Class Tutup_Buku
     End Sub
     ''' <summary>
     ''' Reads Posted=1, so it must run after UPDATE_JURNAL_Detail to include the lines just closed.
-    ''' If no line matches, SUM gives NULL, which cannot be converted to Double, and Debet falls
-    ''' back to 0.
+    ''' If no line matches, SUM gives NULL, which counts as 0; if the query fails, the error is
+    ''' reported and thrown.
     ''' </summary>
     Public Sub Debet_SHU_Posted()
         Dim cmd As New SqlCommand
@@ -147,12 +147,16 @@ Public Class Tutup_Buku
             .Parameters.AddWithValue("@KodeAkun", MDI_Parent.Laba_Ditahan)
             .CommandText = "SELECT SUM(Debet) FROM Jurnal_Detail WHERE KodeAkun=@KodeAkun AND Posted=1"
             Try
-                Reader = SQL_Safe.ExecuteReaderSafe(cmd)
+                .Connection = CONN.Open
+                Reader = .ExecuteReader()
                 While Reader.Read
-                    Debet = Reader.GetValue(0)
+                    Debet = If(IsDBNull(Reader.GetValue(0)), 0, Reader.GetValue(0))
                 End While
             Catch ex As Exception
-                Debet = 0
+                HandleError(ex, "N/A (Handled by Global)", "", True)
+                Throw
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -162,12 +166,16 @@ Public Class Tutup_Buku
             .Parameters.AddWithValue("@KodeAkun", MDI_Parent.Laba_Ditahan)
             .CommandText = "SELECT SUM(Kredit) FROM Jurnal_Detail WHERE KodeAkun=@KodeAkun AND Posted=1"
             Try
-                Reader = SQL_Safe.ExecuteReaderSafe(cmd)
+                .Connection = CONN.Open
+                Reader = .ExecuteReader()
                 While Reader.Read
-                    Kredit = Reader.GetValue(0)
+                    Kredit = If(IsDBNull(Reader.GetValue(0)), 0, Reader.GetValue(0))
                 End While
             Catch ex As Exception
-                Kredit = 0
+                HandleError(ex, "N/A (Handled by Global)", "", True)
+                Throw
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
