@@ -102,13 +102,14 @@ Public Class Tutup_Buku_Batal
             .CommandText = "SELECT (Saldo_Awal) FROM Akun_Daftar Where KodeAkun=@KodeAkun"
             SHU_Awal = 0
             Try
-                Reader = ExecuteReaderSafe(CMD)
+                .Connection = CONN.Open
+                Reader = .ExecuteReader()
                 While Reader.Read
                     ' If several rows match, the last one read wins.
-                    SHU_Awal = Reader.GetValue(0)
+                    SHU_Awal = If(IsDBNull(Reader.GetValue(0)), 0, Reader.GetValue(0))
                 End While
-            Catch ex As Exception
-
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -118,14 +119,14 @@ Public Class Tutup_Buku_Batal
             .Parameters.AddWithValue("@KodeAkun", My.Forms.MDI_Parent.Laba_Ditahan)
             .CommandText = "SELECT SUM(Debet) FROM Jurnal_Detail WHERE KodeAkun=@KodeAkun AND Posted=1"
             Try
-                Reader = ExecuteReaderSafe(CMD)
+                .Connection = CONN.Open
+                Reader = .ExecuteReader()
                 While Reader.Read
-                    ' SUM returns NULL when no posted rows match. The conversion then throws and
-                    ' the catch sets Debet to 0.
-                    Debet = Reader.GetValue(0)
+                    ' SUM returns NULL when no posted rows match, which counts as 0.
+                    Debet = If(IsDBNull(Reader.GetValue(0)), 0, Reader.GetValue(0))
                 End While
-            Catch ex As Exception
-                Debet = 0
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -135,12 +136,13 @@ Public Class Tutup_Buku_Batal
             .Parameters.AddWithValue("@KodeAkun", My.Forms.MDI_Parent.Laba_Ditahan)
             .CommandText = "SELECT SUM(Kredit) FROM Jurnal_Detail WHERE KodeAkun=@KodeAkun AND Posted=1"
             Try
-                Reader = ExecuteReaderSafe(CMD)
+                .Connection = CONN.Open
+                Reader = .ExecuteReader()
                 While Reader.Read
-                    Kredit = Reader.GetValue(0)
+                    Kredit = If(IsDBNull(Reader.GetValue(0)), 0, Reader.GetValue(0))
                 End While
-            Catch ex As Exception
-                Kredit = 0
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
@@ -153,15 +155,16 @@ Public Class Tutup_Buku_Batal
             .CommandText = "SELECT SUM(Saldo_Awal) FROM RL_Awal"
             SHU = 0
             Try
-                ' If reading the sum fails, the catch leaves SHU at 0.
-                Reader = ExecuteReaderSafe(CMD)
+                .Connection = CONN.Open
+                Reader = .ExecuteReader()
                 While Reader.Read
                     ' SHU is the opening profit-and-loss total minus posted debits plus posted
                     ' credits on the retained-earnings account. Only journals still posted are
                     ' counted, so journals in the reversed range are left out.
                     SHU = (If(IsDBNull(Reader.GetValue(0)), 0, Reader.GetValue(0)) - Debet) + Kredit
                 End While
-            Catch ex As Exception
+            Finally
+                CONN.Close()
             End Try
         End With
     End Sub
