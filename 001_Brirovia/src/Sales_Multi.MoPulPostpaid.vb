@@ -125,7 +125,7 @@ Partial Public Class Sales_Multi
                                "VALUES(@tr_id,@code,@hp,@tr_name,@period,@nominal,@admin,@denda,@ref_id,@response_code," & _
                                "@message,@price,@selling_price,@lembar_tagihan,@tgl_bayar,@noref,@tgl_inquiry)"
                 .ExecuteNonQuery()
-                Uploader_INS("MoPulPostpaid", "tr_id", row("ref_id"), "Insert", "", "")
+                Uploader_INS("MoPulPostpaid", "ref_id", row("ref_id"), "Insert", "", "")
             Next
         End With
 
@@ -141,7 +141,7 @@ Partial Public Class Sales_Multi
 
             .CommandText = "UPDATE MoPulPostpaid SET message=@message WHERE ref_id=@ref_id "
             .ExecuteNonQuery()
-            Uploader_INS("MoPulPostpaid", "tr_id", ref_id, "Insert", "", "")
+            Uploader_INS("MoPulPostpaid", "ref_id", ref_id, "Insert", "", "")
         End With
     End Sub
 
