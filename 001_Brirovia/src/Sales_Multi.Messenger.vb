@@ -52,12 +52,12 @@ Partial Public Class Sales_Multi
     End Sub
 
     Private Sub TimerIncoming_Tick(sender As Object, e As EventArgs) Handles TimerIncoming.Tick
-        If Incoming <> "" Then
+        Dim reply As String = Threading.Interlocked.Exchange(Incoming, Nothing)
+        If reply <> "" Then
             RTB.SelectionColor = Color.Red
-            RTB.AppendText(Incoming & Environment.NewLine & Environment.NewLine)
+            RTB.AppendText(reply & Environment.NewLine & Environment.NewLine)
             RTB.ScrollToCaret()
-            File.AppendAllText(FileName, Incoming & Environment.NewLine & Environment.NewLine)
-            Incoming = ""
+            File.AppendAllText(FileName, reply & Environment.NewLine & Environment.NewLine)
         End If
     End Sub
 
