@@ -133,7 +133,7 @@ Public Class ServerOnline
                 ' sp_databases returns each database name in its first column, which is what
                 ' GetString(0) reads.
                 command.CommandText = "sp_databases"
-                Using reader As SqlDataReader = SQL_Safe.ExecuteReaderSafe(command)
+                Using reader As SqlDataReader = command.ExecuteReader()
                     While reader.Read()
                         cboDBName.Items.Add(reader.GetString(0))
                     End While
