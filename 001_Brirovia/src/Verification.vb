@@ -28,6 +28,7 @@ Public Class Verification
             .CommandText = "Select [User_ID],[UserName],[Password],[Level] from [Users] where [UserName]=@UserName "
             .Parameters.AddWithValue("@UserName", If(User, ""))
         End With
+        Password = Nothing
         Reader = ExecuteReaderSafe(objCommand)
         Try
             Do While Reader.Read
@@ -35,7 +36,8 @@ Public Class Verification
             Loop
         Catch ex As Exception
             Password = Nothing
-            HandleError(ex, "N/A (Handled by Global)", "", True)
+            ' A failed query was already reported by ExecuteReaderSafe, which then returns Nothing.
+            If Reader IsNot Nothing Then HandleError(ex, "N/A (Handled by Global)", "", True)
         End Try
     End Sub
 
