@@ -189,14 +189,17 @@ Public Class BriroviaTests
         End Try
     End Sub
 
-    ' A full CSV replace whose load fails (a row without a code) keeps the items.
-    <Fact>
-    Public Sub CsvReplaceWhoseLoadFailsKeepsTheItems()
+    ' A full CSV replace whose load fails keeps the items: a row without a code fails the staging, a code
+    ' given twice fails the insert into Barang after its delete.
+    <Theory>
+    <InlineData(",Teh 1kg")>
+    <InlineData("IMP2,Teh 1kg")>
+    Public Sub CsvReplaceWhoseLoadFailsKeepsTheItems(codeAndName As String)
         SQL_Safe.ExecuteNonQuerySafe(New SqlCommand("INSERT INTO Barang (Kode,Nama,Jenis,Satuan,Satuan_G,HPP,Harga_G,Harga,Harga_GS,Harga_DO,Stock_A,Disc,Status,Stock_Minimum,Consignor,Stocked,BKP,Gambar,Point_Enabled) VALUES " &
                                                      "('IMP1','Gula 1kg',1,'PCS',0,10000,12000,13000,12000,12000,0,0,1,0,'-',1,1,'',1)"))
         Dim csv = Path.Combine(Path.GetTempPath(), StartFixture.Db & ".csv")
         File.WriteAllText(csv, "Kode,Nama,Jenis,Satuan,Satuan_G,HPP,Harga_G,Harga,Stock_A,Disc,Status,Stock_Minimum,Consignor,Stocked,BKP,Gambar,Harga_GS,Point_Enabled,Harga_DO" & vbLf &
-                               ",Teh 1kg,1,PCS,0,9000,11000,12000,0,0,TRUE,0,-,TRUE,TRUE,,11000,TRUE,11000" & vbLf)
+                               String.Concat(Enumerable.Repeat(codeAndName & ",1,PCS,0,9000,11000,12000,0,0,TRUE,0,-,TRUE,TRUE,,11000,TRUE,11000" & vbLf, 2)))
         AcceptFileDialogs(csv)
         Try
             Dialogs(Sub() MyProject.Forms.Dialog_Import.CSV_Replace())
