@@ -108,7 +108,7 @@ Public Class DP_SO_Medium
                 Print(eDblStrk & eNmlText & eLeft & X & sNamaBrg & Space(lenNama - Len(sNamaBrg)) _
                 & NoH & " " & Sat & " " & NoLok & NoP & NoP1)
             Else
-                Print(eDblStrk & eNmlText & eLeft & sNamaBrg.ToString.Remove(lenNama, Len(sNamaBrg.ToString) - lenNama) _
+                Print(eDblStrk & eNmlText & eLeft & X & sNamaBrg.ToString.Remove(lenNama, Len(sNamaBrg.ToString) - lenNama) _
                 & NoH & " " & Sat & " " & NoLok & NoP & NoP1)
             End If
             Line = Line + 1

@@ -325,6 +325,35 @@ Public Class SalesTests
         Assert.True(CBool(fx.Scalar("SELECT Terkirim FROM JualHeadOrder WHERE NoFaktur=@p0", noFak)))
     End Sub
 
+    ' A sales order printed on the medium direct printer numbers every line, also a line whose item
+    ' name is longer than the name column and is cut to it.
+    <Fact>
+    Public Sub SalesOrderPrintNumbersALineWithALongItemName()
+        Dim t As New DataTable
+        Using da As New SqlDataAdapter("SELECT * FROM JualDetailTemp WHERE 1=0", fx.Cs)
+            da.Fill(t)
+        End Using
+        Dim longName = "Sikat Gigi Lembut Ekstra Dengan Tutup Kepala Sikat"
+        For Each n In {"Sabun", longName}
+            Dim r = t.NewRow()
+            r("NoFak") = "SO-PRN" : r("NamaBrg") = n : r("Harga") = 5000 : r("Discount") = 0 : r("Qty") = 1
+            r("SubTotal") = 5000 : r("SubDiscount") = 0 : r("Satuan") = "PCS" : r("Lokasi") = "TK" : r("BKP") = True
+            t.Rows.Add(r)
+        Next
+        Dim spool = Path.Combine(fx.Spool, "POS58.prn")
+        Dim before = If(File.Exists(spool), CInt(New FileInfo(spool).Length), 0)
+        Using p As New DP_SO_Medium With {.dtPrintTemp = t}
+            p.StartPrint()
+            p.PrintBody()
+            p.EndPrint()
+        End Using
+        Dim bytes = File.ReadAllBytes(spool)
+        Dim job = Text.Encoding.GetEncoding(28591).GetString(bytes, before, bytes.Length - before)
+        Dim eLeft = Chr(27) & "a" & Chr(48)
+        Assert.Contains(eLeft & "1   Sabun ", job)
+        Assert.Contains(eLeft & "2   " & longName.Substring(0, Brirovia.My.MySettings.Default.lenNama_Medium), job)
+    End Sub
+
     ' With customer special prices on, the multi POS enters the item at the customer's CSP price.
     <Fact>
     Public Sub MultiPosSellsAtTheCustomersSpecialPrice()
