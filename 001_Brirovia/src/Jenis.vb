@@ -262,7 +262,11 @@ Public Class Jenis
 
     Private Sub DGX_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGX.KeyDown
         If e.KeyCode = Keys.Enter Then
-            GET_KODE()
+            If Status = "Input Barang" Or Status = "Sales Jenis" Then
+                GET_KODE()
+            Else
+                DGX_to_TEXT()
+            End If
         End If
     End Sub
 

@@ -190,6 +190,22 @@ Public Class PurchaseTests
         k.Close() : b.Close()
     End Sub
 
+    ' Item groups kept from the menu: Enter on a row puts it into the edit boxes, as a double click does.
+    <Fact>
+    Public Sub EnterOnAnItemGroupRowLoadsItForEditing()
+        SalesFixture.Exec(fx.Cs, "IF NOT EXISTS (SELECT * FROM Jenis WHERE KodeJenis=2) INSERT INTO Jenis (KodeJenis,NamaJenis) VALUES (2,'Minuman')")
+        App.Forms.MDI_Parent.mnuJenis.PerformClick()
+        SalesFixture.Pump()
+        Dim j = App.Forms.Jenis
+        j.DGX.CurrentCell = j.DGX.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "2").Cells(0)
+        Press(j.DGX, Keys.Enter)
+        Assert.False(j.IsDisposed)
+        Assert.Equal("2", j.txtKode.Text)
+        Assert.Equal("Minuman", j.txtNama.Text)
+        Assert.Equal("Update", j.btnSave.Text)
+        j.Close()
+    End Sub
+
     <Fact>
     Public Sub UnitCostCalculatorFollowsAChangedQuantity()
         Dim c = Opened(App.Forms.Calculator_Disc)
