@@ -149,10 +149,10 @@ Partial Public Class Sales_Faktur
             ' value.
             .Parameters.AddWithValue("@Kode", If(Kode_Stock, ""))
             .Parameters.AddWithValue("@Lokasi", If(Lokasi, ""))
+            Stock = 0
             Try
                 Reader = SQL_Safe.ExecuteReaderSafe(oCMD)
-                ' If several rows match, the last one read wins. If none match, Stock keeps
-                ' whatever value it held before this call.
+                ' If several rows match, the last one read wins. If none match, Stock stays 0.
                 While Reader.Read
                     Stock = Reader.Item("Stock")
                 End While
@@ -189,6 +189,7 @@ Partial Public Class Sales_Faktur
                     .CommandText = "SELECT Stock FROM Lokasi_Stock WHERE Kode=@Kode AND Lokasi=@Lokasi"
                     .Parameters.AddWithValue("@Kode", If(Kode_Stock, ""))
                     .Parameters.AddWithValue("@Lokasi", If(Lokasi, ""))
+                    Stock = 0
                     Try
                         Reader = SQL_Safe.ExecuteReaderSafe(cmdStock)
                         While Reader.Read
@@ -221,6 +222,7 @@ Partial Public Class Sales_Faktur
             .CommandText = "SELECT Stock FROM Lokasi_Stock WHERE Kode=@Kode AND Lokasi=@Lokasi"
             .Parameters.AddWithValue("@Kode", If(Kode_Stock, ""))
             .Parameters.AddWithValue("@Lokasi", If(Lokasi, ""))
+            Stock = 0
             Try
                 Reader = SQL_Safe.ExecuteReaderSafe(oCMD)
                 While Reader.Read

@@ -180,9 +180,10 @@ Partial Public Class Sales_Multi
             .Parameters.AddWithValue("@Kode", If(Kode_Stock, ""))
             .Parameters.AddWithValue("@Lokasi", cboLocation.Text)
         End With
+        Stock = 0
         Try
             Reader = CMD.ExecuteReader
-            ' If no stock row matches, Stock keeps whatever value it held before this call.
+            ' If no stock row matches, Stock stays 0.
             While Reader.Read
                 Stock = Reader.Item("Stock")
             End While
@@ -220,6 +221,7 @@ Partial Public Class Sales_Multi
                     .Parameters.AddWithValue("@Kode", If(Kode_Stock, ""))
                     .Parameters.AddWithValue("@Lokasi", cboLocation.Text)
                 End With
+                Stock = 0
                 Try
                     Reader = C.ExecuteReader
                     While Reader.Read
@@ -253,6 +255,7 @@ Partial Public Class Sales_Multi
             ' updates do.
             .Parameters.AddWithValue("@Lokasi", If(Global.Brirovia.My.Settings.Location, ""))
         End With
+        Stock = 0
         Try
             Reader = CMD.ExecuteReader
             While Reader.Read
