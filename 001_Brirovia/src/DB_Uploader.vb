@@ -169,6 +169,7 @@ Public Class DB_Uploader
             DTCreate("SELECT * FROM " + tblName + " WHERE " + Filter + "", DT)
 
             Dim DTpusat As New DataTable
+            DTCreateO("SELECT * FROM " + tblName + " WHERE " + Filter + "", DTpusat)
 
             For Each row As DataRow In DT.Rows
                 If DTpusat.Select(KeyCol + "= '" + row(0).ToString + "'").Length = 0 Then
