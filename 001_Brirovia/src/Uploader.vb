@@ -135,7 +135,9 @@ Public Class Uploader
                 BackgroundInsert.ReportProgress(0)
             Next
         Catch ex As Exception
-
+            ' The entry that failed and the later ones stay in DataUploader and are read again on
+            ' the next tick; RunWorkerCompleted shows the error.
+            e.Result = ex
         End Try
     End Sub
 
@@ -144,8 +146,13 @@ Public Class Uploader
     End Sub
 
     Private Sub BackgroundInsert_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundInsert.RunWorkerCompleted
-        ' The bar is set full even when the batch stopped early.
-        PB.Value = PB.Maximum
+        ' A batch stopped by an error shows it and leaves the bar where it stopped; otherwise the
+        ' bar is set full, also past entries skipped for an unknown table.
+        If TypeOf e.Result Is Exception Then
+            MsgBox("Upload Gagal" & vbCrLf & CType(e.Result, Exception).Message, MsgBoxStyle.Critical)
+        Else
+            PB.Value = PB.Maximum
+        End If
         TimerInsert.Start()
     End Sub
 End Class

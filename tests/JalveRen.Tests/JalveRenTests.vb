@@ -218,6 +218,35 @@ Public Class JalveRenTests
         Assert.Equal({"JualHeadBaru"}, Col(Local, "SELECT TableName FROM DataUploader"))
     End Sub
 
+    ' A queue row whose copy the online database refuses (its table there has a column fewer) ends the
+    ' batch with a message, not with a full bar; the row stays queued.
+    <Fact>
+    Public Sub UploadRefusedOnlineSaysSoAndKeepsTheRowQueued()
+        Exec(Local, "CREATE TABLE UjiUpload (Kode varchar(10), Nama varchar(20), Catatan varchar(20))")
+        Exec(Online, "CREATE TABLE UjiUpload (Kode varchar(10), Nama varchar(20))")
+        Try
+            Exec(Local, "INSERT INTO UjiUpload VALUES (@p0, @p1, @p2)", "K1", "Satu", "-")
+            Uploader_INS("UjiUpload", "Kode", "K1")
+            Using up As New Uploader
+                Dim done = False
+                AddHandler up.BackgroundInsert.RunWorkerCompleted, Sub()
+                                                                       up.TimerInsert.Stop() : done = True
+                                                                   End Sub
+                Dim seen = Dialogs(Sub()
+                                       up.TimerInsert.Interval = 100 : up.TimerInsert.Start()
+                                       WaitFor(Function() done)
+                                   End Sub)
+                Assert.True(done)
+                Assert.Equal(1, seen.Count)
+                Assert.StartsWith("Upload Gagal", seen(0))
+                Assert.Equal(0, up.PB.Value)
+            End Using
+            Assert.Equal({"UjiUpload"}, Col(Local, "SELECT TableName FROM DataUploader"))
+        Finally
+            Exec(Local, "DROP TABLE UjiUpload") : Exec(Online, "DROP TABLE UjiUpload")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DownloadReplacesTheLocalTableWithTheOnlineOne()
         Exec(Online, "INSERT INTO Lokasi (Kode, Nama) VALUES (@p0, @p1)", "ON", "Online")
