@@ -42,9 +42,9 @@ Module Online_MySQL
 
     Public Sub Update_Point_Saldo()
 
-        ' An empty code or "000" never reaches the service, and the pending values are left as
-        ' they are.
-        If cKode = "" Or cKode = "000" Then
+        ' An empty code or "000", or no saldo, point or expired to change, never reaches the
+        ' service, and the pending values are left as they are.
+        If cKode = "" Or cKode = "000" Or (cSaldo = "" And cPoint = "" And cExpired = "") Then
             Exit Sub
         End If
 

@@ -44,4 +44,17 @@ Public Class CustomerExpiryTests
         App.Customer.Close()
         App.Customer_List.Close()
     End Sub
+
+    ' A points update with no saldo, point or expiry to change sends nothing, so the module's last
+    ' request (here deleting another customer) is not sent again.
+    <Fact>
+    Public Sub PointUpdateWithNothingToChangeDoesNotRepeatTheLastRequest()
+        Online_MySQL.Delete_Customer("UPD1")
+        Using w As New WebClient
+            w.DownloadString("http://127.0.0.1:8083/api/customer/insert.php?kode=UPD1&nama=Rina&synced=Y")
+            Online_MySQL.cKode = "UPD2"
+            Online_MySQL.Update_Point_Saldo()
+            Assert.Contains("""Kode"":""UPD1""", w.DownloadString("http://127.0.0.1:8083/customers"))
+        End Using
+    End Sub
 End Class
