@@ -69,7 +69,8 @@ Public Class Customer_Point
             .Parameters.AddWithValue("@Conversion", Convert.ToDecimal(txtPoint_Conversion.Text))
             .Parameters.AddWithValue("@Point", Convert.ToDecimal(txtPoint.Text))
         End With
-            SQL_Safe.ExecuteNonQuerySafe(cmdCustomer, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+            ' A failed statement was already reported; nothing is queued and no save is announced.
+            If Not SQL_Safe.ExecuteNonQuerySafe(cmdCustomer, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True) Then Exit Sub
             Call Fungsi.Uploader_INS("Point", "Kode", txtKode.Text, "Insert", "", "")
 
             MsgBox("Data Tersimpan", 64)
@@ -86,8 +87,7 @@ Public Class Customer_Point
             .Parameters.AddWithValue("@Kode", txtKode.Text)
         End With
         Try
-            SQL_Safe.ExecuteNonQuerySafe(CMD, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
-            Call Fungsi.Uploader_INS("Point", "Kode", txtKode.Text, "Delete", "", "")
+            If SQL_Safe.ExecuteNonQuerySafe(CMD, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True) Then Call Fungsi.Uploader_INS("Point", "Kode", txtKode.Text, "Delete", "", "")
         Catch ex As Exception
             Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
         End Try

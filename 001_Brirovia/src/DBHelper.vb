@@ -24,14 +24,13 @@ Module DBHelper
         End Try
     End Sub
     ''' <summary>
-    ''' ExecuteNonQuerySafe catches its own exceptions, so True means no exception escaped, not that
-    ''' the statement succeeded.
+    ''' True when the statement ran, or failed only on an "already exists" that ExecuteNonQuerySafe
+    ''' ignores.
     ''' </summary>
     Public Function ExecuteNonQuerySql(ByVal strSQL As String) As Boolean
         Dim cmd As New SqlCommand(strSQL)
         Try
-            SQL_Safe.ExecuteNonQuerySafe(cmd, Reflection.MethodBase.GetCurrentMethod.Name, True, True)
-            Return True
+            Return SQL_Safe.ExecuteNonQuerySafe(cmd, Reflection.MethodBase.GetCurrentMethod.Name, True, True)
         Catch ex As Exception
             Fungsi.HandleError(ex, Reflection.MethodBase.GetCurrentMethod.Name, "", True)
             Return False
@@ -42,12 +41,17 @@ Module DBHelper
 End Module
 
 Public Module SQL_Safe
-    <System.Runtime.CompilerServices.Extension()> Public Sub ExecuteNonQuerySafe(ByVal cmd As SqlCommand, Optional ByVal MethodName As String = "", Optional ByVal includeCommandTex As Boolean = True,
-                                   Optional ByVal ShowError As Boolean = True)
+    ''' <summary>
+    ''' Reports a failure itself instead of throwing. False means the statement failed, so a caller
+    ''' can stop before what it does after a save.
+    ''' </summary>
+    <System.Runtime.CompilerServices.Extension()> Public Function ExecuteNonQuerySafe(ByVal cmd As SqlCommand, Optional ByVal MethodName As String = "", Optional ByVal includeCommandTex As Boolean = True,
+                                   Optional ByVal ShowError As Boolean = True) As Boolean
         Try
             Dim CONN_LOCAL As SqlConnection = GlobalVariable.CONN.Open
             cmd.Connection = CONN_LOCAL
             cmd.ExecuteNonQuery()
+            Return True
         Catch ex As Exception
             Dim msgExc As String = ex.Message.ToString()
             ' "already exists" errors for columns, indexes or non-primary-key constraints are
@@ -57,10 +61,11 @@ Public Module SQL_Safe
                 If ShowError Then Fungsi.HandleError(ex, If(includeCommandTex, cmd.CommandText, ""), MethodName, True)
                 If cmd.Connection IsNot Nothing AndAlso cmd.Connection.State = ConnectionState.Open Then cmd.Connection.Close()
             End If
+            Return columnExist
         Finally
             If cmd.Connection IsNot Nothing AndAlso cmd.Connection.State = ConnectionState.Open Then cmd.Connection.Close()
         End Try
-    End Sub
+    End Function
 
     Public Function ExecuteReaderSafe(ByVal cmd As SqlCommand) As SqlDataReader
         Try

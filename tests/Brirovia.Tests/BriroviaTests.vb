@@ -209,6 +209,25 @@ Public Class BriroviaTests
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Barang WHERE Kode='IMP1'")))
     End Sub
 
+    ' A point row whose update fails (here the table lacks a column the update names) is not
+    ' reported as saved.
+    <Fact>
+    Public Sub PointRowWhoseSaveFailsIsNotReportedSaved()
+        SQL_Safe.ExecuteNonQuerySafe(New SqlCommand("INSERT INTO Point VALUES ('PT1','2026-01-01','2027-01-01',1000,5)"))
+        Dim f = MyProject.Forms.Customer_Point
+        f.txtKode.Text = "PT1"
+        f.Show()
+        SQL_Safe.ExecuteNonQuerySafe(New SqlCommand("EXEC sp_rename 'Point.Conversion', 'Conversion_Lama', 'COLUMN'"))
+        Dim seen As List(Of String)
+        Try
+            seen = Dialogs(Sub() f.btnSimpan.PerformClick())
+        Finally
+            SQL_Safe.ExecuteNonQuerySafe(New SqlCommand("EXEC sp_rename 'Point.Conversion_Lama', 'Conversion', 'COLUMN'"))
+        End Try
+        Assert.Contains(seen, Function(t) t.Contains("Terjadi kesalahan"))
+        Assert.DoesNotContain("Data Tersimpan", seen)
+    End Sub
+
     <Fact>
     Public Sub RightsOfARestrictedLevelHideItsMenusForItsUser()
         Dim h = MyProject.Forms.Hak_AksesFrm
