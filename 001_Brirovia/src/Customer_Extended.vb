@@ -70,13 +70,26 @@ Public Class Customer_Extended
             .Parameters.AddWithValue("@KTP", txtKTP.Text)
 
             Try
-                SQL_Safe.ExecuteNonQuerySafe(CMDCustomer, System.Reflection.MethodBase.GetCurrentMethod.Name, True, True)
+                ' Every row for this Kode is removed first, so the INSERT never adds a second row
+                ' for the same customer. The delete and the INSERT share one transaction, so a
+                ' failed INSERT leaves the stored row as it was.
+                .Connection = CONN.Open
+                Using trans As SqlTransaction = .Connection.BeginTransaction()
+                    .Transaction = trans
+                    Dim A As New SqlCommand("DELETE FROM Customer_Extended WHERE Kode=@Kode", .Connection, trans)
+                    A.Parameters.AddWithValue("@Kode", txtKode.Text)
+                    A.ExecuteNonQuery()
+                    .ExecuteNonQuery()
+                    trans.Commit()
+                End Using
                 MsgBox("Data Tersimpan", vbInformation, Nothing)
                 ' The form closes only after the statement succeeds. On an error it stays open
                 ' with the entered values intact.
                 Me.Close()
             Catch ex As Exception
                 HandleError(ex, "N/A (Handled by Global)", "", True)
+            Finally
+                CONN.Close()
             End Try
 
         End With
@@ -235,10 +248,8 @@ Public Class Customer_Extended
     End Sub
 
     Private Sub btnSimpan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSimpan.Click
-        ' The stored row is replaced, not updated. Every row for this Kode is removed first, so
-        ' the INSERT below never adds a second row for the same customer.
-        Call DELETE_Customer()
-        If Not Delete_OK Then Exit Sub
+        ' The stored row is replaced, not updated: UPDATE_Customer removes every row for this
+        ' Kode and runs the INSERT below in one transaction.
         ' The statement text is set here, just before UPDATE_Customer runs, because
         ' UPDATE_Customer uses SQLCustomer as its command text and nothing else in this form
         ' assigns it.

@@ -209,6 +209,26 @@ Public Class BriroviaTests
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Barang WHERE Kode='IMP1'")))
     End Sub
 
+    ' Saving the extra details of a customer whose insert fails (here the table lacks a column the
+    ' insert names) keeps the stored details.
+    <Fact>
+    Public Sub CustomerDetailsWhoseSaveFailsAreKept()
+        SQL_Safe.ExecuteNonQuerySafe(New SqlCommand("INSERT INTO Customer_Extended (Kode,CP,email,KodePos,Kelurahan,Kecamatan,Kab_Kota,Provinsi,KTP) VALUES ('CE1','Budi','-','-','-','-','-','-','-')"))
+        Dim f = MyProject.Forms.Customer_Extended
+        f.txtKode.Text = "CE1"
+        f.CEK_Customer()
+        f.Show()
+        f.txtCP.Text = "Ani"
+        SQL_Safe.ExecuteNonQuerySafe(New SqlCommand("EXEC sp_rename 'Customer_Extended.KTP', 'KTP_Lama', 'COLUMN'"))
+        Try
+            Dialogs(Sub() f.btnSimpan.PerformClick())
+        Finally
+            SQL_Safe.ExecuteNonQuerySafe(New SqlCommand("EXEC sp_rename 'Customer_Extended.KTP_Lama', 'KTP', 'COLUMN'"))
+            f.Close()
+        End Try
+        Assert.Equal("Budi", CStr(Scalar("SELECT CP FROM Customer_Extended WHERE Kode='CE1'")))
+    End Sub
+
     ' A point row whose update fails (here the table lacks a column the update names) is not
     ' reported as saved.
     <Fact>
