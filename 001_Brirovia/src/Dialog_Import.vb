@@ -415,8 +415,8 @@ Public Class Dialog_Import
     End Sub
 
     ''' <summary>
-    ''' CSV partial replace stages the file the same way as CSV_Add. It then counts and inserts only
-    ''' codes not already in Barang.
+    ''' CSV partial replace stages the file the same way as CSV_Add. It then removes the Barang rows
+    ''' whose codes are in the file, counts, and inserts the staged rows in their place.
     ''' </summary>
     Public Sub CSV_Partial_Replace()
         If CSVImport.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
@@ -472,6 +472,24 @@ Public Class Dialog_Import
                 Exit Sub
             End Try
 
+            ' Every Barang row whose Kode also appears in the staged file is removed. Its place is
+            ' taken by the insert below. The delete, the counts and the insert share one
+            ' transaction, so a failed insert leaves Barang as it was.
+            Dim trans As SqlTransaction = Nothing
+            Try
+                Dim _cmd As New SqlCommand
+                _cmd.CommandText = "Delete Barang From Barang Inner Join Barang_Temp on Barang.Kode = Barang_temp.Kode"
+                _cmd.Connection = GlobalVariable.CONN.Open
+                trans = _cmd.Connection.BeginTransaction()
+                _cmd.Transaction = trans
+                _cmd.ExecuteNonQuery()
+                _cmd = Nothing
+            Catch ex As Exception
+                Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
+                If trans IsNot Nothing Then trans.Dispose()
+                Exit Sub
+            End Try
+
             Dim total_unique_records As Integer = 0
             Dim total_skipped_records As Integer = 0
 
@@ -479,11 +497,13 @@ Public Class Dialog_Import
             Try
                 Dim _cmd As New SqlCommand
                 _cmd.CommandText = "SELECT Count(Kode) FROM Barang_Temp WHERE NOT EXISTS(SELECT Kode FROM Barang WHERE Barang.Kode = Barang_Temp.Kode)"
-                GlobalVariable.Reader = SQL_Safe.ExecuteReaderSafe(_cmd)
+                _cmd.Connection = trans.Connection : _cmd.Transaction = trans
+                GlobalVariable.Reader = _cmd.ExecuteReader()
 
                 If GlobalVariable.Reader.Read Then
                     total_unique_records = GlobalVariable.Reader.GetValue(0)
                 End If
+                GlobalVariable.Reader.Close()
                 _cmd = Nothing
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
@@ -492,11 +512,13 @@ Public Class Dialog_Import
             Try
                 Dim _cmd As New SqlCommand
                 _cmd.CommandText = "SELECT Count(Kode) FROM Barang_Temp"
-                GlobalVariable.Reader = SQL_Safe.ExecuteReaderSafe(_cmd)
+                _cmd.Connection = trans.Connection : _cmd.Transaction = trans
+                GlobalVariable.Reader = _cmd.ExecuteReader()
 
                 If GlobalVariable.Reader.Read Then
                     total_skipped_records = GlobalVariable.Reader.GetValue(0) - total_unique_records
                 End If
+                GlobalVariable.Reader.Close()
                 _cmd = Nothing
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
@@ -505,7 +527,9 @@ Public Class Dialog_Import
             Try
                 Dim _cmd As New SqlCommand
                 _cmd.CommandText = "INSERT INTO Barang SELECT * FROM Barang_Temp WHERE NOT EXISTS(SELECT Kode FROM Barang WHERE Barang.Kode = Barang_Temp.Kode)"
-                SQL_Safe.ExecuteNonQuerySafe(_cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                _cmd.Connection = trans.Connection : _cmd.Transaction = trans
+                _cmd.ExecuteNonQuery()
+                trans.Commit()
 
                 If total_skipped_records > 0 And total_unique_records > 0 Then
                     MsgBox("Sukses Import " & total_unique_records & " Unique Entri, Dengan Gagal Import " & total_skipped_records & " Entri Duplikat", MsgBoxStyle.Exclamation)
@@ -518,6 +542,9 @@ Public Class Dialog_Import
                 _cmd = Nothing
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
+            Finally
+                ' Rolls back what a failed insert left uncommitted.
+                trans.Dispose()
             End Try
 
         End If

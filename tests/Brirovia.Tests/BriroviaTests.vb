@@ -209,6 +209,27 @@ Public Class BriroviaTests
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Barang WHERE Kode='IMP1'")))
     End Sub
 
+    ' A partial CSV replace puts the file's item in place of the one with its code; when the insert
+    ' fails on a code given twice, the item is kept as it was.
+    <Theory>
+    <InlineData(1, "Teh 1kg")>
+    <InlineData(2, "Gula 1kg")>
+    Public Sub CsvPartialReplaceReplacesTheItemsOfTheFile(times As Integer, expected As String)
+        SQL_Safe.ExecuteNonQuerySafe(New SqlCommand("DELETE FROM Barang WHERE Kode='IMP5'"))
+        SQL_Safe.ExecuteNonQuerySafe(New SqlCommand("INSERT INTO Barang (Kode,Nama,Jenis,Satuan,Satuan_G,HPP,Harga_G,Harga,Harga_GS,Harga_DO,Stock_A,Disc,Status,Stock_Minimum,Consignor,Stocked,BKP,Gambar,Point_Enabled) VALUES " &
+                                                     "('IMP5','Gula 1kg',1,'PCS',0,10000,12000,13000,12000,12000,0,0,1,0,'-',1,1,'',1)"))
+        Dim csv = Path.Combine(Path.GetTempPath(), StartFixture.Db & "-partial.csv")
+        File.WriteAllText(csv, "Kode,Nama,Jenis,Satuan,Satuan_G,HPP,Harga_G,Harga,Stock_A,Disc,Status,Stock_Minimum,Consignor,Stocked,BKP,Gambar,Harga_GS,Point_Enabled,Harga_DO" & vbLf &
+                               String.Concat(Enumerable.Repeat("IMP5,Teh 1kg,1,PCS,0,9000,11000,12000,0,0,TRUE,0,-,TRUE,TRUE,,11000,TRUE,11000" & vbLf, times)))
+        AcceptFileDialogs(csv)
+        Try
+            Dialogs(Sub() MyProject.Forms.Dialog_Import.CSV_Partial_Replace())
+        Finally
+            Answer = Function(f) False
+        End Try
+        Assert.Equal(expected, CStr(Scalar("SELECT Nama FROM Barang WHERE Kode='IMP5'")))
+    End Sub
+
     ' Saving the extra details of a customer whose insert fails (here the table lacks a column the
     ' insert names) keeps the stored details.
     <Fact>
