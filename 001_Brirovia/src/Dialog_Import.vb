@@ -154,16 +154,21 @@ Public Class Dialog_Import
                 Exit Sub
             End Try
 
+            Dim trans As SqlTransaction = Nothing
             Try
                 Dim _cmd As New SqlCommand
                 ' Every Barang row whose Kode also appears in the staged file is removed. Its
-                ' place is taken by the insert below.
+                ' place is taken by the insert below. The delete, the count and the insert share
+                ' one transaction, so a failed insert leaves Barang as it was.
                 _cmd.CommandText = "Delete Barang From Barang Inner Join Barang_Temp on Barang.Kode = Barang_temp.Kode"
                 _cmd.Connection = GlobalVariable.CONN.Open
+                trans = _cmd.Connection.BeginTransaction()
+                _cmd.Transaction = trans
                 _cmd.ExecuteNonQuery()
                 _cmd = Nothing
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
+                If trans IsNot Nothing Then trans.Dispose()
                 Exit Sub
             End Try
 
@@ -176,11 +181,13 @@ Public Class Dialog_Import
                 Dim _cmd As New SqlCommand
                 ' COUNT(Kode) ignores rows with a NULL Kode.
                 _cmd.CommandText = "SELECT Count(Kode) FROM Barang_Temp WHERE NOT EXISTS(SELECT Kode FROM Barang WHERE Barang.Kode = Barang_Temp.Kode)"
-                GlobalVariable.Reader = SQL_Safe.ExecuteReaderSafe(_cmd)
+                _cmd.Connection = trans.Connection : _cmd.Transaction = trans
+                GlobalVariable.Reader = _cmd.ExecuteReader()
 
                 If GlobalVariable.Reader.Read Then
                     jumlahgantidata = GlobalVariable.Reader.GetValue(0)
                 End If
+                GlobalVariable.Reader.Close()
                 _cmd = Nothing
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
@@ -189,11 +196,16 @@ Public Class Dialog_Import
             Try
                 Dim _cmd As New SqlCommand
                 _cmd.CommandText = "INSERT INTO Barang SELECT * FROM Barang_Temp WHERE NOT EXISTS(SELECT Kode FROM Barang WHERE Barang.Kode = Barang_Temp.Kode)"
-                SQL_Safe.ExecuteNonQuerySafe(_cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                _cmd.Connection = trans.Connection : _cmd.Transaction = trans
+                _cmd.ExecuteNonQuery()
+                trans.Commit()
                 MsgBox("Sukses Menggantikan " & jumlahgantidata & " Entri", MsgBoxStyle.Information)
                 _cmd = Nothing
             Catch ex As Exception
                 Fungsi.HandleError(ex, "N/A (Handled by Global)", "", True)
+            Finally
+                ' Rolls back what a failed insert left uncommitted.
+                trans.Dispose()
             End Try
         End If
     End Sub
