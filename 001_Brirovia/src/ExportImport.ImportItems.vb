@@ -211,11 +211,14 @@ Partial Public Class ExportImport
         Proses = "Importing Multi Harga"
         PBVal = 0
 
-        ' The delete is sent before the sheet is read, so the old rows are already gone if opening
-        ' or reading the workbook then throws.
+        ' The delete is sent before the sheet is read, but it shares one transaction with the
+        ' inserts below, so a workbook that cannot be read or a row that fails keeps the old rows.
         strSQL = "Delete FROM Barang_Multi_Harga"
         cmdSqlite.CommandText = strSQL
-        SQL_Safe.ExecuteNonQuerySafe(cmdSqlite, System.Reflection.MethodBase.GetCurrentMethod.Name, True, True)
+        cmdSqlite.Connection = GlobalVariable.CONN.Open
+        Using trans As SqlTransaction = cmdSqlite.Connection.BeginTransaction()
+        cmdSqlite.Transaction = trans
+        cmdSqlite.ExecuteNonQuery()
 
         GlobalVariable.OleDB = New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & ImportFileDialog.FileName & ";Extended Properties=""Excel 8.0;HDR=YES;IMEX=1""")
         GlobalVariable.cmdExcel = New OleDbDataAdapter("SELECT * FROM [Barang_Multi_Harga$]", GlobalVariable.OleDB)
@@ -250,9 +253,11 @@ Partial Public Class ExportImport
                         "@Barcode" & _
                         ")"
             cmdSqlite.CommandText = strSQL
-            SQL_Safe.ExecuteNonQuerySafe(cmdSqlite, System.Reflection.MethodBase.GetCurrentMethod.Name, True, True)
+            cmdSqlite.ExecuteNonQuery()
             BackgroundImport.ReportProgress(0)
         Next
+        trans.Commit()
+        End Using
     End Sub
 
     ''' <summary>
