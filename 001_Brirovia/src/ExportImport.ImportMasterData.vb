@@ -216,10 +216,14 @@ Partial Public Class ExportImport
         Proses = "Importing Hak Akses"
         PBVal = 0
         ' Access rights are replaced, not merged. Every existing row is removed before the sheet
-        ' is loaded.
+        ' is loaded, in one transaction with the copy, so a sheet that cannot be read or copied
+        ' keeps the old rights.
         strSQL = "Delete FROM Hak_Akses"
         cmdSqlite.CommandText = strSQL
-        ExecuteNonQuerySafe(cmdSqlite, Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+        cmdSqlite.Connection = CONN.Open
+        Using trans As SqlTransaction = cmdSqlite.Connection.BeginTransaction()
+        cmdSqlite.Transaction = trans
+        cmdSqlite.ExecuteNonQuery()
 
         OleDB = New OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & ImportFileDialog.FileName & ";Extended Properties=""Excel 8.0;HDR=YES;IMEX=1""")
         cmdExcel = New OleDb.OleDbDataAdapter("SELECT * FROM [Hak_Akses$]", OleDB)
@@ -232,10 +236,10 @@ Partial Public Class ExportImport
 
         ' An empty sheet skips the copy, which leaves Hak_Akses empty after the delete above.
         If DtExcel.Rows.Count > 0 Then
-            ' Bulk copy opens its own connection from CNStr. With no column mappings it matches
+            ' Bulk copy runs on the transaction's connection. With no column mappings it matches
             ' sheet columns to table columns by position, so the Hak_Akses sheet must list the
             ' table's columns in the same order.
-            Using s As New SqlBulkCopy(CNStr)
+            Using s As New SqlBulkCopy(trans.Connection, SqlBulkCopyOptions.Default, trans)
                 s.DestinationTableName = "Hak_Akses"
                 ' Rows go to the server in batches of this size. For example, 25,000 sheet rows
                 ' are sent as three batches of 10,000, 10,000 and 5,000.
@@ -243,6 +247,8 @@ Partial Public Class ExportImport
                 s.WriteToServer(DtExcel)
             End Using
         End If
+        trans.Commit()
+        End Using
         OleDB.Close()
         BackgroundImport.ReportProgress(0)
     End Sub
@@ -251,10 +257,14 @@ Partial Public Class ExportImport
         Proses = "Importing System"
         PBVal = 0
         ' The settings table is emptied first, so after the import it holds exactly one row per
-        ' sheet row.
+        ' sheet row. The delete and the inserts share one transaction, so a sheet that cannot be
+        ' read or a row that fails keeps the old rows.
         strSQL = "Delete FROM System"
         cmdSqlite.CommandText = strSQL
-        ExecuteNonQuerySafe(cmdSqlite, Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+        cmdSqlite.Connection = CONN.Open
+        Using trans As SqlTransaction = cmdSqlite.Connection.BeginTransaction()
+        cmdSqlite.Transaction = trans
+        cmdSqlite.ExecuteNonQuery()
 
         OleDB = New OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & ImportFileDialog.FileName & ";Extended Properties=""Excel 8.0;HDR=YES;IMEX=1""")
         cmdExcel = New OleDb.OleDbDataAdapter("SELECT * FROM [System$]", OleDB)
@@ -290,19 +300,25 @@ Partial Public Class ExportImport
             ' get their default or NULL.
             strSQL = "INSERT INTO System (NamaPerusahaan, NPWP, Deskripsi, Alamat, Tlp, Promo, Reset_Faktur) VALUES (@NamaPerusahaan, @NPWP, @Deskripsi, @Alamat, @Tlp, @Promo, @Reset_Faktur)"
             cmdSqlite.CommandText = strSQL
-            ExecuteNonQuerySafe(cmdSqlite, Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+            cmdSqlite.ExecuteNonQuery()
             BackgroundImport.ReportProgress(0)
 
         Next
+        trans.Commit()
+        End Using
     End Sub
 
     Private Sub ImportAkun_Header()
         Proses = "Importing Perkiraan Akuntansi"
         PBVal = 0
         ' The chart of accounts is replaced rather than merged. A Kode repeated in the sheet is
-        ' inserted twice unless the table forbids it.
+        ' inserted twice unless the table forbids it. The delete and the inserts share one
+        ' transaction, so a sheet that cannot be read or a row that fails keeps the old rows.
         cmdSqlite.CommandText = "Delete FROM Akun_Header"
-        ExecuteNonQuerySafe(cmdSqlite, Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+        cmdSqlite.Connection = CONN.Open
+        Using trans As SqlTransaction = cmdSqlite.Connection.BeginTransaction()
+        cmdSqlite.Transaction = trans
+        cmdSqlite.ExecuteNonQuery()
         OleDB = New OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & ImportFileDialog.FileName & ";Extended Properties=""Excel 8.0;HDR=YES;IMEX=1""")
         cmdExcel = New OleDb.OleDbDataAdapter("SELECT * FROM [Akun_Header$]", OleDB)
         cmdExcel.TableMappings.Add("Table", "Temp_Excel")
@@ -326,16 +342,23 @@ Partial Public Class ExportImport
             ' Level first.
             strSQL = "INSERT INTO Akun_Header VALUES (@Level, @Kode, @Nama, @Keterangan)"
             cmdSqlite.CommandText = strSQL
-            ExecuteNonQuerySafe(cmdSqlite, Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+            cmdSqlite.ExecuteNonQuery()
             BackgroundImport.ReportProgress(0)
         Next
+        trans.Commit()
+        End Using
     End Sub
 
     Private Sub ImportAkun_Group()
         Proses = "Importing Perkiraan Akuntansi"
         PBVal = 0
+        ' The delete and the inserts share one transaction, so a sheet that cannot be read or a
+        ' row that fails keeps the old rows.
         cmdSqlite.CommandText = "Delete FROM Akun_Group"
-        ExecuteNonQuerySafe(cmdSqlite, Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+        cmdSqlite.Connection = CONN.Open
+        Using trans As SqlTransaction = cmdSqlite.Connection.BeginTransaction()
+        cmdSqlite.Transaction = trans
+        cmdSqlite.ExecuteNonQuery()
         OleDB = New OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & ImportFileDialog.FileName & ";Extended Properties=""Excel 8.0;HDR=YES;IMEX=1""")
         cmdExcel = New OleDb.OleDbDataAdapter("SELECT * FROM [Akun_Group$]", OleDB)
         cmdExcel.TableMappings.Add("Table", "Temp_Excel")
@@ -356,18 +379,24 @@ Partial Public Class ExportImport
             cmdSqlite.Parameters.AddWithValue("@Keterangan", txt_Keterangan)
             strSQL = "INSERT INTO Akun_Group VALUES (@Kode, @Nama, @Keterangan)"
             cmdSqlite.CommandText = strSQL
-            ExecuteNonQuerySafe(cmdSqlite, Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+            cmdSqlite.ExecuteNonQuery()
             BackgroundImport.ReportProgress(0)
         Next
+        trans.Commit()
+        End Using
     End Sub
 
     Private Sub ImportAkun_Daftar()
         Proses = "Importing Perkiraan Akuntansi"
         PBVal = 0
-        ' Deleted and reloaded in full. Twelve cells per row are read by position and passed in
-        ' the table's column order.
+        ' Deleted and reloaded in full, in one transaction, so a sheet that cannot be read or a
+        ' row that fails keeps the old rows. Twelve cells per row are read by position and passed
+        ' in the table's column order.
         cmdSqlite.CommandText = "Delete FROM Akun_Daftar"
-        ExecuteNonQuerySafe(cmdSqlite, Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+        cmdSqlite.Connection = CONN.Open
+        Using trans As SqlTransaction = cmdSqlite.Connection.BeginTransaction()
+        cmdSqlite.Transaction = trans
+        cmdSqlite.ExecuteNonQuery()
         OleDB = New OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & ImportFileDialog.FileName & ";Extended Properties=""Excel 8.0;HDR=YES;IMEX=1""")
         cmdExcel = New OleDb.OleDbDataAdapter("SELECT * FROM [Akun_Daftar$]", OleDB)
         cmdExcel.TableMappings.Add("Table", "Temp_Excel")
@@ -406,9 +435,11 @@ Partial Public Class ExportImport
             cmdSqlite.Parameters.AddWithValue("@Tanda", txt_Tanda)
             strSQL = "INSERT INTO Akun_Daftar VALUES (@Kode, @Nama, @Header, @Group, @Segment, @Jenis, @Normal, @Mata_Uang, @Keterangan, @Rate, @Saldo_Perkiraan, @Tanda)"
             cmdSqlite.CommandText = strSQL
-            ExecuteNonQuerySafe(cmdSqlite, Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+            cmdSqlite.ExecuteNonQuery()
             BackgroundImport.ReportProgress(0)
         Next
+        trans.Commit()
+        End Using
     End Sub
 
 End Class
