@@ -320,7 +320,8 @@ Public Class Dialog_Import
             Try
                 Dim _cmd As New SqlCommand
                 _cmd.CommandText = "INSERT INTO Barang SELECT * FROM Barang_Temp WHERE NOT EXISTS(SELECT Kode FROM Barang WHERE Barang.Kode = Barang_Temp.Kode)"
-                SQL_Safe.ExecuteNonQuerySafe(_cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                ' A failed insert was already reported and imported nothing, so no count is shown.
+                If Not SQL_Safe.ExecuteNonQuerySafe(_cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True) Then Exit Sub
 
                 ' Some imported and some skipped gives a warning. All skipped gives an error.
                 ' Otherwise, including an empty file with 0 rows, an information box is shown.
@@ -655,7 +656,8 @@ Public Class Dialog_Import
             Try
                 Dim _cmd As New SqlCommand
                 _cmd.CommandText = "INSERT INTO Barang SELECT * FROM Barang_Temp WHERE NOT EXISTS(SELECT Kode FROM Barang WHERE Barang.Kode = Barang_Temp.Kode)"
-                SQL_Safe.ExecuteNonQuerySafe(_cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                ' A failed insert was already reported and imported nothing, so no count is shown.
+                If Not SQL_Safe.ExecuteNonQuerySafe(_cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True) Then Exit Sub
 
                 If total_skipped_records > 0 And total_unique_records > 0 Then
                     MsgBox("Sukses Import " & total_unique_records & " Unique Entri, Dengan Gagal Import " & total_skipped_records & " Entri Duplikat", MsgBoxStyle.Exclamation)

@@ -200,6 +200,8 @@ Public Class BriroviaTests
         Dim csv = Path.Combine(Path.GetTempPath(), StartFixture.Db & ".csv")
         File.WriteAllText(csv, "Kode,Nama,Jenis,Satuan,Satuan_G,HPP,Harga_G,Harga,Stock_A,Disc,Status,Stock_Minimum,Consignor,Stocked,BKP,Gambar,Harga_GS,Point_Enabled,Harga_DO" & vbLf &
                                String.Concat(Enumerable.Repeat(codeAndName & ",1,PCS,0,9000,11000,12000,0,0,TRUE,0,-,TRUE,TRUE,,11000,TRUE,11000" & vbLf, 2)))
+        ' A fresh dialog, whose file box does not keep the file of an earlier test.
+        MyProject.Forms.Dialog_Import = Nothing
         AcceptFileDialogs(csv)
         Try
             Dialogs(Sub() MyProject.Forms.Dialog_Import.CSV_Replace())
@@ -221,6 +223,8 @@ Public Class BriroviaTests
         Dim csv = Path.Combine(Path.GetTempPath(), StartFixture.Db & "-partial.csv")
         File.WriteAllText(csv, "Kode,Nama,Jenis,Satuan,Satuan_G,HPP,Harga_G,Harga,Stock_A,Disc,Status,Stock_Minimum,Consignor,Stocked,BKP,Gambar,Harga_GS,Point_Enabled,Harga_DO" & vbLf &
                                String.Concat(Enumerable.Repeat("IMP5,Teh 1kg,1,PCS,0,9000,11000,12000,0,0,TRUE,0,-,TRUE,TRUE,,11000,TRUE,11000" & vbLf, times)))
+        ' A fresh dialog, whose file box does not keep the file of an earlier test.
+        MyProject.Forms.Dialog_Import = Nothing
         AcceptFileDialogs(csv)
         Try
             Dialogs(Sub() MyProject.Forms.Dialog_Import.CSV_Partial_Replace())
@@ -228,6 +232,25 @@ Public Class BriroviaTests
             Answer = Function(f) False
         End Try
         Assert.Equal(expected, CStr(Scalar("SELECT Nama FROM Barang WHERE Kode='IMP5'")))
+    End Sub
+
+    ' A CSV add whose insert fails on a new code given twice reports the failure, not a success.
+    <Fact>
+    Public Sub CsvAddWhoseInsertFailsIsNotReportedImported()
+        Dim csv = Path.Combine(Path.GetTempPath(), StartFixture.Db & "-add.csv")
+        File.WriteAllText(csv, "Kode,Nama,Jenis,Satuan,Satuan_G,HPP,Harga_G,Harga,Stock_A,Disc,Status,Stock_Minimum,Consignor,Stocked,BKP,Gambar,Harga_GS,Point_Enabled,Harga_DO" & vbLf &
+                               String.Concat(Enumerable.Repeat("IMP7,Kopi 1kg,1,PCS,0,9000,11000,12000,0,0,TRUE,0,-,TRUE,TRUE,,11000,TRUE,11000" & vbLf, 2)))
+        ' A fresh dialog, whose file box does not keep the file of an earlier test.
+        MyProject.Forms.Dialog_Import = Nothing
+        AcceptFileDialogs(csv)
+        Dim seen As List(Of String)
+        Try
+            seen = Dialogs(Sub() MyProject.Forms.Dialog_Import.CSV_Add())
+        Finally
+            Answer = Function(f) False
+        End Try
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Barang WHERE Kode='IMP7'")))
+        Assert.DoesNotContain(seen, Function(t) t.StartsWith("Sukses Import"))
     End Sub
 
     ' Saving the extra details of a customer whose insert fails (here the table lacks a column the
