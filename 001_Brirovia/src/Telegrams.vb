@@ -60,10 +60,15 @@ Module Telegrams
                 HandleError(ex, "N/A (Handled by Global)", "", True)
             End If
         End Try
-        sReader = New System.IO.StreamReader(wResp.GetResponseStream)
-        r = sReader.ReadToEnd()
-        sReader.Close()
-        wResp.Close()
+        If wResp IsNot Nothing Then
+            sReader = New System.IO.StreamReader(wResp.GetResponseStream)
+            r = sReader.ReadToEnd()
+            sReader.Close()
+            wResp.Close()
+        Else
+            ' No answer (conflict, network): read as no update waiting, so the polling starts all the same.
+            r = "{""ok"":true,""result"":[]}"
+        End If
 
         If r = "{""ok"":true,""result"":[]}" Then
             txturl = url

@@ -83,7 +83,55 @@ Public Class TelegramTests
                 p.Kill() : p.WaitForExit()
             End Using
         Catch ex As ArgumentException
+        Catch ex As InvalidOperationException ' exited meanwhile
         End Try
+    End Sub
+
+    ' Runs the bot against a Telegram stand-in of the test's own on 8092 until check returns: its n-th getUpdates
+    ' (from 1) is answered poll(n), Nothing giving 409 Conflict, as when another instance polls the same bot; polls
+    ' counts them.
+    Private polls As Integer
+    Private Sub RunBotAgainst(poll As Func(Of Integer, String), check As Action)
+        Dim pid = Path.Combine(Bot, "BriroviaBOT.pid"), setting = Path.Combine(Bot, "UserSetting.txt")
+        StopBot() : File.Delete(pid)
+        StartBot()
+        WaitFor(Function() File.Exists(pid) AndAlso File.ReadAllText(pid) <> "")
+        StopBot()
+        Dim kept = File.ReadAllText(setting)
+        File.WriteAllText(setting, Regex.Replace(kept, "(?m)^TelegramAPI=.*$", "TelegramAPI=http://127.0.0.1:8092/bot"))
+        Dim l As New HttpListener
+        l.Prefixes.Add("http://127.0.0.1:8092/")
+        l.Start()
+        Threading.Tasks.Task.Run(
+            Sub()
+                Try
+                    Do
+                        Dim c = l.GetContext(), answer = "{""ok"":true,""result"":{}}"
+                        If c.Request.Url.AbsolutePath.EndsWith("/getUpdates") Then
+                            answer = poll(Threading.Interlocked.Increment(polls))
+                            If answer Is Nothing Then c.Response.StatusCode = 409 : answer = "{""ok"":false,""error_code"":409}"
+                        End If
+                        Dim b = Text.Encoding.UTF8.GetBytes(answer)
+                        c.Response.OutputStream.Write(b, 0, b.Length) : c.Response.Close()
+                    Loop
+                Catch ex As Exception ' the listener is closed
+                End Try
+            End Sub)
+        Try
+            MySettings.Default.Telegram_Report = True
+            App.MDI_Parent.Start_Telegram()
+            check()
+        Finally
+            File.WriteAllText(setting, kept)
+            l.Close()
+            StopBot()
+        End Try
+    End Sub
+
+    ' The bot's first poll is refused, as while another instance still polls the bot: it polls on.
+    <Fact>
+    Public Sub BotPollsOnWhenItsFirstPollIsRefused()
+        RunBotAgainst(Function(n) If(n = 1, Nothing, "{""ok"":true,""result"":[]}"), Sub() WaitFor(Function() polls >= 2))
     End Sub
 
     ' Settings › Telegram Report › Daftar Penerima hands the bot RegisterNew; the chat's next message registers
