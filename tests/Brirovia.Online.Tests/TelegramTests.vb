@@ -134,6 +134,28 @@ Public Class TelegramTests
         RunBotAgainst(Function(n) If(n = 1, Nothing, "{""ok"":true,""result"":[]}"), Sub() WaitFor(Function() polls >= 2))
     End Sub
 
+    Private Shared Function SummarySentTo(chat As String) As Boolean
+        Return Regex.IsMatch(Http("http://127.0.0.1:8082/sent"), """chat_id"":""" & chat & """,""text"":""[^""]*Laporan Penjualan")
+    End Function
+
+    ' A chat that never registered asks for the summary and gets nothing; a registered chat asking after it does.
+    <Fact>
+    Public Sub UnregisteredChatGetsNoSummary()
+        Dim stranger = NewChat(), chat = NewChat()
+        fx.Scalar("INSERT INTO Telegram_Registered VALUES (@p0,'Bos')", chat)
+        StartBot()
+        Try
+            Http("http://127.0.0.1:8082/updates?chat_id=" & stranger & "&text=SUMARIES", "")
+            ' Dropped by the stand-in once the bot has handled it and polls past it.
+            WaitFor(Function() Not Http(Api & "getUpdates").Contains("""id"":" & stranger & ","))
+            Http("http://127.0.0.1:8082/updates?chat_id=" & chat & "&text=SUMARIES", "")
+            WaitFor(Function() SummarySentTo(chat))
+            Assert.False(SummarySentTo(stranger))
+        Finally
+            StopBot()
+        End Try
+    End Sub
+
     ' Settings › Telegram Report › Daftar Penerima hands the bot RegisterNew; the chat's next message registers
     ' it under the name it sends, and MDI_Parent's sender sends it the summary.
     <Fact>
