@@ -167,7 +167,7 @@ Module Telegrams
                             cmdInbox.Parameters.AddWithValue("@Pesan", msg)
                             cmdInbox.Parameters.AddWithValue("@Tanggal", FormatInsertTanggal(Now))
                             SQL_Safe.ExecuteNonQuerySafe(cmdInbox, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
-                            If msg.ToUpper.Contains("YES") Or msg.ToUpper.Contains("Y") Then
+                            If msg.Trim.ToUpper = "YES" Or msg.Trim.ToUpper = "Y" Then
                                 Otorizhed = True
                                 UnOtorizhed = False
                             Else
@@ -178,7 +178,7 @@ Module Telegrams
                         End If
 
                         If OtorisasiPiutang Then
-                            If msg.ToUpper.Contains("YES") Or msg.ToUpper.Contains("Y") Then
+                            If msg.Trim.ToUpper = "YES" Or msg.Trim.ToUpper = "Y" Then
                                 OtorizhedPiutang = True
                                 UnOtorizhedPiutang = False
                             Else
