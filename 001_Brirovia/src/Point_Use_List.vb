@@ -527,6 +527,7 @@ Public Class Point_Use_List
             Telegram_Autorizhed = False
             Telegram_UnAutorizhed = False
         End If
+        Reader.Close()
 
         If Telegram_Autorizhed = True Then
             ' The timer stops before ProsesTrx so a later tick cannot open the redemption screen a
