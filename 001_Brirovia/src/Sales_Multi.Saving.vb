@@ -317,6 +317,8 @@ Partial Public Class Sales_Multi
 
             Loop
         Catch ex As Exception
+        Finally
+            Reader.Close()
         End Try
     End Sub
 
