@@ -147,60 +147,60 @@ Module Telegrams
                     Dim cmdChat As New SqlClient.SqlCommand("SELECT COUNT(*) FROM Telegram_Registered WHERE Chat_ID=@Chat_ID")
                     cmdChat.Parameters.AddWithValue("@Chat_ID", uid)
                     If CInt(SQL_Safe.ExecuteScalarSafe(cmdChat)) > 0 Then
-                        If Jurnaling Then
-                            Try
-                                Nominal = Convert.ToDouble(msg)
-                                AutomatedJurnal()
-                                Jurnaling = False
-                            Catch ex As Exception
-                                SEND_Telegram(uid, "Nominal Salah :" & ex.Message & "(" & msg & ")", "", "", "")
-                                Jurnaling = False
-                            End Try
-                        End If
+                    If Jurnaling Then
+                        Try
+                            Nominal = Convert.ToDouble(msg)
+                            AutomatedJurnal()
+                            Jurnaling = False
+                        Catch ex As Exception
+                            SEND_Telegram(uid, "Nominal Salah :" & ex.Message & "(" & msg & ")", "", "", "")
+                            Jurnaling = False
+                        End Try
+                    End If
 
-                        If Otorisasi Then
-                            ' The form that asked (Verification, Customer_Member, Point_Use_List, Penggunaan_Stock) polls
-                            ' Telegram_Inbox for the reply.
-                            Dim cmdInbox As New SqlClient.SqlCommand("INSERT INTO Telegram_Inbox (NoTrx,Tipe,Pesan,Tanggal) VALUES(@NoTrx,@Tipe,@Pesan,@Tanggal)")
-                            cmdInbox.Parameters.AddWithValue("@NoTrx", OtorisasiNoTrx)
-                            cmdInbox.Parameters.AddWithValue("@Tipe", OtorisasiTipe)
-                            cmdInbox.Parameters.AddWithValue("@Pesan", msg)
-                            cmdInbox.Parameters.AddWithValue("@Tanggal", FormatInsertTanggal(Now))
-                            SQL_Safe.ExecuteNonQuerySafe(cmdInbox, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
-                            If msg.Trim.ToUpper = "YES" Or msg.Trim.ToUpper = "Y" Then
-                                Otorizhed = True
-                                UnOtorizhed = False
-                            Else
-                                Otorizhed = False
-                                UnOtorizhed = True
-                            End If
-                            Otorisasi = False
+                    If Otorisasi Then
+                        ' The form that asked (Verification, Customer_Member, Point_Use_List, Penggunaan_Stock) polls
+                        ' Telegram_Inbox for the reply.
+                        Dim cmdInbox As New SqlClient.SqlCommand("INSERT INTO Telegram_Inbox (NoTrx,Tipe,Pesan,Tanggal) VALUES(@NoTrx,@Tipe,@Pesan,@Tanggal)")
+                        cmdInbox.Parameters.AddWithValue("@NoTrx", OtorisasiNoTrx)
+                        cmdInbox.Parameters.AddWithValue("@Tipe", OtorisasiTipe)
+                        cmdInbox.Parameters.AddWithValue("@Pesan", msg)
+                        cmdInbox.Parameters.AddWithValue("@Tanggal", FormatInsertTanggal(Now))
+                        SQL_Safe.ExecuteNonQuerySafe(cmdInbox, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                        If msg.Trim.ToUpper = "YES" Or msg.Trim.ToUpper = "Y" Then
+                            Otorizhed = True
+                            UnOtorizhed = False
+                        Else
+                            Otorizhed = False
+                            UnOtorizhed = True
                         End If
+                        Otorisasi = False
+                    End If
 
-                        If OtorisasiPiutang Then
-                            If msg.Trim.ToUpper = "YES" Or msg.Trim.ToUpper = "Y" Then
-                                OtorizhedPiutang = True
-                                UnOtorizhedPiutang = False
-                            Else
-                                OtorizhedPiutang = False
-                                UnOtorizhedPiutang = True
-                            End If
-                            OtorisasiPiutang = False
+                    If OtorisasiPiutang Then
+                        If msg.Trim.ToUpper = "YES" Or msg.Trim.ToUpper = "Y" Then
+                            OtorizhedPiutang = True
+                            UnOtorizhedPiutang = False
+                        Else
+                            OtorizhedPiutang = False
+                            UnOtorizhedPiutang = True
                         End If
+                        OtorisasiPiutang = False
+                    End If
 
-                        If msg.ToUpper.Contains("SUMARIES") Or msg.ToUpper.Contains("CEK") Then
-                            GET_Summaries()
-                            SEND_Telegram(uid, Sumaries, "Default", "", "")
-                        ElseIf msg.ToUpper.Contains("OMZET HARIAN") Then
-                            GET_OMZETHARIAN()
-                            SEND_Telegram(uid, OmzetHarian, "Default", "", "")
-                        ElseIf msg.ToUpper.Contains("OMZET BULANAN") Then
-                            GET_OMZETBULANAN()
-                            SEND_Telegram(uid, OmzetBulanan, "Default", "", "")
-                        ElseIf msg.ToUpper.Contains("DEPOSIT") Then
-                            SEND_Telegram(uid, "Input Nominal", "", "", "")
-                            Jurnaling = True
-                        End If
+                    If msg.ToUpper.Contains("SUMARIES") Or msg.ToUpper.Contains("CEK") Then
+                        GET_Summaries()
+                        SEND_Telegram(uid, Sumaries, "Default", "", "")
+                    ElseIf msg.ToUpper.Contains("OMZET HARIAN") Then
+                        GET_OMZETHARIAN()
+                        SEND_Telegram(uid, OmzetHarian, "Default", "", "")
+                    ElseIf msg.ToUpper.Contains("OMZET BULANAN") Then
+                        GET_OMZETBULANAN()
+                        SEND_Telegram(uid, OmzetBulanan, "Default", "", "")
+                    ElseIf msg.ToUpper.Contains("DEPOSIT") Then
+                        SEND_Telegram(uid, "Input Nominal", "", "", "")
+                        Jurnaling = True
+                    End If
                     End If
                 End If
             End If
