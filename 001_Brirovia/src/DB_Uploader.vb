@@ -81,76 +81,78 @@ Public Class DB_Uploader
         Application.DoEvents()
         Cursor = Cursors.WaitCursor
         PB.Value = 0
+        ' The bounds go into the SQL as yyyyMMdd, which SQL Server reads the same whatever the
+        ' workstation's culture or the session's language.
+        Dim Dari As String = dtDari.Value.ToString("yyyyMMdd", Globalization.CultureInfo.InvariantCulture)
+        Dim Sampai As String = dtSampai.Value.ToString("yyyyMMdd", Globalization.CultureInfo.InvariantCulture)
 
         ' Each branch matches an item text added in Form1_Load, so renaming an item there needs
         ' the same change here. "Semua Data" makes the same calls as the single-type branches, in
         ' the same order.
         If cboData.Text = "Semua Data" Then
-            ' The bounds are the pickers' short-date text, so the database has to read dates in
-            ' the workstation's regional order.
-            BulkCopy("JualHead", "TglFaktur Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoFaktur")
+            BulkCopy("JualHead", "TglFaktur Between '" + Dari + "' AND '" + Sampai + "'", "NoFaktur")
             ' The time suffixes stretch the range over whole days, so detail rows timed later on
             ' the end date are included. The other tables compare against bare dates, which mean
             ' midnight.
-            BulkCopy("JualDetail", "TglFak Between '" + dtDari.Text + " 00:00:00.000' AND '" + dtSampai.Text + " 23:59:59.999'", "NoFak")
+            BulkCopy("JualDetail", "TglFak Between '" + Dari + " 00:00:00.000' AND '" + Sampai + " 23:59:59.999'", "NoFak")
 
-            BulkCopy("BeliHead", "TglFaktur Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoFaktur")
-            BulkCopy("BeliDetail", "TglFak Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoFak")
+            BulkCopy("BeliHead", "TglFaktur Between '" + Dari + "' AND '" + Sampai + "'", "NoFaktur")
+            BulkCopy("BeliDetail", "TglFak Between '" + Dari + "' AND '" + Sampai + "'", "NoFak")
 
-            BulkCopy("PStockHead", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoTrx")
-            BulkCopy("PStockDetail", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoTrx")
+            BulkCopy("PStockHead", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "NoTrx")
+            BulkCopy("PStockDetail", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "NoTrx")
 
-            BulkCopy("ReturBeliHead", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoTrx")
-            BulkCopy("ReturBeli", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoTrx")
+            BulkCopy("ReturBeliHead", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "NoTrx")
+            BulkCopy("ReturBeli", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "NoTrx")
 
-            BulkCopy("ReturJualHead", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoTrx")
-            BulkCopy("ReturJual", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoTrx")
+            BulkCopy("ReturJualHead", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "NoTrx")
+            BulkCopy("ReturJual", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "NoTrx")
 
-            BulkCopy("AturStock", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoTrx")
+            BulkCopy("AturStock", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "NoTrx")
 
-            BulkCopy("Stock_Transfer", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "No_Trx")
+            BulkCopy("Stock_Transfer", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "No_Trx")
 
-            BulkCopy("PecahStock", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoTrx")
+            BulkCopy("PecahStock", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "NoTrx")
 
-            BulkCopy("Hutang", "TglFaktur Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoFaktur")
+            BulkCopy("Hutang", "TglFaktur Between '" + Dari + "' AND '" + Sampai + "'", "NoFaktur")
 
-            BulkCopy("Piutang", "TglFaktur Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoFaktur")
+            BulkCopy("Piutang", "TglFaktur Between '" + Dari + "' AND '" + Sampai + "'", "NoFaktur")
 
-            BulkCopy("Jurnal_Kasir", "Tgl_Trx Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "No_Trx")
+            BulkCopy("Jurnal_Kasir", "Tgl_Trx Between '" + Dari + "' AND '" + Sampai + "'", "No_Trx")
 
 
-            BulkCopy("Jurnal_Head", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "No_Trx")
-            BulkCopy("Jurnal_Detail", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "No_Trx")
+            BulkCopy("Jurnal_Head", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "No_Trx")
+            BulkCopy("Jurnal_Detail", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "No_Trx")
         ElseIf cboData.Text = "Penjualan" Then
-            BulkCopy("JualHead", "TglFaktur Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoFaktur")
-            BulkCopy("JualDetail", "TglFak Between '" + dtDari.Text + " 00:00:00.000' AND '" + dtSampai.Text + " 23:59:59.999'", "NoFak")
+            BulkCopy("JualHead", "TglFaktur Between '" + Dari + "' AND '" + Sampai + "'", "NoFaktur")
+            BulkCopy("JualDetail", "TglFak Between '" + Dari + " 00:00:00.000' AND '" + Sampai + " 23:59:59.999'", "NoFak")
         ElseIf cboData.Text = "Pembelian" Then
-            BulkCopy("BeliHead", "TglFaktur Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoFaktur")
-            BulkCopy("BeliDetail", "TglFak Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoFak")
+            BulkCopy("BeliHead", "TglFaktur Between '" + Dari + "' AND '" + Sampai + "'", "NoFaktur")
+            BulkCopy("BeliDetail", "TglFak Between '" + Dari + "' AND '" + Sampai + "'", "NoFak")
         ElseIf cboData.Text = "Penggunaan Stok" Then
-            BulkCopy("PStockHead", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoTrx")
-            BulkCopy("PStockDetail", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoTrx")
+            BulkCopy("PStockHead", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "NoTrx")
+            BulkCopy("PStockDetail", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "NoTrx")
         ElseIf cboData.Text = "Retur Beli" Then
-            BulkCopy("ReturBeliHead", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoTrx")
-            BulkCopy("ReturBeli", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoTrx")
+            BulkCopy("ReturBeliHead", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "NoTrx")
+            BulkCopy("ReturBeli", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "NoTrx")
         ElseIf cboData.Text = "Retur Jual" Then
-            BulkCopy("ReturJualHead", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoTrx")
-            BulkCopy("ReturJual", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoTrx")
+            BulkCopy("ReturJualHead", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "NoTrx")
+            BulkCopy("ReturJual", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "NoTrx")
         ElseIf cboData.Text = "Stok Opname" Then
-            BulkCopy("AturStock", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoTrx")
+            BulkCopy("AturStock", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "NoTrx")
         ElseIf cboData.Text = "Transfer Stok" Then
-            BulkCopy("Stock_Transfer", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "No_Trx")
+            BulkCopy("Stock_Transfer", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "No_Trx")
         ElseIf cboData.Text = "Pecah Stok" Then
-            BulkCopy("PecahStock", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoTrx")
+            BulkCopy("PecahStock", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "NoTrx")
         ElseIf cboData.Text = "Hutang" Then
-            BulkCopy("Hutang", "TglFaktur Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoFaktur")
+            BulkCopy("Hutang", "TglFaktur Between '" + Dari + "' AND '" + Sampai + "'", "NoFaktur")
         ElseIf cboData.Text = "Piutang" Then
-            BulkCopy("Piutang", "TglFaktur Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "NoFaktur")
+            BulkCopy("Piutang", "TglFaktur Between '" + Dari + "' AND '" + Sampai + "'", "NoFaktur")
         ElseIf cboData.Text = "Kas Keluar Kasir" Then
-            BulkCopy("Jurnal_Kasir", "Tgl_Trx Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "No_Trx")
+            BulkCopy("Jurnal_Kasir", "Tgl_Trx Between '" + Dari + "' AND '" + Sampai + "'", "No_Trx")
         ElseIf cboData.Text = "Jurnal" Then
-            BulkCopy("Jurnal_Head", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "No_Trx")
-            BulkCopy("Jurnal_Detail", "Tanggal Between '" + dtDari.Text + "' AND '" + dtSampai.Text + "'", "No_Trx")
+            BulkCopy("Jurnal_Head", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "No_Trx")
+            BulkCopy("Jurnal_Detail", "Tanggal Between '" + Dari + "' AND '" + Sampai + "'", "No_Trx")
         End If
         Cursor = Cursors.Default
         lblProcess.Text = "Sukses"

@@ -22,6 +22,8 @@ Public Module Funcs
         If s.Length = 8 AndAlso s.All(AddressOf Char.IsDigit) Then
             Return s(0) <> "0"c AndAlso DateTime.TryParseExact(s, "yyyyMMdd", Inv, DateTimeStyles.None, d) AndAlso d.Year >= 1900 AndAlso d.Year <= 2100
         End If
+        ' the unseparated form with a time ('20261217 23:59:59.997') reads as its ISO twin
+        If s.Length > 9 AndAlso s(8) = " "c AndAlso s.Substring(0, 8).All(AddressOf Char.IsDigit) Then s = s.Insert(6, "-").Insert(4, "-")
         Dim m = Iso.Match(s)
         If m.Success Then
             y = CInt(m.Groups(1).Value) : mo = CInt(m.Groups(2).Value) : dd = CInt(m.Groups(3).Value)

@@ -158,11 +158,20 @@ Public Class JalveRenTests
         End Using
     End Function
 
-    <Fact>
-    Public Sub QueueingSalesPutsOneQueueRowPerSaleInTheRange()
+    ' The server reads pasted dates month first (stubs/start.sh), also where the workstation writes them day first.
+    <Theory>
+    <InlineData("en-US")>
+    <InlineData("id-ID")>
+    Public Sub QueueingSalesPutsOneQueueRowPerSaleInTheRange(culture As String)
         Sale(Local, "F1", #12/2/2026#, 10) : Sale(Local, "F2", #12/20/2026#, 20) : Sale(Local, "F0", #11/30/2026#, 5)
         Sale(Online, "F1", #12/2/2026#, 10)
-        Assert.Equal("Sukses", QueueSales(False).Last)
+        Dim was = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(culture)
+        Try
+            Assert.Equal("Sukses", QueueSales(False).Last)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = was
+        End Try
         Assert.Equal({"F1", "F2"}, Col(Local, "SELECT KeyVal FROM DataUploader WHERE TableName='JualHead' AND KeyCol='NoFaktur' AND Method='Insert'"))
     End Sub
 
