@@ -33,6 +33,8 @@ Public Class Find_Barang
     End Sub
 
     Sub DGX_Barang()
+        ' After a failed first query there is no table to show, so the grid stays empty.
+        If Not dsBarang.Tables.Contains("MDT_Barang") Then Exit Sub
         With DGX
             .DataSource = dsBarang.DefaultViewManager
             .DataMember = "MDT_Barang"
@@ -44,6 +46,8 @@ Public Class Find_Barang
     ''' column list shifts them.
     ''' </summary>
     Sub FORMAT_DGX()
+        ' An empty grid with no table bound has no columns to format.
+        If DGX.Columns.Count = 0 Then Exit Sub
         With DGX
             .AllowUserToAddRows = False
             .AlternatingRowsDefaultCellStyle.BackColor = Me.BackColor

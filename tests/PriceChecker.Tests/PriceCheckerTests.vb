@@ -122,6 +122,26 @@ Public Class PriceCheckerTests
         Assert.Equal("KOPI BUBUK 100G", b.txtNama.Text)
     End Sub
 
+    ' A search form opened while the database cannot be reached shows the error and an empty list, also as a name is typed.
+    <Fact>
+    Public Sub FindWithoutADatabaseShowsTheErrorAndAnEmptyList()
+        Price_Checker.Public_Var.dsBarang = New DataSet
+        Dim b = Barang()
+        MySettings.Default.DBName = "NoSuchDb"
+        Dim seen As List(Of String)
+        Dim f As Price_Checker.Find_Barang
+        Try
+            seen = Key(b.txtKodeBrg, Keys.F5)
+            f = MyProject.Forms.Find_Barang
+            seen.AddRange(Dialogs(Sub() f.txtCariNama.Text = "KOPI"))
+        Finally
+            MySettings.Default.DBName = "PriceCheckerTest"
+        End Try
+        Assert.Contains(seen, Function(t) t.StartsWith("Program error"))
+        Assert.Equal(0, f.DGX.RowCount)
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub ServerSettingListsDatabasesTestsAndSaves()
         Dim b = Barang()
