@@ -261,7 +261,8 @@ Public Class Jenis
     End Sub
 
     Private Sub DGX_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGX.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        ' A search that found nothing leaves no current row to pick or load.
+        If e.KeyCode = Keys.Enter And DGX.CurrentRow IsNot Nothing Then
             If Status = "Input Barang" Or Status = "Sales Jenis" Then
                 GET_KODE()
             Else
@@ -426,17 +427,30 @@ Public Class Jenis
                     OleDB.Close()
 
                 End With
-            Catch ex As Exception : HandleError(ex, "N/A (Handled by Global)", "", True) : End Try
+            Catch ex As Exception
+                HandleError(ex, "N/A (Handled by Global)", "", True)
+                ' A workbook that cannot be read stops the import before any Jenis row is deleted.
+                Exit Sub
+            End Try
+            Dim trans As SqlTransaction = Nothing
             Try
                 Dim cmd As New SqlCommand
                 With cmd
                     ' Existing rows whose code appears in the Excel file are removed first, so the
                     ' insert below replaces their names with the file's. This is unlike the CSV
-                    ' import, which keeps existing rows.
+                    ' import, which keeps existing rows. The delete, the count and the insert share
+                    ' one transaction, so a failed insert leaves Jenis as it was.
                     .CommandText = "Delete Jenis From Jenis Inner Join Jenis_Temp on Jenis.KodeJenis = Jenis_temp.KodeJenis"
-                    ExecuteNonQuerySafe(cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                    .Connection = GlobalVariable.CONN.Open
+                    trans = .Connection.BeginTransaction()
+                    .Transaction = trans
+                    .ExecuteNonQuery()
                 End With
-            Catch ex As Exception : HandleError(ex, "N/A (Handled by Global)", "", True) : End Try
+            Catch ex As Exception
+                HandleError(ex, "N/A (Handled by Global)", "", True)
+                If trans IsNot Nothing Then trans.Dispose()
+                Exit Sub
+            End Try
             Dim countNew As Integer = 0
             Try
                 Dim cmd As New SqlCommand
@@ -444,20 +458,28 @@ Public Class Jenis
                     ' After the delete above, no file code is left in Jenis, so this counts every
                     ' imported row.
                     .CommandText = "SELECT Count(KodeJenis) FROM Jenis_Temp WHERE NOT EXISTS(SELECT KodeJenis FROM Jenis WHERE Jenis.KodeJenis = Jenis_Temp.KodeJenis)"
-                    Reader = ExecuteReaderSafe(cmd)
+                    .Connection = trans.Connection : .Transaction = trans
+                    Reader = .ExecuteReader()
                     If Reader.Read Then
                         countNew = Reader.GetValue(0)
                     End If
+                    Reader.Close()
                 End With
             Catch ex As Exception : HandleError(ex, "N/A (Handled by Global)", "", True) : End Try
             Try
                 Dim cmd As New SqlCommand
                 With cmd
                     .CommandText = "INSERT INTO Jenis SELECT * FROM Jenis_Temp WHERE NOT EXISTS(SELECT KodeJenis FROM Jenis WHERE Jenis.KodeJenis = Jenis_Temp.KodeJenis)"
-                    ExecuteNonQuerySafe(cmd, System.Reflection.MethodBase.GetCurrentMethod().Name, True, True)
+                    .Connection = trans.Connection : .Transaction = trans
+                    .ExecuteNonQuery()
+                    trans.Commit()
                     MsgBox("Sukses Menggantikan " & countNew & " Entri", vbInformation)
                 End With
-            Catch ex As Exception : HandleError(ex, "N/A (Handled by Global)", "", True) : End Try
+            Catch ex As Exception : HandleError(ex, "N/A (Handled by Global)", "", True)
+            Finally
+                ' Rolls back what a failed insert left uncommitted.
+                trans.Dispose()
+            End Try
         End If
     End Sub
 
@@ -467,7 +489,8 @@ Public Class Jenis
     ''' stores Jenis needs its own UPDATE here.
     ''' </summary>
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        If txtKode.Text = "" Then
+        ' An empty new code would recode the Jenis and every table that uses it to "".
+        If txtKode.Text = "" Or txtKodeBaru.Text = "" Then
             Exit Sub
         End If
         If txtKode.Text = txtKodeBaru.Text Then

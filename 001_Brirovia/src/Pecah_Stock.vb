@@ -464,7 +464,12 @@ Public Class Pecah_Stock
         ' boxes they read and put a new number in txtNoTrx.
         Simpan_Gagal = False
         INSERT()
-        If Not Simpan_Gagal Then INSERT2()
+        If Not Simpan_Gagal Then
+            INSERT2()
+            ' A failed target row takes the source row of the same NoTrx out again, so no half of
+            ' the split stays recorded.
+            If Simpan_Gagal Then ParamExec("DELETE FROM PecahStock WHERE NoTrx=@NoTrx", "@NoTrx", txtNoTrx.Text)
+        End If
         If Simpan_Gagal Then
             mnuSimpan.Enabled = True
             btnSimpan.Enabled = True

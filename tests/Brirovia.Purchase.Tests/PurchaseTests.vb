@@ -206,6 +206,22 @@ Public Class PurchaseTests
         j.Close()
     End Sub
 
+    ' Enter on a search that found nothing, and OK without a new code, leave the item groups as they are.
+    <Fact>
+    Public Sub ItemGroupKeysWithNothingToActOnChangeNothing()
+        SalesFixture.Exec(fx.Cs, "IF NOT EXISTS (SELECT * FROM Jenis WHERE KodeJenis=2) INSERT INTO Jenis (KodeJenis,NamaJenis) VALUES (2,'Minuman')")
+        App.Forms.MDI_Parent.mnuJenis.PerformClick()
+        SalesFixture.Pump()
+        Dim j = App.Forms.Jenis
+        Type(j.txtKode, "999")
+        Press(j.DGX, Keys.Enter)
+        Assert.False(j.IsDisposed)
+        Type(j.txtKode, "2") : Type(j.txtKodeBaru, "")
+        Click(j.btnOK)
+        Assert.Equal(1, CInt(fx.Scalar("SELECT COUNT(*) FROM Jenis WHERE KodeJenis=2")))
+        j.Close()
+    End Sub
+
     <Fact>
     Public Sub UnitCostCalculatorFollowsAChangedQuantity()
         Dim c = Opened(App.Forms.Calculator_Disc)
@@ -376,6 +392,29 @@ Public Class PurchaseTests
         Assert.Equal(s1 - 8, Stock("BRG1", "TK"))
         Assert.Equal(s2 + 3, Stock("BRG2", "TK"))
         ps.Close()
+    End Sub
+
+    ' A split whose second row is refused (here by a trigger failing on a row that adds stock) keeps neither row.
+    <Fact>
+    Public Sub StockSplitWhoseSecondRowFailsKeepsNeither()
+        Dim s1 = Stock("BRG1", "TK")
+        SalesFixture.Exec(fx.Cs, "CREATE TABLE PecahStock_Uji (Kode nvarchar(50) NOT NULL)")
+        SalesFixture.Exec(fx.Cs, "CREATE TRIGGER PecahStock_Uji_Ins ON PecahStock AFTER INSERT AS INSERT INTO PecahStock_Uji (Kode) SELECT NULL FROM inserted WHERE Qty > 0")
+        Dim ps = Opened(App.Forms.Pecah_Stock)
+        Try
+            Type(ps.txtKodeBrg, "BRG1", Keys.Enter)
+            Type(ps.txtQty, "8", Keys.Enter)
+            Type(ps.txtKodeBrg2, "BRG2", Keys.Enter)
+            Type(ps.txtQty2, "3", Keys.Enter)
+            fx.Answer("No")
+            Click(ps.btnSimpan)
+        Finally
+            fx.Answer("OK")
+            SalesFixture.Exec(fx.Cs, "DROP TRIGGER PecahStock_Uji_Ins; DROP TABLE PecahStock_Uji")
+            ps.Close()
+        End Try
+        Assert.Equal(s1, Stock("BRG1", "TK"))
+        Assert.DoesNotContain("Save Success", fx.Messages)
     End Sub
 
     ' A target quantity of 0 is not calculated, so no HPP update divides by it.
