@@ -177,7 +177,9 @@ Public Class Customer
                 Relation = False
             End If
         Catch ex As Exception
-
+            ' A lookup that fails (its error already shown) counts as related, so the delete asks
+            ' first instead of going ahead on an earlier customer's flag.
+            Relation = True
         End Try
     End Sub
 
@@ -195,7 +197,9 @@ Public Class Customer
                 Relation2 = False
             End If
         Catch ex As Exception
-
+            ' A lookup that fails (its error already shown) counts as related, so the delete asks
+            ' first instead of going ahead on an earlier customer's flag.
+            Relation2 = True
         End Try
     End Sub
 
@@ -375,7 +379,7 @@ Public Class Customer
 
             If My.Settings.Online_Database.Contains("http://") Then
                 Expired = DateAdd(DateInterval.Year, 1, DateTime.Today.Date)
-                BackgroundInsert.RunWorkerAsync()
+                BackgroundInsert.RunWorkerAsync(New String() {txtKode.Text, txtNama.Text, txtAlamat.Text, txtTelp.Text, txtSaldo_A.Text})
             End If
         End If
 
@@ -437,7 +441,7 @@ Public Class Customer
             CEK_Jual()
             CEK_Piutang()
             ' Both flags come from CEK_Jual and CEK_Piutang. If either lookup throws, its flag
-            ' keeps the value from the previous check.
+            ' is set, so the customer counts as related.
             If Relation = False And Relation2 = False Then
                 DELETE_Customer()
                 DELETE_CSP()
@@ -512,8 +516,13 @@ Public Class Customer
         End With
     End Sub
 
+    ''' <summary>
+    ''' The values arrive as the worker argument, read on the form's thread when the save starts, so
+    ''' closing or clearing the form afterwards does not change what is sent.
+    ''' </summary>
     Private Sub BackgroundInsert_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundInsert.DoWork
-        Insert_Customer(txtKode.Text, txtNama.Text, txtAlamat.Text, txtTelp.Text, txtSaldo_A.Text, "0.00", Format(Expired, "yyyy-MM-dd"))
+        Dim v = CType(e.Argument, String())
+        Insert_Customer(v(0), v(1), v(2), v(3), v(4), "0.00", Format(Expired, "yyyy-MM-dd"))
     End Sub
 
     ''' <summary>

@@ -218,6 +218,26 @@ Public Class AccountingTests
         Assert.Equal("Toko Uji", Scalar("SELECT Nama FROM Customer WHERE Kode=@K", "@K", kode))
     End Sub
 
+    ' A customer whose lookups of sales and receivables fail (here the database can't be reached) is deleted only
+    ' after the warning about related transactions.
+    <Fact>
+    Sub Customer_whose_lookups_fail_is_deleted_only_after_the_warning()
+        AddCustomer("CDL1")
+        Dim c = MyProject.Forms.Customer
+        c.MdiParent = MyProject.Forms.MDI_Parent : c.Show()
+        c.txtKode.Text = "CDL1"
+        Key(c.txtKode, Keys.Enter)
+        Dim db = MySettings.Default.DBName
+        MySettings.Default.DBName = "NoSuchDb"
+        Dim seen As List(Of String)
+        Try
+            seen = Click(c.btnHapus)
+        Finally
+            MySettings.Default.DBName = db
+        End Try
+        Assert.Contains(seen, Function(t) t.StartsWith("Data Tidak dapat dihapus"))
+    End Sub
+
     <Fact>
     Sub Points_added_to_a_customer()
         AddCustomer("CPT1")
